@@ -1,0 +1,19 @@
+Public Class UserControlPrint_SubForm_En
+    Private Sub btnUserControlPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Errors from the dialog are swallowed silently.
+        Try
+            frmOutlookPrint.ShowDialog()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Print options reuses the print handler, so both open the same dialog.
+    ''' </summary>
+    Private Sub btnUserControlPrintOption_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUserControlPrintOption.Click
+        Call btnUserControlPrint_Click(sender, e)
+    End Sub
+
+
+End Class

@@ -1,0 +1,39 @@
+Public Class frmCreateNewFolder
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+#Region "Events"
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        ' Errors are skipped, so even if CreateNewFolder fails, the shared values are still reset
+        ' and the form still closes.
+        On Error Resume Next
+
+        strFolderName = txtFolderName.Text.Trim
+
+        InternetDB.CreateNewFolder(strFolderName, intParentFolder)
+        strFolderName = Nothing
+        intParentFolder = 0
+        Me.Close()
+    End Sub
+
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        On Error Resume Next
+        strFolderName = Nothing
+        intParentFolder = 0
+        Me.Close()
+    End Sub
+
+    Private Sub txtFolderName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFolderName.TextChanged
+        On Error Resume Next
+        ' Whitespace-only names leave OK disabled, matching the trim applied on save.
+        If txtFolderName.Text.Trim().Length > 0 Then
+            btnOK.Enabled = True
+        Else
+            btnOK.Enabled = False
+        End If
+    End Sub
+#End Region
+End Class
