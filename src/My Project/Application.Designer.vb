@@ -1,0 +1,25 @@
+'------------------------------------------------------------------------------
+' My.Application: Languages is the startup form; it opens the login and closes
+' itself at once, so the program ends when its last form closes.
+'------------------------------------------------------------------------------
+Option Strict On
+Option Explicit On
+
+Namespace My
+    Partial Friend Class MyApplication
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Public Sub New()
+            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+            Me.IsSingleInstance = False
+            Me.EnableVisualStyles = True
+            Me.SaveMySettingsOnExit = True
+            Me.ShutdownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterAllFormsClose
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.FenlaNia.Languages
+        End Sub
+    End Class
+End Namespace
