@@ -136,6 +136,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Sub
 
         Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+            If _stateCommon Is Nothing Then MyBase.OnLayout(e) : Return
             Dim c = _stateCommon.Content.Color1
             If Not c.IsEmpty AndAlso ForeColor <> c Then ForeColor = c
             MyBase.OnLayout(e)
@@ -176,6 +177,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Property
 
         Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+            If _stateCommon Is Nothing Then MyBase.OnLayout(e) : Return
             Dim f = _stateCommon.ShortText.Font
             If f IsNot Nothing AndAlso Not f.Equals(Font) Then Font = f
             MyBase.OnLayout(e)
@@ -378,6 +380,7 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Property
 
         Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+            If _stateCommon Is Nothing Then MyBase.OnLayout(e) : Return
             Dim h = _stateCommon.Header
             If Not h.Back.Color1.IsEmpty AndAlso TitleBackColor <> h.Back.Color1 Then TitleBackColor = h.Back.Color1
             If Not h.Content.ShortText.Color1.IsEmpty AndAlso TitleForeColor <> h.Content.ShortText.Color1 Then TitleForeColor = h.Content.ShortText.Color1

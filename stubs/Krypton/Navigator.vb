@@ -599,6 +599,7 @@ Namespace ComponentFactory.Krypton.Navigator
         End Function
 
         Protected Overrides Sub OnLayout(levent As LayoutEventArgs)
+            If _stateCommon Is Nothing Then MyBase.OnLayout(levent) : Return
             Dim top = 0, bottom = Height
             _items.Clear()
             _headerRect = Rectangle.Empty
