@@ -327,6 +327,26 @@ Namespace ComponentFactory.Krypton.Toolkit
             If Focused AndAlso ShowFocusCues AndAlso Not lowProfile Then ControlPaint.DrawFocusRectangle(g, Rectangle.Inflate(r, -3, -3))
         End Sub
 
+        ''' <summary>Room for image, text, padding and arrow, the image above the text when they are aligned apart.</summary>
+        Public Overrides Function GetPreferredSize(proposedSize As Size) As Size
+            Dim com = _stateCommon.Content
+            Dim pad = FirstPadding(com.Padding, New Padding(2))
+            Dim text = _values.FullText()
+            Dim ts = If(String.IsNullOrEmpty(text), Size.Empty, TextRenderer.MeasureText(text, FirstFont(Font, com.ShortText.Font)))
+            Dim img = If(_values.Image IsNot Nothing, _values.Image.Size, Size.Empty)
+            Dim gap = If(img.IsEmpty OrElse ts.IsEmpty, 0, FirstGap(com.AdjacentGap))
+            Dim stacked = com.Image.ImageV <> PaletteRelativeAlign.Inherit AndAlso com.Image.ImageV <> PaletteRelativeAlign.Center AndAlso
+                          com.Image.ImageV <> com.ShortText.TextV
+            Dim w, h As Integer
+            If stacked Then
+                w = Math.Max(img.Width, ts.Width) : h = img.Height + gap + ts.Height
+            Else
+                w = img.Width + gap + ts.Width : h = Math.Max(img.Height, ts.Height)
+            End If
+            If ArrowSize > 0 Then w += ArrowSize
+            Return New Size(w + pad.Horizontal + 4, h + pad.Vertical + 4)
+        End Function
+
         ''' <summary>Extra drawing of a derived button over its content (the colour bar).</summary>
         Friend Overridable Sub PaintExtra(g As Graphics, content As Rectangle)
         End Sub

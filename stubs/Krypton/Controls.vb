@@ -130,7 +130,6 @@ Namespace ComponentFactory.Krypton.Toolkit
             For Each spec In _buttonSpecs
                 Dim b = spec.MakeButton()
                 b.Tag = spec
-                b.Dock = If(RightToLeft = RightToLeft.Yes, DockStyle.Left, DockStyle.Right)
                 Controls.Add(b)
             Next
         End Sub
@@ -139,6 +138,10 @@ Namespace ComponentFactory.Krypton.Toolkit
             If _stateCommon Is Nothing Then MyBase.OnLayout(e) : Return
             Dim c = _stateCommon.Content.Color1
             If Not c.IsEmpty AndAlso ForeColor <> c Then ForeColor = c
+            Dim side = If(RightToLeft = RightToLeft.Yes, DockStyle.Left, DockStyle.Right)
+            For Each b As Control In Controls
+                If TypeOf b.Tag Is ButtonSpecAny AndAlso b.Dock <> side Then b.Dock = side
+            Next
             MyBase.OnLayout(e)
         End Sub
     End Class

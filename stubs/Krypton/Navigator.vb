@@ -608,13 +608,11 @@ Namespace ComponentFactory.Krypton.Navigator
                 _barRect = New Rectangle(0, 0, Width, TabHeight)
                 top = TabHeight
                 Dim x = 2
-                Using g = CreateGraphics()
-                    For Each p In visiblePages
-                        Dim w = TextRenderer.MeasureText(g, If(p.Text, ""), Font).Width + 18
-                        _items.Add(New KeyValuePair(Of KryptonPage, Rectangle)(p, Mirror(New Rectangle(x, 3, w, TabHeight - 3))))
-                        x += w + 1
-                    Next
-                End Using
+                For Each p In visiblePages
+                    Dim w = TextRenderer.MeasureText(If(p.Text, ""), Font).Width + 18
+                    _items.Add(New KeyValuePair(Of KryptonPage, Rectangle)(p, Mirror(New Rectangle(x, 3, w, TabHeight - 3))))
+                    x += w + 1
+                Next
             Else
                 If _header.HeaderPositionBar = VisualOrientation.Bottom Then
                     _barRect = New Rectangle(0, bottom - BarHeight, Width, BarHeight) : bottom -= BarHeight
@@ -645,10 +643,12 @@ Namespace ComponentFactory.Krypton.Navigator
                 b.Visible = _mode <> NavigatorMode.BarRibbonTabGroup
             Next
             _pageRect = New Rectangle(0, top, Width, Math.Max(0, bottom - top))
+            MyBase.OnLayout(levent)
+            ' The navigator places its pages itself, whatever Dock they were given.
             For Each p In _pages
+                If p.Dock <> DockStyle.None Then p.Dock = DockStyle.None
                 If p.Bounds <> _pageRect Then p.Bounds = _pageRect
             Next
-            MyBase.OnLayout(levent)
         End Sub
 
         Private Shared Function IsDark(c As Color) As Boolean

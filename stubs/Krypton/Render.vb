@@ -187,8 +187,8 @@ Namespace ComponentFactory.Krypton.Toolkit
             End If
             If text.Length = 0 OrElse textRect.Width <= 0 OrElse textRect.Height <= 0 Then Return
             Select Case textH
-                Case PaletteRelativeAlign.Near : flags = flags Or If(rtl, TextFormatFlags.Right, TextFormatFlags.Left)
-                Case PaletteRelativeAlign.Far : flags = flags Or If(rtl, TextFormatFlags.Left, TextFormatFlags.Right)
+                Case PaletteRelativeAlign.Near : flags = flags Or TextFormatFlags.Left
+                Case PaletteRelativeAlign.Far : flags = flags Or TextFormatFlags.Right
                 Case Else : flags = flags Or TextFormatFlags.HorizontalCenter
             End Select
             ' Vertical placement done by hand so that wrapped text keeps its alignment too.
