@@ -566,6 +566,7 @@ Namespace ComponentFactory.Krypton.Navigator
         End Sub
 
         Private Sub ShowSelected()
+            If _mode = NavigatorMode.HeaderBarCheckButtonGroup Then BuildSpecButtons(Me, EventArgs.Empty)
             PerformLayout()
             For Each p In _pages
                 p.ShowPage(p Is _selected)
@@ -579,7 +580,10 @@ Namespace ComponentFactory.Krypton.Navigator
                 b.Dispose()
             Next
             _specButtons.Clear()
-            For Each spec In _button.ButtonSpecs
+            ' The navigator's own header buttons, then those of the page shown.
+            Dim specs As New List(Of ButtonSpecAny)(_button.ButtonSpecs)
+            If _selected IsNot Nothing Then specs.AddRange(_selected.ButtonSpecs)
+            For Each spec In specs
                 Dim b = spec.MakeButton()
                 b.BackColor = Color.Transparent
                 _specButtons.Add(b)
