@@ -360,7 +360,7 @@ Public Class InternetDB
   Public Shared Sub SetInternetOptions()
     Dim strSql As String
     strSql = "select * from InternetOptions"
-    Dim adaOptions As New OleDb.OleDbDataAdapter
+    Dim adaOptions As New Mono.Data.Sqlite.SqliteDataAdapter
     Dim tblOptions As DataTable = DBClass.ExecuteSelect(adaOptions, strSql, strGlobalInternetDNS)
     Dim row As DataRow
     row = tblOptions.Rows(0)
@@ -383,7 +383,7 @@ Public Class InternetDB
       row.Item("optRestrictedSecurityEnableProtectedMode") = .ShowRestrictedSecurityEnableProtectedMode
       row.Item("optFavoritesShow") = .ShowFavorites
     End With
-    Dim ocb As New OleDb.OleDbCommandBuilder(adaOptions)
+    Dim ocb As New Mono.Data.Sqlite.SqliteCommandBuilder(adaOptions)
     adaOptions.UpdateCommand = ocb.GetUpdateCommand
     adaOptions.Update(tblOptions)
     adaOptions = Nothing
