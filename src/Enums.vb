@@ -20,3 +20,18 @@ Public Enum Language
     Arabic = 1
     English = 2
 End Enum
+''' <summary>
+''' Pass status of a result, as GetPassStatus returns it (2 fail, 3 pass).
+''' </summary>
+Public Enum AlertEnum
+    Fail = 2
+    Pass = 3
+End Enum
+''' <summary>
+''' Level of an exam part (texp_aol_id_partLevelId): the language the part is set in, valued as
+''' Language.
+''' </summary>
+Public Enum part
+    ArabicPart = 1
+    EnglishPart = 2
+End Enum

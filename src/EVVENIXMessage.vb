@@ -1,0 +1,101 @@
+''' <summary>
+''' The program's message box: the text, an icon and the buttons, right to left for Arabic
+''' candidates, placed as the caller asks. Returns the button the candidate pressed.
+''' </summary>
+Public Class EVVENIXMessage
+    Public Shared Function Show(ByVal strText As String, ByVal enmButtons As MessageBoxButtons, ByVal enmIcon As MessageBoxIcon, ByVal enmStartPosition As FormStartPosition, Optional ByVal bolTopMost As Boolean = False) As DialogResult
+        Return ShowMessage(strText, My.Application.Info.Title, enmButtons, enmIcon, enmStartPosition, bolTopMost)
+    End Function
+
+    Public Shared Function Show(ByVal strText As String, ByVal strCaption As String, ByVal enmButtons As MessageBoxButtons, ByVal enmIcon As MessageBoxIcon, ByVal bolTopMost As Boolean) As DialogResult
+        Return ShowMessage(strText, strCaption, enmButtons, enmIcon, FormStartPosition.CenterScreen, bolTopMost)
+    End Function
+
+    Private Shared Function ShowMessage(ByVal strText As String, ByVal strCaption As String, ByVal enmButtons As MessageBoxButtons, ByVal enmIcon As MessageBoxIcon, ByVal enmStartPosition As FormStartPosition, ByVal bolTopMost As Boolean) As DialogResult
+        Dim bolArabic As Boolean = If(objGlobalCandidate Is Nothing, LanguageID = Language.Arabic, objGlobalCandidate.CAN_Language = Language.Arabic)
+        Using frm As New Form
+            frm.Name = "frmEVVENIXMessage"
+            frm.Text = strCaption
+            frm.FormBorderStyle = FormBorderStyle.FixedDialog
+            frm.MinimizeBox = False
+            frm.MaximizeBox = False
+            frm.ShowInTaskbar = False
+            frm.TopMost = bolTopMost
+            frm.StartPosition = If(enmStartPosition = FormStartPosition.CenterParent AndAlso Form.ActiveForm Is Nothing, FormStartPosition.CenterScreen, enmStartPosition)
+            frm.RightToLeft = If(bolArabic, RightToLeft.Yes, RightToLeft.No)
+            frm.RightToLeftLayout = bolArabic
+            frm.AutoSize = True
+            frm.AutoSizeMode = AutoSizeMode.GrowAndShrink
+            frm.Padding = New Padding(12)
+
+            Dim pnlLayout As New TableLayoutPanel With {.AutoSize = True, .ColumnCount = 2, .RowCount = 2}
+            Dim imgIcon As Icon = GetIcon(enmIcon)
+            If Not imgIcon Is Nothing Then
+                pnlLayout.Controls.Add(New PictureBox With {.Image = imgIcon.ToBitmap, .Size = New Size(36, 36), .SizeMode = PictureBoxSizeMode.CenterImage}, 0, 0)
+            End If
+            Dim lblText As New Label With {.Name = "lblText", .Text = strText, .AutoSize = True, .MaximumSize = New Size(420, 0), .Margin = New Padding(8, 10, 8, 16)}
+            pnlLayout.Controls.Add(lblText, 1, 0)
+
+            Dim pnlButtons As New FlowLayoutPanel With {.AutoSize = True, .FlowDirection = FlowDirection.RightToLeft, .Dock = DockStyle.Fill}
+            Dim arrResults() As DialogResult = GetResults(enmButtons)
+            For intIndex As Integer = arrResults.Length - 1 To 0 Step -1
+                Dim btn As New Button With {.Name = "btn" & arrResults(intIndex).ToString, .Text = GetButtonText(arrResults(intIndex), bolArabic), .DialogResult = arrResults(intIndex), .Size = New Size(80, 26)}
+                pnlButtons.Controls.Add(btn)
+                If intIndex = 0 Then frm.AcceptButton = btn
+            Next
+            pnlLayout.Controls.Add(pnlButtons, 0, 1)
+            pnlLayout.SetColumnSpan(pnlButtons, 2)
+            frm.Controls.Add(pnlLayout)
+            Return frm.ShowDialog()
+        End Using
+    End Function
+
+    Private Shared Function GetIcon(ByVal enmIcon As MessageBoxIcon) As Icon
+        Select Case enmIcon
+            Case MessageBoxIcon.Error
+                Return SystemIcons.Error
+            Case MessageBoxIcon.Question
+                Return SystemIcons.Question
+            Case MessageBoxIcon.Exclamation
+                Return SystemIcons.Exclamation
+            Case MessageBoxIcon.Information
+                Return SystemIcons.Information
+        End Select
+        Return Nothing
+    End Function
+
+    Private Shared Function GetResults(ByVal enmButtons As MessageBoxButtons) As DialogResult()
+        Select Case enmButtons
+            Case MessageBoxButtons.OKCancel
+                Return {DialogResult.OK, DialogResult.Cancel}
+            Case MessageBoxButtons.YesNo
+                Return {DialogResult.Yes, DialogResult.No}
+            Case MessageBoxButtons.YesNoCancel
+                Return {DialogResult.Yes, DialogResult.No, DialogResult.Cancel}
+            Case MessageBoxButtons.RetryCancel
+                Return {DialogResult.Retry, DialogResult.Cancel}
+            Case MessageBoxButtons.AbortRetryIgnore
+                Return {DialogResult.Abort, DialogResult.Retry, DialogResult.Ignore}
+        End Select
+        Return {DialogResult.OK}
+    End Function
+
+    Private Shared Function GetButtonText(ByVal enmResult As DialogResult, ByVal bolArabic As Boolean) As String
+        If Not bolArabic Then Return enmResult.ToString
+        Select Case enmResult
+            Case DialogResult.OK
+                Return "موافق"
+            Case DialogResult.Yes
+                Return "نعم"
+            Case DialogResult.No
+                Return "لا"
+            Case DialogResult.Cancel
+                Return "إلغاء"
+            Case DialogResult.Retry
+                Return "إعادة"
+            Case DialogResult.Abort
+                Return "إيقاف"
+        End Select
+        Return "تجاهل"
+    End Function
+End Class
