@@ -1,0 +1,12 @@
+' Stand-in for AgcaFile2.AgcaFile2, a vendor decoder of hidden values that is not available here.
+' It decodes nothing: Decode gives an empty string, so the licence check it serves
+' (Operations.IsAgreedVersion) keeps refusing.
+Namespace Global.AgcaFile2
+
+    Public Class AgcaFile2
+        Public Function Decode(ByVal strValue As String, ByVal strKey As String) As String
+            Return ""
+        End Function
+    End Class
+
+End Namespace
