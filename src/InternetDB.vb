@@ -611,9 +611,10 @@ Public Class InternetDB
   Public Shared Function GetURL(ByVal strLocationName As String) As String
     Dim strTrue_false As String = "en"
     If objGlobalCandidate.CAN_Language = Language.Arabic Then strTrue_false = "ar"
-    Dim strFFF As String = "file:///C:/htmlpages_" & strTrue_false & "/"
+    Dim strFolder As String = IO.Path.Combine(strHtmlPagesFolder, "htmlpages_" & strTrue_false)
+    Dim strFFF As String = New Uri(strFolder & "/").AbsoluteUri
     strLocationName = strLocationName.Replace(strFFF, "")
-    strLocationName = strLocationName.Replace("C:\htmlpages_" & strTrue_false & "\", "")
+    strLocationName = strLocationName.Replace(strFolder & IO.Path.DirectorySeparatorChar, "")
     Dim tblUrlsLink As DataTable = GetAllUrlLinks()
     For Each row As DataRow In tblUrlsLink.Rows
       If row("AUrl") = strLocationName Then Return row("Url")

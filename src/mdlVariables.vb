@@ -72,4 +72,7 @@ Module mdlVariables
     Public bolSetSearchContact As Boolean
     Public dateAppointment As Date = Today
     Public nextDate As Date = Today
+
+    ' Data layer: the folder holding the browser's local pages, htmlpages_ar and htmlpages_en.
+    Public strHtmlPagesFolder As String = AppDomain.CurrentDomain.BaseDirectory
 End Module

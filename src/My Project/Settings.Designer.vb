@@ -22,7 +22,7 @@ Namespace My
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString), _
-         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=@@@@")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=\\@@@@\EVVENIX\AgcaCentre.accdb")> _
         Public ReadOnly Property Agca_Server_con() As String
             Get
                 Return CType(Me("Agca_Server_con"), String)
@@ -31,7 +31,7 @@ Namespace My
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString), _
-         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=@@@@")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=\\@@@@\EVVENIX\TorvatecCentre.accdb")> _
         Public ReadOnly Property Torvatec_Server_con() As String
             Get
                 Return CType(Me("Torvatec_Server_con"), String)

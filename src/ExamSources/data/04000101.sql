@@ -30,8 +30,8 @@ INSERT INTO ExplorerHeaderFooter VALUES (0, '-Empty-', '-فارغ-'), (1, 'Title
 INSERT INTO TrustedRestrictedSites VALUES (1, 'https://www.agcaitc.com', 0, 1);
 INSERT INTO History (hisHeader, hisURL, hisLastDate, hisVisited, hisRefresh) VALUES ('agcaitc_ar_true.htm', 'http://www.agcaitc.com/default_ar_true', '01/01/2026', 1, 0);
 INSERT INTO URLLinks VALUES
-  ('http://www.agcaitc.com/default_ar_true', 'agcaitc_ar_true.htm', 'AGCA'), ('http://www.agcaitc.com/default_ar_false', 'agcaitc_ar_false.htm', 'AGCA'),
-  ('http://www.agcaitc.com/default_en_true', 'agcaitc_en_true.htm', 'AGCA'), ('http://www.agcaitc.com/default_en_false', 'agcaitc_en_false.htm', 'AGCA'),
+  ('http://www.agcaitc.com/default_ar_true', 'agcaitc_ar_true.htm', 'الصفحة الرئيسية'), ('http://www.agcaitc.com/default_ar_false', 'agcaitc_ar_false.htm', 'الصفحة الرئيسية'),
+  ('http://www.agcaitc.com/default_en_true', 'agcaitc_en_true.htm', 'Home'), ('http://www.agcaitc.com/default_en_false', 'agcaitc_en_false.htm', 'Home'),
   ('http://www.solneren.com/default_ar_true', 'solneren_ar_true.htm', 'سولنرن'), ('http://www.solneren.com/default_ar_false', 'solneren_ar_false.htm', 'سولنرن'),
   ('http://www.zenledex.org/default_ar_true', 'zenledex_ar_true.htm', 'زنلدكس'), ('http://www.zenledex.org/default_ar_false', 'zenledex_ar_false.htm', 'زنلدكس'),
   ('http://www.tag-academies.com/default_en_true', 'tag-academies_en_true.htm', 'TAG Academies'), ('http://www.tag-academies.com/default_en_false', 'tag-academies_en_false.htm', 'TAG Academies'),
