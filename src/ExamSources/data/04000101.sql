@@ -1,25 +1,26 @@
 -- Browser simulator database (file 04000101.accdb, a SQLite database).
 -- Schema and seed; read by InternetDB through DBClass. The first column of each table is its id.
-CREATE TABLE favFolders (fldID INTEGER PRIMARY KEY AUTOINCREMENT, fldName TEXT, fldParentID INTEGER DEFAULT 0);
-CREATE TABLE favorites (favID INTEGER PRIMARY KEY AUTOINCREMENT, favHeader TEXT, favURL TEXT, favParentFolder INTEGER DEFAULT 0);
-CREATE TABLE ArchFolders (fldID INTEGER PRIMARY KEY AUTOINCREMENT, fldName TEXT, fldParentID INTEGER DEFAULT 0);
-CREATE TABLE Archives (archID INTEGER PRIMARY KEY AUTOINCREMENT, archHeader TEXT, archURL TEXT, archParentFolder INTEGER DEFAULT 0);
-CREATE TABLE QueArchives (queID INTEGER PRIMARY KEY AUTOINCREMENT, queHeader TEXT, queURL TEXT);
-CREATE TABLE History (hisID INTEGER PRIMARY KEY AUTOINCREMENT, hisHeader TEXT, hisURL TEXT, hisLastDate TEXT, hisVisited INTEGER DEFAULT 0, hisRefresh BOOLEAN DEFAULT 0);
-CREATE TABLE PrintedPages (prtID INTEGER PRIMARY KEY AUTOINCREMENT, prtHeader TEXT, prtFooter TEXT, hisID INTEGER, prtHoizental BOOLEAN, prtNumberOfCopies INTEGER, prtPrintToFile BOOLEAN,
-  prtPageRange INTEGER, prtPageRangePrinted TEXT, prtPrintAllLinkedDocuments BOOLEAN, prtPrintTableOfLinks BOOLEAN, prtCollateCopies BOOLEAN);
-CREATE TABLE PageSetup (pagID INTEGER PRIMARY KEY, pagHeader TEXT, pagTail TEXT, pagHorizantal BOOLEAN, pagTopMargins INTEGER, pagButtomMargins INTEGER, pagRightMargins INTEGER,
+-- Text compares without regard to case, as the Access database the given SQL was written for did.
+CREATE TABLE favFolders (fldID INTEGER PRIMARY KEY AUTOINCREMENT, fldName TEXT COLLATE NOCASE, fldParentID INTEGER DEFAULT 0);
+CREATE TABLE favorites (favID INTEGER PRIMARY KEY AUTOINCREMENT, favHeader TEXT COLLATE NOCASE, favURL TEXT COLLATE NOCASE, favParentFolder INTEGER DEFAULT 0);
+CREATE TABLE ArchFolders (fldID INTEGER PRIMARY KEY AUTOINCREMENT, fldName TEXT COLLATE NOCASE, fldParentID INTEGER DEFAULT 0);
+CREATE TABLE Archives (archID INTEGER PRIMARY KEY AUTOINCREMENT, archHeader TEXT COLLATE NOCASE, archURL TEXT COLLATE NOCASE, archParentFolder INTEGER DEFAULT 0);
+CREATE TABLE QueArchives (queID INTEGER PRIMARY KEY AUTOINCREMENT, queHeader TEXT COLLATE NOCASE, queURL TEXT COLLATE NOCASE);
+CREATE TABLE History (hisID INTEGER PRIMARY KEY AUTOINCREMENT, hisHeader TEXT COLLATE NOCASE, hisURL TEXT COLLATE NOCASE, hisLastDate TEXT COLLATE NOCASE, hisVisited INTEGER DEFAULT 0, hisRefresh BOOLEAN DEFAULT 0);
+CREATE TABLE PrintedPages (prtID INTEGER PRIMARY KEY AUTOINCREMENT, prtHeader TEXT COLLATE NOCASE, prtFooter TEXT COLLATE NOCASE, hisID INTEGER, prtHoizental BOOLEAN, prtNumberOfCopies INTEGER, prtPrintToFile BOOLEAN,
+  prtPageRange INTEGER, prtPageRangePrinted TEXT COLLATE NOCASE, prtPrintAllLinkedDocuments BOOLEAN, prtPrintTableOfLinks BOOLEAN, prtCollateCopies BOOLEAN);
+CREATE TABLE PageSetup (pagID INTEGER PRIMARY KEY, pagHeader TEXT COLLATE NOCASE, pagTail TEXT COLLATE NOCASE, pagHorizantal BOOLEAN, pagTopMargins INTEGER, pagButtomMargins INTEGER, pagRightMargins INTEGER,
   pagLeftMargins INTEGER, pagPrintBackground BOOLEAN, pagEnableShrink BOOLEAN, pagHeader1 INTEGER, pagHeader2 INTEGER, pagHeader3 INTEGER, pagTail1 INTEGER, pagTail2 INTEGER, pagTail3 INTEGER);
-CREATE TABLE ExplorerHeaderFooter (hfID INTEGER PRIMARY KEY, hfName TEXT, hfNameAr TEXT);
-CREATE TABLE InternetOptions (optID INTEGER PRIMARY KEY, optHomePage TEXT, optShowImages BOOLEAN, optStatusBar BOOLEAN, optPopUpBlocker BOOLEAN, optDefaultBrowser BOOLEAN,
+CREATE TABLE ExplorerHeaderFooter (hfID INTEGER PRIMARY KEY, hfName TEXT COLLATE NOCASE, hfNameAr TEXT COLLATE NOCASE);
+CREATE TABLE InternetOptions (optID INTEGER PRIMARY KEY, optHomePage TEXT COLLATE NOCASE, optShowImages BOOLEAN, optStatusBar BOOLEAN, optPopUpBlocker BOOLEAN, optDefaultBrowser BOOLEAN,
   nudHistoryPageDays INTEGER, nudHistoryDiskSpace INTEGER, rdHistoryTemporaryInternetFiles INTEGER, trackbarInternetSecurity INTEGER, trackbarIntraInternetSecurity INTEGER,
   trackbarTrustedSitesSecurity INTEGER, trackbarRestrictedSitesSecurity INTEGER, optSecurityLevelEnableProtectedMode INTEGER, optIntraNetSecurityEnableProtectedMode INTEGER,
   optTrustedSecurityEnableProtectedMode INTEGER, optRestrictedSecurityEnableProtectedMode INTEGER, optFavoritesShow BOOLEAN);
-CREATE TABLE TrustedRestrictedSites (trus_rest_ID INTEGER PRIMARY KEY AUTOINCREMENT, trus_rest_Sites_Address TEXT, trus_rest_Type BOOLEAN, trus_rest_Require_Server_Verification BOOLEAN);
+CREATE TABLE TrustedRestrictedSites (trus_rest_ID INTEGER PRIMARY KEY AUTOINCREMENT, trus_rest_Sites_Address TEXT COLLATE NOCASE, trus_rest_Type BOOLEAN, trus_rest_Require_Server_Verification BOOLEAN);
 CREATE TABLE URLAction (pac_id INTEGER PRIMARY KEY AUTOINCREMENT, pac_action INTEGER, pac_his_id INTEGER);
-CREATE TABLE SearchHistory (schID INTEGER PRIMARY KEY AUTOINCREMENT, schWord TEXT);
-CREATE TABLE URLLinks (Url TEXT, AUrl TEXT, urlLocationName TEXT);
-CREATE TABLE NewTabs (NewTabID INTEGER PRIMARY KEY AUTOINCREMENT, NewTabHeader TEXT, NewTabUrl TEXT, OpNewTab INTEGER, OpNewOpenTab INTEGER);
+CREATE TABLE SearchHistory (schID INTEGER PRIMARY KEY AUTOINCREMENT, schWord TEXT COLLATE NOCASE);
+CREATE TABLE URLLinks (Url TEXT COLLATE NOCASE, AUrl TEXT COLLATE NOCASE, urlLocationName TEXT COLLATE NOCASE);
+CREATE TABLE NewTabs (NewTabID INTEGER PRIMARY KEY AUTOINCREMENT, NewTabHeader TEXT COLLATE NOCASE, NewTabUrl TEXT COLLATE NOCASE, OpNewTab INTEGER, OpNewOpenTab INTEGER);
 
 INSERT INTO favFolders (fldID, fldName, fldParentID) VALUES (1, 'Links', 0);
 INSERT INTO InternetOptions VALUES (1, 'http://www.agcaitc.com/', 1, 1, 1, 0, 20, 250, 0, 2, 1, 2, 4, 1, 0, 0, 1, 0);

@@ -28,7 +28,7 @@ CREATE TABLE Meetings (mee_ID INTEGER PRIMARY KEY AUTOINCREMENT, mee_Subject TEX
   mee_EndTime TEXT, mee_Description TEXT);
 CREATE TABLE Options (opt_ID INTEGER PRIMARY KEY, opt_Account TEXT, opt_Tasks_View INTEGER DEFAULT 0, opt_Notes_View INTEGER DEFAULT 0, opt_ShowAsConversation BOOLEAN DEFAULT 0);
 CREATE TABLE Layout (layout_id INTEGER PRIMARY KEY, layout_name TEXT, layout_status BOOLEAN);
-CREATE TABLE Signatures (Sig_ID INTEGER PRIMARY KEY AUTOINCREMENT, Sig_Name TEXT, Sig_Account TEXT, Sig_Text TEXT, Sig_NewMessages TEXT, Sig_RepliesForwards TEXT);
+CREATE TABLE Signatures (Sig_ID INTEGER PRIMARY KEY AUTOINCREMENT, Sig_Name TEXT COLLATE NOCASE, Sig_Account TEXT, Sig_Text TEXT, Sig_NewMessages TEXT, Sig_RepliesForwards TEXT);
 CREATE TABLE Rules (rule_ID INTEGER PRIMARY KEY AUTOINCREMENT, rule_FromSender BOOLEAN, rule_Sender_ID INTEGER, rule_CheckSubject BOOLEAN, rule_Subject TEXT, rule_CheckSentTo BOOLEAN,
   rule_SentTo_ID INTEGER, rule_Alert BOOLEAN, rule_Sound BOOLEAN, rule_Move BOOLEAN, rule_Folder_ID INTEGER);
 CREATE TABLE Tips (tip_ID INTEGER PRIMARY KEY AUTOINCREMENT, tip_Text TEXT);
