@@ -28,6 +28,11 @@ Module mdlFunctions
         Return Nothing
     End Function
 
+    ''' <summary>The rows strSQL selects from the Access database file (an SQLite file here).</summary>
+    Public Function AccessExecuteSQLNewOffice(ByVal strPath As String, ByVal strSQL As String) As DataTable
+        Return TORVATEC.DataAccessLayer.DBClass.ExecuteSelect(strSQL, strProvider & strPath)
+    End Function
+
     Public Function FileExists(ByVal strFileName As String) As Boolean
         Return My.Computer.FileSystem.FileExists(strFileName)
     End Function

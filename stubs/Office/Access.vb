@@ -1,0 +1,203 @@
+' Stand-in for Access.Application (Microsoft Access over COM), which is not available here.
+' CreateObject("Access.Application") makes this class. Its databases are SQLite files read through
+' the program's DBClass: CurrentDb.TableDefs gives each table of the file with its fields (type and
+' size taken from the column's declared type: TEXT(n), MEMO, SHORT, LONG or INTEGER, YESNO or BIT,
+' DATETIME, CURRENCY, DOUBLE) and its indexes, the primary key among them. The forms a candidate
+' makes and opens are kept in memory for as long as the database is open. Only the members the
+' exam parts call are here. After Quit every call fails as a call to a closed Access does.
+Imports FenlaNia
+
+Namespace Global.Access
+
+    <Runtime.InteropServices.ProgId("Access.Application")>
+    Public Class Application
+        Private bolQuit As Boolean
+        Private strDatabasePath As String
+        Private ReadOnly objEngine As New DBEngine(Me)
+        Private ReadOnly objProject As New CurrentProject
+
+        Public Property Visible As Integer
+
+        Public Sub OpenCurrentDatabase(ByVal filepath As String, Optional ByVal Exclusive As Boolean = False, Optional ByVal bstrPassword As String = "")
+            CheckRunning(bolQuit)
+            If Not IO.File.Exists(filepath) Then Throw New Runtime.InteropServices.COMException("Microsoft Access can't find the database file '" & filepath & "'.")
+            strDatabasePath = filepath
+        End Sub
+
+        ''' <summary>Closes the database; its open forms close with it.</summary>
+        Public Sub CloseCurrentDatabase()
+            CheckRunning(bolQuit)
+            strDatabasePath = Nothing
+            For Each objForm As Form In objProject.AllForms
+                objForm.IsLoaded = False
+            Next
+        End Sub
+
+        ''' <summary>The open database, or Nothing.</summary>
+        Public ReadOnly Property CurrentDb As Database
+            Get
+                CheckRunning(bolQuit)
+                Return If(strDatabasePath Is Nothing, Nothing, New Database(strDatabasePath))
+            End Get
+        End Property
+
+        Public ReadOnly Property DBEngine As DBEngine
+            Get
+                CheckRunning(bolQuit)
+                Return objEngine
+            End Get
+        End Property
+
+        Public ReadOnly Property CurrentProject As CurrentProject
+            Get
+                CheckRunning(bolQuit)
+                Return objProject
+            End Get
+        End Property
+
+        ''' <summary>The open forms, found by name.</summary>
+        Public ReadOnly Property Forms As OfficeItems(Of Form)
+            Get
+                CheckRunning(bolQuit)
+                Dim objOpenForms As New OfficeItems(Of Form)(Function(f) f.Name)
+                objOpenForms.List.AddRange(objProject.AllForms.FindAll(Function(f) f.IsLoaded))
+                Return objOpenForms
+            End Get
+        End Property
+
+        Public Sub Quit()
+            bolQuit = True
+        End Sub
+
+        Friend ReadOnly Property DatabasePath As String
+            Get
+                Return strDatabasePath
+            End Get
+        End Property
+    End Class
+
+    Public Class CurrentProject
+        ''' <summary>Every form of the database, open or not.</summary>
+        Public ReadOnly Property AllForms As New List(Of Form)
+    End Class
+
+    Public Class Form
+        Public Property Name As String = ""
+        Public Property RecordSource As String = ""
+        Public Property IsLoaded As Boolean
+    End Class
+
+    Public Class DBEngine
+        Private ReadOnly objWorkspace As Workspace
+
+        Friend Sub New(ByVal objApp As Application)
+            objWorkspace = New Workspace(objApp)
+        End Sub
+
+        ''' <summary>The default workspace (0) is the only one.</summary>
+        Public ReadOnly Property Workspaces(ByVal Index As Integer) As Workspace
+            Get
+                Return objWorkspace
+            End Get
+        End Property
+    End Class
+
+    Public Class Workspace
+        Private ReadOnly objApplication As Application
+
+        Friend Sub New(ByVal objApp As Application)
+            objApplication = objApp
+        End Sub
+
+        ''' <summary>The databases open in the workspace: the current one, if any.</summary>
+        Public ReadOnly Property Databases As List(Of Database)
+            Get
+                Dim lstDatabases As New List(Of Database)
+                If objApplication.DatabasePath IsNot Nothing Then lstDatabases.Add(New Database(objApplication.DatabasePath))
+                Return lstDatabases
+            End Get
+        End Property
+
+        Public Sub Close()
+            objApplication.CloseCurrentDatabase()
+        End Sub
+    End Class
+
+    Public Class Database
+        Public ReadOnly Property Name As String
+
+        Friend Sub New(ByVal strPath As String)
+            Name = strPath
+        End Sub
+
+        ''' <summary>The tables of the file as it is now; system tables carry Attributes 2.</summary>
+        Public ReadOnly Property TableDefs As List(Of dao.TableDef)
+            Get
+                Dim lstTables As New List(Of dao.TableDef)
+                For Each drTable As DataRow In Query("select name from sqlite_master where type = 'table' order by rowid").Rows
+                    Dim strTable As String = drTable("name")
+                    Dim objTable As New dao.TableDef With {.Name = strTable, .Attributes = If(strTable.StartsWith("sqlite_") OrElse strTable.StartsWith("MSys"), 2, 0)}
+                    Dim objKey As New dao.Index With {.Name = "PrimaryKey", .Primary = True}
+                    For Each drColumn As DataRow In Query("pragma table_info(" & Quoted(strTable) & ")").Rows
+                        Dim objField As dao.Field = NewField(drColumn("name"), CheckNullToStr(drColumn("type")))
+                        objTable.Fields.Add(objField)
+                        If CInt(drColumn("pk")) > 0 Then objKey.Fields.Add(objField)
+                    Next
+                    If objKey.Fields.Count > 0 Then objTable.Indexes.Add(objKey)
+                    For Each drIndex As DataRow In Query("pragma index_list(" & Quoted(strTable) & ")").Rows
+                        If CStr(drIndex("origin")) = "pk" Then Continue For
+                        Dim objIndex As New dao.Index With {.Name = drIndex("name")}
+                        For Each drIndexColumn As DataRow In Query("pragma index_info(" & Quoted(drIndex("name")) & ")").Rows
+                            objIndex.Fields.Add(objTable.Fields.Find(Function(f) f.Name = CStr(drIndexColumn("name"))))
+                        Next
+                        objTable.Indexes.Add(objIndex)
+                    Next
+                    lstTables.Add(objTable)
+                Next
+                Return lstTables
+            End Get
+        End Property
+
+        Private Function Query(ByVal strSQL As String) As DataTable
+            Return FenlaNia.TORVATEC.DataAccessLayer.DBClass.ExecuteSelect(strSQL, strProvider & Name)
+        End Function
+
+        Private Shared Function Quoted(ByVal strName As String) As String
+            Return """" & strName.Replace("""", """""") & """"
+        End Function
+
+        ''' <summary>A field whose DAO type and size follow the column's declared type.</summary>
+        Private Shared Function NewField(ByVal strName As String, ByVal strDeclared As String) As dao.Field
+            Dim mtcType As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(strDeclared.Trim().ToUpperInvariant(), "^(\w*)\s*(\((\d+)\))?")
+            Dim strType As String = mtcType.Groups(1).Value
+            Dim objField As New dao.Field With {.Name = strName}
+            Select Case strType
+                Case "TEXT", "VARCHAR", "CHAR", ""
+                    objField.Type = dao.DataTypeEnum.dbText
+                    objField.Size = If(mtcType.Groups(3).Success, CInt(mtcType.Groups(3).Value), 255)
+                Case "MEMO", "LONGTEXT"
+                    objField.Type = dao.DataTypeEnum.dbMemo
+                Case "SHORT", "SMALLINT"
+                    objField.Type = dao.DataTypeEnum.dbInteger
+                    objField.Size = 2
+                Case "YESNO", "BIT", "BOOLEAN"
+                    objField.Type = dao.DataTypeEnum.dbBoolean
+                    objField.Size = 1
+                Case "DATETIME", "DATE"
+                    objField.Type = dao.DataTypeEnum.dbDate
+                    objField.Size = 8
+                Case "CURRENCY", "MONEY"
+                    objField.Type = dao.DataTypeEnum.dbCurrency
+                    objField.Size = 8
+                Case "DOUBLE", "REAL", "FLOAT"
+                    objField.Type = dao.DataTypeEnum.dbDouble
+                    objField.Size = 8
+                Case Else
+                    objField.Type = dao.DataTypeEnum.dbLong
+                    objField.Size = 4
+            End Select
+            Return objField
+        End Function
+    End Class
+
+End Namespace
