@@ -76,7 +76,7 @@ Partial Class InternetMain11
     Friend WithEvents tsbZoom As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents lblStatus As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
-    Friend WithEvents WebBrowser1 As System.Windows.Forms.WebBrowser
+    Friend WithEvents WebBrowser1 As PageBrowser
     Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents FavouritesBarToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tabExplBar As System.Windows.Forms.TabControl

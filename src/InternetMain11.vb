@@ -50,6 +50,16 @@ Partial Public Class InternetMain11
     Friend WithEvents SaveAsToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
 
+    ' The favourites and the history folders, read by Load and after the favourites dialogs.
+    Private tblFolders As DataTable
+    Private tblPages As DataTable
+    Private tblArchFolders As DataTable
+    Private bolPopUpBlocker As Boolean
+    ' The history row of the page being printed, read by frmInternetPrint.
+    Friend intPageID As Integer
+    ' The address of the link whose context menu is open.
+    Private strLinkURL As String = ""
+
     ''' <summary>
     ''' Options must be read before any field is set from objOptions. The home page fills the
     ''' address, button and home-menu texts, and is the first page loaded.
@@ -132,7 +142,7 @@ Partial Public Class InternetMain11
         tsbtnForward_Click(sender, e)
     End Sub
 
-    Private Sub mnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnCopy.Click
+    Private Sub mnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnCopy.Click, CopyToolStripMenuItem1.Click
         ' The clipboard is emptied first, so a page with no text leaves nothing from earlier to
         ' paste.
         Clipboard.Clear()
@@ -142,7 +152,7 @@ Partial Public Class InternetMain11
 
     End Sub
 
-    Private Sub mnPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnPaste.Click
+    Private Sub mnPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnPaste.Click, PasteToolStripMenuItem.Click
         ' Pastes only when the clipboard holds text.
         If Clipboard.ContainsText Then
             WebBrowser1.Document.ExecCommand("Paste", False, vbNull)
@@ -185,7 +195,7 @@ Partial Public Class InternetMain11
         End Try
     End Sub
 
-    Private Sub mnSaveas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnSaveAs.Click
+    Private Sub mnSaveas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnSaveAs.Click, SaveAsToolStripMenuItem.Click
         WebBrowser1.ShowSaveAsDialog()
 
     End Sub
@@ -367,6 +377,334 @@ Partial Public Class InternetMain11
             mnFeeds.Checked = True
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' The form stands centred above the exam bar, as the Outlook simulator forms do.
+    ''' </summary>
+    Private Sub SetSizeOfMe()
+        Try
+            Me.Location = New Point((My.Computer.Screen.Bounds.Width - Me.Width) / 2, 0)
+            Me.Height = (My.Computer.Screen.Bounds.Height - frmExams.Height) - 30
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Arabic candidates read the explorer bar and the page from right to left.
+    ''' </summary>
+    Private Sub loadpanelStyle()
+        If objGlobalCandidate.CAN_Language = Language.Arabic Then
+            SplitContainer1.RightToLeft = Windows.Forms.RightToLeft.Yes
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' After a page is opened the Go button is the Refresh button (Tag 2), as DocumentCompleted
+    ''' leaves it.
+    ''' </summary>
+    Private Sub SetBtnGoProperties()
+        btnGo.Image = My.Resources.Refresh1
+        If objGlobalCandidate.CAN_Language = Language.English Then
+            btnGo.ToolTipText = "Refresh"
+        Else
+            btnGo.ToolTipText = "تحديث"
+        End If
+        btnGo.Tag = 2
+    End Sub
+
+    ''' <summary>
+    ''' Opens an address. A web address is mapped to its local page through URLLinks
+    ''' (InternetDB.NavigateTitle); a local file path is opened as it is. The visit is recorded in
+    ''' History before the page loads: a new page is added, a known one counted again, and the way
+    ''' it was reached (LastAction) is stored with it.
+    ''' </summary>
+    Private Sub NavigateWeb(ByVal strAddress As String)
+        Dim lang As String = "ar"
+        If objGlobalCandidate.CAN_Language = Language.English Then lang = "en"
+        strAddress = strAddress.Trim
+        If strAddress = "" Then Exit Sub
+        Dim strPage As String = strAddress
+        If Not (IO.File.Exists(strAddress) OrElse strAddress.Contains(":\") OrElse strAddress.StartsWith("file:")) Then
+            strPage = "C:\htmlpages_" & lang & "\" & InternetDB.NavigateTitle(strAddress)
+        End If
+        Dim objUri As New Uri(strPage)
+        Dim strURL As String = objUri.AbsoluteUri
+        Dim intHisID As Integer = HistoryID(strURL)
+        If intHisID = 0 Then
+            InternetDB.AddToHistory(objUri.Segments(objUri.Segments.Length - 1), strURL, Now, 1)
+            intHisID = HistoryID(strURL)
+        Else
+            InternetDB.VisitHistory(strURL)
+        End If
+        InternetDB.AddAction(LastAction, intHisID)
+        WebBrowser1.Navigate(strPage)
+    End Sub
+
+    Private Function HistoryID(ByVal strURL As String) As Integer
+        For Each row As DataRow In InternetDB.GetHistory().Rows
+            If row("hisURL") = strURL Then Return row("hisID")
+        Next
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Rebuilt favourite entries of the Favorites menu (after the fixed items) open their address.
+    ''' </summary>
+    Private Sub MnuFavoritesHandler()
+        For Each item As ToolStripItem In mnuItemFavorites.DropDownItems
+            If TypeOf item.Tag Is String Then
+                RemoveHandler item.Click, AddressOf mnuFavoriteItem_Click
+                AddHandler item.Click, AddressOf mnuFavoriteItem_Click
+            End If
+        Next
+    End Sub
+
+    Private Sub mnuFavoriteItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+        LastAction = eURLAction.Favorites
+        cmbAddress.Text = CType(sender, ToolStripItem).Tag
+        NavigateWeb(cmbAddress.Text)
+    End Sub
+
+    ''' <summary>
+    ''' The bar panel is as high as the bars in it that are shown, so hiding a bar frees its row.
+    ''' </summary>
+    Private Sub ResizeTableLayoutPanel1(ByVal strBarName As String)
+        Dim intHeight As Integer = 0
+        For Each bar As Control In TableLayoutPanel1.Controls
+            If bar.Visible Then intHeight += bar.Height + bar.Margin.Vertical
+        Next
+        TableLayoutPanel1.Height = intHeight
+    End Sub
+
+    ''' <summary>
+    ''' Opens the explorer bar at the given page.
+    ''' </summary>
+    Private Sub ActivateTab(ByVal tab As TabPage)
+        SplitContainer1.Panel1Collapsed = False
+        tabExplBar.SelectedTab = tab
+    End Sub
+
+    ''' <summary>
+    ''' Searches for the text of the address box: the phrase is kept in SearchHistory and its
+    ''' result page opened. The search mode of the Search button ends here.
+    ''' </summary>
+    Private Sub Search()
+        Dim strWord As String = cmbAddress.Text.Trim.TrimStart("?"c).Trim
+        btnSearch.Tag = Nothing
+        btnSearch.Visible = True
+        If strWord = "" Then Exit Sub
+        InternetDB.AddSearchWord(strWord)
+        Dim lang As String = "ar"
+        If objGlobalCandidate.CAN_Language = Language.English Then lang = "en"
+        LastAction = eURLAction.Search
+        NavigateWeb("C:\htmlpages_" & lang & "\" & InternetDB.NavigateWebTitle(strWord))
+        SetBtnGoProperties()
+    End Sub
+
+    Private Sub Refresh_Click()
+        WebBrowser1.Refresh()
+    End Sub
+
+    Private Sub Stop_Click()
+        WebBrowser1.Stop()
+    End Sub
+
+    ''' <summary>
+    ''' Back and forward are offered only when arrSites holds a page before or after the current one.
+    ''' </summary>
+    Private Sub CheckEnable()
+        Dim intCount As Integer = 0
+        If arrSites IsNot Nothing Then intCount = arrSites.Count
+        tsbtnBack.Enabled = intPointer > 0
+        tsbtnForward.Enabled = intPointer < intCount - 1
+        mnGoBack.Enabled = tsbtnBack.Enabled
+        mnGoForward.Enabled = tsbtnForward.Enabled
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
+        CheckEnable()
+    End Sub
+
+    ''' <summary>
+    ''' The back and forward lists (conMnuBack/conMnuForward) jump to the chosen page: the n-th item
+    ''' lies n + 1 pages behind or ahead of the current one.
+    ''' </summary>
+    Private Sub GoStepBack(ByVal sender As Object, ByVal e As EventArgs)
+        GoToStep(intPointer - 1 - conMnuBack.Items.IndexOf(sender), eURLAction.Back)
+    End Sub
+
+    Private Sub GoStepForward(ByVal sender As Object, ByVal e As EventArgs)
+        GoToStep(intPointer + 1 + conMnuForward.Items.IndexOf(sender), eURLAction.Forward)
+    End Sub
+
+    Private Sub GoToStep(ByVal intIndex As Integer, ByVal action As eURLAction)
+        LastAction = action
+        intPointer = intIndex
+        cmbAddress.Text = CType(arrSites.Item(intPointer), SiteAddress).URL
+        WebBrowser1.Navigate(cmbAddress.Text)
+        CheckEnable()
+    End Sub
+
+    ''' <summary>
+    ''' A link of the page: the left button opens it, the right button opens its context menu.
+    ''' </summary>
+    Private Sub OpenLink(ByVal sender As Object, ByVal e As MouseEventArgs)
+        strLinkURL = sender.GetAttribute("href")
+        If e.Button = MouseButtons.Right Then
+            cmnTabsOptions.Show(Cursor.Position)
+        ElseIf e.Button = MouseButtons.Left Then
+            LastAction = eURLAction.NoAction
+            NavigateWeb(strLinkURL)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Adds a loaded page to the back/forward list. A page reached by Back or Forward is already
+    ''' in it, and a reload of the current page is not added twice. Pages after the current one are
+    ''' dropped when a new page is opened.
+    ''' </summary>
+    Private Sub SetPageInArr(ByVal strURL As String, ByVal strPage As String)
+        If arrSites Is Nothing Then arrSites = New ArrayList
+        If LastAction <> eURLAction.Back AndAlso LastAction <> eURLAction.Forward Then
+            If arrSites.Count = 0 OrElse CType(arrSites.Item(intPointer), SiteAddress).URL <> strURL Then
+                If arrSites.Count > 0 Then arrSites.RemoveRange(intPointer + 1, arrSites.Count - intPointer - 1)
+                Dim objSite As New SiteAddress
+                objSite.URL = strURL
+                objSite.Header = InternetDB.GetUrlTitle(strPage)
+                arrSites.Add(objSite)
+                intPointer = arrSites.Count - 1
+            End If
+        End If
+        LastAction = eURLAction.NoAction
+        CheckEnable()
+    End Sub
+
+    ''' <summary>
+    ''' The address of a favourite, by its id, from the favourites read last.
+    ''' </summary>
+    Private Function GetURL(ByVal intID As Integer) As String
+        For Each row As DataRow In tblPages.Rows
+            If row("favID") = intID Then Return row("favURL")
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' A tab is a checked button of the address bar; clicking one opens its address.
+    ''' </summary>
+    Private Sub txtAddress_Click(ByVal sender As Object, ByVal e As EventArgs) Handles txtAddress.Click
+        For Each item As ToolStripItem In tsAddressBar.Items
+            If TypeOf item Is ToolStripButton AndAlso item IsNot sender Then CType(item, ToolStripButton).Checked = False
+        Next
+        CType(sender, ToolStripButton).Checked = True
+        LastAction = eURLAction.NoAction
+        NavigateWeb(CType(sender, ToolStripButton).ToolTipText)
+    End Sub
+
+    Private Sub TabButton_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles txtAddress.MouseUp
+        If e.Button = MouseButtons.Right Then
+            txtAddress_Click(sender, e)
+            cmsControlTabs.Show(Cursor.Position)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A new tab button, checked, after the last tab; DocumentCompleted names it after its page.
+    ''' </summary>
+    Private Sub AddTab()
+        Dim btnTab As New ToolStripButton
+        btnTab.CheckOnClick = True
+        btnTab.DisplayStyle = ToolStripItemDisplayStyle.Text
+        btnTab.BackColor = txtAddress.BackColor
+        For Each item As ToolStripItem In tsAddressBar.Items
+            If TypeOf item Is ToolStripButton Then CType(item, ToolStripButton).Checked = False
+        Next
+        btnTab.Checked = True
+        AddHandler btnTab.Click, AddressOf txtAddress_Click
+        AddHandler btnTab.MouseUp, AddressOf TabButton_MouseUp
+        tsAddressBar.Items.Insert(tsAddressBar.Items.IndexOf(ToolStripLabel1), btnTab)
+    End Sub
+
+    Private Sub OpenNewTapToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OpenNewTapToolStripMenuItem.Click, ToolStripMenuItemNewTab.Click
+        AddTab()
+        bolNewTab = True
+        LastAction = eURLAction.NoAction
+        NavigateWeb(objOptions.HomePage)
+    End Sub
+
+    Private Sub DupTabToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DupTabToolStripMenuItem.Click, ToolStripMenuItemDupTab.Click
+        Dim strAddress As String = cmbAddress.Text
+        AddTab()
+        bolNewTab = True
+        LastAction = eURLAction.NoAction
+        NavigateWeb(strAddress)
+    End Sub
+
+    Private Sub cmnItemOpenInNewTab_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnItemOpenInNewTab.Click
+        AddTab()
+        bolOpenTab = True
+        LastAction = eURLAction.NoAction
+        NavigateWeb(strLinkURL)
+    End Sub
+
+    Private Sub ToolStripMenuItemOpen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItemOpen.Click
+        LastAction = eURLAction.NoAction
+        NavigateWeb(strLinkURL)
+    End Sub
+
+    ''' <summary>
+    ''' Closes the checked tab; the main tab stays, and is shown again.
+    ''' </summary>
+    Private Sub CloseTabToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CloseTabToolStripMenuItem.Click, ToolStripMenuItemClose.Click
+        For Each item As ToolStripItem In tsAddressBar.Items
+            If TypeOf item Is ToolStripButton AndAlso CType(item, ToolStripButton).Checked AndAlso item IsNot txtAddress Then
+                tsAddressBar.Items.Remove(item)
+                txtAddress_Click(txtAddress, e)
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Sub ToolStripMenuItemRefresh_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItemRefresh.Click
+        btnGo.Tag = 2
+        btnGo_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' The link menu opens only over a link; Paste is offered only when the clipboard holds text.
+    ''' </summary>
+    Private Sub cmnTabsOptions_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmnTabsOptions.Opening
+        e.Cancel = (strLinkURL = "")
+        ToolStripMenuItemPaste.Enabled = Clipboard.ContainsText
+    End Sub
+
+    Private Sub cmnuItemExpandArchive_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnuItemExpandArchive.Click
+        If trHistory.SelectedNode IsNot Nothing Then trHistory.SelectedNode.ExpandAll()
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the selected archived page, or the selected archive folder with all below it, and
+    ''' reloads the history tree.
+    ''' </summary>
+    Private Sub cmnuItemDeleteArchive_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnuItemDeleteArchive.Click
+        Dim node As TreeNode = trHistory.SelectedNode
+        If node Is Nothing Then Exit Sub
+        If node.Tag < 0 Then
+            InternetDB.DeleteArchive(Math.Abs(node.Tag))
+        Else
+            InternetDB.DeleteSubFoldersArch(node.Tag)
+            InternetDB.DeleteSubArchive(node.Tag)
+            InternetDB.DeleteOneFolderArch(node.Tag)
+        End If
+        tblArchFolders = InternetDB.GetArchFolders("")
+        tblArchPages = InternetDB.GetAllArchives("")
+        InternetDB.Procedurs.LoadFolders(trHistory, tblArchFolders)
+        InternetDB.Procedurs.LoadArchivePages(trHistory, tblArchPages)
+    End Sub
+
+    Private Sub tabFavorites_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tabFavorites.Click
+        tblSearchHistory.Visible = False
     End Sub
 
 End Class

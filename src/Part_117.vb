@@ -1,3 +1,4 @@
+Imports FenlaNia.InternetDB
 ''' <summary>
 ''' Grades the browser task under sub-question ids 1472 to 1476.
 ''' </summary>

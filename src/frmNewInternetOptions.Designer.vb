@@ -1,5 +1,163 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmNewInternetOptions
     Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents btnAccessibility As System.Windows.Forms.Button
+    Friend WithEvents btnAdd As System.Windows.Forms.Button
+    Friend WithEvents btnAddVPN As System.Windows.Forms.Button
+    Friend WithEvents btnAutoComplete As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnCertificates As System.Windows.Forms.Button
+    Friend WithEvents btnClearHistory As System.Windows.Forms.Button
+    Friend WithEvents btnClearSSLstate As System.Windows.Forms.Button
+    Friend WithEvents btnColors As System.Windows.Forms.Button
+    Friend WithEvents btnConEnable As System.Windows.Forms.Button
+    Friend WithEvents btnConSettings As System.Windows.Forms.Button
+    Friend WithEvents btnCSettings As System.Windows.Forms.Button
+    Friend WithEvents btnCustomLevel As System.Windows.Forms.Button
+    Friend WithEvents btnDefaultLevel As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteFiles As System.Windows.Forms.Button
+    Friend WithEvents btnEnable As System.Windows.Forms.Button
+    Friend WithEvents btnFeedsWebSlices As System.Windows.Forms.Button
+    Friend WithEvents btnFonts As System.Windows.Forms.Button
+    Friend WithEvents btnLanguage As System.Windows.Forms.Button
+    Friend WithEvents btnLANsettings As System.Windows.Forms.Button
+    Friend WithEvents btnOK As System.Windows.Forms.Button
+    Friend WithEvents btnPrivacyAdvansed As System.Windows.Forms.Button
+    Friend WithEvents btnPrivacyClearSites As System.Windows.Forms.Button
+    Friend WithEvents btnPrivacyDefault As System.Windows.Forms.Button
+    Friend WithEvents btnPrivacyImport As System.Windows.Forms.Button
+    Friend WithEvents btnPrivacySettings As System.Windows.Forms.Button
+    Friend WithEvents btnPrivacySites As System.Windows.Forms.Button
+    Friend WithEvents btnPublisher As System.Windows.Forms.Button
+    Friend WithEvents btnRemove As System.Windows.Forms.Button
+    Friend WithEvents btnResetWebSettings As System.Windows.Forms.Button
+    Friend WithEvents btnRestoreDefaults As System.Windows.Forms.Button
+    Friend WithEvents btnSetDefault As System.Windows.Forms.Button
+    Friend WithEvents btnSettings As System.Windows.Forms.Button
+    Friend WithEvents btnUseBlank As System.Windows.Forms.Button
+    Friend WithEvents btnUseCurrent As System.Windows.Forms.Button
+    Friend WithEvents btnUseDefault As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckedListBox1 As System.Windows.Forms.CheckedListBox
+    Friend WithEvents chkPrivacyInPrivate As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPrivacyLocation As System.Windows.Forms.CheckBox
+    Friend WithEvents chlPrinting As System.Windows.Forms.CheckedListBox
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents grpAutoComplete As System.Windows.Forms.GroupBox
+    Friend WithEvents grpCertificates As System.Windows.Forms.GroupBox
+    Friend WithEvents grpConSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents grpContentAdvisor As System.Windows.Forms.GroupBox
+    Friend WithEvents grpDefaultWebBrowser As System.Windows.Forms.GroupBox
+    Friend WithEvents grpFeedsWebSlices As System.Windows.Forms.GroupBox
+    Friend WithEvents grpHistory As System.Windows.Forms.GroupBox
+    Friend WithEvents grpHomePage As System.Windows.Forms.GroupBox
+    Friend WithEvents grpHTMLEditing As System.Windows.Forms.GroupBox
+    Friend WithEvents grpInPrivate As System.Windows.Forms.GroupBox
+    Friend WithEvents grpInternetPrograms As System.Windows.Forms.GroupBox
+    Friend WithEvents grpLAN As System.Windows.Forms.GroupBox
+    Friend WithEvents grpLocation As System.Windows.Forms.GroupBox
+    Friend WithEvents grpManageAddOns As System.Windows.Forms.GroupBox
+    Friend WithEvents grpPopUpBlocker As System.Windows.Forms.GroupBox
+    Friend WithEvents grpSettings As System.Windows.Forms.GroupBox
+    Friend WithEvents grpTempFiles As System.Windows.Forms.GroupBox
+    Friend WithEvents imglConSettings As System.Windows.Forms.ImageList
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents lblAdvSettings As System.Windows.Forms.Label
+    Friend WithEvents lblBrowsing As System.Windows.Forms.Label
+    Friend WithEvents lblCInfo1 As System.Windows.Forms.Label
+    Friend WithEvents lblCInfo2 As System.Windows.Forms.Label
+    Friend WithEvents lblCInfo3 As System.Windows.Forms.Label
+    Friend WithEvents lblCInfo4 As System.Windows.Forms.Label
+    Friend WithEvents lblConInfo1 As System.Windows.Forms.Label
+    Friend WithEvents lblConInfo2 As System.Windows.Forms.Label
+    Friend WithEvents lblConInfo3 As System.Windows.Forms.Label
+    Friend WithEvents lblCurrent As System.Windows.Forms.Label
+    Friend WithEvents lblHttp As System.Windows.Forms.Label
+    Friend WithEvents lblInfo1 As System.Windows.Forms.Label
+    Friend WithEvents lblInfo2 As System.Windows.Forms.Label
+    Friend WithEvents lblInfo3 As System.Windows.Forms.Label
+    Friend WithEvents lblInternational As System.Windows.Forms.Label
+    Friend WithEvents lblMultimedia As System.Windows.Forms.Label
+    Friend WithEvents lblNode As System.Windows.Forms.Label
+    Friend WithEvents lblPInfo1 As System.Windows.Forms.Label
+    Friend WithEvents lblPrivacyInfo1 As System.Windows.Forms.Label
+    Friend WithEvents lblPrivacyInfo2 As System.Windows.Forms.Label
+    Friend WithEvents lblPrivacyInfo3 As System.Windows.Forms.Label
+    Friend WithEvents lblProgInfo1 As System.Windows.Forms.Label
+    Friend WithEvents lblProgInfo2 As System.Windows.Forms.Label
+    Friend WithEvents lblSecurity As System.Windows.Forms.Label
+    Friend WithEvents lblSecurityLevel As System.Windows.Forms.Label
+    Friend WithEvents lblSInfo2 As System.Windows.Forms.Label
+    Friend WithEvents lblSInfo3 As System.Windows.Forms.Label
+    Friend WithEvents lblSInfo4 As System.Windows.Forms.Label
+    Friend WithEvents lblUnderlinelinks As System.Windows.Forms.Label
+    Friend WithEvents lbSlInfo1 As System.Windows.Forms.Label
+    Friend WithEvents lstvConSettings As System.Windows.Forms.ListView
+    Friend WithEvents pagAdvanced As System.Windows.Forms.TabPage
+    Friend WithEvents pagConnections As System.Windows.Forms.TabPage
+    Friend WithEvents pagContent As System.Windows.Forms.TabPage
+    Friend WithEvents pagGeneral As System.Windows.Forms.TabPage
+    Friend WithEvents pagPrivacy As System.Windows.Forms.TabPage
+    Friend WithEvents pagProgram As System.Windows.Forms.TabPage
+    Friend WithEvents pagSecurity As System.Windows.Forms.TabPage
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents picCInfo1 As System.Windows.Forms.PictureBox
+    Friend WithEvents picCInfo2 As System.Windows.Forms.PictureBox
+    Friend WithEvents picCInfo3 As System.Windows.Forms.PictureBox
+    Friend WithEvents picCInfo4 As System.Windows.Forms.PictureBox
+    Friend WithEvents picConInfo1 As System.Windows.Forms.PictureBox
+    Friend WithEvents picInfo1 As System.Windows.Forms.PictureBox
+    Friend WithEvents picInfo2 As System.Windows.Forms.PictureBox
+    Friend WithEvents picInfo3 As System.Windows.Forms.PictureBox
+    Friend WithEvents picProgInfo1 As System.Windows.Forms.PictureBox
+    Friend WithEvents picsecInfo1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents rbHover As System.Windows.Forms.RadioButton
+    Friend WithEvents rbNever As System.Windows.Forms.RadioButton
+    Friend WithEvents rdAlwaysDial As System.Windows.Forms.RadioButton
+    Friend WithEvents rdNeverDial As System.Windows.Forms.RadioButton
+    Friend WithEvents rdPresentDial As System.Windows.Forms.RadioButton
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  

@@ -1,5 +1,6 @@
 Imports office = Microsoft.Office.Interop
 Imports Ionic.Utils.Zip
+Imports FenlaNia.InternetDB
 Partial Public Class frmNewInternetOptions
     Inherits System.Windows.Forms.Form
 
@@ -44,7 +45,7 @@ Partial Public Class frmNewInternetOptions
     ''' A selection change can fire while nothing is selected, which is why the count is checked
     ''' before reading index 0.
     ''' </summary>
-    Private Sub lstvWebContent_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstvWebContent_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstvWebContent.SelectedIndexChanged
         Try
             If lstvWebContent.SelectedItems.Count > 0 Then
                 lblWebContent.Text = lstvWebContent.SelectedItems(0).Text
@@ -85,7 +86,7 @@ Partial Public Class frmNewInternetOptions
     ''' <summary>
     ''' Opening the zone tab selects the first zone, so one security group is always shown there.
     ''' </summary>
-    Private Sub tabOptions_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tabOptions_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabOptions.SelectedIndexChanged
         Try
             Select Case tabOptions.SelectedIndex
                 Case 0
@@ -117,18 +118,18 @@ Partial Public Class frmNewInternetOptions
     ''' GetFields must run before SetInternetOptions so that objOptions holds the values on screen
     ''' at the moment they are stored.
     ''' </summary>
-    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         GetFields()
         SetInternetOptions()
         Me.Close()
     End Sub
-    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
     ''' <summary>
     ''' Apply goes through the OK handler, so it also stores the options and closes the form.
     ''' </summary>
-    Private Sub btnApply_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnApply_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnApply.Click
         btnApply.Enabled = False
         btnOK_Click(sender, e)
     End Sub
@@ -138,7 +139,7 @@ Partial Public Class frmNewInternetOptions
     ''' default. That includes all checked-list items except ShowImages, and the privacy slider
     ''' keeps its designer value. SetFields then overwrites only the stored fields.
     ''' </summary>
-    Private Sub frmOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmOptions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         RestorDefult()
         btnApply.Enabled = True
@@ -153,7 +154,7 @@ Partial Public Class frmNewInternetOptions
             chlMutlimedia.SetItemChecked(5, objOptions.ShowImages)
         End If
     End Sub
-    Private Sub btnRestoreDefaults_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnRestoreDefaults_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnRestoreDefaults.Click
         ' Show default in GUI 
 
         RestorDefult()
@@ -162,7 +163,7 @@ Partial Public Class frmNewInternetOptions
     ''' This runs every time the form regains focus, not only on first show, so the address text is
     ''' reselected after any child dialog closes.
     ''' </summary>
-    Private Sub frmNewInternetOptions_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmNewInternetOptions_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         txtAddress.SelectAll()
         txtAddress.Focus()
     End Sub
@@ -170,10 +171,10 @@ Partial Public Class frmNewInternetOptions
     ''' Any edit to the address re-enables Apply. Load, SetFields and GetFields all assign
     ''' txtAddress.Text, so they can re-enable it too.
     ''' </summary>
-    Private Sub txtAddress_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtAddress_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAddress.TextChanged
         btnApply.Enabled = True
     End Sub
-    Private Sub btnUseCurrent_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnUseCurrent_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUseCurrent.Click
         txtAddress.Text = InternetMain11.cmbAddress.Text
     End Sub
 
@@ -332,7 +333,7 @@ Partial Public Class frmNewInternetOptions
     ''' The Internet zone slider has three stops. Above 5 snaps to 10 (high), exactly 5 stays
     ''' (medium-high), and below 5 snaps to 0 (medium). For example, 7 becomes 10.
     ''' </summary>
-    Private Sub tbarSecurity_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbarSecurity_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbarSecurity.Scroll
         Try
             If lstvWebContent.SelectedItems.Count > 0 Then
                 ' The handler acts only when the Internet zone is selected, which is also the only
@@ -359,7 +360,7 @@ Partial Public Class frmNewInternetOptions
     ''' the stop at the top of its band. For example, 12 becomes 15 (medium-high) and 7 becomes 5
     ''' (medium-low).
     ''' </summary>
-    Private Sub tbarIntraInternetSecurity_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbarIntraInternetSecurity_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbarIntraInternetSecurity.Scroll
         Try
 
             If lstvWebContent.SelectedItems.Count > 0 Then
@@ -386,7 +387,7 @@ Partial Public Class frmNewInternetOptions
         End Try
     End Sub
 
-    Private Sub tbarTrustedSitesSecurity_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbarTrustedSitesSecurity_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbarTrustedSitesSecurity.Scroll
         Try
             If lstvWebContent.SelectedItems.Count > 0 Then
                 If lstvWebContent.SelectedIndices(0) = 2 Then
@@ -412,7 +413,7 @@ Partial Public Class frmNewInternetOptions
         End Try
     End Sub
 
-    Private Sub tbarRestrictedSitesSecurity_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbarRestrictedSitesSecurity_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbarRestrictedSitesSecurity.Scroll
         Try
             If lstvWebContent.SelectedItems.Count > 0 Then
                 If lstvWebContent.SelectedIndices(0) = 3 Then
@@ -515,7 +516,7 @@ Partial Public Class frmNewInternetOptions
     ''' ShowDialog. The button is enabled only for zones 2 and 3, as set in
     ''' lstvWebContent_SelectedIndexChanged.
     ''' </summary>
-    Private Sub btnSites_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSites_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSites.Click
         Try
             If lstvWebContent.SelectedIndices(0) = 2 Then
                 frmInternetOptionsSecuritySites.Text = objGlobalKeys.GetKey("key_trusted_sites", EVVENIXLanguage.[Nothing])
@@ -534,7 +535,7 @@ Partial Public Class frmNewInternetOptions
     ''' For example, 18 snaps to 20 (high) and 3 snaps to 0. Unlike the zone sliders, 5 to 9 maps to
     ''' the low key.
     ''' </summary>
-    Private Sub tbarPrivacy_Scroll(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tbarPrivacy_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbarPrivacy.Scroll
         Try
             If tbarPrivacy.Value > 20 Then
                 tbarPrivacy.Value = 25
@@ -559,7 +560,7 @@ Partial Public Class frmNewInternetOptions
         End Try
     End Sub
 
-    Private Sub btnSettings_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSettings_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSettings.Click
         Try
             frmTemporaryInternetFilesAndHistorySettings.ShowDialog()
 

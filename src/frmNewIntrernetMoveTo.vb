@@ -1,3 +1,4 @@
+Imports FenlaNia.InternetDB
 Public Class frmNewIntrernetMoveTo
 
     ''' <summary>

@@ -1,3 +1,4 @@
+Imports FenlaNia.InternetDB
 Partial Public Class frmOrganizeFavorits
     Dim tblFolders As DataTable
     Dim tblPages As DataTable

@@ -1,0 +1,180 @@
+Imports System.IO
+Imports System.Text.RegularExpressions
+
+''' <summary>
+''' STAND-IN for the browser engine of the WebBrowser control, which shows nothing under Mono here
+''' (Navigate leaves Url empty and raises no events). PageBrowser loads a local page, raises
+''' Navigating and DocumentCompleted as WebBrowser does, and shows the page plainly: its text, with
+''' its links as clickable link areas. Drive paths such as C:\htmlpages_en\x.htm are read from the
+''' same path under the program's folder when not on Windows. Link clicks do not navigate by
+''' themselves: they raise the link's MouseUp, which the browser form handles.
+''' </summary>
+Public Class PageBrowser
+    Inherits Panel
+
+    Public Event Navigating(ByVal sender As Object, ByVal e As WebBrowserNavigatingEventArgs)
+    Public Event DocumentCompleted(ByVal sender As Object, ByVal e As WebBrowserDocumentCompletedEventArgs)
+
+    Private mUrl As Uri
+    Private mDocument As PageDocument
+    Private WithEvents lblPage As New PageView
+
+    Public Property IsWebBrowserContextMenuEnabled As Boolean
+    Public Property WebBrowserShortcutsEnabled As Boolean
+
+    Public Sub New()
+        BackColor = Color.White
+        AutoScroll = True
+        lblPage.AutoSize = True
+        lblPage.Padding = New Padding(8)
+        lblPage.Font = New Font(FontFamily.GenericSansSerif, 11)
+        Controls.Add(lblPage)
+    End Sub
+
+    Public ReadOnly Property Url As Uri
+        Get
+            Return mUrl
+        End Get
+    End Property
+
+    Public ReadOnly Property Document As PageDocument
+        Get
+            Return mDocument
+        End Get
+    End Property
+
+    Public ReadOnly Property DocumentText As String
+        Get
+            If mDocument Is Nothing Then Return ""
+            Return mDocument.Html
+        End Get
+    End Property
+
+    Public ReadOnly Property DocumentTitle As String
+        Get
+            If mDocument Is Nothing Then Return ""
+            Return mDocument.Title
+        End Get
+    End Property
+
+    Public Sub Navigate(ByVal urlString As String)
+        Dim target As New Uri(urlString)
+        Dim args As New WebBrowserNavigatingEventArgs(target, "")
+        RaiseEvent Navigating(Me, args)
+        If args.Cancel Then Return
+        mUrl = target
+        Dim strFile As String = target.LocalPath
+        If Path.DirectorySeparatorChar = "/"c AndAlso Regex.IsMatch(strFile, "^[A-Za-z]:\\") Then
+            strFile = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strFile.Substring(3).Replace("\", "/"))
+        End If
+        Dim strHtml As String = ""
+        If File.Exists(strFile) Then strHtml = File.ReadAllText(strFile)
+        mDocument = New PageDocument(strHtml)
+        lblPage.Show(mDocument)
+        AutoScrollPosition = New Point(0, 0)
+        RaiseEvent DocumentCompleted(Me, New WebBrowserDocumentCompletedEventArgs(target))
+    End Sub
+
+    Public Overrides Sub Refresh()
+        MyBase.Refresh()
+        If mUrl IsNot Nothing Then Navigate(mUrl.AbsoluteUri)
+    End Sub
+
+    Public Sub [Stop]()
+    End Sub
+
+    Public Sub ShowSaveAsDialog()
+        Using dlg As New SaveFileDialog
+            dlg.Filter = "Web page (*.htm)|*.htm"
+            If mUrl IsNot Nothing Then dlg.FileName = Path.GetFileName(mUrl.LocalPath.Replace("\", "/"))
+            If dlg.ShowDialog() = DialogResult.OK Then File.WriteAllText(dlg.FileName, DocumentText)
+        End Using
+    End Sub
+
+    ''' <summary>The page as text, with one link area for each of the document's links.</summary>
+    Private Class PageView
+        Inherits LinkLabel
+
+        Private mDocument As PageDocument
+
+        Public Overloads Sub Show(ByVal doc As PageDocument)
+            mDocument = doc
+            Links.Clear()
+            Text = doc.Text
+            For Each lnk As PageLink In doc.Links
+                Links.Add(lnk.Start, lnk.InnerText.Length, lnk)
+            Next
+        End Sub
+
+        Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+            MyBase.OnMouseUp(e)
+            Dim hit As LinkLabel.Link = PointInLink(e.X, e.Y)
+            If hit IsNot Nothing Then CType(hit.LinkData, PageLink).RaiseMouseUp(e)
+        End Sub
+    End Class
+End Class
+
+''' <summary>The loaded page: its html, title, plain text and links.</summary>
+Public Class PageDocument
+    Public ReadOnly Html As String
+    Public ReadOnly Title As String = ""
+    Public ReadOnly Text As String
+    Public ReadOnly Links As New List(Of PageLink)
+
+    Public Sub New(ByVal strHtml As String)
+        Html = strHtml
+        Dim m As Match = Regex.Match(strHtml, "<title>(.*?)</title>", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+        If m.Success Then Title = Net.WebUtility.HtmlDecode(m.Groups(1).Value.Trim)
+        Dim body As String = Regex.Replace(strHtml, "<head>.*?</head>", "", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+        body = Regex.Replace(body, "\s+", " ")
+        body = Regex.Replace(body, "<(br|/p|/h\d|/li|/div|/tr|/title)[^>]*>", vbLf, RegexOptions.IgnoreCase)
+        Dim sb As New Text.StringBuilder
+        Dim pos As Integer = 0
+        For Each a As Match In Regex.Matches(body, "<a\s[^>]*href\s*=\s*[""']([^""']*)[""'][^>]*>(.*?)</a>", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            sb.Append(Plain(body.Substring(pos, a.Index - pos)))
+            Dim lnk As New PageLink(a.Groups(1).Value, Plain(a.Groups(2).Value).Trim, sb.Length)
+            If lnk.InnerText = "" Then lnk = New PageLink(lnk.Href, lnk.Href, sb.Length)
+            sb.Append(lnk.InnerText)
+            Links.Add(lnk)
+            pos = a.Index + a.Length
+        Next
+        sb.Append(Plain(body.Substring(pos)))
+        Text = sb.ToString
+    End Sub
+
+    Private Shared Function Plain(ByVal strHtml As String) As String
+        Return Net.WebUtility.HtmlDecode(Regex.Replace(strHtml, "<[^>]*>", "")).Replace(vbLf & " ", vbLf)
+    End Function
+
+    ''' <summary>Copy puts the page text on the clipboard; other commands do nothing.</summary>
+    Public Function ExecCommand(ByVal command As String, ByVal showUI As Boolean, ByVal value As Object) As Boolean
+        If command = "Copy" AndAlso Text.Trim <> "" Then
+            Clipboard.SetText(Text.Trim)
+            Return True
+        End If
+        Return False
+    End Function
+End Class
+
+''' <summary>One link of a page.</summary>
+Public Class PageLink
+    Public ReadOnly Href As String
+    Public ReadOnly InnerText As String
+    Friend ReadOnly Start As Integer
+    Public Event MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
+
+    Public Sub New(ByVal strHref As String, ByVal strText As String, ByVal intStart As Integer)
+        Href = strHref
+        InnerText = strText
+        Start = intStart
+    End Sub
+
+    Public Function GetAttribute(ByVal name As String) As String
+        If name.ToLower = "href" Then Return Href
+        Return ""
+    End Function
+
+    Friend Sub RaiseMouseUp(ByVal e As MouseEventArgs)
+        RaiseEvent MouseUp(Me, e)
+    End Sub
+End Class
