@@ -26,7 +26,7 @@ Public Class PageBrowser
         BackColor = Color.White
         AutoScroll = True
         lblPage.AutoSize = True
-        lblPage.Padding = New Padding(8)
+        lblPage.Location = New Point(8, 8)
         lblPage.Font = New Font(FontFamily.GenericSansSerif, 11)
         Controls.Add(lblPage)
     End Sub
@@ -131,15 +131,20 @@ Public Class PageDocument
         Dim sb As New Text.StringBuilder
         Dim pos As Integer = 0
         For Each a As Match In Regex.Matches(body, "<a\s[^>]*href\s*=\s*[""']([^""']*)[""'][^>]*>(.*?)</a>", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
-            sb.Append(Plain(body.Substring(pos, a.Index - pos)))
+            Append(sb, body.Substring(pos, a.Index - pos))
             Dim lnk As New PageLink(a.Groups(1).Value, Plain(a.Groups(2).Value).Trim, sb.Length)
             If lnk.InnerText = "" Then lnk = New PageLink(lnk.Href, lnk.Href, sb.Length)
             sb.Append(lnk.InnerText)
             Links.Add(lnk)
             pos = a.Index + a.Length
         Next
-        sb.Append(Plain(body.Substring(pos)))
+        Append(sb, body.Substring(pos))
         Text = sb.ToString
+    End Sub
+
+    ''' <summary>Adds the text of a piece of html; the page starts with its first visible character.</summary>
+    Private Shared Sub Append(ByVal sb As Text.StringBuilder, ByVal strHtml As String)
+        If sb.Length = 0 Then sb.Append(Plain(strHtml).TrimStart) Else sb.Append(Plain(strHtml))
     End Sub
 
     Private Shared Function Plain(ByVal strHtml As String) As String
