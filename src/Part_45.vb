@@ -40,7 +40,7 @@ Public Class Part_45
         objGlobalCandidate.Can_Mark += objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO
 
         frmAddressBook.Close()
-        frmOutLookMainSimulator_En.Close()
+        frmOutLookMainSimulator.Close()
 
     End Sub
 

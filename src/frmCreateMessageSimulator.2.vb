@@ -356,7 +356,7 @@ Partial Public Class frmCreateMessageSimulator
     End Sub
 
 #Region "Font Section"
-    Private Sub btnBold_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBold_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBold.Click
         Try
             ' The button's Checked state after the click becomes the new bold setting. The
             ' text is then restyled from objEditor.
@@ -376,7 +376,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
     End Sub
 
-    Private Sub btnItalic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnItalic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnItalic.Click
         Try
             objEditor.ComplexItalic = btnItalic.Checked
             ReflectChangesOnDocument()
@@ -414,7 +414,7 @@ Partial Public Class frmCreateMessageSimulator
 #End Region
 
 #Region "Paragraph Section"
-    Private Sub btnAlignLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAlignLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlignLeft.Click
         Try
             rtbMessageBody.SelectionAlignment = HorizontalAlignment.Left
             If btnAlignLeft.Checked Then
@@ -437,7 +437,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
     End Sub
 
-    Private Sub btnAlignCenter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAlignCenter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlignCenter.Click
         Try
             rtbMessageBody.SelectionAlignment = HorizontalAlignment.Center
             If btnAlignCenter.Checked Then
@@ -469,7 +469,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
     End Sub
 
-    Private Sub btnAlignRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAlignRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlignRight.Click
         Try
             rtbMessageBody.SelectionAlignment = HorizontalAlignment.Right
             If btnAlignRight.Checked Then
@@ -498,7 +498,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
     End Sub
 
-    Private Sub btnDecreaseIndent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDecreaseIndent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDecreaseIndent.Click
         Try
             objEditor.DecreaseIndent()
             ' The selection takes whatever indent value objEditor reports after the step.
@@ -518,7 +518,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
     End Sub
 
-    Private Sub btnIncreaseIndent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnIncreaseIndent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIncreaseIndent.Click
         Try
 
             objEditor.IncreaseIndent()
@@ -537,7 +537,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
     End Sub
 
-    Private Sub btnRtlDirection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRtlDirection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRtlDirection.Click
         Try
             If btnRtlDirection.Checked Then
                 ' Direction is expressed only through alignment: RTL sets right alignment and
@@ -603,7 +603,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
     End Sub
 
-    Private Sub btnBullets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBullets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBullets.Click
         Try
             If btnBullets.Checked Then
                 rtbMessageBody.SelectionBullet = True
@@ -630,7 +630,7 @@ Partial Public Class frmCreateMessageSimulator
     End Sub
 #End Region
 
-    Private Sub btnCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCut.Click
         Try
             rtbMessageBody.Cut()
             ' Paste is enabled after any cut or copy, even when the selection was empty.
@@ -650,7 +650,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
     End Sub
 
-    Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
         Try
             rtbMessageBody.Copy()
             btnPaste.Enabled = True
@@ -669,7 +669,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
     End Sub
 
-    Private Sub btnPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPaste.Click
         Try
             rtbMessageBody.Paste()
         Catch ex As Exception
@@ -688,7 +688,7 @@ Partial Public Class frmCreateMessageSimulator
 #End Region
 
 #Region "Control Panel Area"
-    Private Sub btnTextHighlightColor_SelectedColorChanged(ByVal sender As System.Object, ByVal e As ColorEventArgs)
+    Private Sub btnTextHighlightColor_SelectedColorChanged(ByVal sender As System.Object, ByVal e As ColorEventArgs) Handles btnTextHighlightColor.SelectedColorChanged
         Try
             objEditor.HighlightColor = btnTextHighlightColor.SelectedColor
             ' Setting this flag makes ReflectChangesOnDocument apply the colour to the

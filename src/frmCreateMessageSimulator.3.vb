@@ -46,7 +46,7 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("41:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnFontColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFontColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFontColor.Click
         Try
             objEditor.FontColor = btnFontColor.SelectedColor
             objEditor.isFontColor = True
@@ -64,7 +64,7 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("42:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnFontColor_SelectedColorChanged(ByVal sender As System.Object, ByVal e As ComponentFactory.Krypton.Toolkit.ColorEventArgs)
+    Private Sub btnFontColor_SelectedColorChanged(ByVal sender As System.Object, ByVal e As ComponentFactory.Krypton.Toolkit.ColorEventArgs) Handles btnFontColor.SelectedColorChanged
         Try
             ' A colour picked from the drop-down takes the same path as a click on the button.
             btnFontColor_Click(sender, e)
@@ -88,7 +88,7 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("45:" & ex.Message)
         End Try
     End Sub
-    Private Sub ddlFont_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ddlFont_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddlFont.Leave
         Dim blnFound As Boolean
         Try
             blnFound = False
@@ -117,7 +117,7 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("46:" & ex.Message)
         End Try
     End Sub
-    Private Sub ddlFont_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ddlFont_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddlFont.SelectedIndexChanged
         Try
             objEditor.ComplexFontName = ddlFont.Text
             objEditor.isComplexFontName = True
@@ -163,7 +163,7 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("49:" & ex.Message)
         End Try
     End Sub
-    Private Sub ddlFontSize_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ddlFontSize_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddlFontSize.Leave
         Try
             Try
                 Dim LastNum As Integer = objEditor.ComplexFontSize
@@ -191,7 +191,7 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("50:" & ex.Message)
         End Try
     End Sub
-    Private Sub ddlFontSize_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ddlFontSize_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddlFontSize.SelectedIndexChanged
         Try
             objEditor.ComplexFontSize = CInt(ddlFontSize.Text)
             objEditor.isComplexFontSize = True
@@ -244,7 +244,7 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("54:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnPicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPicture.Click
         Try
             Dim fileBrowse As New OpenFileDialog
             fileBrowse.AddExtension = True
@@ -261,14 +261,14 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("55:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnAddressBook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAddressBook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddressBook.Click
         Try
             frmAddressBook.Show()
         Catch ex As Exception
             objEx.DoMyExceptionEvent("56:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnSendEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSendEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendEmail.Click
         Try
             Dim strTo, strSubject, strBody As String
             Dim intImportance As Integer
@@ -311,7 +311,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
     End Sub
 
-    Private Sub btnEmbedAttachFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEmbedAttachFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmbedAttachFile.Click
         Try
             Dim oIco As Icon
             Dim sSrc As String
@@ -357,14 +357,14 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("58:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnAttache_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAttache_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAttache.Click
         Try
             btnEmbedAttachFile_Click(sender, e)
         Catch ex As Exception
             objEx.DoMyExceptionEvent("59:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTo.Click
         Try
             ' The shared recipient values are cleared before the dialog, so a cancelled or empty
             ' pick appends nothing.
@@ -394,7 +394,7 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("60:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnCc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCc.Click
         Try
             ' Cc opens the same dialog as To; the dialog fills both To and Cc.
             btnTo_Click(sender, e)
@@ -402,9 +402,9 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("61:" & ex.Message)
         End Try
     End Sub
-    Private Sub lstViewAttach_ItemChecked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs)
+    Private Sub lstViewAttach_ItemChecked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles lstViewAttach.ItemChecked
     End Sub
-    Private Sub lstViewAttach_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub lstViewAttach_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstViewAttach.KeyDown
         Try
             If e.KeyData = Keys.Delete Then
                 Dim List As ListViewItem
@@ -444,7 +444,7 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("63:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnGrowFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnGrowFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGrowFont.Click
         Try
             ' The size moves by one point with no range check, unlike the Leave handlers.
             objEditor.ComplexFontSize += 1
@@ -460,7 +460,7 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("65:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnShrinkFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnShrinkFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShrinkFont.Click
         Try
             objEditor.ComplexFontSize -= 1
             ReflectChangesOnDocument()
@@ -475,7 +475,7 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("67:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnNumbering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNumbering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNumbering.Click
         Try
 
 
@@ -535,7 +535,7 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("69:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnClearFormating_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClearFormating_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearFormating.Click
         Try
             ' SelectionFont is Nothing when the selection mixes fonts; in that case nothing is
             ' cleared.
@@ -563,7 +563,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
     End Sub
 
-    Private Sub cmsHomeTagsFollowUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmsHomeTagsFollowUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsHomeTagsFollowUp.Click
         Try
             ' Items are tested by position 0 to 5 and 9; any other item changes nothing.
             If cmsHomeTagsFollowUp.Items(0).Selected = True Then

@@ -27,7 +27,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
     End Sub
 
-    Private Sub rtbMessageBody_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rtbMessageBody_MouseCaptureChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbMessageBody.MouseCaptureChanged
 
 
         Try
@@ -40,7 +40,7 @@ Partial Public Class frmCreateMessageSimulator
         End Try
 
     End Sub
-    Private Sub rtbMessageBody_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rtbMessageBody_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rtbMessageBody.SelectionChanged
         Try
             ' While CopyFormat is on, a selection change only applies formatting to the document
             ' and leaves the Cut and Copy states unchanged.

@@ -32,7 +32,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
     ''' Runs on load: names are shown as "FirstLast", the parent folder falls back to 2 when none
     ''' was set, and the member buttons stay disabled until the list has items.
     ''' </summary>
-    Private Sub frmCreateNewContactGroupSimulator_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmCreateNewContactGroupSimulator_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         tabCtrlMainMenu.SelectedPage = tabContact
 
         strNameDispaly = "FirstLast"
@@ -61,7 +61,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
     ''' Clears the shared entry state so the next dialog opens as a new group unless a caller sets
     ''' it again.
     ''' </summary>
-    Private Sub frmCreateNewContactGroupSimulator_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmCreateNewContactGroupSimulator_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
 
             strEntryCase = ""
@@ -72,7 +72,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
             objEx.DoMyExceptionEvent("2:" & ex.Message)
         End Try
     End Sub
-    Private Sub tabCtrlMainMenu_Selected(ByVal sender As Object, ByVal e As ComponentFactory.Krypton.Navigator.KryptonPageEventArgs)
+    Private Sub tabCtrlMainMenu_Selected(ByVal sender As Object, ByVal e As ComponentFactory.Krypton.Navigator.KryptonPageEventArgs) Handles tabCtrlMainMenu.Selected
 
         Try
 
@@ -101,7 +101,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
             objEx.DoMyExceptionEvent("2:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfo.Click
         Try
 
 
@@ -130,7 +130,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
             objEx.DoMyExceptionEvent("17:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Try
 
 
@@ -158,7 +158,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
             objEx.DoMyExceptionEvent("18:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnOfficeAccount_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnOfficeAccount_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOfficeAccount.Click
         Try
             If btnOfficeAccount.Checked = True Then
 
@@ -183,7 +183,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
         End Try
 
     End Sub
-    Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Try
 
             Me.Close()
@@ -195,7 +195,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
             objEx.DoMyExceptionEvent("9:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
 
 
@@ -226,7 +226,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
             objEx.DoMyExceptionEvent("16:" & ex.Message)
         End Try
     End Sub
-    Private Sub lstViewMembers_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstViewMembers_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstViewMembers.SelectedIndexChanged
         ' Save and Remove are enabled only while the list has members.
         If lstViewMembers.Items.Count = 0 Then
             btnUpdateNow.Enabled = False
@@ -238,7 +238,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
         End If
     End Sub
 
-    Private Sub tsAddressBook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsAddressBook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsAddressBook.Click
         Dim strValue As String
         strMessageToID = ""
 
@@ -301,7 +301,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
         End If
     End Sub
 
-    Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAndClose.Click
         If txtGroupName.Text = "" Then
             MessageBox.Show(objGlobalKeys.GetKey("key_empty_groupName", EVVENIXLanguage.[Nothing]), "Address Book", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
@@ -361,7 +361,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
         bolRemoveContact = False
         Me.Close()
     End Sub
-    Private Sub btnRemoveMember_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRemoveMember_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveMember.Click
 
         bolRemoveContact = True
 

@@ -553,7 +553,7 @@ Partial Public Class frmCreateNewContactsSimulator
     End Sub
 #End Region
 
-    Private Sub ToolStripcmsEmailAddress1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripcmsEmailAddress1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripcmsEmailAddress1.Click
 
         Try
             btnEmailAddress.Text = ToolStripcmsEmailAddress1.Text
@@ -563,7 +563,7 @@ Partial Public Class frmCreateNewContactsSimulator
 
     End Sub
 
-    Private Sub ToolStripcmsEmailAddress2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripcmsEmailAddress2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripcmsEmailAddress2.Click
 
         Try
             btnEmailAddress.Text = ToolStripcmsEmailAddress2.Text
@@ -573,7 +573,7 @@ Partial Public Class frmCreateNewContactsSimulator
 
     End Sub
 
-    Private Sub ToolStripcmsEmailAddress3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripcmsEmailAddress3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripcmsEmailAddress3.Click
 
         Try
             btnEmailAddress.Text = ToolStripcmsEmailAddress3.Text
@@ -653,7 +653,7 @@ Partial Public Class frmCreateNewContactsSimulator
         End Try
 
     End Sub
-    Private Sub btnAddressBook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAddressBook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddressBook.Click
 
         Try
             frmAddressBook.Show()
@@ -662,7 +662,7 @@ Partial Public Class frmCreateNewContactsSimulator
         End Try
 
     End Sub
-    Private Sub btnGeneral_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnGeneral_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGeneral.Click
 
         Try
             ' Only one of the two field panels is visible at a time, and it fills the area.
@@ -674,7 +674,7 @@ Partial Public Class frmCreateNewContactsSimulator
         End Try
 
     End Sub
-    Private Sub btnDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDetail.Click
 
         Try
             grpFieldsHeaderMessage.Visible = False

@@ -7,7 +7,7 @@ Partial Public Class frmCreateNewContactsSimulator
     Friend WithEvents rtbNotes As System.Windows.Forms.RichTextBox
     Friend WithEvents TimerEnabeld As System.Windows.Forms.Timer
 
-    Private Sub CreateNewContactsSimulator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CreateNewContactsSimulator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
 
             grpFieldsHeaderMessage.Visible = True
@@ -34,7 +34,7 @@ Partial Public Class frmCreateNewContactsSimulator
             objEx.DoMyExceptionEvent("1:" & ex.Message)
         End Try
     End Sub
-    Private Sub frmCreateNewContactsSimulator_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmCreateNewContactsSimulator_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
             ' Clearing the shared edit state makes the next opening of this form start as a new
             ' contact.
@@ -47,7 +47,7 @@ Partial Public Class frmCreateNewContactsSimulator
         End Try
 
     End Sub
-    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Try
             Me.Close()
             ' Same reset as on form close.
@@ -60,7 +60,7 @@ Partial Public Class frmCreateNewContactsSimulator
         End Try
 
     End Sub
-    Private Sub tabCtrlMainMenu_Selected(ByVal sender As System.Object, ByVal e As ComponentFactory.Krypton.Navigator.KryptonPageEventArgs)
+    Private Sub tabCtrlMainMenu_Selected(ByVal sender As System.Object, ByVal e As ComponentFactory.Krypton.Navigator.KryptonPageEventArgs) Handles tabCtrlMainMenu.Selected
         Try
             Dim tabControll As ComponentFactory.Krypton.Docking.KryptonDockableNavigator = CType(sender, ComponentFactory.Krypton.Docking.KryptonDockableNavigator)
             If CType(tabControll, ComponentFactory.Krypton.Navigator.KryptonNavigator).SelectedPage.Name = "tabFile" Then
@@ -90,7 +90,7 @@ Partial Public Class frmCreateNewContactsSimulator
     ''' This list and the one in the LostFocus handler must name the same controls, or a tool stays
     ''' stuck on or off.
     ''' </summary>
-    Private Sub rtbMessageBody_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rtbMessageBody_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rtbMessageBody.GotFocus
         Try
             btnTextFormatAlignCenter.Enabled = True
             btnTextFormatAlignJustify.Enabled = True
@@ -138,7 +138,7 @@ Partial Public Class frmCreateNewContactsSimulator
             objEx.DoMyExceptionEvent("5:" & ex.Message)
         End Try
     End Sub
-    Private Sub rtbMessageBody_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rtbMessageBody_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rtbMessageBody.LostFocus
         Try
             btnTextFormatAlignCenter.Enabled = False
             btnTextFormatAlignJustify.Enabled = False
@@ -306,7 +306,7 @@ Partial Public Class frmCreateNewContactsSimulator
             objEx.DoMyExceptionEvent("12:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAndClose.Click
         Try
             ' If saving throws, the form stays open and the error is reported below.
             SaveContact()
@@ -323,7 +323,7 @@ Partial Public Class frmCreateNewContactsSimulator
         End Try
 
     End Sub
-    Private Sub btnSaveAndNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveAndNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAndNew.Click
         Try
             SaveContact()
 
@@ -348,7 +348,7 @@ Partial Public Class frmCreateNewContactsSimulator
         End Try
 
     End Sub
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
             ' An unset contact ID means nothing has been stored yet, so the form just closes.
             If intContactID = Nothing Then
@@ -373,7 +373,7 @@ Partial Public Class frmCreateNewContactsSimulator
         End Try
 
     End Sub
-    Private Sub btnInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInfo.Click
         Try
             ' A checked button unchecks the other two, and an unchecked one is checked again, so
             ' one of the three always shows as selected.
@@ -399,7 +399,7 @@ Partial Public Class frmCreateNewContactsSimulator
         End Try
 
     End Sub
-    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Try
             If btnPrint.Checked = True Then
                 btnInfo.Checked = False
@@ -427,7 +427,7 @@ Partial Public Class frmCreateNewContactsSimulator
         End Try
 
     End Sub
-    Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
         Try
             If btnHelp.Checked = True Then
                 btnInfo.Checked = False

@@ -77,7 +77,7 @@ Partial Public Class frmOutLookMainSimulator
     Friend Shared ReadOnly LVM_GETITEM As Integer = CInt(IIf(System.Runtime.InteropServices.Marshal.SystemDefaultCharSize = 1, 4101, 4171))
     Friend Shared ReadOnly LVM_SETITEM As Integer = CInt(IIf(System.Runtime.InteropServices.Marshal.SystemDefaultCharSize = 1, 4102, 4172))
 
-    Private Sub frmOutLookMainSimulator_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmOutLookMainSimulator_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim msg As System.Windows.Forms.Message
         Try
             ProcessCmdKey(msg, Keys.Alt)
@@ -88,7 +88,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub frmOutLookMainSimulator_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmOutLookMainSimulator_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim strLocalizationPath As String
         Try
             tabCtrlMainMenu.SelectedIndex = 1
@@ -166,7 +166,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub btnSaveAs_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveAs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveAs.Click
         Try
             ' Runs only with exactly one selected message; the item's Tag must hold the message id
             ' as a number.
@@ -191,7 +191,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub btnInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInfo.Click
         Dim ucInfo As UserControlInfo
         Dim ctrl As Control
         Dim i As Integer
@@ -221,7 +221,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub btnOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOpen.Click
         Dim ucOpen As UserControlOpen
         Dim ctrl As Control
         Dim i As Integer
@@ -249,7 +249,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub btnOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOptions.Click
         Try
             ' Options opens as a modal dialog rather than a page, so no page button stays checked.
             btnInfo.Checked = False

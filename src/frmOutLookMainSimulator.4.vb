@@ -44,7 +44,7 @@ Partial Public Class frmOutLookMainSimulator
     ''' </summary>
     ''' <param name="sender">The source of the event.</param>
     ''' <param name="e">The <see cref="System.EventArgs" /> instance containing the event data.</param>
-    Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
 
 
         Try
@@ -82,7 +82,7 @@ Partial Public Class frmOutLookMainSimulator
 
     End Sub
 
-    Private Sub cmsViewLayoutReadingPane_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmsViewLayoutReadingPane_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmsViewLayoutReadingPane.Click
 
         Try
             ' Item 0 puts the reading pane beside the list and item 1 puts it below. Item 2 hides
@@ -423,7 +423,7 @@ Partial Public Class frmOutLookMainSimulator
     End Sub
 
 
-    Private Sub btnProcedureCopyFolder_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnProcedureCopyFolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnProcedureCopyFolder.Click
 
         Try
 
@@ -440,7 +440,7 @@ Partial Public Class frmOutLookMainSimulator
 
     End Sub
 
-    Private Sub btnProcedureMoveFolder_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub btnProcedureMoveFolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnProcedureMoveFolder.Click
 
 
         Try
@@ -457,7 +457,7 @@ Partial Public Class frmOutLookMainSimulator
 
     End Sub
 
-    Private Sub txtSearch_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSearch_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.GotFocus
         Try
             ' Only the Contacts and Inbox placeholders are cleared on focus, and they must match
             ' exactly, including the double space. The Calendar and Notes texts stay in the box.
@@ -467,7 +467,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
 
         Try
             If kryptonNavigatorMain.SelectedPage.Name = "kryptonPageContacts" Then

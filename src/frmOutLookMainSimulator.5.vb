@@ -426,7 +426,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub treeViewMailFolders_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub treeViewMailFolders_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles treeViewMailFolders.AfterSelect
         Try
             ' The first AfterSelect after bolActiveSelect is False is skipped. Every later one
             ' fills the message list.

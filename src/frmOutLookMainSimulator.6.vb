@@ -22,7 +22,7 @@ Partial Public Class frmOutLookMainSimulator
     Private WithEvents cmsNewItems As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents cmsHomeTagsFollowUp As System.Windows.Forms.ContextMenuStrip
 
-    Private Sub treeViewMailFolders_Click(sender As Object, e As EventArgs)
+    Private Sub treeViewMailFolders_Click(sender As Object, e As EventArgs) Handles treeViewMailFolders.Click
 
         txtFolderName.Visible = False
         Try
@@ -85,7 +85,7 @@ Partial Public Class frmOutLookMainSimulator
     End Sub
 
 
-    Private Sub treeViewMailFolders_DragOver(sender As Object, e As DragEventArgs)
+    Private Sub treeViewMailFolders_DragOver(sender As Object, e As DragEventArgs) Handles treeViewMailFolders.DragOver
 
         Try
             Dim objCurrentTreeNode As TreeNode
@@ -119,7 +119,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub treeViewMailFolders_DragEnter(sender As Object, e As DragEventArgs)
+    Private Sub treeViewMailFolders_DragEnter(sender As Object, e As DragEventArgs) Handles treeViewMailFolders.DragEnter
         Try
             If (e.Data.GetDataPresent(DataFormats.StringFormat) And _
                    e.AllowedEffect = DragDropEffects.Move) Then
@@ -134,7 +134,7 @@ Partial Public Class frmOutLookMainSimulator
     End Sub
 
 
-    Private Sub treeViewMailFolders_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub treeViewMailFolders_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles treeViewMailFolders.KeyDown
         Try
             If e.KeyData = Keys.Delete Then
                 DeleteFolderOrMessage()
@@ -145,7 +145,7 @@ Partial Public Class frmOutLookMainSimulator
 
         End Try
     End Sub
-    Private Sub treeViewMailFolders_GotFocus(sender As Object, e As EventArgs)
+    Private Sub treeViewMailFolders_GotFocus(sender As Object, e As EventArgs) Handles treeViewMailFolders.GotFocus
         Try
             ' Records which list last had focus.
             conActiveControl = treeViewMailFolders
@@ -154,12 +154,12 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub treeViewMailFolders_LostFocus(sender As Object, e As EventArgs)
+    Private Sub treeViewMailFolders_LostFocus(sender As Object, e As EventArgs) Handles treeViewMailFolders.LostFocus
 
     End Sub
 
 
-    Private Sub treeViewMailFolders_DragDrop(sender As Object, e As DragEventArgs)
+    Private Sub treeViewMailFolders_DragDrop(sender As Object, e As DragEventArgs) Handles treeViewMailFolders.DragDrop
         Try
             Dim strMsgIDs As String = ""
             If (e.Data.GetDataPresent(DataFormats.StringFormat)) Then
@@ -210,7 +210,7 @@ Partial Public Class frmOutLookMainSimulator
     End Sub
 
 
-    Private Sub lstViewMessages_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub lstViewMessages_MouseClick(sender As Object, e As MouseEventArgs) Handles lstViewMessages.MouseClick
         Try
 
             Dim intColumnIndex As Integer = getClickedColumn(lstViewMessages, e.X)
@@ -262,7 +262,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Function
 
-    Private Sub lstViewMessages_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub lstViewMessages_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstViewMessages.SelectedIndexChanged
         Try
             checkToOpen()
             If lstViewMessages.SelectedItems.Count = 1 Then
@@ -292,7 +292,7 @@ Partial Public Class frmOutLookMainSimulator
 
     End Sub
 
-    Private Sub lstViewMessages_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub lstViewMessages_KeyDown(sender As Object, e As KeyEventArgs) Handles lstViewMessages.KeyDown
         Try
             If e.KeyData = Keys.Delete Then
                 btnDelete_Click(sender, e)
@@ -302,7 +302,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub lstViewMessages_ColumnClick(sender As Object, e As ColumnClickEventArgs)
+    Private Sub lstViewMessages_ColumnClick(sender As Object, e As ColumnClickEventArgs) Handles lstViewMessages.ColumnClick
 
         Try
             ListViewComparer.ColSorter(lstViewMessages.Columns(e.Column), e.Column, Me.lstViewMessages, SortOrder.None)
@@ -311,7 +311,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub lstViewMessages_GotFocus(sender As Object, e As EventArgs)
+    Private Sub lstViewMessages_GotFocus(sender As Object, e As EventArgs) Handles lstViewMessages.GotFocus
         Try
             conActiveControl = lstViewMessages
         Catch ex As Exception
@@ -319,7 +319,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub lstViewMessages_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub lstViewMessages_DoubleClick(sender As Object, e As EventArgs) Handles lstViewMessages.DoubleClick
         Try
             ' Calls routed from MouseDown go ahead only when the list has focus.
             If lstViewMessages.Focused = False Then Exit Sub
@@ -355,7 +355,7 @@ Partial Public Class frmOutLookMainSimulator
 
         End Try
     End Sub
-    Private Sub lstViewMessages_DragEnter(sender As Object, e As DragEventArgs)
+    Private Sub lstViewMessages_DragEnter(sender As Object, e As DragEventArgs) Handles lstViewMessages.DragEnter
         Try
             e.Effect = DragDropEffects.Move
         Catch ex As Exception
@@ -364,7 +364,7 @@ Partial Public Class frmOutLookMainSimulator
     End Sub
 
 
-    Private Sub lstViewMessages_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub lstViewMessages_MouseDown(sender As Object, e As MouseEventArgs) Handles lstViewMessages.MouseDown
         Try
             If lstViewMessages.SelectedItems.Count <= 0 Then Exit Sub
             If e.Button = Windows.Forms.MouseButtons.Right Then   ' catch up right mouse clicks
@@ -395,7 +395,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub btnNewEmail_Click(sender As Object, e As EventArgs)
+    Private Sub btnNewEmail_Click(sender As Object, e As EventArgs) Handles btnNewEmail.Click
         Try
             Dim frm3 As New frmCreateMessageSimulator(eMessageState.New)
             frm3.Show()
@@ -404,7 +404,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub cmsNewItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmsNewItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsNewItems.Click
         Try
             ' Dispatch follows item position 0 to 4, so reordering the menu changes which action
             ' runs.
@@ -425,7 +425,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub btnReply_Click(sender As Object, e As EventArgs)
+    Private Sub btnReply_Click(sender As Object, e As EventArgs) Handles btnReply.Click
         Try
             If Me.lstViewMessages.SelectedItems.Count = 1 Then
                 Dim intMsgId As Integer
@@ -447,7 +447,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub btnReplyAll_Click(sender As Object, e As EventArgs)
+    Private Sub btnReplyAll_Click(sender As Object, e As EventArgs) Handles btnReplyAll.Click
         Try
             ' Reply All runs exactly the same steps as Reply.
             btnReply_Click(sender, e)
@@ -456,7 +456,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub btnForward_Click(sender As Object, e As EventArgs)
+    Private Sub btnForward_Click(sender As Object, e As EventArgs) Handles btnForward.Click
         Try
             If Me.lstViewMessages.SelectedItems.Count = 1 Then
                 Dim intMsgId As Integer
@@ -474,7 +474,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
             ' The row position is taken before deleting, so the reload can select the row that
             ' moves into the same place. With nothing selected this throws and is logged as "42:".
@@ -512,7 +512,7 @@ Partial Public Class frmOutLookMainSimulator
     End Sub
 
 
-    Private Sub btnAddressBook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAddressBook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddressBook.Click
         Try
             frmAddressBook.Show()
         Catch ex As Exception
@@ -577,7 +577,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
 
     End Sub
-    Private Sub btnUnreadRead_Click(sender As Object, e As EventArgs)
+    Private Sub btnUnreadRead_Click(sender As Object, e As EventArgs) Handles btnUnreadRead.Click
         Try
             If lstViewMessages.SelectedItems IsNot Nothing Then
                 If lstViewMessages.SelectedItems.Count = 1 Then

@@ -16,7 +16,7 @@ Partial Public Class frmOutLookMainSimulator
     ''' listed message with the same sender text are moved to folder 9 and removed from the list.
     ''' With no selection, SelectedItems(0) throws, and the Catch reports it under code 46.
     ''' </summary>
-    Private Sub ToolStripcmsHomeCleanJunk1_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripcmsHomeCleanJunk1_Click(sender As Object, e As EventArgs) Handles ToolStripcmsHomeCleanJunk1.Click
         Try
 
             Dim intID As Integer = lstViewMessages.SelectedItems(0).Tag
@@ -68,7 +68,7 @@ Partial Public Class frmOutLookMainSimulator
     ''' Unblocks only the selected message by moving it to folder 4. Other messages from the same
     ''' sender stay where they are.
     ''' </summary>
-    Private Sub ToolStripcmsHomeCleanJunk2_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripcmsHomeCleanJunk2_Click(sender As Object, e As EventArgs) Handles ToolStripcmsHomeCleanJunk2.Click
         Try
             Dim intID As Integer = lstViewMessages.SelectedItems(0).Tag
             Dim dtMessageInfo As DataTable
@@ -134,7 +134,7 @@ Partial Public Class frmOutLookMainSimulator
     ''' TreeView keeps its SelectedNode after losing focus, so an earlier mail-folder selection
     ''' takes precedence over a later click in another tree.
     ''' </summary>
-    Private Sub btnNewFolder_Click(sender As Object, e As EventArgs)
+    Private Sub btnNewFolder_Click(sender As Object, e As EventArgs) Handles btnNewFolder.Click
         Try
             If treeViewMailFolders.SelectedNode IsNot Nothing Then
                 Dim SelectedNode As New TreeNode
@@ -179,7 +179,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
 
     End Sub
-    Private Sub btnProcedureRenameFolder_Click(sender As Object, e As EventArgs)
+    Private Sub btnProcedureRenameFolder_Click(sender As Object, e As EventArgs) Handles btnProcedureRenameFolder.Click
         Try
             cmnuItemRenameFolder_Click(sender, e)
         Catch Ex As Exception
@@ -187,7 +187,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
 
     End Sub
-    Private Sub btnProcedureDeleteFolder_Click(sender As Object, e As EventArgs)
+    Private Sub btnProcedureDeleteFolder_Click(sender As Object, e As EventArgs) Handles btnProcedureDeleteFolder.Click
         Try
             DeleteFolder()
         Catch Ex As Exception
@@ -200,7 +200,7 @@ Partial Public Class frmOutLookMainSimulator
     ''' rather than the selected node's tag. A mail-folder selection is the only gate. An empty
     ''' result still refreshes the list.
     ''' </summary>
-    Private Sub btnCleanMarkRead_Click(sender As Object, e As EventArgs)
+    Private Sub btnCleanMarkRead_Click(sender As Object, e As EventArgs) Handles btnCleanMarkRead.Click
 
         Try
             If treeViewMailFolders.SelectedNode IsNot Nothing Then
@@ -425,7 +425,7 @@ Partial Public Class frmOutLookMainSimulator
             objEx.DoMyExceptionEvent("54:" + ex.Message)
         End Try
     End Sub
-    Private Sub cmnuItemFindFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmnuItemFindFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnuItemFindFolder.Click
         Try
 
             frmFindMessage.ShowDialog()

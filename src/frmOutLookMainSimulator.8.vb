@@ -156,7 +156,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
     'click event for tabPage Inbox |Sent | ... cmenu FollowUp message
-    Private Sub cmsHomeTagsFollowUp_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmsHomeTagsFollowUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsHomeTagsFollowUp.Click
         Try
             ' Which item is highlighted decides the flag, so the items must stay in this order.
             ' intFollowUp is set before FollowUpStatus because that method writes this field to
@@ -236,7 +236,7 @@ Partial Public Class frmOutLookMainSimulator
     ''' This preselects the menu item that matches the stored flag, so the mapping below must mirror
     ''' the item order used in the click handler.
     ''' </summary>
-    Private Sub cmsHomeTagsFollowUp_Opened(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmsHomeTagsFollowUp_Opened(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsHomeTagsFollowUp.Opened
         Dim lngMsgID As Integer
         Dim dt As DataTable
         Dim followup As Object
@@ -304,7 +304,7 @@ Partial Public Class frmOutLookMainSimulator
 
 #Region "Method DraWCalendar,Tasks "
 
-    Private Sub treeViewMailFavs_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub treeViewMailFavs_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles treeViewMailFavs.AfterSelect
         ' The favourites handlers reuse the folder tree handlers and ignore any exception without
         ' reporting it.
         Try
@@ -314,7 +314,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub treeViewMailFavs_Click(sender As Object, e As EventArgs)
+    Private Sub treeViewMailFavs_Click(sender As Object, e As EventArgs) Handles treeViewMailFavs.Click
         Try
             ' The flag is cleared before the shared folder handler runs, so that handler sees
             ' False for clicks from the favourites tree.
@@ -325,7 +325,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub treeViewMailFavs_DragOver(sender As Object, e As DragEventArgs)
+    Private Sub treeViewMailFavs_DragOver(sender As Object, e As DragEventArgs) Handles treeViewMailFavs.DragOver
         Try
             treeViewMailFolders_DragOver(sender, e)
         Catch ex As Exception
@@ -333,7 +333,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub treeViewMailFavs_DragEnter(sender As Object, e As DragEventArgs)
+    Private Sub treeViewMailFavs_DragEnter(sender As Object, e As DragEventArgs) Handles treeViewMailFavs.DragEnter
         Try
             treeViewMailFolders_DragEnter(sender, e)
         Catch ex As Exception
@@ -341,7 +341,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub treeViewMailFavs_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub treeViewMailFavs_KeyDown(sender As Object, e As KeyEventArgs) Handles treeViewMailFavs.KeyDown
         Try
             treeViewMailFolders_KeyDown(sender, e)
         Catch ex As Exception
@@ -349,7 +349,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub treeViewMailFavs_GotFocus(sender As Object, e As EventArgs)
+    Private Sub treeViewMailFavs_GotFocus(sender As Object, e As EventArgs) Handles treeViewMailFavs.GotFocus
         Try
             treeViewMailFolders_GotFocus(sender, e)
         Catch ex As Exception
@@ -357,7 +357,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub treeViewMailFavs_DragDrop(sender As Object, e As DragEventArgs)
+    Private Sub treeViewMailFavs_DragDrop(sender As Object, e As DragEventArgs) Handles treeViewMailFavs.DragDrop
         Try
             treeViewMailFolders_DragDrop(sender, e)
         Catch ex As Exception

@@ -271,7 +271,7 @@ Partial Public Class frmOutLookMainSimulator
 
     End Sub
 
-    Private Sub chkShowConversations_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkShowConversations_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkShowConversations.CheckedChanged
         Try
             If chkShowConversations.Checked Then
                 OutlookDB.ShowAsConversation(True)

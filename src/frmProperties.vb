@@ -7,7 +7,7 @@ Partial Public Class frmProperties
     ''' <summary>
     ''' The shared edit state is reset so the next opening of the dialog starts in add mode.
     ''' </summary>
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
         'reset the global variables
         strEditCase = ""
@@ -15,7 +15,7 @@ Partial Public Class frmProperties
         intFolderID = 0
         intGroupID = 0
     End Sub
-    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         If comDisplay.Text = Nothing Then
             ' "###" in the text key marks line breaks.
             MessageBox.Show(objGlobalKeys.GetKey(29, EVVENIXLanguage.Nothing).Replace("###", vbCr), "Properties", MessageBoxButtons.OK, _
@@ -45,13 +45,13 @@ Partial Public Class frmProperties
     End Sub
 
 
-    Private Sub txtFirst_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtFirst_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFirst.TextChanged
         comDisplay.Text = getDisplayName()
     End Sub
-    Private Sub txtMiddle_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtMiddle_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtMiddle.TextChanged
         comDisplay.Text = getDisplayName()
     End Sub
-    Private Sub txtLast_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtLast_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLast.TextChanged
         comDisplay.Text = getDisplayName()
     End Sub
 
@@ -61,7 +61,7 @@ Partial Public Class frmProperties
         getDisplayName = txtFirst.Text.Trim & " " & txtMiddle.Text.Trim & " " & txtLast.Text.Trim
     End Function
 
-    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Dim bolNoError As Boolean = False
         ' In VB a String compared with Nothing is equal when empty, so this tests for any text.
         If txtEmailAddress.Text <> Nothing Then
@@ -84,7 +84,7 @@ Partial Public Class frmProperties
             End If
         End If
     End Sub
-    Private Sub txtEmailAddress_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtEmailAddress_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtEmailAddress.TextChanged
         If txtEmailAddress.Text = Nothing Then
             btnAdd.Enabled = False
         Else
@@ -97,18 +97,18 @@ Partial Public Class frmProperties
         Return Regex.IsMatch(strEmail, "\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*")
 
     End Function
-    Private Sub txtEmailAddress_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtEmailAddress_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtEmailAddress.Leave
         ' Enter saves the contact again once focus leaves the address box.
         MyBase.AcceptButton = btnOK
     End Sub
 
-    Private Sub btnPAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPAdd.Click
 
 
         Call AddChildInList("New Child")
     End Sub
 
-    Private Sub frmProperties_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmProperties_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         txtS_Name.SelectAll()
         txtS_Name.Focus()
         ' Remembers the first selected address so its position is known after the form regains
@@ -120,12 +120,12 @@ Partial Public Class frmProperties
     End Sub
 
 
-    Private Sub btnViewMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnViewMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewMap.Click
         showMap(txtStreet.Text, txtCity.Text)
     End Sub
 
 
-    Private Sub btnGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGo.Click
         If txtWebPage.Text <> "http://" Then
             If txtWebPage.Text.StartsWith("http://") = False Then
                 Call System.Diagnostics.Process.Start("http://" & txtWebPage.Text.Trim)
@@ -134,7 +134,7 @@ Partial Public Class frmProperties
             End If
         End If
     End Sub
-    Private Sub btnPRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPRemove.Click
         If lstChildren.SelectedItems.Count = 1 Then
             ' The position is kept so that after removal the next item can be selected. With 3
             ' items, removing index 2 leaves a count of 2, so index 1 is selected. Removing index
@@ -156,7 +156,7 @@ Partial Public Class frmProperties
             btnPEdit.Enabled = False
         End If
     End Sub
-    Private Sub txtNCServer_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtNCServer_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNCServer.TextChanged
         If txtNCServer.Text = Nothing Then
             btnNAdd.Enabled = False
         Else
@@ -206,12 +206,12 @@ Partial Public Class frmProperties
 
         End If
     End Sub
-    Private Sub btnBGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBGo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBGo.Click
         If txtBWebPage.Text <> "http://" Then
             Call System.Diagnostics.Process.Start(txtBWebPage.Text.Trim)
         End If
     End Sub
-    Private Sub btnBViewMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBViewMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBViewMap.Click
 
         showMap(txtBStreet.Text, txtBCity.Text)
 
@@ -227,14 +227,14 @@ Partial Public Class frmProperties
         End If
 
     End Sub
-    Private Sub btnPEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPEdit.Click
         If lstChildren.SelectedItems.Count = 1 Then
             lstChildren.Items.Item(lstChildren.SelectedIndices.Item(0)).BeginEdit()
         Else
             lstChildren.Focus()
         End If
     End Sub
-    Private Sub frmProperties_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmProperties_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         If strEditCase = "Edit" Then
             Dim Contact As New OutlookContacts()
             OutlookDB.GetContact(intContactID, Contact)
@@ -426,7 +426,7 @@ Partial Public Class frmProperties
             End If
         End With
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
     End Sub
     Public Sub AddChildInList(ByVal ChildName As String)
         lstChildren.Items.Add(ChildName)
@@ -473,7 +473,7 @@ Partial Public Class frmProperties
         btnRemove.Enabled = True
         btnSetAsDefault.Enabled = True
     End Sub
-    Private Sub tabProperaties_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tabProperaties_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabProperaties.SelectedIndexChanged
         If tabProperaties.TabPages.Item(tabProperaties.SelectedIndex) Is pagSummanry Then
             txtS_Name.SelectAll()
             txtS_Name.Focus()
@@ -502,7 +502,7 @@ Partial Public Class frmProperties
             comDEmailAdd.Focus()
         End If
     End Sub
-    Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
         Dim i As Integer
         ' Walks backwards so removing an item does not shift the indices still to be visited.
         For i = (lstEmails.Items.Count - 1) To 0 Step -1
@@ -512,12 +512,12 @@ Partial Public Class frmProperties
         Next i
     End Sub
 
-    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         If lstEmails.SelectedIndices.Count = 1 Then
             lstEmails.Items.Item(lstEmails.SelectedIndices.Item(0)).BeginEdit()
         End If
     End Sub
-    Private Sub btnSetAsDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSetAsDefault_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetAsDefault.Click
         Dim DFont As New Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Bold, GraphicsUnit.Point)
         Dim NFont As New Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Regular, GraphicsUnit.Point)
         ' Acts only when exactly one address is selected and it is not the first in the list.
@@ -591,7 +591,7 @@ Partial Public Class frmProperties
     ''' Closing by any route resets the shared edit state, so a later open does not reuse this
     ''' contact's IDs.
     ''' </summary>
-    Private Sub frmProperties_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmProperties_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         strEditCase = ""
         intContactID = 0
         intFolderID = 0
