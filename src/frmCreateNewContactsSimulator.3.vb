@@ -10,8 +10,10 @@ Partial Public Class frmCreateNewContactsSimulator
         Dim y As Integer
     End Structure
 
-    Private objEx As UnhandledExceptionRegister.cls_Exception
-    Private objEditor As clsSimFont
+    Private objEx As New UnhandledExceptionRegister.cls_Exception
+    Private objEditor As New clsSimFont(Nothing, Nothing)
+    ' The contact card previewed beside the fields.
+    Private usrCntl2 As New UserControlHomeContactDetailButtons2
 
 #Region "FONT GROUP DECLARATION"
     Private WithEvents btnTextFormatClipboardCut As ComponentFactory.Krypton.Toolkit.KryptonButton

@@ -1,6 +1,8 @@
 Public Class frmListOutlookFolders
     '//------- Create Object of Class Exception
     Private objEx As New UnhandledExceptionRegister.cls_Exception
+    ' The name of the folder chosen for the rule's move action.
+    Private strGroupeName As String
     Private Sub frmListOutlookFolders_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadFolders()
     End Sub

@@ -4,6 +4,9 @@ Imports System.Text.RegularExpressions
 Partial Public Class frmProperties
     Inherits System.Windows.Forms.Form
 
+    ' The e-mail address selected when the dialog last became active.
+    Private intSelectedIndex_lstEmails As Integer
+
     ''' <summary>
     ''' The shared edit state is reset so the next opening of the dialog starts in add mode.
     ''' </summary>

@@ -1,0 +1,76 @@
+''' <summary>
+''' Signatures and Stationery: the signature text and the account and defaults it is stored
+''' with. New and Rename open frmSignatureName, which stores the values of this form.
+''' </summary>
+Public Class frmSignature
+    Inherits OutlookDialogForm
+
+    Friend WithEvents lstSignatures As New ListBox
+    Friend WithEvents btnNew As New Button
+    Friend WithEvents btnRename As New Button
+    Friend txtSigtxt As New TextBox With {.Multiline = True, .ScrollBars = ScrollBars.Vertical}
+    Friend cmbMailACount As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+    Friend cmbNewMessages As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+    Friend cmbRepliesAndForwards As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+    ' The signature names offered as defaults; "(none)" first.
+    Private tblDefaults As New DataTable
+
+    Public Sub New()
+        MyBase.New("التوقيعات والورق الخاص", "Signatures and Stationery", New Size(520, 380))
+        btnNew.Text = Tr("جديد", "New")
+        btnRename.Text = Tr("إعادة تسمية", "Rename")
+        Dim pnlSignButtons As New FlowLayoutPanel
+        pnlSignButtons.Controls.AddRange({btnNew, btnRename})
+        AddRow("تحديد توقيع لتحريره:", "Select signature to edit:", lstSignatures, 90)
+        AddRow("", "", pnlSignButtons, 34)
+        AddRow("تحرير التوقيع:", "Edit signature:", txtSigtxt, 90)
+        cmbMailACount.Items.Add(Tr("حساب البريد الإلكتروني", "E-mail account"))
+        cmbMailACount.SelectedIndex = 0
+        AddRow("حساب البريد الإلكتروني:", "E-mail account:", cmbMailACount)
+        tblDefaults.Columns.Add("SigName")
+        tblDefaults.Rows.Add(Tr("(بلا)", "(none)"))
+        For Each cmb In {cmbNewMessages, cmbRepliesAndForwards}
+            cmb.DataSource = New DataView(tblDefaults)
+            cmb.DisplayMember = "SigName"
+            cmb.ValueMember = "SigName"
+        Next
+        AddRow("الرسائل الجديدة:", "New messages:", cmbNewMessages)
+        AddRow("الردود/إعادة التوجيه:", "Replies/forwards:", cmbRepliesAndForwards)
+    End Sub
+
+    Private Sub btnNew_Click(sender As Object, e As EventArgs) Handles btnNew.Click
+        OpenSignatureName("New", "")
+    End Sub
+
+    Private Sub btnRename_Click(sender As Object, e As EventArgs) Handles btnRename.Click
+        If lstSignatures.SelectedItem Is Nothing Then Exit Sub
+        Dim strName As String = CStr(lstSignatures.SelectedItem)
+        Dim tblSign As DataTable = OutlookDB.getSignatureDetailsBySignatureName(strName)
+        If tblSign.Rows.Count = 0 Then Exit Sub
+        frmSignatureName.SignatureID = CInt(tblSign.Rows(0)("Sig_ID"))
+        OpenSignatureName("Rename", strName)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the name dialog and lists the name it stored, if the store has it.
+    ''' </summary>
+    Private Sub OpenSignatureName(ByVal strOp As String, ByVal strOldName As String)
+        frmSignatureName.StrOp = strOp
+        frmSignatureName.SignatureName = strOldName
+        frmSignatureName.ShowDialog()
+        Dim strName As String = frmSignatureName.txtSignatureName.Text.Trim
+        frmSignatureName.Dispose()
+        If strName = "" OrElse OutlookDB.getSignatureDetailsBySignatureName(strName).Rows.Count = 0 Then Exit Sub
+        If strOldName <> "" Then
+            lstSignatures.Items.Remove(strOldName)
+            For Each row As DataRow In tblDefaults.Rows
+                If CStr(row("SigName")) = strOldName Then row("SigName") = strName
+            Next
+        End If
+        If Not lstSignatures.Items.Contains(strName) Then
+            lstSignatures.Items.Add(strName)
+            If strOldName = "" Then tblDefaults.Rows.Add(strName)
+        End If
+        lstSignatures.SelectedItem = strName
+    End Sub
+End Class
