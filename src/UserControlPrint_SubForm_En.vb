@@ -1,5 +1,5 @@
 Public Class UserControlPrint_SubForm_En
-    Private Sub btnUserControlPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUserControlPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUserControlPrint.Click
         ' Errors from the dialog are swallowed silently.
         Try
             frmOutlookPrint.ShowDialog()

@@ -269,7 +269,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnBold_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBold_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBold.Click
         Try
 
             ' objEditor holds the formatting state, so it is set before ReflectChangesOnDocument
@@ -283,7 +283,7 @@ Partial Public Class frmCreateMessageSimulator_En
 
     End Sub
 
-    Private Sub btnTextFormatBold_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatBold_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatBold.Click
         Try
 
             objEditor.ComplexBold = btnTextFormatBold.Checked
@@ -294,7 +294,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnItalic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnItalic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnItalic.Click
         Try
 
             objEditor.ComplexItalic = btnItalic.Checked
@@ -305,7 +305,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnTextFormatItalic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatItalic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatItalic.Click
 
         Try
 
@@ -318,7 +318,7 @@ Partial Public Class frmCreateMessageSimulator_En
 
     End Sub
 
-    Private Sub btnUnderLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnUnderLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUnderLine.Click
         Try
 
             objEditor.ComplexUnderLine = btnUnderLine.Checked
@@ -328,7 +328,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("16:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnTextFormatUnderLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatUnderLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatUnderLine.Click
         Try
 
             objEditor.ComplexUnderLine = btnTextFormatUnderLine.Checked
@@ -339,7 +339,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnAlignLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAlignLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlignLeft.Click
         Try
 
             rtbMessageBody.SelectionAlignment = HorizontalAlignment.Left
@@ -354,7 +354,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnTextFormatAlignLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatAlignLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatAlignLeft.Click
         Try
 
             rtbMessageBody.SelectionAlignment = HorizontalAlignment.Left
@@ -367,7 +367,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnAlignCenter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAlignCenter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlignCenter.Click
         Try
 
             rtbMessageBody.SelectionAlignment = HorizontalAlignment.Center
@@ -384,7 +384,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnTextFormatAlignCenter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatAlignCenter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatAlignCenter.Click
         Try
 
             rtbMessageBody.SelectionAlignment = HorizontalAlignment.Center
@@ -401,7 +401,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnAlignRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAlignRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlignRight.Click
         Try
 
             rtbMessageBody.SelectionAlignment = HorizontalAlignment.Right
@@ -418,7 +418,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("22:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnTextFormatAlignRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatAlignRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatAlignRight.Click
 
         Try
             rtbMessageBody.SelectionAlignment = HorizontalAlignment.Right
@@ -436,7 +436,7 @@ Partial Public Class frmCreateMessageSimulator_En
 
     End Sub
 
-    Private Sub btnDecreaseIndent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDecreaseIndent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDecreaseIndent.Click
         Try
             ' objEditor.Indent is the value applied to SelectionIndent, so it must be updated
             ' before the assignment below.
@@ -448,7 +448,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnTextFormatDecreaseIndent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatDecreaseIndent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatDecreaseIndent.Click
         Try
 
             ' Both toolbars share one indent path, so objEditor.Indent changes the same way from
@@ -459,7 +459,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("25:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnIncreaseIndent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnIncreaseIndent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIncreaseIndent.Click
         Try
 
             ' objEditor.Indent is updated first, then applied to the selection below.
@@ -470,7 +470,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("26:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnTextFormatIncreaseIndent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatIncreaseIndent_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatIncreaseIndent.Click
         Try
 
             btnIncreaseIndent_Click(sender, e)
@@ -479,7 +479,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("27:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnRtlDirection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRtlDirection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRtlDirection.Click
         Try
 
             ' Direction is expressed only through alignment: RTL sets Right. Clicking the checked
@@ -498,7 +498,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnTextFormatRtlDirection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatRtlDirection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatRtlDirection.Click
         Try
 
             ' This mirrors btnRtlDirection_Click but reads the Text Format button's state.
@@ -517,7 +517,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("29:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnLtrDirection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLtrDirection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLtrDirection.Click
         Try
 
             ' LTR sets Left alignment. Clicking it again when already checked re-checks it on both
@@ -535,7 +535,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("30:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnTextFormatLtrDirection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatLtrDirection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatLtrDirection.Click
         Try
 
             ' This mirrors btnLtrDirection_Click but reads the Text Format button's state.
@@ -553,7 +553,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("31:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnBullets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnBullets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBullets.Click
         Try
 
             ''''Reflect Numbering
@@ -569,7 +569,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("32:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnTextFormatBullets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatBullets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatBullets.Click
         Try
 
             ' Both toolbars share one bullet handler, which reads the main btnBullets state.
@@ -579,7 +579,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("33:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCut.Click
         Try
             ''''cut
             rtbMessageBody.Cut()
@@ -591,7 +591,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("34:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnTextFormatClipboardCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatClipboardCut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatClipboardCut.Click
         Try
 
             ' Both toolbars share one cut path, which also enables both Paste buttons.
@@ -603,7 +603,7 @@ Partial Public Class frmCreateMessageSimulator_En
     End Sub
 
 
-    Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
         Try
             ''''Copy
             rtbMessageBody.Copy()
@@ -616,7 +616,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnTextFormatClipboardCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatClipboardCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatClipboardCopy.Click
 
         Try
 
@@ -629,7 +629,7 @@ Partial Public Class frmCreateMessageSimulator_En
 
     End Sub
 
-    Private Sub btnPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPaste.Click
         Try
 
             ''''Paste
@@ -641,7 +641,7 @@ Partial Public Class frmCreateMessageSimulator_En
 
     End Sub
 
-    Private Sub btnTextFormatClipboardPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatClipboardPaste_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatClipboardPaste.Click
         Try
 
             ' Both toolbars share one paste path.
@@ -652,7 +652,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnTextHighlightColor_SelectedColorChanged(ByVal sender As System.Object, ByVal e As ComponentFactory.Krypton.Toolkit.ColorEventArgs)
+    Private Sub btnTextHighlightColor_SelectedColorChanged(ByVal sender As System.Object, ByVal e As ComponentFactory.Krypton.Toolkit.ColorEventArgs) Handles btnTextHighlightColor.SelectedColorChanged
         Try
 
             ''''Color Pop-up
@@ -667,7 +667,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("40:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnTextFormatTextHighlightColor_SelectedColorChanged(ByVal sender As System.Object, ByVal e As ComponentFactory.Krypton.Toolkit.ColorEventArgs)
+    Private Sub btnTextFormatTextHighlightColor_SelectedColorChanged(ByVal sender As System.Object, ByVal e As ComponentFactory.Krypton.Toolkit.ColorEventArgs) Handles btnTextFormatTextHighlightColor.SelectedColorChanged
         Try
 
             objEditor.HighlightColor = btnTextFormatTextHighlightColor.SelectedColor
@@ -681,7 +681,7 @@ Partial Public Class frmCreateMessageSimulator_En
         End Try
     End Sub
 
-    Private Sub btnFontColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnFontColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFontColor.Click
         Try
 
             ''''Color Pop-up
@@ -703,7 +703,7 @@ Partial Public Class frmCreateMessageSimulator_En
 
     End Sub
 
-    Private Sub btnFontColor_SelectedColorChanged(ByVal sender As System.Object, ByVal e As ComponentFactory.Krypton.Toolkit.ColorEventArgs)
+    Private Sub btnFontColor_SelectedColorChanged(ByVal sender As System.Object, ByVal e As ComponentFactory.Krypton.Toolkit.ColorEventArgs) Handles btnFontColor.SelectedColorChanged
         Try
 
             ' ColorEventArgs is passed on as plain EventArgs. The click handler only reads
@@ -714,7 +714,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("43:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnTextFormatFontColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnTextFormatFontColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatFontColor.Click
         Try
 
 
@@ -728,7 +728,7 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("44:" & ex.Message)
         End Try
     End Sub
-    Private Sub btnTextFormatFontColor_SelectedColorChanged(ByVal sender As System.Object, ByVal e As ComponentFactory.Krypton.Toolkit.ColorEventArgs)
+    Private Sub btnTextFormatFontColor_SelectedColorChanged(ByVal sender As System.Object, ByVal e As ComponentFactory.Krypton.Toolkit.ColorEventArgs) Handles btnTextFormatFontColor.SelectedColorChanged
         Try
 
             ' ColorEventArgs is passed on as plain EventArgs. The click handler reads the button's

@@ -28,7 +28,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
     Dim bolRemoveContact As Boolean
     Dim arrRemovedContact() As Integer
 #Region "Form Designer Resize and Move"
-    Private Sub frmCreateNewContactGroupSimulator_En_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmCreateNewContactGroupSimulator_En_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '1. Whenever the form opens, display the form contents in the appropriate manner
         tabCtrlMainMenu.SelectedPage = tabContactGroup
         ' This is the only value ever assigned, so the FirstLast branches are the ones that run.
@@ -55,7 +55,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
             lstViewMembers.Items.Clear()
         End If
     End Sub
-    Private Sub frmCreateNewContactGroupSimulator_En_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmCreateNewContactGroupSimulator_En_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Try
             '1. reset all key variables to "" or 0 value to disable overriding reading pane contents with 
             '   shortcut keys after message window is closed
@@ -76,7 +76,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
 
 
 #Region "Form Menu Navigation"
-    Private Sub tabCtrlMainMenu_Selected(ByVal sender As Object, ByVal e As ComponentFactory.Krypton.Navigator.KryptonPageEventArgs)
+    Private Sub tabCtrlMainMenu_Selected(ByVal sender As Object, ByVal e As ComponentFactory.Krypton.Navigator.KryptonPageEventArgs) Handles tabCtrlMainMenu.Selected
         'allow the contents of the tab to be shown
         Try
             Dim CurrentRibbon As ComponentFactory.Krypton.Docking.KryptonDockableNavigator = DirectCast(sender, ComponentFactory.Krypton.Docking.KryptonDockableNavigator)
@@ -102,7 +102,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
 
     End Sub
 #Region "FILE tab Option Buttons"
-    Private Sub btnInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInfo.Click
         Try
             Dim SubForm As UserControlInfo_SubForm
             Dim TC As Control
@@ -145,7 +145,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
 
 
     End Sub
-    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Try
             Dim SubForm As UserControlPrint_SubForm_En
             Dim TC As Control
@@ -184,7 +184,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
 
 
     End Sub
-    Private Sub btnOfficeAccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnOfficeAccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOfficeAccount.Click
         Try
             'display info screen(s) on the main tlp. The sub forms dock to fill will fill the table layout panel
             '1. change the status of btnSave to be checked as opposed to normal
@@ -220,7 +220,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
 
 
     End Sub
-    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Try
             ' The shared values are reset after Close as well, covering the case where closing is
             ' cancelled or FormClosed does not run.
@@ -238,7 +238,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
 #End Region
 
 
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         'This buttonn is inactive in this form
         Try
             ' With no saved group there is nothing to delete, so the form closes without asking.
@@ -268,7 +268,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
         End Try
 
     End Sub
-    Private Sub lstViewMembers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lstViewMembers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstViewMembers.SelectedIndexChanged
         'maintains the status of the lstviwemembers listview on contacts available on the form
         If lstViewMembers.Items.Count = 0 Then
             btnUpdateNow.Enabled = False
@@ -278,7 +278,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
             btnRemoveMember.Enabled = True
         End If
     End Sub
-    Private Sub tsAddressBook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsAddressBook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsAddressBook.Click
         'Opens the address book and adds contacts selected on it to the contacts available on the form
         Dim strIDs As String            'String to hold the Ids of the selected contacts on the address book
         Dim arrIDs() As String          'variable to slipt the string to multiple IDs
@@ -356,7 +356,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
     End Sub
 
 #Region "Button / Toolstrip OnClick events"
-    Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveAndClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveAndClose.Click
         Dim Count As Integer    'counter
         Dim intIndex As Integer     'stores index of element of arr variableRemovedContact() that is equal to 0
 
@@ -427,7 +427,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
         bolRemoveContact = False
         Me.Close()
     End Sub
-    Private Sub btnRemoveMember_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRemoveMember_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveMember.Click
         'This code helps in the removing of contacts that will be defaulted back from the selected group
         Dim Count As Integer                'counter
         bolRemoveContact = True      '1. Set bolRemoveContact to true if btnRemoveMember is clicked

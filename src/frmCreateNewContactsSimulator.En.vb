@@ -211,7 +211,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ddlFont_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ddlFont_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ddlFont.Leave
         Try
             Dim strFoundItem As Boolean = False
             For Each strfont As FontFamily In FontFamily.Families
@@ -242,7 +242,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
         End Try
     End Sub
 
-    Private Sub ddlFont_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ddlFont_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ddlFont.SelectedIndexChanged
         Try
             objEditor.ComplexFontName = ddlFont.Text
             objEditor.isComplexFontName = True
@@ -258,7 +258,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub ddlFontSize_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ddlFontSize_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddlFontSize.Leave
         Try
             Try
                 Dim strFontSize As Integer = objEditor.ComplexFontSize
@@ -285,7 +285,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
         End Try
     End Sub
 
-    Private Sub ddlFontSize_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ddlFontSize_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ddlFontSize.SelectedIndexChanged
         Try
             ' Non-numeric text makes CInt throw, which is reported through objEx rather than a
             ' message box.
@@ -303,7 +303,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub btnGrowFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnGrowFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGrowFont.Click
         Try
             ' Steps by exactly 1 without the 1 to 1638 limit of ddlFontSize_Leave and without
             ' setting isComplexFontSize. For example, 1638 grows to 1639.
@@ -320,7 +320,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub btnShrinkFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnShrinkFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShrinkFont.Click
         Try
             ' Same stepping as btnGrowFont_Click; a size of 1 shrinks to 0.
             objEditor.ComplexFontSize = objEditor.ComplexFontSize - 1
@@ -340,7 +340,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub btnClearFormating_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnClearFormating_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearFormating.Click
         Try
             ' RichTextBox.SelectionFont is Nothing when the selection spans more than one font, so
             ' nothing is cleared for a mixed-font selection.

@@ -13,7 +13,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
     Private WithEvents KryptonSeparator1 As ComponentFactory.Krypton.Toolkit.KryptonSeparator
 
 #Region "Create/Close SuboForm"
-    Private Sub CreateNewContactsSimulator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CreateNewContactsSimulator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             'Set Default Message Panel
             grpFieldsHeaderMessage.Visible = True
@@ -48,7 +48,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
     ''' <summary>
     ''' Resets the shared edit state on every close, so the next opening starts as a new contact.
     ''' </summary>
-    Private Sub frmCreateNewContactsSimulator_En_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmCreateNewContactsSimulator_En_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Try
             'Clear Globel Variables
             strEditCase = ""
@@ -77,7 +77,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
 #End Region
 
 #Region "Main Menu Tab Change"
-    Private Sub tabCtrlMainMenu_Selected(ByVal sender As Object, ByVal e As ComponentFactory.Krypton.Navigator.KryptonPageEventArgs)
+    Private Sub tabCtrlMainMenu_Selected(ByVal sender As Object, ByVal e As ComponentFactory.Krypton.Navigator.KryptonPageEventArgs) Handles tabCtrlMainMenu.Selected
         Try
             Dim tabMainMe As ComponentFactory.Krypton.Docking.KryptonDockableNavigator
             tabMainMe = sender
@@ -106,7 +106,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
 #End Region
 
 #Region "Check Message Body"
-    Private Sub rtbMessageBody_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rtbMessageBody_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbNotes.GotFocus
         Try
             Me.btnTextFormatAlignCenter.Enabled = True
             Me.btnTextFormatAlignJustify.Enabled = True
@@ -155,7 +155,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
         End Try
     End Sub
 
-    Private Sub rtbMessageBody_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub rtbMessageBody_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbNotes.LostFocus
         Try
             Me.btnTextFormatAlignCenter.Enabled = False
             Me.btnTextFormatAlignJustify.Enabled = False
@@ -331,7 +331,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
 #End Region
 
 #Region "Tool Buttions"
-    Private Sub btnSaveAndClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveAndClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveAndClose.Click
         Try
             SaveContact()
             Me.Close()
@@ -352,7 +352,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
         End Try
     End Sub
 
-    Private Sub btnSaveAndNew_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSaveAndNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSaveAndNew.Click
         Try
             SaveContact()
             ' The window stays open. It is emptied and returned to the General page for the next
@@ -378,7 +378,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
         End Try
     End Sub
 
-    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
             ' An ID of 0 means the contact was never stored, so there is nothing to delete and the
             ' window closes without asking.

@@ -513,7 +513,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
 
 
 #Region "Contect Menu Steup For Email Address Add"
-    Private Sub ToolStripcmsEmailAddress1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripcmsEmailAddress1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripcmsEmailAddress1.Click
         Try
             btnEmailAddress.Text = ToolStripcmsEmailAddress1.Text
         Catch ex As Exception
@@ -521,7 +521,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
         End Try
     End Sub
 
-    Private Sub ToolStripcmsEmailAddress2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripcmsEmailAddress2_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripcmsEmailAddress2.Click
         Try
             btnEmailAddress.Text = ToolStripcmsEmailAddress2.Text
         Catch ex As Exception
@@ -529,7 +529,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
         End Try
     End Sub
 
-    Private Sub ToolStripcmsEmailAddress3_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripcmsEmailAddress3_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripcmsEmailAddress3.Click
         Try
             btnEmailAddress.Text = ToolStripcmsEmailAddress3.Text
         Catch ex As Exception
@@ -606,7 +606,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
         '----------End----------
     End Sub
 
-    Private Sub btnAddressBook_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnAddressBook_Click(sender As System.Object, e As System.EventArgs) Handles btnAddressBook.Click
         '----------Start----------
         Try
             My.Forms.frmAddressBook.Show()
@@ -631,7 +631,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
         '----------End----------
     End Sub
 
-    Private Sub btnDetail_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnDetail_Click(sender As System.Object, e As System.EventArgs) Handles btnDetail.Click
         '----------Start----------
         'GROUP FIELD HEADER DETAIL AND KRYTON PANEL FIELD HEADER
         Try

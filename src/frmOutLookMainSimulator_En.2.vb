@@ -92,7 +92,7 @@ Partial Public Class frmOutLookMainSimulator_En
 #Region "Note"
 
 
-    Private Sub frmOutLookMainSimulator_En_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmOutLookMainSimulator_En_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Try
             ProcessCmdKey(Nothing, Keys.Alt)
         Catch ex As Exception
@@ -103,7 +103,7 @@ Partial Public Class frmOutLookMainSimulator_En
     End Sub
 #End Region
 
-    Private Sub frmOutLookMainSimulator_En_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmOutLookMainSimulator_En_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' The main menu tab is chosen before the mail page, so the form opens on the mail
             ' view.

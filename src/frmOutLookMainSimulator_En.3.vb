@@ -21,7 +21,7 @@ Partial Public Class frmOutLookMainSimulator_En
             objEx.DoMyExceptionEvent("5:" & exp.Message)
         End Try
     End Sub
-    Private Sub btnSaveAs_Click(sender As Object, e As EventArgs)
+    Private Sub btnSaveAs_Click(sender As Object, e As EventArgs) Handles btnSaveAs.Click
         Try
             ' Save As acts only when exactly one message is selected. That item's Tag holds the
             ' message ID.
@@ -50,7 +50,7 @@ Partial Public Class frmOutLookMainSimulator_En
 
         End Try
     End Sub
-    Private Sub btnInfo_Click(sender As Object, e As EventArgs)
+    Private Sub btnInfo_Click(sender As Object, e As EventArgs) Handles btnInfo.Click
         Try
             ' A second click unchecks a checked button. Office Account is then checked, and the
             ' Info page is still shown.
@@ -80,7 +80,7 @@ Partial Public Class frmOutLookMainSimulator_En
             objEx.DoMyExceptionEvent("6:" & exp.Message)
         End Try
     End Sub
-    Private Sub btnOpen_Click(sender As Object, e As EventArgs)
+    Private Sub btnOpen_Click(sender As Object, e As EventArgs) Handles btnOpen.Click
         Try
             ' A second click unchecks the button, so it is checked again and the Open page stays
             ' marked.
@@ -109,7 +109,7 @@ Partial Public Class frmOutLookMainSimulator_En
             objEx.DoMyExceptionEvent("7:" & exp.Message)
         End Try
     End Sub
-    Private Sub btnOptions_Click(sender As Object, e As EventArgs)
+    Private Sub btnOptions_Click(sender As Object, e As EventArgs) Handles btnOptions.Click
         Try
             btnInfo.Checked = False
             btnOpen.Checked = False
@@ -120,7 +120,7 @@ Partial Public Class frmOutLookMainSimulator_En
         Catch exp As Exception
         End Try
     End Sub
-    Private Sub btnPrint_Click(sender As Object, e As EventArgs)
+    Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         Try
             If btnPrint.Checked Then
                 btnInfo.Checked = False
@@ -168,7 +168,7 @@ Partial Public Class frmOutLookMainSimulator_En
             objEx.DoMyExceptionEvent("9:" & exp.Message)
         End Try
     End Sub
-    Private Sub cmsViewLayoutReadingPane_Click(sender As Object, e As EventArgs)
+    Private Sub cmsViewLayoutReadingPane_Click(sender As Object, e As EventArgs) Handles cmsViewLayoutReadingPane.Click
         Try
             ' Menu items 0, 1 and 2 mean reading pane right, bottom and off. The menu must keep
             ' that order.
@@ -460,7 +460,7 @@ Partial Public Class frmOutLookMainSimulator_En
 
         End Try
     End Sub
-    Private Sub btnProcedureCopyFolder_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnProcedureCopyFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnProcedureCopyFolder.Click
         Try
             ' frmEdit serves both copy and move. Only its title and label differ, and both are set
             ' before it is shown.
@@ -471,7 +471,7 @@ Partial Public Class frmOutLookMainSimulator_En
             objEx.DoMyExceptionEvent("14:" & exp.Message)
         End Try
     End Sub
-    Private Sub btnProcedureMoveFolder_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnProcedureMoveFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnProcedureMoveFolder.Click
         Try
             frmEdit.Text = "Move"
             frmEdit.lblInfo.Text = "Move the item(s) to selected Folder:"

@@ -436,7 +436,7 @@ Partial Public Class frmOutLookMainSimulator_En
 
 #Region "New"
 
-    Private Sub btnNewEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNewEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewEmail.Click
         Try
 
             Dim frmNew As New frmCreateMessageSimulator_En(eMessageState.[New])
@@ -454,7 +454,7 @@ Partial Public Class frmOutLookMainSimulator_En
     ''' Dispatch depends on menu item position: 0 is e-mail, 1 appointment, 2 meeting, 3 contact and
     ''' 4 task. Reordering the menu changes which action runs.
     ''' </summary>
-    Private Sub cmsNewItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmsNewItems_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsNewItems.Click
         Try
             If cmsNewItems.Items(0).Selected Then
                 btnNewEmail_Click(sender, e)
@@ -477,7 +477,7 @@ Partial Public Class frmOutLookMainSimulator_En
 
 #Region "Reply, Reply All, Forward"
 
-    Private Sub btnReply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnReply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReply.Click
 
         Try
 
@@ -498,7 +498,7 @@ Partial Public Class frmOutLookMainSimulator_En
         End Try
 
     End Sub
-    Private Sub btnReplyAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnReplyAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReplyAll.Click
         Try
             btnReply_Click(sender, e)
 
@@ -508,7 +508,7 @@ Partial Public Class frmOutLookMainSimulator_En
         End Try
 
     End Sub
-    Private Sub btnForward_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnForward_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnForward.Click
         Try
             If lstViewMessages.SelectedItems.Count = 1 Then
                 Dim intId As Integer = lstViewMessages.SelectedItems(0).Tag
@@ -536,7 +536,7 @@ Partial Public Class frmOutLookMainSimulator_En
     ''' In any other folder it asks with key 19 and passes False. With nothing selected,
     ''' SelectedItems(0) throws and the error is logged under code 42.
     ''' </summary>
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim intCurrentRow As Integer
         Try
             intCurrentRow = lstViewMessages.SelectedItems(0).Index

@@ -56,7 +56,7 @@ Partial Public Class frmOutLookMainSimulator_En
         End Try
     End Sub
 
-    Private Sub btnUnreadRead_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnUnreadRead_Click(sender As System.Object, e As System.EventArgs) Handles btnUnreadRead.Click
         Try
             Dim itemIdx As Integer
             Dim MessageID As Integer
@@ -87,7 +87,7 @@ Partial Public Class frmOutLookMainSimulator_En
             objEx.DoMyExceptionEvent("45:" & ex.Message)
         End Try
     End Sub
-    Private Sub ToolStripcmsHomeCleanJunk1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripcmsHomeCleanJunk1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripcmsHomeCleanJunk1.Click
         Try
             Dim MessageID As Integer
             Dim dtDeAC As DataTable
@@ -131,7 +131,7 @@ Partial Public Class frmOutLookMainSimulator_En
         End Try
     End Sub
 
-    Private Sub ToolStripcmsHomeCleanJunk2_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub ToolStripcmsHomeCleanJunk2_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripcmsHomeCleanJunk2.Click
         Try
             Dim MessageID As Integer
             Dim dtAC As DataTable
@@ -187,7 +187,7 @@ Partial Public Class frmOutLookMainSimulator_En
         End Try
     End Function
 
-    Private Sub btnNewFolder_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnNewFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnNewFolder.Click
         Try
             If treeViewMailFolders.SelectedNode IsNot Nothing Then
                 Dim nodeSelected As New TreeNode
@@ -231,7 +231,7 @@ Partial Public Class frmOutLookMainSimulator_En
         End Try
     End Sub
 
-    Private Sub btnProcedureRenameFolder_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnProcedureRenameFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnProcedureRenameFolder.Click
         Try
             ' Renaming from the button shares the context-menu path, including the built-in folder
             ' check.
@@ -241,7 +241,7 @@ Partial Public Class frmOutLookMainSimulator_En
         End Try
     End Sub
 
-    Private Sub btnProcedureDeleteFolder_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnProcedureDeleteFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnProcedureDeleteFolder.Click
         Try
             DeleteFolder()
 
@@ -250,7 +250,7 @@ Partial Public Class frmOutLookMainSimulator_En
         End Try
     End Sub
 
-    Private Sub btnCleanMarkRead_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub btnCleanMarkRead_Click(sender As System.Object, e As System.EventArgs) Handles btnCleanMarkRead.Click
         Try
             If treeViewMailFolders.SelectedNode IsNot Nothing Then
 

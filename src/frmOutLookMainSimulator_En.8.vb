@@ -352,7 +352,7 @@ Partial Public Class frmOutLookMainSimulator_En
         DrawCalender()
     End Sub
 
-    Private Sub chkShowConversations_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkShowConversations_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkShowConversations.CheckedChanged
         Try
             If chkShowConversations.Checked = True Then
                 OutlookDB.ShowAsConversation(True)

@@ -252,7 +252,7 @@ Partial Public Class frmOutLookMainSimulator_En
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub cmsHomeTransferRules_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmsHomeTransferRules_Click(sender As System.Object, e As System.EventArgs) Handles cmsHomeTransferRules.Click
         Try
             ' Items 0 and 1 do nothing. Item 2 opens the rule editor without blocking, and item 3
             ' opens the rule list as a modal dialog.
@@ -269,7 +269,7 @@ Partial Public Class frmOutLookMainSimulator_En
         End Try
     End Sub
 
-    Private Sub btnNewFolderSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNewFolderSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNewFolderSearch.Click
         ' ShowDialog blocks, so LoadFolders runs only after the dialog closes and can show a
         ' folder it created.
         frmOutlookSearchFolder.ShowDialog()
