@@ -1,5 +1,3 @@
-Imports System.Runtime.InteropServices
-
 Public Class frmColumns
     ''' <summary>
     ''' Result for the caller, assigned in this form only by OK: each checked item's text followed
@@ -13,23 +11,13 @@ Public Class frmColumns
     ''' </summary>
     Public strListColumnus As String = ""
 
-    Const GWL_STYLE As Integer = (-16)
-    Const ES_NUMBER As Integer = &H2000
-    Private Declare Function SetWindowLong Lib "user32" _
-         Alias "SetWindowLongA" (ByVal hWnd As IntPtr, ByVal nIndex As Integer, _
-         ByVal dwNewint32 As Integer) As Integer
-    Private Declare Function GetWindowLong Lib "user32" _
-    Alias "GetWindowLongA" (ByVal hWnd As IntPtr, ByVal nIndex As Integer) As Integer
-
     Private Sub frmColumns_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         reset()
+    End Sub
 
-
-        Dim bytWidth As Integer
-        ' Reading the current style and ORing in ES_NUMBER keeps the box's other styles while
-        ' limiting typed input to digits.
-        bytWidth = GetWindowLong(txtColsWidth.Handle, GWL_STYLE)
-        SetWindowLong(txtColsWidth.Handle, GWL_STYLE, bytWidth Or ES_NUMBER)
+    Private Sub txtColsWidth_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtColsWidth.KeyPress
+        ' Limits typed input to digits, as the Windows ES_NUMBER edit style did.
+        e.Handled = Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
     End Sub
 
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click

@@ -172,6 +172,7 @@ Partial Class frmlayout
         Me.Controls.Add(Me.btnOk)
         Me.Controls.Add(Me.btncancel)
         Me.Controls.Add(Me.btnapply)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblBasic, Me.Sp, Me.picBasic, Me.Label1, Me.chbContacts, Me.chbOutlookBar, Me.chbViewsBar, Me.chbFolderBar, Me.chbFolderlist, Me.chbStatusbar, Me.chbToolbar, Me.btnCustomizeToolbar, Me.lblPreviewPane, Me.Sp2, Me.PictureBox1, Me.lblinfoPreviewPAne, Me.chbPreviewpane, Me.rbBelowMessage, Me.rbBesideMessage, Me.chbShowPreviewPaneHeader})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.HelpButton = True
         Me.MaximizeBox = False
