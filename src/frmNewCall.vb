@@ -29,9 +29,9 @@ Public Class frmNewCall
         Next
         ' Columns were added without a type, so ID holds strings; SelectedValue is converted where
         ' it is read.
-        Me.comContacts.DataSource = dt1
         Me.comContacts.ValueMember = "ID"
         Me.comContacts.DisplayMember = "Name"
+        Me.comContacts.DataSource = dt1
 
     End Sub
     Public intCurrentGroupe As Integer 'Group_id
