@@ -32,5 +32,13 @@ Public Class Exam
     Public Sub New(ByVal intExamID As Integer, ByVal strCCTID As String)
         EXAM_ID = intExamID
         EXAM_CCT_ID = strCCTID
+        Dim objSDFData As New GetSDFData
+        For Each drExam As DataRow In objSDFData.GetEVVENIXExams().Select("texi_id = " & intExamID)
+            EXAM_ARABIC_NAME = drExam("texi_nameAR")
+            EXAM_ENGLISH_NAME = drExam("texi_nameEN")
+            EXAM_PARTS_NO = drExam("texi_partsNo")
+            EXAM_PASS_MARK = drExam("texi_passMark")
+            EXAM_TIME_DURATION = drExam("texi_DurationInMinutes")
+        Next
     End Sub
 End Class

@@ -25,6 +25,17 @@ Public Class frmResult
 
         End If
 
+        ' As on the typing result: a mark just below the pass mark is raised first, so the raised
+        ' mark is the one shown and saved.
+        HelpCandidate()
+        lblPassMarkVal.Text = objGlobalExam.EXAM_PASS_MARK
+        lblCandMarkVal.Text = CInt(objGlobalCandidate.Can_Mark)
+        For Each lbl As Label In {lblPassMark, lblPassMarkVal, lblCandMark, lblCandMarkVal}
+            lbl.Visible = True
+        Next
+        SaveCandidateMark()
+        SaveCandidateReport()
+
     End Sub
 
     ''' <summary>
@@ -90,6 +101,8 @@ Public Class frmResult
         localPath = ""
 
         localPath = Application.StartupPath & "\LocalData\Demo\Local Marks\"
+        ' WriteXml does not create folders, so the folder is made first.
+        My.Computer.FileSystem.CreateDirectory(localPath)
         If Not written Then
             Dim objDs As New DataSet("AGCA-Demo")
             Dim objDt As New DataTable
