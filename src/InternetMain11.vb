@@ -420,14 +420,10 @@ Partial Public Class InternetMain11
     ''' it was reached (LastAction) is stored with it.
     ''' </summary>
     Private Sub NavigateWeb(ByVal strAddress As String)
-        Dim lang As String = "ar"
-        If objGlobalCandidate.CAN_Language = Language.English Then lang = "en"
         strAddress = strAddress.Trim
         If strAddress = "" Then Exit Sub
         Dim strPage As String = strAddress
-        If Not (IO.File.Exists(strAddress) OrElse strAddress.Contains(":\") OrElse strAddress.StartsWith("file:")) Then
-            strPage = "C:\htmlpages_" & lang & "\" & InternetDB.NavigateTitle(strAddress)
-        End If
+        If Not (IO.File.Exists(strAddress) OrElse strAddress.StartsWith("file:")) Then strPage = PagePath(InternetDB.NavigateTitle(strAddress))
         Dim objUri As New Uri(strPage)
         Dim strURL As String = objUri.AbsoluteUri
         Dim intHisID As Integer = HistoryID(strURL)
@@ -440,6 +436,15 @@ Partial Public Class InternetMain11
         InternetDB.AddAction(LastAction, intHisID)
         WebBrowser1.Navigate(strPage)
     End Sub
+
+    ''' <summary>
+    ''' The local page file of the candidate's language, in the folder of the browser's pages.
+    ''' </summary>
+    Private Function PagePath(ByVal strPage As String) As String
+        Dim lang As String = "ar"
+        If objGlobalCandidate.CAN_Language = Language.English Then lang = "en"
+        Return IO.Path.Combine(strHtmlPagesFolder, "htmlpages_" & lang, strPage)
+    End Function
 
     Private Function HistoryID(ByVal strURL As String) As Integer
         For Each row As DataRow In InternetDB.GetHistory().Rows
@@ -495,10 +500,8 @@ Partial Public Class InternetMain11
         btnSearch.Visible = True
         If strWord = "" Then Exit Sub
         InternetDB.AddSearchWord(strWord)
-        Dim lang As String = "ar"
-        If objGlobalCandidate.CAN_Language = Language.English Then lang = "en"
         LastAction = eURLAction.Search
-        NavigateWeb("C:\htmlpages_" & lang & "\" & InternetDB.NavigateWebTitle(strWord))
+        NavigateWeb(PagePath(InternetDB.NavigateWebTitle(strWord)))
         SetBtnGoProperties()
     End Sub
 

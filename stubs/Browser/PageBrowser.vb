@@ -5,9 +5,8 @@ Imports System.Text.RegularExpressions
 ''' STAND-IN for the browser engine of the WebBrowser control, which shows nothing under Mono here
 ''' (Navigate leaves Url empty and raises no events). PageBrowser loads a local page, raises
 ''' Navigating and DocumentCompleted as WebBrowser does, and shows the page plainly: its text, with
-''' its links as clickable link areas. Drive paths such as C:\htmlpages_en\x.htm are read from the
-''' same path under the program's folder when not on Windows. Link clicks do not navigate by
-''' themselves: they raise the link's MouseUp, which the browser form handles.
+''' its links as clickable link areas. Link clicks do not navigate by themselves: they raise the
+''' link's MouseUp, which the browser form handles.
 ''' </summary>
 Public Class PageBrowser
     Inherits Panel
@@ -17,7 +16,7 @@ Public Class PageBrowser
 
     Private mUrl As Uri
     Private mDocument As PageDocument
-    Private WithEvents lblPage As New PageView
+    Private lblPage As PageView
 
     Public Property IsWebBrowserContextMenuEnabled As Boolean
     Public Property WebBrowserShortcutsEnabled As Boolean
@@ -25,11 +24,17 @@ Public Class PageBrowser
     Public Sub New()
         BackColor = Color.White
         AutoScroll = True
-        lblPage.AutoSize = True
-        lblPage.Location = New Point(8, 8)
-        lblPage.Font = New Font(FontFamily.GenericSansSerif, 11)
-        Controls.Add(lblPage)
+        lblPage = NewView()
     End Sub
+
+    Private Function NewView() As PageView
+        Dim view As New PageView
+        view.AutoSize = True
+        view.Location = New Point(8, 8)
+        view.Font = New Font(FontFamily.GenericSansSerif, 11)
+        Controls.Add(view)
+        Return view
+    End Function
 
     Public ReadOnly Property Url As Uri
         Get
@@ -63,13 +68,13 @@ Public Class PageBrowser
         RaiseEvent Navigating(Me, args)
         If args.Cancel Then Return
         mUrl = target
-        Dim strFile As String = target.LocalPath
-        If Path.DirectorySeparatorChar = "/"c AndAlso Regex.IsMatch(strFile, "^[A-Za-z]:\\") Then
-            strFile = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strFile.Substring(3).Replace("\", "/"))
-        End If
         Dim strHtml As String = ""
-        If File.Exists(strFile) Then strHtml = File.ReadAllText(strFile)
-        mDocument = New PageDocument(strHtml)
+        If File.Exists(target.LocalPath) Then strHtml = File.ReadAllText(target.LocalPath)
+        mDocument = New PageDocument(strHtml, target)
+        ' A new view for each page: Mono's LinkLabel keeps the focused link of its old links.
+        Controls.Remove(lblPage)
+        lblPage.Dispose()
+        lblPage = NewView()
         lblPage.Show(mDocument)
         AutoScrollPosition = New Point(0, 0)
         RaiseEvent DocumentCompleted(Me, New WebBrowserDocumentCompletedEventArgs(target))
@@ -86,7 +91,7 @@ Public Class PageBrowser
     Public Sub ShowSaveAsDialog()
         Using dlg As New SaveFileDialog
             dlg.Filter = "Web page (*.htm)|*.htm"
-            If mUrl IsNot Nothing Then dlg.FileName = Path.GetFileName(mUrl.LocalPath.Replace("\", "/"))
+            If mUrl IsNot Nothing Then dlg.FileName = Path.GetFileName(mUrl.LocalPath)
             If dlg.ShowDialog() = DialogResult.OK Then File.WriteAllText(dlg.FileName, DocumentText)
         End Using
     End Sub
@@ -99,8 +104,8 @@ Public Class PageBrowser
 
         Public Overloads Sub Show(ByVal doc As PageDocument)
             mDocument = doc
-            Links.Clear()
             Text = doc.Text
+            Links.Clear()
             For Each lnk As PageLink In doc.Links
                 Links.Add(lnk.Start, lnk.InnerText.Length, lnk)
             Next
@@ -121,7 +126,8 @@ Public Class PageDocument
     Public ReadOnly Text As String
     Public ReadOnly Links As New List(Of PageLink)
 
-    Public Sub New(ByVal strHtml As String)
+    ''' <summary>Links are kept as absolute addresses, resolved against the page's own address.</summary>
+    Public Sub New(ByVal strHtml As String, ByVal objUrl As Uri)
         Html = strHtml
         Dim m As Match = Regex.Match(strHtml, "<title>(.*?)</title>", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         If m.Success Then Title = Net.WebUtility.HtmlDecode(m.Groups(1).Value.Trim)
@@ -132,7 +138,7 @@ Public Class PageDocument
         Dim pos As Integer = 0
         For Each a As Match In Regex.Matches(body, "<a\s[^>]*href\s*=\s*[""']([^""']*)[""'][^>]*>(.*?)</a>", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             Append(sb, body.Substring(pos, a.Index - pos))
-            Dim lnk As New PageLink(a.Groups(1).Value, Plain(a.Groups(2).Value).Trim, sb.Length)
+            Dim lnk As New PageLink(New Uri(objUrl, Net.WebUtility.HtmlDecode(a.Groups(1).Value)).AbsoluteUri, Plain(a.Groups(2).Value).Trim, sb.Length)
             If lnk.InnerText = "" Then lnk = New PageLink(lnk.Href, lnk.Href, sb.Length)
             sb.Append(lnk.InnerText)
             Links.Add(lnk)
