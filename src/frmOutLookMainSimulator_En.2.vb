@@ -92,7 +92,7 @@ Partial Public Class frmOutLookMainSimulator_En
 #Region "Note"
 
 
-    Private Sub frmOutLookMainSimulator_En_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmOutLookMainSimulator_En_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Try
             ProcessCmdKey(Nothing, Keys.Alt)
         Catch ex As Exception
@@ -103,7 +103,7 @@ Partial Public Class frmOutLookMainSimulator_En
     End Sub
 #End Region
 
-    Private Sub frmOutLookMainSimulator_En_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmOutLookMainSimulator_En_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' The main menu tab is chosen before the mail page, so the form opens on the mail
             ' view.
@@ -146,7 +146,7 @@ Partial Public Class frmOutLookMainSimulator_En
             If keyData = (Keys.F4 Or Keys.Alt) Then
                 ' The stored text marks line breaks with "###", which are turned into carriage
                 ' returns before display.
-                EVVENIXMessage.Show(objGlobalKeys.GetKey(35, EVVENIXLanguage.[Nothing]).Replace("###", ControlChars.Cr), "Microsoft Outlook 2013", MessageBoxIcon.None, MessageBoxIcon.Exclamation, False)
+                EVVENIXMessage.Show(objGlobalKeys.GetKey(35, EVVENIXLanguage.[Nothing]).Replace("###", ControlChars.Cr), "Microsoft Outlook 2013", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, False)
                 bMsg = True
                 Return bMsg
             End If
