@@ -20,6 +20,10 @@ Partial Class frmInternetPageSetup
     Friend WithEvents nudRight As System.Windows.Forms.NumericUpDown
     Friend WithEvents nudTop As System.Windows.Forms.NumericUpDown
     Friend WithEvents nudBottom As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblLeft As System.Windows.Forms.Label
+    Friend WithEvents lblRight As System.Windows.Forms.Label
+    Friend WithEvents lblTop As System.Windows.Forms.Label
+    Friend WithEvents lblBottom As System.Windows.Forms.Label
     Friend WithEvents grpHeaderFooter As System.Windows.Forms.GroupBox
     Friend WithEvents cmbHeader1 As System.Windows.Forms.ComboBox
     Friend WithEvents cmbHeader2 As System.Windows.Forms.ComboBox
@@ -44,6 +48,10 @@ Partial Class frmInternetPageSetup
         Me.nudRight = New System.Windows.Forms.NumericUpDown()
         Me.nudTop = New System.Windows.Forms.NumericUpDown()
         Me.nudBottom = New System.Windows.Forms.NumericUpDown()
+        Me.lblLeft = New System.Windows.Forms.Label()
+        Me.lblRight = New System.Windows.Forms.Label()
+        Me.lblTop = New System.Windows.Forms.Label()
+        Me.lblBottom = New System.Windows.Forms.Label()
         Me.grpHeaderFooter = New System.Windows.Forms.GroupBox()
         Me.cmbHeader1 = New System.Windows.Forms.ComboBox()
         Me.cmbHeader2 = New System.Windows.Forms.ComboBox()
@@ -63,17 +71,25 @@ Partial Class frmInternetPageSetup
         Me.rdPortrait.Checked = True
         Me.rdLandscape.SetBounds(12, 46, 170, 22)
         Me.rdLandscape.Text = "Landscape"
-        Me.chkPrintBackground.SetBounds(12, 100, 220, 22)
+        Me.chkPrintBackground.SetBounds(12, 100, 418, 22)
         Me.chkPrintBackground.Text = "Print background colours and images"
-        Me.chkEnableShrink.SetBounds(12, 124, 220, 22)
+        Me.chkEnableShrink.SetBounds(12, 124, 418, 22)
         Me.chkEnableShrink.Text = "Enable Shrink-to-Fit"
-        Me.grpMargins.SetBounds(230, 12, 200, 134)
+        Me.grpMargins.SetBounds(230, 12, 200, 80)
         Me.grpMargins.Text = "Margins (millimetres)"
-        Me.grpMargins.Controls.AddRange(New System.Windows.Forms.Control() {Me.nudLeft, Me.nudRight, Me.nudTop, Me.nudBottom})
-        Me.nudLeft.SetBounds(12, 24, 70, 22)
-        Me.nudRight.SetBounds(110, 24, 70, 22)
-        Me.nudTop.SetBounds(12, 64, 70, 22)
-        Me.nudBottom.SetBounds(110, 64, 70, 22)
+        Me.grpMargins.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblLeft, Me.nudLeft, Me.lblRight, Me.nudRight, Me.lblTop, Me.nudTop, Me.lblBottom, Me.nudBottom})
+        Me.lblLeft.SetBounds(8, 24, 44, 20)
+        Me.lblLeft.Text = "Left:"
+        Me.nudLeft.SetBounds(52, 22, 46, 22)
+        Me.lblRight.SetBounds(102, 24, 44, 20)
+        Me.lblRight.Text = "Right:"
+        Me.nudRight.SetBounds(146, 22, 46, 22)
+        Me.lblTop.SetBounds(8, 52, 44, 20)
+        Me.lblTop.Text = "Top:"
+        Me.nudTop.SetBounds(52, 50, 46, 22)
+        Me.lblBottom.SetBounds(102, 52, 44, 20)
+        Me.lblBottom.Text = "Bottom:"
+        Me.nudBottom.SetBounds(146, 50, 46, 22)
         Me.grpHeaderFooter.SetBounds(12, 156, 418, 130)
         Me.grpHeaderFooter.Text = "Headers and Footers"
         Me.grpHeaderFooter.Controls.AddRange(New System.Windows.Forms.Control() {Me.cmbHeader1, Me.cmbHeader2, Me.cmbHeader3, Me.txtHeader, Me.cmbFooter1, Me.cmbFooter2, Me.cmbFooter3, Me.txtFooter})
