@@ -90,7 +90,7 @@ Partial Public Class frmCreateNewContactsSimulator
     ''' This list and the one in the LostFocus handler must name the same controls, or a tool stays
     ''' stuck on or off.
     ''' </summary>
-    Private Sub rtbMessageBody_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rtbMessageBody.GotFocus
+    Private Sub rtbMessageBody_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             btnTextFormatAlignCenter.Enabled = True
             btnTextFormatAlignJustify.Enabled = True
@@ -138,7 +138,7 @@ Partial Public Class frmCreateNewContactsSimulator
             objEx.DoMyExceptionEvent("5:" & ex.Message)
         End Try
     End Sub
-    Private Sub rtbMessageBody_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rtbMessageBody.LostFocus
+    Private Sub rtbMessageBody_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             btnTextFormatAlignCenter.Enabled = False
             btnTextFormatAlignJustify.Enabled = False

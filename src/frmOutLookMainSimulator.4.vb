@@ -2,7 +2,7 @@ Partial Public Class frmOutLookMainSimulator
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
 #Region "Global Declarations"
-    Private objEx As UnhandledExceptionRegister.cls_Exception
+    Private objEx As New UnhandledExceptionRegister.cls_Exception
     Private SelectedNode As TreeNode
 #End Region
 

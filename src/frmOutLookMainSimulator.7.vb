@@ -425,7 +425,7 @@ Partial Public Class frmOutLookMainSimulator
             objEx.DoMyExceptionEvent("54:" + ex.Message)
         End Try
     End Sub
-    Private Sub cmnuItemFindFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnuItemFindFolder.Click
+    Private Sub cmnuItemFindFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
 
             frmFindMessage.ShowDialog()

@@ -26,7 +26,7 @@ Partial Public Class frmOutLookMainSimulator
             End If
             ' Drops the final character before splitting on ";". For example, "5;-3;" becomes
             ' "5;-3", which splits into "5" and "-3" with no empty last item.
-            strClipboard = Left(strClipboard, Len(strClipboard) - 1)
+            strClipboard = Strings.Left(strClipboard, Len(strClipboard) - 1)
             Dim strParts As String() = strClipboard.Split(";")
             ' A Tag above zero marks a folder node. A Tag of zero or below marks a group node, and
             ' its parent node carries the folder. In the dragged items, a positive id is a contact

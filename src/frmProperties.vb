@@ -429,7 +429,7 @@ Partial Public Class frmProperties
             End If
         End With
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
     Public Sub AddChildInList(ByVal ChildName As String)
         lstChildren.Items.Add(ChildName)
