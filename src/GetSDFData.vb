@@ -10,6 +10,8 @@ Public Class GetSDFData
     Private ReadOnly Property Connection() As String
         Get
             If Not IO.File.Exists(strDatabasePath) Then
+                ' An empty file is an empty SQLite database; the script makes its tables and rows.
+                IO.File.Create(strDatabasePath).Close()
                 DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(My.Application.Info.DirectoryPath, "EVVENIXExams.sql")), strProvider & strDatabasePath)
             End If
             Return strProvider & strDatabasePath

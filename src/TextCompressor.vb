@@ -60,7 +60,9 @@ Public Class TextCompressor
         CreateDirctories(strFileName)
         Dim mstrFileName As String = ""
         Dim mstrKey As String = ""
-        mstrFileName = Application.StartupPath & "\EVVENIX Files\" & strFileName.Split("\")(strFileName.Split("\").Length - 1).Split(".")(0) & ".dat"
+        ' The target may be a Windows path or, for "[Temp]" on Mono, a path with "/" separators.
+        Dim arrTargetPath As String() = strFileName.Split("\"c, "/"c)
+        mstrFileName = Application.StartupPath & "\EVVENIX Files\" & arrTargetPath(arrTargetPath.Length - 1).Split(".")(0) & ".dat"
 
         mstrKey = mstrFileName.Replace(".dat", ".jar")
         mstrKey = My.Computer.FileSystem.ReadAllText(mstrKey)
@@ -289,7 +291,7 @@ Public Class TextCompressor
         Return dsReturn
     End Function
     Private Sub CreateDirctories(ByVal strFileName As String)
-        Dim arrFilePath As String() = strFileName.Split("\")
+        Dim arrFilePath As String() = strFileName.Split("\"c, "/"c)
         Dim mstrDirectory As String = ""
         For i1 As Integer = 0 To arrFilePath.Length - 2
             mstrDirectory &= arrFilePath(i1)

@@ -116,9 +116,14 @@ Public Class frmExams
         Dim objCompressor As New TextCompressor
         Dim bolCopied As Boolean = True
         For Each drFile As DataRow In objSDFData.GetPartFilesByPartID(intPartID).Rows
-            If Not objCompressor.DecompressFile(CStr(drFile("tefl_filePath")).Replace("[Temp]", IO.Path.GetTempPath())) Then
+            Try
+                If Not objCompressor.DecompressFile(CStr(drFile("tefl_filePath")).Replace("[Temp]", IO.Path.GetTempPath())) Then
+                    bolCopied = False
+                End If
+            Catch ex As Exception
+                objUnhandledExceptionRegister.UnhandledExceptionWrite(ex)
                 bolCopied = False
-            End If
+            End Try
         Next
         Return bolCopied
     End Function
