@@ -11,8 +11,12 @@ Public Class GetSDFData
         Get
             If Not IO.File.Exists(strDatabasePath) Then
                 ' An empty file is an empty SQLite database; the script makes its tables and rows.
-                IO.File.Create(strDatabasePath).Close()
-                DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(My.Application.Info.DirectoryPath, "EVVENIXExams.sql")), strProvider & strDatabasePath)
+                ' It is made under another name and renamed when complete.
+                Dim strNewPath As String = strDatabasePath & ".new"
+                IO.File.Create(strNewPath).Close()
+                If DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(My.Application.Info.DirectoryPath, "EVVENIXExams.sql")), strProvider & strNewPath) Then
+                    IO.File.Move(strNewPath, strDatabasePath)
+                End If
             End If
             Return strProvider & strDatabasePath
         End Get

@@ -67,6 +67,8 @@ Public Class frmExams
             For Each strColumn As String In {"rep_sub_ques_id", "rep_answer", "rep_ques_report", "rep_part_id", "rep_part_number", "rep_ques_id"}
                 tblGlobalQuestionReport.Columns.Add(strColumn, GetType(String))
             Next
+        End If
+        If tblGlobalQuestionReportInfo.Columns.Count = 0 Then
             tblGlobalQuestionReportInfo.Columns.Add("rep_can_id", GetType(Int64))
             For Each strColumn As String In {"rep_can_code", "rep_can_name", "rep_computer_name", "rep_cct_id", "rep_exam"}
                 tblGlobalQuestionReportInfo.Columns.Add(strColumn, GetType(String))

@@ -4,7 +4,11 @@
 set -uo pipefail
 cd "$(dirname "$0")/.."
 dotnet build tests/FenlaNia.Tests/FenlaNia.Tests.vbproj -nologo -v q || exit 1
-runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+# The runner is run from the test output folder, so that Application.StartupPath is the folder of
+# the program's copy there (its "EVVENIX Files", exam database and LocalData), as when it starts.
+tools=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48
+cp "$tools"/xunit.console.exe* "$tools"/xunit.runner.*.dll "$tools"/xunit.abstractions.dll tests/FenlaNia.Tests/bin/Debug/ || exit 1
+runner=tests/FenlaNia.Tests/bin/Debug/xunit.console.exe
 out=$(mktemp)
 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" \
   mono "$runner" tests/FenlaNia.Tests/bin/Debug/FenlaNia.Tests.dll -noappdomain -parallel none 2>&1 | tee "$out"

@@ -1,0 +1,114 @@
+' Tests of the exam core (jobs B-E): the part runner and the result, and the rules they rest on.
+Public Class ExamCoreTests
+
+    Private Shared Sub SetEnglishCandidate()
+        objGlobalCandidate = New Candidate With {.CAN_ID = 2, .CAN_Code = "E1001", .CAN_Name = "John Smith", .CAN_Language = Language.English}
+        objGlobalCenter = New Center With {.Tcnt_name = "Demo Test Centre", .Tcnt_NameAr = "مركز", .Tcnt_IP = "127.0.0.1"}
+    End Sub
+
+    <Fact>
+    Public Sub Runner_UnpacksThePartShowsItsQuestionsAndFinishesIntoTheSavedResult()
+        SetEnglishCandidate()
+        objGlobalExam = New Exam(Exam.ie, "")
+        GlobalSetCurrentExam()
+        Dim objSDFData As New GetSDFData
+        objSDFData.ClearHistory(2, Exam.ie)
+        objSDFData.InsertExamHistory(2, CStr(Now), 0.0, 30, Exam.ie, 117, False)
+        Dim strUnpacked As String = IO.Path.Combine(IO.Path.GetTempPath(), "04000101.accdb")
+        IO.File.Delete(strUnpacked)
+        Dim strMarkFile As String = IO.Path.Combine(Application.StartupPath, "LocalData", "Demo", "Local Marks", "LocalMark-John Smith - Internet and E-mail.xml")
+        If IO.Directory.Exists(IO.Path.Combine(Application.StartupPath, "LocalData")) Then IO.Directory.Delete(IO.Path.Combine(Application.StartupPath, "LocalData"), True)
+
+        Dim frm As New frmExams
+        frm.Show()
+        Assert.True(IO.File.Exists(strUnpacked))
+        Assert.StartsWith("1. Visit the TAG academies page.", frm.txtQuestions.Text)
+        Assert.Equal("Part 1 / 1", frm.lblPart.Text)
+        Using objAnswerer As New MessageAnswerer
+            frm.btnFinishExam.PerformClick()
+            Assert.Equal({"Do you want to finish the exam?"}, objAnswerer.Texts.ToArray)
+        End Using
+
+        Assert.Equal(0, objSDFData.GetDataUnfinished(2, Exam.ie).Rows.Count)
+        Assert.True(IO.File.Exists(strMarkFile))
+        Dim frmShown As frmResult = Application.OpenForms("frmResult")
+        Assert.Equal("70", frmShown.lblPassMarkVal.Text)
+        frmShown.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub GlobalSetCurrentExam_GivesBothIdsOfAnExamTheSameExam()
+        objGlobalExam = New Exam(Exam.excel2010, "")
+        GlobalSetCurrentExam()
+        Assert.Equal(EVVENIXExams.Access, objGlobalCurrentExam)
+        objGlobalExam = New Exam(Exam.word2010, "")
+        GlobalSetCurrentExam()
+        Assert.Equal(EVVENIXExams.Word, objGlobalCurrentExam)
+    End Sub
+
+    ''' <summary>
+    ''' An empty question report (the columns the runner gives it) and part 117 loaded for grading.
+    ''' </summary>
+    Private Shared Function LoadPart117() As PartsBase
+        tblGlobalQuestionReport = New DataTable
+        For Each strColumn As String In {"rep_sub_ques_id", "rep_answer", "rep_ques_report", "rep_part_id", "rep_part_number", "rep_ques_id"}
+            tblGlobalQuestionReport.Columns.Add(strColumn, GetType(String))
+        Next
+        Dim objPart As New PartsBase
+        objPart.CorrectPart(117)
+        Return objPart
+    End Function
+
+    <Fact>
+    Public Sub PartsBase_MarksPassedSubQuestionsAndReportsFailedOnesWithTheirDescription()
+        SetEnglishCandidate()
+        Dim objPart As PartsBase = LoadPart117()
+
+        Assert.Equal(20.0, objPart.GetSubQuestionMark(1472))
+        objPart.ReportQuestion(1473, False)
+        Assert.Equal(0.0, objPart.GetSubQuestionMark(9999))
+
+        Dim arrRows = tblGlobalQuestionReport.Rows
+        Assert.Equal({"1472", "True", " "}, {arrRows(0)("rep_sub_ques_id"), arrRows(0)("rep_answer"), arrRows(0)("rep_ques_report")})
+        Assert.Equal({"1473", "False", "Visit the AKMS page."}, {arrRows(1)("rep_sub_ques_id"), arrRows(1)("rep_answer"), CStr(arrRows(1)("rep_ques_report")).Trim})
+        Assert.Equal(2, arrRows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub PartsBase_ReportsAnUnknownSubQuestionAsError()
+        Dim objPart As PartsBase = LoadPart117()
+        objPart.ReportQuestion(9999)
+        Assert.Equal({"9999", "Error", "Error"}, {tblGlobalQuestionReport.Rows(0)("rep_sub_ques_id"), tblGlobalQuestionReport.Rows(0)("rep_ques_report"), tblGlobalQuestionReport.Rows(0)("rep_ques_id")})
+    End Sub
+
+    <Fact>
+    Public Sub GlobalCheckExamFiles_NeedsThePackedFilesOfEveryPart()
+        Assert.True(GlobalCheckExamFiles(New ArrayList From {117, 42}))
+        ' Part 27's database is not packed.
+        Assert.False(GlobalCheckExamFiles(New ArrayList From {117, 27}))
+    End Sub
+
+End Class
+
+''' <summary>
+''' Answers each of the program's message boxes with its first button (Yes or OK) and keeps
+''' their texts.
+''' </summary>
+Friend Class MessageAnswerer
+    Implements IDisposable
+    Public ReadOnly Texts As New List(Of String)
+    Private WithEvents tmrAnswer As New Timer With {.Interval = 50, .Enabled = True}
+
+    Private Sub tmrAnswer_Tick(sender As Object, e As EventArgs) Handles tmrAnswer.Tick
+        For Each frm As Form In New ArrayList(Application.OpenForms)
+            If frm.Name = "frmEVVENIXMessage" AndAlso frm.Visible Then
+                Texts.Add(frm.Controls.Find("lblText", True)(0).Text)
+                CType(frm.AcceptButton, Button).PerformClick()
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        tmrAnswer.Dispose()
+    End Sub
+End Class
