@@ -1,0 +1,169 @@
+Imports FenlaNia.TORVATEC.DataAccessLayer
+' Tests of the data layer (area I): the browser and Outlook databases as the forms and parts use them.
+Public Class DataLayerTests
+
+    ''' <summary>
+    ''' A fresh copy of a shipped database, built from its SQL text (the Outlook ones from the shared
+    ''' schema and their seed), as a connection string.
+    ''' </summary>
+    Friend Shared Function NewDatabase(strName As String) As String
+        Dim strFolder As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(DataLayerTests).Assembly.Location), "data")
+        Dim strPath As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & "_" & strName & ".accdb")
+        IO.File.WriteAllBytes(strPath, New Byte() {})
+        Dim strConnection As String = strProvider & strPath
+        If strName <> "04000101" Then Assert.True(DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(strFolder, "OutlookSchema.sql")), strConnection))
+        Assert.True(DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(strFolder, strName & ".sql")), strConnection))
+        Return strConnection
+    End Function
+
+    <Fact>
+    Public Sub Browser_FavouriteAddedInAFolderIsReadBackAndGraded()
+        strGlobalInternetDNS = NewDatabase("04000101")
+        objGlobalCandidate = New Candidate With {.CAN_Language = Language.Arabic}
+        InternetDB.AddFavorite("Zenledex's page", "http://www.zenledex.org/default_ar_false", 1)
+        Dim tbl As DataTable = InternetDB.GetAllFavorites(" where favParentFolder=1")
+        Assert.Equal(1, tbl.Rows.Count)
+        Assert.Equal("Zenledex's page", tbl.Rows(0)("favHeader"))
+        Assert.True(InternetDB.strCompair(tbl.Rows(0)("favURL"), "http://www.zenledex.org/default_ar_true"))
+    End Sub
+
+    <Fact>
+    Public Sub Browser_AddressMapsToAShippedPageAndBack()
+        strGlobalInternetDNS = NewDatabase("04000101")
+        objGlobalCandidate = New Candidate With {.CAN_Language = Language.Arabic}
+        objOptions.ShowImages = False
+        strHtmlPagesFolder = IO.Path.GetDirectoryName(GetType(DataLayerTests).Assembly.Location)
+        Dim strPage As String = InternetDB.NavigateTitle("www.solneren.com")
+        Assert.Equal("solneren_ar_false.htm", strPage)
+        Dim strFile As String = IO.Path.Combine(strHtmlPagesFolder, "htmlpages_ar", strPage)
+        Assert.True(IO.File.Exists(strFile))
+        Assert.Equal("http://www.solneren.com/default_ar_false", InternetDB.GetURL(New Uri(strFile).AbsoluteUri))
+        Assert.True(IO.File.Exists(IO.Path.Combine(strHtmlPagesFolder, "htmlpages_ar", InternetDB.GetUrlPath("http://www.unknown.example/"))))
+    End Sub
+
+    <Fact>
+    Public Sub Browser_HistoryPrefixSearchJoinsTextWithPlus()
+        strGlobalInternetDNS = NewDatabase("04000101")
+        objGlobalCandidate = New Candidate With {.CAN_Language = Language.Arabic}
+        Assert.Equal(0, InternetDB.GetHistoryPageID("solneren_ar_true.htm"))
+        InternetDB.AddToHistory("solneren_ar_false.htm", "http://www.solneren.com/default_ar_false", Today, 1)
+        Dim intID As Integer = InternetDB.GetHistoryPageID("solneren_ar_true.htm")
+        Assert.NotEqual(0, intID)
+        ' Top 1 returns the first matching printed page only.
+        InternetDB.PrintPage("h", "f", intID, True, 1, False, 0, "", False, False, True)
+        InternetDB.PrintPage("h", "f", intID, True, 2, False, 0, "", False, False, True)
+        Dim tblPrinted As DataTable = InternetDB.GetPrintedPages(" where hisID = " & intID)
+        Assert.Equal(1, tblPrinted.Rows.Count)
+        Assert.Equal(True, tblPrinted.Rows(0)("prtHoizental"))
+    End Sub
+
+    <Fact>
+    Public Sub Browser_OptionsWrittenBackThroughTheCommandBuilder()
+        strGlobalInternetDNS = NewDatabase("04000101")
+        InternetDB.GetOptions()
+        Assert.True(objOptions.ShowStatusBar)
+        objOptions.ShowStatusBar = False
+        objOptions.HomePage = "http://www.zenledex.org/"
+        InternetDB.SetInternetOptions()
+        objOptions.ShowStatusBar = True
+        objOptions.HomePage = ""
+        InternetDB.GetOptions()
+        Assert.False(objOptions.ShowStatusBar)
+        Assert.Equal("http://www.zenledex.org/", objOptions.HomePage)
+    End Sub
+
+    <Fact>
+    Public Sub Browser_AccessDeleteStarRemovesTheSite()
+        strGlobalInternetDNS = NewDatabase("04000101")
+        Dim lst As New ListView
+        lst.Items.Add("http://restricted.example")
+        InternetDB.TrustedRestrictedSites(lst, 1, False)
+        Dim tblRestricted As DataTable = InternetDB.GetTrustedRestrictedSites(1)
+        Assert.Equal(1, tblRestricted.Rows.Count)
+        Assert.Equal(1, InternetDB.GetTrustedRestrictedSites(0).Rows.Count)
+        ' The statement frmInternetOptionsSecuritySites runs on Remove.
+        Assert.True(AGCA.DataAccessLayer.DBClass.ExecuteNoneQuery("Delete * from TrustedRestrictedSites Where trus_rest_ID = " & tblRestricted.Rows(0)("trus_rest_ID"), strGlobalInternetDNS))
+        Assert.Equal(0, InternetDB.GetTrustedRestrictedSites(1).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Outlook_MessageMovedToDeletedItemsThenDeletedForGood()
+        strGlobalOutlookDNS = NewDatabase("04010105")
+        OutlookDB.DeleteMsg(30, False)
+        Assert.Equal(7, CInt(OutlookDB.GetOneMessage(30).Rows(0)("msgFolder")))
+        Assert.Contains(OutlookDB.getMessages(7).Rows.Cast(Of DataRow)(), Function(r) CInt(r("msgID")) = 30)
+        OutlookDB.DeleteMsg(30, True)
+        Assert.Equal(0, OutlookDB.GetOneMessage(30).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Outlook_ReplyAndForwardAreSentAndMarkTheSourceMessage()
+        strGlobalOutlookDNS = NewDatabase("04000102")
+        Assert.False(OutlookDB.GetOneMessage(34).Rows(0)("msgIsReplayed"))
+        ' As the compose form sends: the fourth argument is the folder, 6 Sent Items.
+        OutlookDB.ReplayMsg(34, "info@solneren.com; saeed@solneren.com", "", 6, "RE: Enclosed therewith is the C.V.", "RE: C.V. request", False, "Black")
+        OutlookDB.ForwardMsg(34, "EVVENIX@pelnevan.org", "/tmp/cv.docx;", 6, "FW", "FW: C.V. request", False, "Black")
+        Dim tblSource As DataTable = OutlookDB.GetOneMessage(34)
+        Assert.True(tblSource.Rows(0)("msgIsReplayed"))
+        Assert.True(tblSource.Rows(0)("msgIsForwarded"))
+        Dim tblReply As DataTable = OutlookDB.GetOneMessageByTo("info@solneren.com")
+        Assert.Equal("RE: Enclosed therewith is the C.V.", tblReply.Rows(0)("msgBody"))
+        Assert.Equal(6, CInt(tblReply.Rows(0)("msgFolder")))
+        Assert.Equal("user@mail.example", tblReply.Rows(0)("msgFrom"))
+        Assert.Equal("/tmp/cv.docx;", OutlookDB.GetOneMessageByTo("evvenix@pelnevan.org").Rows(0)("msgAttachment"))
+    End Sub
+
+    <Fact>
+    Public Sub Outlook_ContactAddedIsFoundWithItsDefaultEmail()
+        strGlobalOutlookDNS = NewDatabase("04000102")
+        Dim objContact As New OutlookContacts With {.FirstName = "Nadia", .LastName = "Haddad", .HomeCity = "Zarqa", .FolderID = 2}
+        objContact.EmailAddress.Add(New OutlookEmails("nadia@home.example", False))
+        objContact.EmailAddress.Add(New OutlookEmails("nadia@work.example", True))
+        objContact.Children.Add("Omar")
+        OutlookDB.Add(objContact)
+        Dim tblFound As DataTable = OutlookDB.FindContact("Nadia", "work.example", "Zarqa", "", "")
+        Assert.Equal(1, tblFound.Rows.Count)
+        Assert.Equal(0, OutlookDB.FindContact("Nadia", "", "Amman", "", "").Rows.Count)
+        Dim objRead As New OutlookContacts
+        OutlookDB.GetContact(tblFound.Rows(0)("cnt_id"), objRead)
+        Assert.Equal("Haddad", objRead.LastName)
+        Assert.Equal("nadia@work.example", objRead.EmailAddress.Cast(Of OutlookEmails)().Single(Function(m) m.default).Email)
+        Assert.Equal({"Omar"}, objRead.Children.Cast(Of String)())
+        Assert.Contains(OutlookDB.GetByFolder(2).Rows.Cast(Of DataRow)(), Function(r) r("cnt_FirstName") = "Nadia")
+        ' The contact the grading reads, and a missing one.
+        OutlookDB.GetContact(33, objRead)
+        OutlookDB.GetContact(999, objContact)
+        Assert.Null(objContact)
+    End Sub
+
+    <Fact>
+    Public Sub Outlook_DeletingAFolderRemovesItsSubfoldersAndTheirMessages()
+        strGlobalOutlookDNS = NewDatabase("04010105")
+        OutlookDB.InsertOutlookFolder("A", 4, False)
+        Dim intA As Integer = OutlookDB.GetOutFolders(0).Select("fld_Name = 'A'")(0)("fld_ID")
+        OutlookDB.InsertOutlookFolder("B", intA, False)
+        Dim intB As Integer = OutlookDB.GetOutFolders(0).Select("fld_Name = 'B'")(0)("fld_ID")
+        OutlookDB.MoveMsg(31, intB)
+        OutlookDB.DeleteOutFolder(intA)
+        Assert.Equal(0, OutlookDB.GetOutFolders(intB).Rows.Count)
+        Assert.Equal(0, OutlookDB.GetOneMessage(31).Rows.Count)
+        Assert.Equal(1, OutlookDB.GetOneMessage(30).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Outlook_TaskSavedFromTheEditorsDateTextIsListedInItsWeek()
+        strGlobalOutlookDNS = NewDatabase("04000102")
+        Dim datStart As Date = Today.AddDays(-2)
+        OutlookDB.NewTask("Call", datStart.DayOfWeek.ToString & " " & datStart.Date, "1/1/1990", False, 0, "1/1/1990", "8:00 AM", OutlookDB.TaskStatus.Not_Started,
+                          OutlookDB.TaskPriorities.Normal, "", 0, Today, Today, "")
+        Dim tblWeek As DataTable = OutlookDB.getTasksByOneWeek(Today.AddDays(-7))
+        Assert.Equal(1, tblWeek.Rows.Count)
+        Dim intID As Integer = tblWeek.Rows(0)("Task_ID")
+        Assert.Equal(datStart, tblWeek.Rows(0)("Task_StartDate"))
+        OutlookDB.UpdateTaskStatus(intID, OutlookDB.TaskStatus.Completed)
+        Assert.Equal("Completed", OutlookDB.getTaskStatesByID(OutlookDB.getTaskByTaskID(intID).Rows(0)("Task_StatusID")).Rows(0)("Status_Name"))
+        OutlookDB.DeleteTask(intID)
+        Assert.Null(OutlookDB.getTaskByTaskID(intID))
+    End Sub
+
+End Class
