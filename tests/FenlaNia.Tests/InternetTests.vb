@@ -1,0 +1,171 @@
+' Tests of the browser simulator (area F): InternetMain11, its dialogs, and the parts that grade it.
+Public Class InternetTests
+    Implements IDisposable
+
+    Private ReadOnly strDatabase As String = IO.Path.Combine(IO.Path.GetTempPath(), "internet-" & Guid.NewGuid().ToString("N") & ".accdb")
+
+    ' Each test starts from a new browser database made from its schema and seed, for an English
+    ' candidate, with the pages beside the tests.
+    Public Sub New()
+        Dim strFolder As String = IO.Path.GetDirectoryName(GetType(InternetTests).Assembly.Location)
+        IO.File.WriteAllBytes(strDatabase, New Byte() {})
+        strInternetFilePath = strDatabase
+        strGlobalInternetDNS = strProvider & strDatabase
+        TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(strFolder, "data", "04000101.sql")), strGlobalInternetDNS)
+        strHtmlPagesFolder = strFolder
+        objGlobalCandidate = New Candidate With {.CAN_Language = Language.English}
+        InternetDB.GetOptions()
+    End Sub
+
+    Private hdlNextDialog As EventHandler
+
+    ' The browser's windows a test leaves open are closed, and a dialog it waited for is no longer.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        RemoveHandler Application.Idle, hdlNextDialog
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            frm.Dispose()
+        Next
+        IO.File.Delete(strDatabase)
+        IO.File.Delete(strInternetFilePath)
+    End Sub
+
+    ' Runs once when the next modal dialog is idle: hands it to the action, which closes it.
+    Private Sub OnNextDialog(ByVal action As Action(Of Form))
+        hdlNextDialog = Sub(s, e)
+                            For Each frm As Form In Application.OpenForms
+                                If frm.Modal Then
+                                    RemoveHandler Application.Idle, hdlNextDialog
+                                    action(frm)
+                                    Exit For
+                                End If
+                            Next
+                        End Sub
+        AddHandler Application.Idle, hdlNextDialog
+    End Sub
+
+    Private Shared Function FolderID(ByVal strName As String) As Integer
+        Return InternetDB.GetFavFolders(" where fldName = '" & strName & "'").Rows(0)("fldID")
+    End Function
+
+    Private Shared Function FindNode(ByVal nodes As TreeNodeCollection, ByVal strText As String) As TreeNode
+        For Each node As TreeNode In nodes
+            If node.Text = strText Then Return node
+            Dim found As TreeNode = FindNode(node.Nodes, strText)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub GoingToAnAddress_ShowsItsPageAndRecordsTheVisitInHistory()
+        Using frm As New InternetMain11
+            frm.Show()
+            frm.cmbAddress.Text = "www.akms.org"
+            frm.btnGo.Tag = 1
+            frm.btnGo.PerformClick()
+            Assert.Equal("AKMS", frm.WebBrowser1.DocumentTitle)
+            Assert.NotEqual(0, InternetDB.GetHistoryPageID("akms_en_true.htm"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AddToFavorites_StoresThePageInTheChosenFolder()
+        strFavoriteName = "AKMS"
+        strFavoriteURL = "http://www.akms.org/default_en_true"
+        Using frm As New frmAddToFavorites11
+            frm.Show()
+            frm.tsdbCreatedIn.DropDownItems("Links").PerformClick()
+            frm.btnOK.PerformClick()
+        End Using
+        Dim tblFavorites As DataTable = InternetDB.GetAllFavorites(" where favHeader = 'AKMS'")
+        Assert.Equal(1, tblFavorites.Rows.Count)
+        Assert.Equal(FolderID("Links"), CInt(tblFavorites.Rows(0)("favParentFolder")))
+    End Sub
+
+    <Fact>
+    Public Sub OrganizeFavorites_RenamesMovesAndDeletes()
+        InternetDB.AddFavorite("AKMS", "http://www.akms.org/default_en_true", 0)
+        InternetDB.CreateNewFolder("Study", 0)
+        Using frm As New frmOrganizeFavorits
+            frm.Show()
+            ' Rename: the label typed in the tree's editor is stored.
+            frm.treeFavorites.SelectedNode = FindNode(frm.treeFavorites.Nodes, "AKMS")
+            frm.btnRename.PerformClick()
+            frm.treeFavorites.Controls(0).Text = "AKMS society"
+            frm.treeFavorites.SelectedNode.EndEdit(False)
+            Assert.Equal(1, InternetDB.GetAllFavorites(" where favHeader = 'AKMS society'").Rows.Count)
+            ' Move: the folder chosen in the move dialog becomes the favourite's folder.
+            frm.treeFavorites.SelectedNode = FindNode(frm.treeFavorites.Nodes, "AKMS society")
+            OnNextDialog(Sub(dlg)
+                             Dim tree As TreeView = CType(dlg, frmNewIntrernetMoveTo).treeFolders
+                             tree.SelectedNode = FindNode(tree.Nodes, "Study")
+                             CType(dlg, frmNewIntrernetMoveTo).btnOK.PerformClick()
+                         End Sub)
+            frm.btnMoveToFolder.PerformClick()
+            Assert.Equal(FolderID("Study"), CInt(InternetDB.GetAllFavorites(" where favHeader = 'AKMS society'").Rows(0)("favParentFolder")))
+            ' Delete: a folder goes with the favourites in it.
+            frm.treeFavorites.SelectedNode = FindNode(frm.treeFavorites.Nodes, "Study")
+            frm.btnDelete.PerformClick()
+            Assert.Equal(0, InternetDB.GetFavFolders(" where fldName = 'Study'").Rows.Count)
+            Assert.Equal(0, InternetDB.GetAllFavorites("").Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InternetOptions_StoresTheHomePageAsAFullAddress()
+        Using frm As New frmNewInternetOptions
+            frm.Show()
+            frm.txtAddress.Text = "www.akms.org"
+            frm.btnOK.PerformClick()
+        End Using
+        InternetDB.GetOptions()
+        Assert.Equal("http://www.akms.org/", objOptions.HomePage)
+    End Sub
+
+    <Fact>
+    Public Sub StatusBarMenu_HidesTheStatusBarAndStoresIt()
+        Using frm As New InternetMain11
+            frm.Show()
+            frm.mnStatusBar.PerformClick()
+            Assert.False(frm.InternetStatusBar.Visible)
+        End Using
+        InternetDB.GetOptions()
+        Assert.False(objOptions.ShowStatusBar)
+    End Sub
+
+    <Fact>
+    Public Sub TrustedSites_RefusesAnAddressWithoutHttpsWhenVerificationIsRequired()
+        Dim strMessage As String = Nothing
+        Using frm As New frmInternetOptionsSecuritySites
+            frm.Text = "Trusted sites"
+            frm.Show()
+            frm.chkRequireServerVerification.Checked = True
+            frm.txtSiteAddress.Text = "http://www.akms.org"
+            OnNextDialog(Sub(dlg)
+                             strMessage = dlg.Controls.Find("lblText", True)(0).Text
+                             dlg.Close()
+                         End Sub)
+            frm.btnAdd.PerformClick()
+            Assert.Equal("Sites in this zone must start with https://", strMessage)
+            frm.txtSiteAddress.Text = "https://www.akms.org"
+            frm.btnAdd.PerformClick()
+        End Using
+        Dim tblSites As DataTable = InternetDB.GetTrustedRestrictedSites(0)
+        Assert.Equal(1, tblSites.Select("trus_rest_Sites_Address = 'https://www.akms.org'").Length)
+        Assert.Equal(0, tblSites.Select("trus_rest_Sites_Address = 'http://www.akms.org'").Length)
+    End Sub
+
+    <Fact>
+    Public Sub PageSetup_StoresTheChosenLayout()
+        Using frm As New frmInternetPageSetup
+            frm.Show()
+            frm.rdLandscape.Checked = True
+            frm.nudTop.Value = 25
+            frm.btnOK.PerformClick()
+        End Using
+        Dim row As DataRow = InternetDB.GetPageSetup().Rows(0)
+        Assert.True(CBool(row("pagHorizantal")))
+        Assert.Equal(25, CInt(row("pagTopMargins")))
+    End Sub
+
+End Class
