@@ -33,7 +33,7 @@ Public Class InternetTests
     Private Sub OnNextDialog(ByVal action As Action(Of Form))
         hdlNextDialog = Sub(s, e)
                             For Each frm As Form In Application.OpenForms
-                                If frm.Modal Then
+                                If frm.Modal AndAlso frm.Visible Then
                                     RemoveHandler Application.Idle, hdlNextDialog
                                     action(frm)
                                     Exit For
