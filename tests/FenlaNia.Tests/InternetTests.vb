@@ -18,6 +18,7 @@ Public Class InternetTests
     End Sub
 
     Private hdlNextDialog As EventHandler
+    Private strExamFiles() As String = {}
 
     ' The browser's windows a test leaves open are closed, and a dialog it waited for is no longer.
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -27,6 +28,9 @@ Public Class InternetTests
         Next
         IO.File.Delete(strDatabase)
         IO.File.Delete(strInternetFilePath)
+        For Each strFile As String In strExamFiles
+            IO.File.Delete(strFile)
+        Next
     End Sub
 
     ' Runs once when the next modal dialog is idle: hands it to the action, which closes it.
@@ -166,6 +170,88 @@ Public Class InternetTests
         Dim row As DataRow = InternetDB.GetPageSetup().Rows(0)
         Assert.True(CBool(row("pagHorizantal")))
         Assert.Equal(25, CInt(row("pagTopMargins")))
+    End Sub
+
+    <Fact(Skip:="InternetMain11.Load stops at ExamForms.DisableCloseButton, which calls user32 (core)")>
+    Public Sub Print_RecordsThePrintedPageAgainstItsVisit()
+        Dim frm As InternetMain11 = Global.FenlaNia.My.MyProject.Forms.InternetMain11
+        frm.Show()
+        OnNextDialog(Sub(dlg) CType(dlg, frmInternetPrint).btnPrint.PerformClick())
+        frm.mnPrint.PerformClick()
+        frm.Close()
+        Dim tblPrinted As DataTable = InternetDB.GetPrintedPages()
+        Assert.Equal(1, tblPrinted.Rows.Count)
+        Dim rowVisit() As DataRow = InternetDB.GetHistory().Select("hisID = " & CInt(tblPrinted.Rows(0)("hisID")))
+        Assert.Equal("agcaitc_en_true.htm", rowVisit(0)("hisHeader"))
+    End Sub
+
+    ' The candidate's session in the browser, as the part shows it: visits two sites by their
+    ' addresses, adds the second to the favourites, makes it the home page and hides the status
+    ' bar.
+    Private Sub DoTheBrowserTask(ByVal strFirstSite As String, ByVal strSecondSite As String)
+        Dim frm As InternetMain11 = Global.FenlaNia.My.MyProject.Forms.InternetMain11
+        For Each strSite As String In {strFirstSite, strSecondSite}
+            frm.cmbAddress.Text = strSite
+            frm.btnGo.Tag = 1
+            frm.btnGo.PerformClick()
+        Next
+        OnNextDialog(Sub(dlg) CType(dlg, frmAddToFavorites11).btnOK.PerformClick())
+        frm.mnAddToFavorites.PerformClick()
+        OnNextDialog(Sub(dlg)
+                         CType(dlg, frmNewInternetOptions).txtAddress.Text = strSecondSite
+                         CType(dlg, frmNewInternetOptions).btnOK.PerformClick()
+                     End Sub)
+        frm.mnInternetOptions.PerformClick()
+        frm.mnStatusBar.PerformClick()
+    End Sub
+
+    ' Starts the part as the exam runner does, with this test's database unpacked in its place
+    ' and the exam database beside the program (here the test runner) when it is not there.
+    Private Function StartPart(ByVal part As PartsBase, ByVal intPartID As Integer) As PartsBase
+        Dim strExamDatabase As String = IO.Path.Combine(IO.Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location), "EVVENIXExams.db")
+        If Not IO.File.Exists(strExamDatabase) Then
+            IO.File.WriteAllBytes(strExamDatabase, New Byte() {})
+            strExamFiles = {strExamDatabase}
+            TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(InternetTests).Assembly.Location), "EVVENIXExams.sql")), strProvider & strExamDatabase)
+        End If
+        If tblGlobalQuestionReport.Columns.Count = 0 Then
+            For Each strColumn As String In {"rep_sub_ques_id", "rep_answer", "rep_ques_report", "rep_part_id", "rep_part_number", "rep_ques_id"}
+                tblGlobalQuestionReport.Columns.Add(strColumn)
+            Next
+        End If
+        IO.File.Copy(strDatabase, IO.Path.Combine(IO.Path.GetTempPath(), "04000101.accdb"), True)
+        part.StartPart(intPartID)
+        objGlobalExam = New Exam(Exam.ie, "") With {.EXAM_PARTS_NO = 1}
+        objGlobalCandidate.Can_Mark = 0
+        Return part
+    End Function
+
+    <Theory(Skip:="InternetMain11.Load stops at ExamForms.DisableCloseButton, which calls user32 (core)")>
+    <InlineData(Language.English, GetType(Part_117), 117, "www.tag-academies.com", "www.akms.org", 1472)>
+    <InlineData(Language.Arabic, GetType(Part_42), 42, "www.solneren.com", "www.zenledex.org", 513)>
+    Public Sub CorrectPart_GivesEveryMarkForTheTaskDone(ByVal enmLanguage As Language, ByVal typPart As Type, ByVal intPart As Integer, ByVal strFirst As String, ByVal strSecond As String, ByVal intFirstQuestion As Integer)
+        objGlobalCandidate.CAN_Language = enmLanguage
+        Dim part As PartsBase = StartPart(Activator.CreateInstance(typPart), intPart)
+        DoTheBrowserTask(strFirst, strSecond)
+        part.CorrectPart(intPart)
+        Dim dblTotal As Double = 0
+        For intQuestion As Integer = intFirstQuestion To intFirstQuestion + 4
+            dblTotal += part.GetSubQuestionMark(intQuestion)
+        Next
+        Assert.True(dblTotal > 0)
+        Assert.Equal(dblTotal, objGlobalCandidate.Can_Part_Mark)
+    End Sub
+
+    <Theory(Skip:="InternetMain11.Load stops at ExamForms.DisableCloseButton, which calls user32 (core)")>
+    <InlineData(Language.English, GetType(Part_117), 117)>
+    <InlineData(Language.Arabic, GetType(Part_42), 42)>
+    Public Sub CorrectPart_GivesNoMarkWhenTheTaskIsNotDone(ByVal enmLanguage As Language, ByVal typPart As Type, ByVal intPart As Integer)
+        objGlobalCandidate.CAN_Language = enmLanguage
+        Dim part As PartsBase = StartPart(Activator.CreateInstance(typPart), intPart)
+        Global.FenlaNia.My.MyProject.Forms.InternetMain11.Show()
+        part.CorrectPart(intPart)
+        Assert.Equal(0, objGlobalCandidate.Can_Part_Mark)
+        Assert.Equal(0, objGlobalCandidate.Can_Mark)
     End Sub
 
 End Class
