@@ -1,4 +1,4 @@
-Imports UnhandledExceptionRegister
+Imports FenlaNia.UnhandledExceptionRegister
 
 ''' <summary>
 ''' One card in the contacts list, with its ID kept in label 6.

@@ -2,7 +2,7 @@ Partial Public Class frmOutLookMainSimulator_En
     Inherits ComponentFactory.Krypton.Toolkit.KryptonForm
 
     Public Sub New()
-        objEx = New cls_Exception()
+        objEx = New UnhandledExceptionRegister.cls_Exception()
         InitializeComponent()
     End Sub
 

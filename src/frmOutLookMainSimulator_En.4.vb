@@ -1,6 +1,6 @@
 Imports System.Data.SqlServerCe
 Imports ComponentFactory.Krypton.Toolkit
-Imports UnhandledExceptionRegister
+Imports FenlaNia.UnhandledExceptionRegister
 Partial Public Class frmOutLookMainSimulator_En
     Inherits KryptonForm
 
