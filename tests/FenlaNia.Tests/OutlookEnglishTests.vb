@@ -1,0 +1,160 @@
+' Tests of the English Outlook simulator (issue 8, jobs G1-G25 on the _En forms) and of its
+' grading by Part_120, on a fresh English Outlook database for each test.
+Public Class OutlookEnglishTests
+    Implements IDisposable
+
+    Private ReadOnly strDatabase As String = IO.Path.GetTempPath() & "04000102.accdb"
+
+    Public Sub New()
+        ' The part's database as its exam file unpacks it: the schema and the English seed.
+        IO.File.WriteAllBytes(strDatabase, New Byte() {})
+        For Each strFile As String In {"OutlookSchema.sql", "04000102.sql"}
+            Dim strSql As String = IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(OutlookEnglishTests).Assembly.Location), "data", strFile))
+            Assert.True(TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery(strSql, strProvider & strDatabase))
+        Next
+        objGlobalCandidate = New Candidate With {.CAN_Language = Language.English}
+        objGlobalKeys = New AGCAkeys()
+        strEditCase = ""
+        intMessageID = 0
+        If tblGlobalQuestionReport.Columns.Count = 0 Then
+            For Each strColumn As String In {"rep_sub_ques_id", "rep_answer", "rep_ques_report", "rep_part_id", "rep_part_number", "rep_ques_id"}
+                tblGlobalQuestionReport.Columns.Add(strColumn, GetType(String))
+            Next
+        End If
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each frm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            frm.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>Starts the part as the exam runner does and returns the window it shows.</summary>
+    Private Shared Function StartOutlook() As frmOutLookMainSimulator_En
+        Call New Part_120().StartPart(120)
+        Application.DoEvents()
+        Return Global.FenlaNia.My.MyProject.Forms.frmOutLookMainSimulator_En
+    End Function
+
+    ''' <summary>Clicks a ribbon button that the form keeps private.</summary>
+    Private Shared Sub Click(frm As Form, strButton As String)
+        CType(frm.GetType().GetField(strButton, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm), Button).PerformClick()
+    End Sub
+
+    Private Shared Sub SelectMessage(frm As frmOutLookMainSimulator_En, intMessageID As Integer)
+        frm.lstViewMessages.SelectedItems.Clear()
+        frm.lstViewMessages.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.Tag) = intMessageID).Selected = True
+    End Sub
+
+    Private Shared Function LastCompose() As frmCreateMessageSimulator_En
+        Return Application.OpenForms.OfType(Of frmCreateMessageSimulator_En)().Last()
+    End Function
+
+    Private Shared Function Message(strTo As String) As DataRow
+        Dim tbl As DataTable = OutlookDB.GetOneMessageByTo(strTo)
+        Return If(tbl Is Nothing OrElse tbl.Rows.Count = 0, Nothing, tbl.Rows(0))
+    End Function
+
+    Private Shared Sub Send(frm As frmCreateMessageSimulator_En, strTo As String, strBody As String)
+        frm.txtTo.Text &= strTo
+        frm.rtbMessageBody.Text = strBody & frm.rtbMessageBody.Text
+        frm.btnSendEmail.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Grades the part as the runner does. The exam database is made beside the tests, from the
+    ''' same seed the program ships, since the test runner is not the program's folder.
+    ''' </summary>
+    Private Shared Function Grade() As Integer
+        Dim strFolder As String = IO.Path.GetDirectoryName(GetType(OutlookEnglishTests).Assembly.Location)
+        Dim strExamDb As String = IO.Path.Combine(strFolder, "EVVENIXExams.db")
+        If Not IO.File.Exists(strExamDb) Then
+            IO.File.WriteAllBytes(strExamDb, New Byte() {})
+            TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(strFolder, "EVVENIXExams.sql")), strProvider & strExamDb)
+        End If
+        GetType(GetSDFData).GetField("strDatabasePath", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, strExamDb)
+        objGlobalExam = New Exam(3, "")
+        objGlobalCandidate.Can_Part_Mark = 0
+        Call New Part_120().CorrectPart(120)
+        Return objGlobalCandidate.Can_Part_Mark
+    End Function
+
+    <Fact>
+    Public Sub StartPart_OpensTheWindowWithTheInboxMessages()
+        Dim frm = StartOutlook()
+        Assert.True(frm.Visible)
+        Dim subjects = frm.lstViewMessages.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text).ToList()
+        Assert.Equal({"Course date", "C.V. request", "Monthly report", "Weekly meeting", "Course schedule"}, subjects)
+        Assert.Equal({"Inbox", "Outbox", "Sent Items", "Deleted Items", "Drafts", "Junk-Email"},
+                     frm.treeViewMailFolders.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+    End Sub
+
+    <Fact>
+    Public Sub NewMessage_SendStoresItInSentItems()
+        StartOutlook()
+        Dim frm As New frmCreateMessageSimulator_En(eMessageState.[New])
+        frm.Show()
+        frm.txtSubject.Text = "Plan"
+        Send(frm, "hala@solneren.com", "The plan is attached.")
+        Dim row = Message("hala@solneren.com")
+        Assert.Equal(6, CInt(row("msgFolder")))
+        Assert.Equal("Plan", row("msgSubject"))
+        Assert.StartsWith("The plan is attached.", CStr(row("msgBody")))
+        Assert.True(frm.IsDisposed OrElse Not frm.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub OpenMessage_ShowsItAndRepliesFromIt()
+        StartOutlook()
+        Dim viewer As New frmOpenMessageSimulator_En(4, 35)
+        Assert.Equal("hala@solneren.com", viewer.txtFrom.Text)
+        Assert.Equal("Course date", viewer.txtSubject.Text)
+        viewer.btnReply.PerformClick()
+        Dim reply = LastCompose()
+        Assert.Equal("hala@solneren.com", reply.txtTo.Text)
+        Assert.Equal("Re: Course date", reply.txtSubject.Text)
+        Assert.Contains("The new course starts next Monday", reply.rtbMessageBody.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NewTask_SaveAndCloseStoresTheTask()
+        StartOutlook()
+        Dim frm As New frmCreateNewTasks_En(0)
+        frm.txtSubject.Text = "Book the second hall"
+        frm.btnSaveAndClose.PerformClick()
+        Dim tbl As DataTable = OutlookDB.GetAllTaks()
+        Assert.Contains("Book the second hall", tbl.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Task_Subject"))))
+    End Sub
+
+    <Fact>
+    Public Sub Part120_GivesNoMarkWhenNothingWasDone()
+        StartOutlook()
+        Assert.Equal(0, Grade())
+    End Sub
+
+    <Fact>
+    Public Sub Part120_GivesFullMarkForTheWholeTaskDoneInTheWindow()
+        Dim frm = StartOutlook()
+        ' Read messages 33 and 35.
+        For Each intID As Integer In {33, 35}
+            SelectMessage(frm, intID)
+            Click(frm, "_btnUnreadRead")
+        Next
+        ' Reply to message 34 with the sentence, then forward it.
+        SelectMessage(frm, 34)
+        Click(frm, "_btnReply")
+        Send(LastCompose(), "", "Greetings, I received your message with gratitude. Enclosed therewith is the C.V. of Mr. Saeed. Thank you.")
+        SelectMessage(frm, 34)
+        Click(frm, "_btnForward")
+        Send(LastCompose(), "EVVENIX@pelnevan.org", "")
+        ' A new message to the assistant's default address, with the file the dialog would give.
+        Dim msg As New frmCreateMessageSimulator_En(eMessageState.[New])
+        msg.Show()
+        GetType(frmCreateMessageSimulator_En).GetField("strAttachment", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).SetValue(msg, strEnglishFolderPath & "\Arab Society.docx;")
+        Send(msg, "assistant@mail.example", "Good morning, please respond to Mr. Asem as soon as possible.")
+
+        Assert.True(CBool(OutlookDB.GetOneMessage(34).Rows(0)("msgIsReplayed")))
+        Assert.Equal(100, Grade())
+    End Sub
+
+End Class
