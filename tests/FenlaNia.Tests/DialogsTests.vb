@@ -1,6 +1,28 @@
 ' Tests of the Outlook-Express-style dialogs that compute something (jobs H6-H8).
 Public Class DialogsTests
 
+    ''' <summary>
+    ''' Clicks the button and returns the text of the message box it shows, closing that box
+    ''' (Nothing when none shows).
+    ''' </summary>
+    Private Shared Function MessageAfterClick(btn As Button) As String
+        Dim strText As String = Nothing
+        Dim tmr As New Timer With {.Interval = 100}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frmOpen As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                     ' Mono's message box form keeps its text in msgbox_text.
+                                     If frmOpen.GetType().Name = "MessageBoxForm" Then
+                                         strText = CStr(frmOpen.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frmOpen))
+                                         frmOpen.Close()
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+        btn.PerformClick()
+        tmr.Stop()
+        Return strText
+    End Function
+
     <Fact>
     Public Sub Columns_OkListsTheCheckedColumnsWithPriorityAsBang()
         Using frm As New frmColumns With {.strListColumnus = "Subject;From;"}
@@ -20,6 +42,37 @@ Public Class DialogsTests
             frm.btnMoveUp.PerformClick()
             frm.btnOk.PerformClick()
             Assert.Equal("Subject;From;", frm.strColumns)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Password_NewPasswordShowsMessage39AndCloses()
+        Using frm As New frmPassword With {.strPasswordCase = "New Password"}
+            frm.Show()
+            Assert.Equal(objGlobalKeys.GetKey(39).Replace("###", vbCr), MessageAfterClick(frm.btnOK))
+            Assert.False(frm.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Password_AWrongOldPasswordShowsMessage40AndStaysOpen()
+        For Each strCase As String In {"Change Password", "Remove Password"}
+            Using frm As New frmPassword With {.strPasswordCase = strCase}
+                frm.Show()
+                frm.txtOldPassword.Text = "Invalid Password"
+                Assert.Equal(objGlobalKeys.GetKey(40).Replace("###", vbCr), MessageAfterClick(frm.btnOK))
+                Assert.True(frm.Visible)
+            End Using
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Password_AnyOtherOldPasswordClosesWithoutAMessage()
+        Using frm As New frmPassword With {.strPasswordCase = "Change Password"}
+            frm.Show()
+            frm.txtOldPassword.Text = "secret"
+            Assert.Null(MessageAfterClick(frm.btnOK))
+            Assert.False(frm.Visible)
         End Using
     End Sub
 
