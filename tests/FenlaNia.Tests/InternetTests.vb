@@ -15,14 +15,19 @@ Public Class InternetTests
         strHtmlPagesFolder = strFolder
         objGlobalCandidate = New Candidate With {.CAN_Language = Language.English}
         InternetDB.GetOptions()
+        AddHandler Application.ThreadException, hdlThreadException
     End Sub
 
     Private hdlNextDialog As EventHandler
+    ' An exception out of a form's event handler is written out here; left to Mono's own handling,
+    ' it upsets the message boxes of later tests.
+    Private ReadOnly hdlThreadException As Threading.ThreadExceptionEventHandler = Sub(s, e) Console.WriteLine(e.Exception)
     Private strExamFiles() As String = {}
 
     ' The browser's windows a test leaves open are closed, and a dialog it waited for is no longer.
     Public Sub Dispose() Implements IDisposable.Dispose
         RemoveHandler Application.Idle, hdlNextDialog
+        RemoveHandler Application.ThreadException, hdlThreadException
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
             frm.Dispose()
         Next
@@ -39,6 +44,7 @@ Public Class InternetTests
                             For Each frm As Form In Application.OpenForms
                                 If frm.Modal AndAlso frm.Visible Then
                                     RemoveHandler Application.Idle, hdlNextDialog
+        RemoveHandler Application.ThreadException, hdlThreadException
                                     action(frm)
                                     Exit For
                                 End If
