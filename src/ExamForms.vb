@@ -28,8 +28,14 @@ Public Class ExamForms
         Dim hMenu As Integer
         Dim iMenuItemCount As Integer
 
-        ' Get the handle of the system menu
-        hMenu = GetSystemMenu(form.Handle.ToInt32, False)
+        ' Get the handle of the system menu. Where user32 is not there (Mono), the form loses its
+        ' window buttons instead, so the candidate still has no Close button.
+        Try
+            hMenu = GetSystemMenu(form.Handle.ToInt32, False)
+        Catch ex As Exception When TypeOf ex Is EntryPointNotFoundException OrElse TypeOf ex Is DllNotFoundException
+            form.ControlBox = False
+            Return
+        End Try
 
         ' Get the number of items in the system menu
         iMenuItemCount = GetMenuItemCount(hMenu)

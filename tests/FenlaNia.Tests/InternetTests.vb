@@ -178,7 +178,7 @@ Public Class InternetTests
         Assert.Equal(25, CInt(row("pagTopMargins")))
     End Sub
 
-    <Fact(Skip:="InternetMain11.Load stops at ExamForms.DisableCloseButton, which calls user32 (core)")>
+    <Fact>
     Public Sub Print_RecordsThePrintedPageAgainstItsVisit()
         Dim frm As InternetMain11 = Global.FenlaNia.My.MyProject.Forms.InternetMain11
         frm.Show()
@@ -232,7 +232,7 @@ Public Class InternetTests
         Return part
     End Function
 
-    <Theory(Skip:="InternetMain11.Load stops at ExamForms.DisableCloseButton, which calls user32 (core)")>
+    <Theory>
     <InlineData(Language.English, GetType(Part_117), 117, "www.tag-academies.com", "www.akms.org", 1472)>
     <InlineData(Language.Arabic, GetType(Part_42), 42, "www.solneren.com", "www.zenledex.org", 513)>
     Public Sub CorrectPart_GivesEveryMarkForTheTaskDone(ByVal enmLanguage As Language, ByVal typPart As Type, ByVal intPart As Integer, ByVal strFirst As String, ByVal strSecond As String, ByVal intFirstQuestion As Integer)
@@ -248,7 +248,7 @@ Public Class InternetTests
         Assert.Equal(dblTotal, objGlobalCandidate.Can_Part_Mark)
     End Sub
 
-    <Theory(Skip:="InternetMain11.Load stops at ExamForms.DisableCloseButton, which calls user32 (core)")>
+    <Theory>
     <InlineData(Language.English, GetType(Part_117), 117)>
     <InlineData(Language.Arabic, GetType(Part_42), 42)>
     Public Sub CorrectPart_GivesNoMarkWhenTheTaskIsNotDone(ByVal enmLanguage As Language, ByVal typPart As Type, ByVal intPart As Integer)
