@@ -109,6 +109,9 @@ Public Class frmResultTypingExam
         blnFindReport = False
 
         Dim strMarksPath As String = Application.StartupPath & "\LocalData\Demo\Local Marks\"
+        If My.Computer.FileSystem.DirectoryExists(strMarksPath) = False Then
+            My.Computer.FileSystem.CreateDirectory(strMarksPath)
+        End If
 
         If blnFindReport = False Then
 

@@ -1,7 +1,7 @@
 Imports Microsoft.Win32
 Imports System.IO
 
-''' <summary>
+    ''' <summary>
 ''' This is the typing exam window. arrParts holds the candidate's unfinished part ids, and its
 ''' first item is always the part on screen. Each part's files are copied in, compared through Word,
 ''' and deleted again before the next part.
@@ -93,6 +93,9 @@ Public Class frmTypingExam
         ' Sorting by tefl_id fixes which row is the original text (index 0) and which receives the
         ' typed text (index 1).
         iRow = tblFiles.Select("tefl_texp_id_ExamsParts2013 = " & iPartID, "tefl_id")
+        For Each row As DataRow In iRow
+            row("tefl_filePath") = ExamDrivePath(row("tefl_filePath"))
+        Next
 
         If intPartNumber = 0 Then 'If Exam Part Is Arabic 
 
@@ -116,7 +119,8 @@ Public Class frmTypingExam
 
             ' The keyboard layout is switched to match the part's language before focus moves to
             ' the typing box.
-            InputLanguage.CurrentInputLanguage = ArabicInput
+            ' Where no Arabic layout is installed, the layout stays as it is.
+            If ArabicInput IsNot Nothing Then InputLanguage.CurrentInputLanguage = ArabicInput
 
         ElseIf intPartNumber = 1 Then 'If Exam Part Is English
 
@@ -134,7 +138,7 @@ Public Class frmTypingExam
             richFileTypied.RightToLeft = RightToLeft.No
             richFileOrderd.Text = objWordDocument.Content.Text ' original
 
-            InputLanguage.CurrentInputLanguage = EnglishInput
+            If EnglishInput IsNot Nothing Then InputLanguage.CurrentInputLanguage = EnglishInput
 
             ' Only the English branch resets the clock. The Arabic branch relies on the values set
             ' in Load, so an Arabic part has a fresh clock only when it is the first part shown.
@@ -915,7 +919,7 @@ Public Class frmTypingExam
         Dim tblFiles As DataTable = objSDF.GetPartFilesByPartID(intPartID)
 
         Dim objCompressor As New TextCompressor()
-        Dim strPath1 As String
+        Dim strPath1 As String = "C:\EVVENIX"
 
         Dim bolContinue As Boolean = True
 
@@ -928,6 +932,7 @@ Public Class frmTypingExam
         Else
             strPath1 = "C:\EVVENIX"
         End If
+        strPath1 = ExamDrivePath(strPath1)
 
         Try
             'If Directory Exists, Then Del. 
@@ -946,7 +951,7 @@ Public Class frmTypingExam
 
         For Each row As DataRow In tblFiles.Rows
             'Decompress Data After Reading With Temp Path [C:\..\TEMP], Then Copy It
-            If objCompressor.DecompressFile(CStr(row("tefl_filePath")).Replace("[Temp]", IO.Path.GetTempPath())) = False Then
+            If objCompressor.DecompressFile(ExamDrivePath(CStr(row("tefl_filePath")).Replace("[Temp]", IO.Path.GetTempPath()))) = False Then
                 ' A failed decompression marks the whole copy as failed but still tries the
                 ' remaining files.
                 bolContinue = False
@@ -976,6 +981,14 @@ Public Class frmTypingExam
         Return bolContinue
     End Function
 
+    ''' <summary>
+    ''' A fixed exam path such as "C:\EVVENIX\a.docx" on this machine, with drive C: standing for
+    ''' strExamDriveFolder.
+    ''' </summary>
+    Private Function ExamDrivePath(ByVal strPath As String) As String
+        Return strPath.Replace("C:\", strExamDriveFolder & "\")
+    End Function
+
     Private Function ClearDirctories(ByVal intPartID As Integer) As Boolean
         ' Word, Excel, Internet Explorer and the other listed processes are ended by name,
         ' including ones this form did not start.
@@ -995,6 +1008,7 @@ Public Class frmTypingExam
         If objGlobalCandidate.CAN_Language = Language.Arabic Then
             strPath1 = "C:\الشهادة الدولية"
         End If
+        strPath1 = ExamDrivePath(strPath1)
 
         Try
             If objGlobalCurrentExam = EVVENIXExams.Windows Then
@@ -1075,6 +1089,7 @@ Public Class frmTypingExam
                                 strMyPath = strMyPath & "\"
                             End If
                         Next
+                        strMyPath = ExamDrivePath(strMyPath)
 
                         '* If Directory Exists, Then Del.
 
@@ -1174,28 +1189,35 @@ Public Class frmTypingExam
     Private Sub EndOfficeProcesses()
         Dim proc As Process
         For Each proc In Process.GetProcesses()
-
-            'search for the required application by the name.
-            If proc.ProcessName.ToUpper = "MSACCESS" Or proc.ProcessName.ToUpper = "WINWORD" Or proc.ProcessName.ToUpper = "EXCEL" Or _
-            proc.ProcessName.ToUpper = "POWERPNT" Or proc.ProcessName.ToUpper = "MSTORDB" Or _
-            proc.ProcessName.ToUpper = "MSTORE" Or proc.ProcessName.ToUpper = "IEXPLORE" Or _
-            proc.ProcessName.ToUpper = "MSPVIEW" Or proc.ProcessName.ToUpper = "MSOHELP" Then
-                'now using the process give the call to kill it.
-                proc.Kill()
-            End If
+            Try
+                'search for the required application by the name.
+                If proc.ProcessName.ToUpper = "MSACCESS" Or proc.ProcessName.ToUpper = "WINWORD" Or proc.ProcessName.ToUpper = "EXCEL" Or _
+                proc.ProcessName.ToUpper = "POWERPNT" Or proc.ProcessName.ToUpper = "MSTORDB" Or _
+                proc.ProcessName.ToUpper = "MSTORE" Or proc.ProcessName.ToUpper = "IEXPLORE" Or _
+                proc.ProcessName.ToUpper = "MSPVIEW" Or proc.ProcessName.ToUpper = "MSOHELP" Then
+                    'now using the process give the call to kill it.
+                    proc.Kill()
+                End If
+            Catch ex As InvalidOperationException
+                ' The process ended while the list was read (Mono reads each name from the live process).
+            End Try
         Next
     End Sub
 
     Private Function StillInProcess() As Boolean
         Dim proc As Process
         For Each proc In Process.GetProcesses()
-            'search for the required application by the name.
-            If proc.ProcessName.ToUpper = "MSACCESS" Or proc.ProcessName.ToUpper = "WINWORD" Or proc.ProcessName.ToUpper = "EXCEL" Or _
-            proc.ProcessName.ToUpper = "POWERPNT" Or proc.ProcessName.ToUpper = "MSTORDB" Or _
-            proc.ProcessName.ToUpper = "MSTORE" Or proc.ProcessName.ToUpper = "IEXPLORE" Or _
-            proc.ProcessName.ToUpper = "MSPVIEW" Or proc.ProcessName.ToUpper = "MSOHELP" Then
-                Return True
-            End If
+            Try
+                'search for the required application by the name.
+                If proc.ProcessName.ToUpper = "MSACCESS" Or proc.ProcessName.ToUpper = "WINWORD" Or proc.ProcessName.ToUpper = "EXCEL" Or _
+                proc.ProcessName.ToUpper = "POWERPNT" Or proc.ProcessName.ToUpper = "MSTORDB" Or _
+                proc.ProcessName.ToUpper = "MSTORE" Or proc.ProcessName.ToUpper = "IEXPLORE" Or _
+                proc.ProcessName.ToUpper = "MSPVIEW" Or proc.ProcessName.ToUpper = "MSOHELP" Then
+                    Return True
+                End If
+            Catch ex As InvalidOperationException
+                ' The process ended while the list was read.
+            End Try
         Next
         Return False
     End Function

@@ -38,8 +38,9 @@ Module mdlVariables
     Public arrForgetWord As New ArrayList
     Public intCorrectWord, intWrongWord, intForgetWord, intSpeedOfTyping As Integer
     Public intCorrectWordAr, intWrongWordAr, intForgetWordAr, intSpeedOfTypingAr As Integer
-    Public intArabicPartTime As Integer
-    Public intEnglishPartTime As Integer
+    ' The part times in minutes, as the exam list sets them for the Arabic and the English part.
+    Public intArabicPartTime As Integer = 10
+    Public intEnglishPartTime As Integer = 5
 
     ' Internet Explorer simulator.
     Public strFavoriteName As String = ""
@@ -75,4 +76,8 @@ Module mdlVariables
 
     ' Data layer: the folder holding the browser's local pages, htmlpages_ar and htmlpages_en.
     Public strHtmlPagesFolder As String = AppDomain.CurrentDomain.BaseDirectory
+
+    ' Typing exam: the folder that stands for drive C: in its fixed folders (C:\EVVENIX,
+    ' C:\الشهادة الدولية): drive C: itself on Windows, else the program's own folder "C".
+    Public strExamDriveFolder As String = If(IO.Path.DirectorySeparatorChar = "\"c, "C:", Application.StartupPath & "\C")
 End Module

@@ -458,3 +458,18 @@ INSERT INTO ExamsQuestions2013 VALUES (147, 129, 'Type the required date at the 
 INSERT INTO ExamsSubQuestions2013 VALUES (1602, 147, 16, 'XFmBUc2vaahj0gqs6KUoOHvoEuAxz6yM41sDiAHvAlZ7YR/sIWN3cg7uz1GFU7dMGK9ASeTiXCKNXESOsvDCl715QOmdpFNI0VBtVaV/rZViuX+KNnIUazDuNbooiVB6SKwva1OpvUyrh55X4S70rg9La02qJt7ygTkNqAKmmtgP7k366zeWGBxE9eD49gHOu7uZyTnNZUKGv24bYBZKUhAnUY+b4piqrMB22WPW+b58a23l41XITRuVCm4mhQWj', 'Tl4Te8Qn8Xi5Gh5Kx2Ld8Rq4Db9');
 INSERT INTO ExamsQuestions2013 VALUES (148, 129, 'Save the document as the template "strengthening joint cooperation programs".');
 INSERT INTO ExamsSubQuestions2013 VALUES (1603, 148, 16, 'cSncHiTbyUpnoo6/myah2Oxze2mWYu+GwiFFhLJzG46Lo5C96y9GxDl4reQFU3Wn3kp3FqsheetMAoTNOuwrROX3xOTPMxd10YiBm8AgIvERgaSJWj2tjv6Oz7rztf+14p899e4L15RnhddQOEUIUpppOC4E/4kp1t7Gu+YheNQTOonckYhmbhQTS9IxTgvlkfLJ66Fv1Sw5Dr3a99RCJomPDVS+jr1I1242azfdpMcv5F30xrxmmI5b6PRTDl1jOtgx1DIJHoEZzAALgBwNDZ2gCj2QSu1QM4roWZS50mQ=', 'Tt3Dr1Mj3Wh6Rs2Az1Ma4Ba3Xl4');
+-- Typing (exam 6, frmTypingExam): the Arabic text, then the English text, for candidates of either
+-- language (the exam list asks for the parts of the candidate's language). A part's first file is
+-- the text to copy, its second takes the typed text.
+INSERT INTO ExamsParts2013 VALUES (130, 6, 1, 0);
+INSERT INTO ExamsFiles2013 VALUES (34, 130, 'Typing Arabic.docx', 'C:\الشهادة الدولية\Typing Arabic.docx');
+INSERT INTO ExamsFiles2013 VALUES (35, 130, 'Typing Arabic Answer.docx', 'C:\الشهادة الدولية\Typing Arabic Answer.docx');
+INSERT INTO ExamsParts2013 VALUES (131, 6, 1, 0);
+INSERT INTO ExamsFiles2013 VALUES (36, 131, 'Typing English.docx', 'C:\EVVENIX\Typing English.docx');
+INSERT INTO ExamsFiles2013 VALUES (37, 131, 'Typing English Answer.docx', 'C:\EVVENIX\Typing English Answer.docx');
+INSERT INTO ExamsParts2013 VALUES (132, 6, 2, 0);
+INSERT INTO ExamsFiles2013 VALUES (38, 132, 'Typing Arabic.docx', 'C:\EVVENIX\Typing Arabic.docx');
+INSERT INTO ExamsFiles2013 VALUES (39, 132, 'Typing Arabic Answer.docx', 'C:\EVVENIX\Typing Arabic Answer.docx');
+INSERT INTO ExamsParts2013 VALUES (133, 6, 2, 0);
+INSERT INTO ExamsFiles2013 VALUES (40, 133, 'Typing English.docx', 'C:\EVVENIX\Typing English.docx');
+INSERT INTO ExamsFiles2013 VALUES (41, 133, 'Typing English Answer.docx', 'C:\EVVENIX\Typing English Answer.docx');
