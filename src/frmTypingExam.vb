@@ -115,7 +115,9 @@ Public Class frmTypingExam
 
             richFileOrderd.RightToLeft = RightToLeft.Yes
             richFileTypied.RightToLeft = RightToLeft.Yes
-            richFileOrderd.Text = objWordDocument.Content.Text 'original
+            ' Word ends each paragraph with vbCr; the box is given line feeds, which every text box
+            ' shows as line breaks.
+            richFileOrderd.Text = objWordDocument.Content.Text.Replace(vbCr, vbLf) 'original
 
             ' The keyboard layout is switched to match the part's language before focus moves to
             ' the typing box.
@@ -136,7 +138,7 @@ Public Class frmTypingExam
 
             richFileOrderd.RightToLeft = RightToLeft.No
             richFileTypied.RightToLeft = RightToLeft.No
-            richFileOrderd.Text = objWordDocument.Content.Text ' original
+            richFileOrderd.Text = objWordDocument.Content.Text.Replace(vbCr, vbLf) ' original
 
             If EnglishInput IsNot Nothing Then InputLanguage.CurrentInputLanguage = EnglishInput
 

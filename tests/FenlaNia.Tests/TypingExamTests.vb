@@ -74,7 +74,9 @@ Public Class TypingExamTests
     <Fact>
     Public Sub PassRule_AnArabicPartNeeds250CorrectWordsAtAnySpeed()
         Using frm As frmTypingExam = OpenArabicPart(True)
-            ' The clock's first tick.
+            ' The clock's first tick. (The 1 ms timer that right-aligns the text early in the part keeps
+            ' DoEvents busy for those seconds; it is stopped.)
+            frm.tmrPrintScreen.Enabled = False
             Dim datStop As Date = Now.AddSeconds(3)
             While frm.btnRemainingTime.Text = "" AndAlso Now < datStop
                 Application.DoEvents()
