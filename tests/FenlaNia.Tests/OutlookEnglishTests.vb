@@ -41,6 +41,10 @@ Public Class OutlookEnglishTests
         CType(frm.GetType().GetField(strButton, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm), Button).PerformClick()
     End Sub
 
+    Private Shared Sub Raise(ctl As Control, strOnEvent As String)
+        GetType(Control).GetMethod(strOnEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(ctl, {EventArgs.Empty})
+    End Sub
+
     Private Shared Sub SelectMessage(frm As frmOutLookMainSimulator_En, intMessageID As Integer)
         frm.lstViewMessages.SelectedItems.Clear()
         frm.lstViewMessages.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.Tag) = intMessageID).Selected = True
@@ -124,6 +128,19 @@ Public Class OutlookEnglishTests
         frm.btnSaveAndClose.PerformClick()
         Dim tbl As DataTable = OutlookDB.GetAllTaks()
         Assert.Contains("Book the second hall", tbl.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Task_Subject"))))
+    End Sub
+
+    <Fact>
+    Public Sub NewContact_SaveAndCloseStoresTheContact()
+        StartOutlook()
+        Dim frm = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactsSimulator_En
+        frm.Show()
+        ' The full name, as typed; leaving the box offers the display names to file it under.
+        frm.txtAllName.Text = "Omar Saleh"
+        Raise(frm.txtAllName, "OnLostFocus")
+        Assert.Equal("Omar Saleh", frm.comCalsification.Text)
+        frm.btnSaveAndClose.PerformClick()
+        Assert.Single(OutlookDB.GetAllContacts().Rows.Cast(Of DataRow)(), Function(r) CStr(r("cnt_FirstName")) = "Omar" AndAlso CStr(r("cnt_LastName")) = "Saleh")
     End Sub
 
     <Fact>
