@@ -144,6 +144,31 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub NewAppointment_SaveAndCloseStoresItOnTheDay()
+        StartOutlook()
+        dateAppointment = "12/16/2026"
+        Dim frm As New frmCreateNewِAppointment_En(WindowsFormType.OutlookSimulator)
+        frm.Show()
+        frm.txtSubject.Text = "Course opening"
+        frm.btnSaveAndClose.PerformClick()
+        Dim tbl As DataTable = OutlookDB.getAppointments(Nothing, #12/16/2026#)
+        Assert.Equal("Course opening", tbl.Rows(0)("app_Subject"))
+    End Sub
+
+    <Fact>
+    Public Sub NewMeeting_SendStoresItWithItsAttendees()
+        StartOutlook()
+        dateAppointment = "12/17/2026"
+        Dim frm As New frmCreateNewِMeeting_En(WindowsFormType.OutlookSimulator)
+        frm.Show()
+        frm.txtTo.Text = "asem@pelnevan.org"
+        frm.txtSubject.Text = "Plan review"
+        frm.btnSendEmail.PerformClick()
+        Dim tbl As DataTable = OutlookDB.getMeeting(Nothing, #12/17/2026#)
+        Assert.Equal("asem@pelnevan.org", tbl.Rows(0)("mee_To"))
+    End Sub
+
+    <Fact>
     Public Sub Part120_GivesNoMarkWhenNothingWasDone()
         StartOutlook()
         Assert.Equal(0, Grade())
