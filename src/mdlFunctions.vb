@@ -30,7 +30,7 @@ Module mdlFunctions
 
     ''' <summary>The rows strSQL selects from the Access database file (an SQLite file here).</summary>
     Public Function AccessExecuteSQLNewOffice(ByVal strPath As String, ByVal strSQL As String) As DataTable
-        Return TORVATEC.DataAccessLayer.DBClass.ExecuteSelect(strSQL, strProvider & strPath)
+        Return TORVATEC.DataAccessLayer.DBClass.ExecuteSelect(strSQL, strProvider & LocalPath(strPath))
     End Function
 
     Public Function FileExists(ByVal strFileName As String) As Boolean

@@ -159,7 +159,7 @@ Namespace Global.Access
         End Property
 
         Private Function Query(ByVal strSQL As String) As DataTable
-            Return FenlaNia.TORVATEC.DataAccessLayer.DBClass.ExecuteSelect(strSQL, strProvider & Name)
+            Return FenlaNia.TORVATEC.DataAccessLayer.DBClass.ExecuteSelect(strSQL, strProvider & LocalPath(Name))
         End Function
 
         Private Shared Function Quoted(ByVal strName As String) As String

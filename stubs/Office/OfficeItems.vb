@@ -40,6 +40,12 @@ Friend Module OfficeServer
         If bolQuit Then Throw New Runtime.InteropServices.COMException("The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)", &H800706BA)
     End Sub
 
+    ''' <summary>The path as this system's file routines take it: the program's paths are written
+    ''' with backslashes, which SQLite does not read as separators here.</summary>
+    Friend Function LocalPath(ByVal strPath As String) As String
+        Return If(IO.Path.DirectorySeparatorChar = "\"c, strPath, strPath.Replace("\"c, IO.Path.DirectorySeparatorChar))
+    End Function
+
     ''' <summary>The value of an XML attribute, or strDefault when it is absent.</summary>
     Friend Function Attr(ByVal xel As Xml.Linq.XElement, ByVal strName As String, Optional ByVal strDefault As String = "") As String
         Dim xat As Xml.Linq.XAttribute = xel.Attribute(strName)
