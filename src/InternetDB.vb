@@ -908,12 +908,12 @@ Public Class InternetDB
     End Sub
 
     ''' <summary>
-    ''' The upper bound is read once, so the loop removes Count - 4 items from the end. With 9 items
-    ''' it runs 5 times and leaves 4. The rows must carry favHeader and favURL.
+    ''' The upper bound is read once, so the loop removes Count - 6 items from the end and keeps the
+    ''' menu's six fixed items (add, organise and their separators). The rows must carry favHeader and favURL.
     ''' </summary>
     Public Shared Sub LoadFoldersIntoMenu(ByVal mnuItemFavorites As ToolStripMenuItem, ByVal tblFolders As DataTable)
       Dim i As Integer
-      For i = 5 To mnuItemFavorites.DropDownItems.Count
+      For i = 7 To mnuItemFavorites.DropDownItems.Count
         mnuItemFavorites.DropDownItems.RemoveAt(mnuItemFavorites.DropDownItems.Count - 1)
       Next
       For Each row As DataRow In tblFolders.Rows
