@@ -24,6 +24,34 @@ Public Class DialogsTests
     End Function
 
     <Fact>
+    Public Sub Layout_OkSavesAFlagAndTheNextOpeningReadsItBack()
+        strGlobalOutlookDNS = DataLayerTests.NewDatabase("04000102")
+        Using frm As New frmlayout
+            frm.Show()
+            Assert.False(frm.chbViewsBar.Checked)
+            frm.chbViewsBar.Checked = True
+            frm.btnOk.PerformClick()
+        End Using
+        Assert.True(CBool(OutlookDB.getLayout().Rows(2)("layout_status")))
+        Using frm As New frmlayout
+            frm.Show()
+            Assert.True(frm.chbViewsBar.Checked)
+            Assert.True(frm.chbContacts.Checked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Layout_CancelSavesNothing()
+        strGlobalOutlookDNS = DataLayerTests.NewDatabase("04000102")
+        Using frm As New frmlayout
+            frm.Show()
+            frm.chbContacts.Checked = False
+            frm.btncancel.PerformClick()
+        End Using
+        Assert.True(CBool(OutlookDB.getLayout().Rows(0)("layout_status")))
+    End Sub
+
+    <Fact>
     Public Sub Columns_OkListsTheCheckedColumnsWithPriorityAsBang()
         Using frm As New frmColumns With {.strListColumnus = "Subject;From;"}
             frm.Show()
