@@ -33,8 +33,16 @@ Module mdlFunctions
         Return TORVATEC.DataAccessLayer.DBClass.ExecuteSelect(strSQL, strProvider & LocalPath(strPath))
     End Function
 
+    ''' <summary>True when the file can be opened. The program's paths are written for Windows; here
+    ''' opening a file finds it by such a path (backslashes, letter case) where a check of the name
+    ''' alone does not.</summary>
     Public Function FileExists(ByVal strFileName As String) As Boolean
-        Return My.Computer.FileSystem.FileExists(strFileName)
+        Try
+            IO.File.OpenRead(strFileName).Close()
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
     End Function
 
     ''' <summary>True when strWord stands in strText as a whole word.</summary>

@@ -20,7 +20,7 @@ Namespace Global.Access
 
         Public Sub OpenCurrentDatabase(ByVal filepath As String, Optional ByVal Exclusive As Boolean = False, Optional ByVal bstrPassword As String = "")
             CheckRunning(bolQuit)
-            If Not IO.File.Exists(filepath) Then Throw New Runtime.InteropServices.COMException("Microsoft Access can't find the database file '" & filepath & "'.")
+            If Not FileExists(filepath) Then Throw New Runtime.InteropServices.COMException("Microsoft Access can't find the database file '" & filepath & "'.")
             strDatabasePath = filepath
         End Sub
 

@@ -3,6 +3,6 @@ create table [Training Program] ([Program Number] SHORT primary key, [Program Na
 create table [Societies] ([Society Number] SHORT primary key, [Society Name] TEXT(50));
 insert into [Societies] values (1, 'ACCA');
 insert into [Societies] values (2, 'ICAEW');
-insert into [Societies] values (4, 'AICPA');
+insert into [Societies] values (6, 'CIMA');
 create table [options] ([Show Status Bar] YESNO, [Navigation Pane] TEXT(20));
 insert into [options] values (0, 'Forms');
