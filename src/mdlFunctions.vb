@@ -33,16 +33,17 @@ Module mdlFunctions
         Return TORVATEC.DataAccessLayer.DBClass.ExecuteSelect(strSQL, strProvider & LocalPath(strPath))
     End Function
 
-    ''' <summary>True when the file can be opened. The program's paths are written for Windows; here
-    ''' opening a file finds it by such a path (backslashes, letter case) where a check of the name
-    ''' alone does not.</summary>
+    ''' <summary>True when the file is there. The program's paths are Windows paths, in which the
+    ''' letter case does not count and "\" separates folders; each name of the path is found so.</summary>
     Public Function FileExists(ByVal strFileName As String) As Boolean
-        Try
-            IO.File.OpenRead(strFileName).Close()
-            Return True
-        Catch ex As Exception
-            Return False
-        End Try
+        If IO.File.Exists(strFileName) Then Return True
+        Dim strFound As String = If(strFileName.StartsWith("\") OrElse strFileName.StartsWith("/"), "/", ".")
+        For Each strName As String In strFileName.Split({"\"c, "/"c}, StringSplitOptions.RemoveEmptyEntries)
+            If Not IO.Directory.Exists(strFound) Then Return False
+            strFound = Array.Find(IO.Directory.GetFileSystemEntries(strFound), Function(strEntry) String.Equals(IO.Path.GetFileName(strEntry), strName, StringComparison.OrdinalIgnoreCase))
+            If strFound Is Nothing Then Return False
+        Next
+        Return IO.File.Exists(strFound)
     End Function
 
     ''' <summary>True when strWord stands in strText as a whole word.</summary>

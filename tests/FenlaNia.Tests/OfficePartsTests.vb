@@ -15,8 +15,8 @@ Public Class OfficePartsTests
         For Each strColumn As String In {"rep_sub_ques_id", "rep_answer", "rep_ques_report", "rep_part_id", "rep_part_number", "rep_ques_id"}
             tblGlobalQuestionReport.Columns.Add(strColumn, GetType(String))
         Next
+        ' As the part runner sets it; the parts compare the saved names in lower case.
         strEnglishFolderPath = "c:\evvenix"
-        IO.Directory.CreateDirectory(strEnglishFolderPath.Replace("\", "/"))
         For Each drFile As DataRow In New GetSDFData().GetPartFilesByPartID(intPartID).Rows
             Assert.True(New TextCompressor().DecompressFile(drFile("tefl_filePath")))
         Next
@@ -61,7 +61,7 @@ Public Class OfficePartsTests
         Dim strMoved As String = arrDocParagraphs(3).Range.Text
         arrDocParagraphs(3).Range.Text = arrDocParagraphs(2).Range.Text
         arrDocParagraphs(2).Range.Text = strMoved
-        objWordApplication.ActiveDocument.SaveAs(strEnglishFolderPath & "\northwind computing diploma.docx")
+        objWordApplication.ActiveDocument.SaveAs("C:\EVVENIX\northwind computing diploma.docx")
         objPart.CorrectPart(123)
         AssertGraded(100, 1536, 1543, True)
     End Sub
@@ -88,7 +88,7 @@ Public Class OfficePartsTests
             objSheet.Range(strCell).Font.ColorIndex = 23
             objSheet.Range(strCell).Font.Bold = True
         Next
-        objExcelApplication.Workbooks.Item(1).SaveAs(strEnglishFolderPath & "\planning and innovation skills.xlsx")
+        objExcelApplication.Workbooks.Item(1).SaveAs("C:\EVVENIX\planning and innovation skills.xlsx")
         objPart.CorrectPart(91)
         AssertGraded(100, 1135, 1144, True)
         Assert.Equal(480.0, objSheet.Range("D3").Value)
@@ -110,7 +110,7 @@ Public Class OfficePartsTests
             .Size = 40
         End With
         objSlides.List.Remove(objSlides(5))
-        objPresentation.SaveAs(strEnglishFolderPath & "\action plan.pptx")
+        objPresentation.SaveAs("C:\EVVENIX\action plan.pptx")
         objPart.CorrectPart(104)
         AssertGraded(100, 1297, 1303, True)
     End Sub
