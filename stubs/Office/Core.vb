@@ -17,12 +17,10 @@ Namespace Global.Microsoft.Office.Core
 
     Public Enum MsoOrientation
         msoOrientationHorizontal = 1
-        msoOrientationVertical = 2
     End Enum
 
     Public Enum MsoReflectionType
         msoReflectionTypeNone = 0
-        msoReflectionType1 = 1
     End Enum
 
     ''' <summary>A button of an Office command bar.</summary>

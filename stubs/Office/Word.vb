@@ -5,7 +5,7 @@
 '   <document>
 '     <background type="1" rgb="5287936" theme="-1" visible="-1" />
 '     <shape type="17">text of a text box</shape>
-'     <p align="0" font="Arial" size="12" sizebi="12" bold="0" italic="0" reflection="0">text</p>
+'     <p align="0" font="Arial" size="12" bold="0" italic="0" reflection="0">text</p>
 '   </document>
 ' Only the members the exam parts and the typing exam call are here, with the ones a candidate's
 ' editing sets. After Quit every call fails as a call to a closed Word does.
@@ -79,8 +79,7 @@ Namespace Global.Word
                         Dim objParagraph As New Paragraph(xel.Value)
                         With objParagraph.Range.Font
                             .Name = Attr(xel, "font", "Times New Roman")
-                            .Size = CSng(Attr(xel, "size", "12"))
-                            .SizeBi = CSng(Attr(xel, "sizebi", Attr(xel, "size", "12")))
+                            .SizeBi = CSng(Attr(xel, "size", "12"))
                             .Bold = Attr(xel, "bold", "0") = "1"
                             .Italic = Attr(xel, "italic", "0") = "1"
                             .Reflection.Type = CInt(Attr(xel, "reflection", "0"))
@@ -153,8 +152,8 @@ Namespace Global.Word
             Next
             For Each objParagraph As Paragraph In lstParagraphs
                 With objParagraph.Range.Font
-                    xroot.Add(New XElement("p", New XAttribute("align", objParagraph.Alignment), New XAttribute("font", .Name), New XAttribute("size", .Size),
-                                           New XAttribute("sizebi", .SizeBi), New XAttribute("bold", If(.Bold, 1, 0)), New XAttribute("italic", If(.Italic, 1, 0)),
+                    xroot.Add(New XElement("p", New XAttribute("align", objParagraph.Alignment), New XAttribute("font", .Name), New XAttribute("size", .SizeBi),
+                                           New XAttribute("bold", If(.Bold, 1, 0)), New XAttribute("italic", If(.Italic, 1, 0)),
                                            New XAttribute("reflection", .Reflection.Type), objParagraph.Range.Text.TrimEnd(ChrW(13))))
                 End With
             Next
@@ -206,7 +205,7 @@ Namespace Global.Word
 
     Public Class Font
         Public Property Name As String = "Times New Roman"
-        Public Property Size As Single = 12
+        ''' <summary>The size of complex-script (Arabic) text, which the parts read.</summary>
         Public Property SizeBi As Single = 12
         Public Property Bold As Boolean
         Public Property Italic As Boolean
