@@ -41,6 +41,8 @@ Public Class EVVENIXMessage
             For intIndex As Integer = arrResults.Length - 1 To 0 Step -1
                 Dim btn As New Button With {.Name = "btn" & arrResults(intIndex).ToString, .Text = GetButtonText(arrResults(intIndex), bolArabic), .DialogResult = arrResults(intIndex), .Size = New Size(80, 26)}
                 pnlButtons.Controls.Add(btn)
+                ' The first button takes the focus, as in a message box.
+                btn.TabIndex = intIndex
                 If intIndex = 0 Then frm.AcceptButton = btn
             Next
             pnlLayout.Controls.Add(pnlButtons, 0, 1)

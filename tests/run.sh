@@ -9,6 +9,8 @@ dotnet build tests/FenlaNia.Tests/FenlaNia.Tests.vbproj -nologo -v q || exit 1
 tools=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48
 cp "$tools"/xunit.console.exe* "$tools"/xunit.runner.*.dll "$tools"/xunit.abstractions.dll tests/FenlaNia.Tests/bin/Debug/ || exit 1
 runner=tests/FenlaNia.Tests/bin/Debug/xunit.console.exe
+# A temp folder of this run's own: the parts unpack their databases into the temp folder.
+TMPDIR=$(mktemp -d) && export TMPDIR && trap 'rm -rf "$TMPDIR"' EXIT
 out=$(mktemp)
 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" \
   mono "$runner" tests/FenlaNia.Tests/bin/Debug/FenlaNia.Tests.dll -noappdomain -parallel none 2>&1 | tee "$out"
