@@ -23,6 +23,8 @@ Public Class UnhandledExceptionRegister
                 My.Computer.FileSystem.CreateDirectory(My.Application.Info.DirectoryPath & "\Bugs Report")
             End If
             With dtbBugs
+                ' The name the rows are written under, so that ReadXml finds them again.
+                .TableName = "Table1"
                 .Columns.Add("bug_time", GetType(Date))
                 .Columns.Add("bug_message", GetType(String))
                 .Columns.Add("bug_location", GetType(String))

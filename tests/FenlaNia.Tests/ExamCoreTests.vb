@@ -37,6 +37,21 @@ Public Class ExamCoreTests
     End Sub
 
     <Fact>
+    Public Sub UnhandledExceptionWrite_ShowsTheErrorAndAddsItToTheDaysLogWithItsStylesheet()
+        Dim strFolder As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Bugs Report")
+        If IO.Directory.Exists(strFolder) Then IO.Directory.Delete(strFolder, True)
+        SetEnglishCandidate()
+        objUnhandledExceptionRegister.UnhandledExceptionWrite(New InvalidOperationException("Word is busy"))
+        objUnhandledExceptionRegister.UnhandledExceptionWrite(New InvalidOperationException("Part file missing"))
+        Assert.StartsWith("Part file missing", Global.FenlaNia.My.MyProject.Forms.frmBugReport.txtDetails.Text)
+        Dim strLog As String = IO.File.ReadAllText(IO.Path.Combine(strFolder, Now.Day & "-" & Now.Month & "-" & Now.Year & ".xml"))
+        Assert.Contains("<bug_message>Word is busy</bug_message>", strLog)
+        Assert.Contains("<bug_message>Part file missing</bug_message>", strLog)
+        Assert.Contains("<bug_can_code>E1001</bug_can_code>", strLog)
+        Assert.Contains("TORVATEC/Table1", IO.File.ReadAllText(IO.Path.Combine(strFolder, "Style.xsl")))
+    End Sub
+
+    <Fact>
     Public Sub GlobalSetCurrentExam_GivesBothIdsOfAnExamTheSameExam()
         objGlobalExam = New Exam(Exam.excel2010, "")
         GlobalSetCurrentExam()
