@@ -370,11 +370,15 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Select
         End Function
 
+        ''' <summary>Each side from the first padding that sets it (a negative side is not set).</summary>
         Private Shared Function FirstPadding(ParamArray pads() As Padding) As Padding
-            For Each p In pads
-                If p.All <> -1 Then Return New Padding(Math.Max(0, p.Left), Math.Max(0, p.Top), Math.Max(0, p.Right), Math.Max(0, p.Bottom))
-            Next
-            Return Padding.Empty
+            Dim side = Function(pick As Func(Of Padding, Integer)) As Integer
+                           For Each p In pads
+                               If pick(p) >= 0 Then Return pick(p)
+                           Next
+                           Return 0
+                       End Function
+            Return New Padding(side(Function(p) p.Left), side(Function(p) p.Top), side(Function(p) p.Right), side(Function(p) p.Bottom))
         End Function
 
         Private Shared Function FirstGap(ParamArray gaps() As Integer) As Integer
