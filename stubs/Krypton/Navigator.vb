@@ -557,8 +557,12 @@ Namespace ComponentFactory.Krypton.Navigator
 
         Friend Sub PageVisibilityChanged(page As KryptonPage)
             If page Is _selected AndAlso Not page.Visible Then
+                ' The next visible page takes its place, else the nearest one before it.
+                Dim i = _pages.IndexOf(page)
+                Dim nextPage = _pages.Skip(i + 1).FirstOrDefault(Function(p) p.Visible)
+                If nextPage Is Nothing Then nextPage = _pages.Take(i).LastOrDefault(Function(p) p.Visible)
                 _selected = Nothing
-                SelectFirstVisible()
+                If nextPage IsNot Nothing Then SelectedPage = nextPage
             ElseIf _selected Is Nothing AndAlso page.Visible Then
                 SelectedPage = page
             End If
@@ -719,8 +723,9 @@ Namespace ComponentFactory.Krypton.Navigator
             End If
             Dim img = If(p.ImageSmall, p.ImageMedium)
             Dim text = p.Text
-            ' Text only when the button has room for it beside the image.
-            If String.IsNullOrEmpty(text) OrElse TextRenderer.MeasureText(g, text, Font).Width + If(img IsNot Nothing, img.Width + 6, 0) > r.Width - 4 Then text = ""
+            ' The text, with the image beside it when both fit.
+            Dim textW = If(String.IsNullOrEmpty(text), 0, TextRenderer.MeasureText(g, text, Font).Width)
+            If img IsNot Nothing AndAlso textW > 0 AndAlso textW + img.Width + 6 > r.Width - 4 Then img = Nothing
             Dim gap = If(_stateCommon.CheckButton.Content.AdjacentGap >= 0, _stateCommon.CheckButton.Content.AdjacentGap, 3)
             DrawContent(g, Rectangle.Inflate(r, -2, -2), text, img, Color.Empty, Font, ForeColor, PaletteRelativeAlign.Center, PaletteRelativeAlign.Center,
                         PaletteRelativeAlign.Center, PaletteRelativeAlign.Center, False, gap, Rtl(), Enabled)
