@@ -403,8 +403,6 @@ Namespace ComponentFactory.Krypton.Toolkit
         Private ReadOnly _checkedPressed As PaletteTriple
         Private ReadOnly _checkedTracking As PaletteTriple
 
-        Public Event CheckedChanged As EventHandler
-
         Public Sub New()
             _checkedNormal = New PaletteTriple(Me)
             _checkedPressed = New PaletteTriple(Me)
@@ -419,7 +417,6 @@ Namespace ComponentFactory.Krypton.Toolkit
                 If _checked = value Then Return
                 _checked = value
                 Invalidate()
-                RaiseEvent CheckedChanged(Me, EventArgs.Empty)
             End Set
         End Property
 
@@ -591,15 +588,17 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         Public Event SelectedColorChanged As EventHandler(Of ColorEventArgs)
 
+        ''' <summary>
+        ''' The colour shown; setting it from code only shows it. SelectedColorChanged tells of a
+        ''' colour the user chose from the drop-down, as the handlers apply it to the text.
+        ''' </summary>
         Public Property SelectedColor As Color
             Get
                 Return _selectedColor
             End Get
             Set(value As Color)
-                If value = _selectedColor Then Return
                 _selectedColor = value
                 Invalidate()
-                RaiseEvent SelectedColorChanged(Me, New ColorEventArgs(value))
             End Set
         End Property
 
@@ -663,6 +662,7 @@ Namespace ComponentFactory.Krypton.Toolkit
                 If _recent.Count > 10 Then _recent.RemoveAt(10)
             End If
             SelectedColor = c
+            RaiseEvent SelectedColorChanged(Me, New ColorEventArgs(c))
         End Sub
 
         Private Shared Sub AddHeading(menu As ContextMenuStrip, text As String)

@@ -1,5 +1,5 @@
 ' Stand-in for the ComponentFactory.Krypton Ribbon library: KryptonGallery (a strip of the images of
-' its ImageList, one of which is picked by a click) and KryptonGalleryRange.
+' its ImageList, one of which is marked by a click) and KryptonGalleryRange.
 
 Namespace ComponentFactory.Krypton.Ribbon
 
@@ -14,8 +14,6 @@ Namespace ComponentFactory.Krypton.Ribbon
         Private ReadOnly _ranges As New ComponentFactory.Krypton.Toolkit.KryptonItemCollection(Of KryptonGalleryRange)
         Private _selectedIndex As Integer = -1
         Private _hotIndex As Integer = -1
-
-        Public Event SelectedIndexChanged As EventHandler
 
         Public Sub New()
             SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
@@ -35,18 +33,6 @@ Namespace ComponentFactory.Krypton.Ribbon
             Get
                 Return _ranges
             End Get
-        End Property
-
-        Public Property SelectedIndex As Integer
-            Get
-                Return _selectedIndex
-            End Get
-            Set(value As Integer)
-                If value = _selectedIndex Then Return
-                _selectedIndex = value
-                Invalidate()
-                RaiseEvent SelectedIndexChanged(Me, EventArgs.Empty)
-            End Set
         End Property
 
         Private Function CellRect(i As Integer) As Rectangle
@@ -92,7 +78,7 @@ Namespace ComponentFactory.Krypton.Ribbon
 
         Protected Overrides Sub OnMouseClick(e As MouseEventArgs)
             Dim i = IndexAt(e.Location)
-            If i >= 0 Then SelectedIndex = i
+            If i >= 0 Then _selectedIndex = i : Invalidate()
             MyBase.OnMouseClick(e)
         End Sub
     End Class
