@@ -370,11 +370,15 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Select
         End Function
 
+        ''' <summary>Each side from the first padding that sets it (a negative side is not set).</summary>
         Private Shared Function FirstPadding(ParamArray pads() As Padding) As Padding
-            For Each p In pads
-                If p.All <> -1 Then Return New Padding(Math.Max(0, p.Left), Math.Max(0, p.Top), Math.Max(0, p.Right), Math.Max(0, p.Bottom))
-            Next
-            Return Padding.Empty
+            Dim side = Function(pick As Func(Of Padding, Integer)) As Integer
+                           For Each p In pads
+                               If pick(p) >= 0 Then Return pick(p)
+                           Next
+                           Return 0
+                       End Function
+            Return New Padding(side(Function(p) p.Left), side(Function(p) p.Top), side(Function(p) p.Right), side(Function(p) p.Bottom))
         End Function
 
         Private Shared Function FirstGap(ParamArray gaps() As Integer) As Integer
@@ -399,8 +403,6 @@ Namespace ComponentFactory.Krypton.Toolkit
         Private ReadOnly _checkedPressed As PaletteTriple
         Private ReadOnly _checkedTracking As PaletteTriple
 
-        Public Event CheckedChanged As EventHandler
-
         Public Sub New()
             _checkedNormal = New PaletteTriple(Me)
             _checkedPressed = New PaletteTriple(Me)
@@ -415,7 +417,6 @@ Namespace ComponentFactory.Krypton.Toolkit
                 If _checked = value Then Return
                 _checked = value
                 Invalidate()
-                RaiseEvent CheckedChanged(Me, EventArgs.Empty)
             End Set
         End Property
 
@@ -587,15 +588,17 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         Public Event SelectedColorChanged As EventHandler(Of ColorEventArgs)
 
+        ''' <summary>
+        ''' The colour shown; setting it from code only shows it. SelectedColorChanged tells of a
+        ''' colour the user chose from the drop-down, as the handlers apply it to the text.
+        ''' </summary>
         Public Property SelectedColor As Color
             Get
                 Return _selectedColor
             End Get
             Set(value As Color)
-                If value = _selectedColor Then Return
                 _selectedColor = value
                 Invalidate()
-                RaiseEvent SelectedColorChanged(Me, New ColorEventArgs(value))
             End Set
         End Property
 
@@ -659,6 +662,7 @@ Namespace ComponentFactory.Krypton.Toolkit
                 If _recent.Count > 10 Then _recent.RemoveAt(10)
             End If
             SelectedColor = c
+            RaiseEvent SelectedColorChanged(Me, New ColorEventArgs(c))
         End Sub
 
         Private Shared Sub AddHeading(menu As ContextMenuStrip, text As String)
