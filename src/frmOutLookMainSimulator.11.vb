@@ -2,6 +2,18 @@ Partial Class frmOutLookMainSimulator
     ' Tips of the day read at Load.
     Private tblTip As DataTable
 
+    ''' <summary>
+    ''' The task views list lies in the tools pane, which starts collapsed. Mono keeps a list
+    ''' view's selection only once its window exists, and the Tasks module selects the stored
+    ''' view in it, so the window is made here.
+    ''' </summary>
+    Private Sub CreateTaskViewsList(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        ListViewTasks.CreateControl()
+        If Not ListViewTasks.IsHandleCreated Then
+            Dim hList As IntPtr = ListViewTasks.Handle
+        End If
+    End Sub
+
     Private Const LVIF_IMAGE As Integer = &H2
     Private Const LVM_SETEXTENDEDLISTVIEWSTYLE As Integer = &H1036
 

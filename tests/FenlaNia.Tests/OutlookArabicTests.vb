@@ -1,0 +1,343 @@
+Imports FenlaNia.TORVATEC.DataAccessLayer
+' Tests of the Arabic Outlook simulator and the dialogs both languages share (jobs G1-G31), each on
+' a fresh copy of the Arabic database built from its schema and seed.
+Public Class OutlookArabicTests
+    Implements IDisposable
+
+    Private ReadOnly strDBFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "outlookar-" & Guid.NewGuid.ToString("N") & ".db")
+
+    Public Sub New()
+        Dim strData As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(OutlookArabicTests).Assembly.Location), "data")
+        objGlobalCandidate = New Candidate With {.CAN_Language = Language.Arabic}
+        strGlobalOutlookDNS = strProvider & strDBFile
+        IO.File.WriteAllBytes(strDBFile, {})
+        DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(strData, "OutlookSchema.sql")) & IO.File.ReadAllText(IO.Path.Combine(strData, "04010105.sql")), strGlobalOutlookDNS)
+        strEditCase = ""
+        strEntryCase = ""
+        intContactID = 0
+        intMessageID = 0
+        dateAppointment = Today
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each frm As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
+            frm.Dispose()
+        Next
+        Global.FenlaNia.My.MyProject.Forms.frmOutLookMainSimulator = Nothing
+        IO.File.Delete(strDBFile)
+    End Sub
+
+    Private Shared Function Main() As frmOutLookMainSimulator
+        Dim frm As frmOutLookMainSimulator = Global.FenlaNia.My.MyProject.Forms.frmOutLookMainSimulator
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    ''' <summary>Selects the message with this subject in the main window's list.</summary>
+    Private Shared Sub SelectMessage(frm As frmOutLookMainSimulator, strSubject As String)
+        For Each itm As ListViewItem In frm.lstViewMessages.Items
+            itm.Selected = itm.SubItems(1).Text = strSubject
+        Next
+        frm.lstViewMessages.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Presses a button of the next form with this name once it is shown (a modal dialog blocks
+    ''' the test until then).
+    ''' </summary>
+    Private Shared Sub AnswerNext(strForm As String, action As Action(Of Form))
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frm As Form In Application.OpenForms
+                                     If frm.Name = strForm AndAlso frm.Visible Then
+                                         tmr.Stop()
+                                         action(frm)
+                                         Exit For
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    Private Shared Sub Press(frm As Form, strButton As String)
+        CType(frm.Controls.Find(strButton, True)(0), Button).PerformClick()
+    End Sub
+
+    Private Shared Function LastCompose() As frmCreateMessageSimulator
+        Dim frmLast As frmCreateMessageSimulator = Nothing
+        For Each frm As Form In Application.OpenForms
+            If TypeOf frm Is frmCreateMessageSimulator Then frmLast = CType(frm, frmCreateMessageSimulator)
+        Next
+        Return frmLast
+    End Function
+
+    Private Function Message(ByVal strWhere As String, ByVal ParamArray arrValues() As Object) As DataTable
+        Return DBClass.ExecuteSelect("select * from Messages where " & strWhere, strGlobalOutlookDNS, arrValues)
+    End Function
+
+
+    ''' <summary>Answers the next message box with the button of this result.</summary>
+    Private Shared Sub AnswerMessageBox(ByVal enmResult As DialogResult)
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frm As Form In Application.OpenForms
+                                     If frm.GetType().Name = "MessageBoxForm" AndAlso frm.Visible Then
+                                         tmr.Stop()
+                                         frm.DialogResult = enmResult
+                                         Exit For
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    Private Shared Function FindNode(ByVal nodes As TreeNodeCollection, ByVal intTag As Integer) As TreeNode
+        For Each node As TreeNode In nodes
+            If CInt(node.Tag) = intTag Then Return node
+            Dim found = FindNode(node.Nodes, intTag)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+
+    Private Function Folders(ByVal strName As String) As DataTable
+        Return DBClass.ExecuteSelect("select * from OutlookFolders where fld_Name = ?", strGlobalOutlookDNS, strName)
+    End Function
+
+    <Fact>
+    Public Sub Open_ShowsTheInboxMessages()
+        Dim frm = Main()
+        Assert.Equal(5, frm.lstViewMessages.Items.Count)
+        Assert.Contains("طلب السيرة الذاتية", frm.lstViewMessages.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+    End Sub
+
+    <Fact>
+    Public Sub Open_MessageMarksItReadAndShowsIt()
+        Dim frm = Main()
+        SelectMessage(frm, "تقرير الشهر")
+        frm.cmnuItemOpenMessage.PerformClick()
+        Assert.True(CBool(OutlookDB.GetOneMessage(33).Rows(0)("msgRead")))
+        Dim frmOpen = Application.OpenForms.OfType(Of frmOpenMessageSimulator).Single()
+        Assert.Equal("asem@pelnevan.org", frmOpen.txtFrom.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Send_NewMessageGoesToSentItems()
+        Main()
+        Dim frmNew As New frmCreateMessageSimulator(eMessageState.[New])
+        frmNew.Show()
+        frmNew.txtTo.Text = "assistant@mail.example"
+        frmNew.txtSubject.Text = "موعد"
+        frmNew.rtbMessageBody.Text = "صباح الخير"
+        frmNew.btnSendEmail.PerformClick()
+        Dim tbl = Message("msgTo = ?", "assistant@mail.example")
+        Assert.Equal(6, CInt(tbl.Rows(0)("msgFolder")))
+        Assert.Equal("صباح الخير", tbl.Rows(0)("msgBody"))
+    End Sub
+
+    <Fact>
+    Public Sub Reply_AnswersTheSenderAndMarksTheMessageReplied()
+        Dim frm = Main()
+        SelectMessage(frm, "طلب السيرة الذاتية")
+        Press(frm, "btnReply")
+        Dim frmReply = LastCompose()
+        Assert.Equal("Re: طلب السيرة الذاتية", frmReply.txtSubject.Text)
+        frmReply.rtbMessageBody.Text = "مرفق طيه السيرة الذاتية"
+        frmReply.btnSendEmail.PerformClick()
+        Assert.True(CBool(OutlookDB.GetOneMessage(34).Rows(0)("msgIsReplayed")))
+        Assert.Equal(1, Message("msgTo like ? and msgFolder = 6", "info@solneren.com%").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Forward_SendsTheMessageOnAndMarksItForwarded()
+        Dim frm = Main()
+        SelectMessage(frm, "طلب السيرة الذاتية")
+        Press(frm, "btnForward")
+        Dim frmForward = LastCompose()
+        frmForward.txtTo.Text = "EVVENIX@pelnevan.org"
+        frmForward.btnSendEmail.PerformClick()
+        Assert.True(CBool(OutlookDB.GetOneMessage(34).Rows(0)("msgIsForwarded")))
+        Assert.Contains("طلب السيرة الذاتية", CStr(Message("msgTo = ?", "EVVENIX@pelnevan.org").Rows(0)("msgSubject")))
+    End Sub
+
+    <Fact>
+    Public Sub Delete_MovesToDeletedItemsAndDeletingThereRemovesIt()
+        Dim frm = Main()
+        SelectMessage(frm, "جدول الدورات")
+        AnswerNext("frmEVVENIXMessage", Sub(f) Press(f, "btnYes"))
+        Press(frm, "btnDelete")
+        Assert.Equal(7, CInt(OutlookDB.GetOneMessage(30).Rows(0)("msgFolder")))
+        frm.FillMessages(7, 0)
+        mdlVariables.intMessageFolder = 7
+        SelectMessage(frm, "جدول الدورات")
+        AnswerNext("frmEVVENIXMessage", Sub(f) Press(f, "btnYes"))
+        Press(frm, "btnDelete")
+        Assert.Equal(0, Message("msgID = 30").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub NewAppointment_IsStoredAndOpensAgain()
+        Dim frmNew As New frmCreateNewِAppointment(0)
+        frmNew.Show()
+        frmNew.txtSubject.Text = "مراجعة الخطة"
+        frmNew.txtLocation.Text = "القاعة الثانية"
+        frmNew.cmbStartTime.Text = "10:00 ص"
+        frmNew.btnSaveAndClose.PerformClick()
+        Dim tbl = DBClass.ExecuteSelect("select app_ID from Appointments where app_Subject = ?", strGlobalOutlookDNS, "مراجعة الخطة")
+        strEditCase = "Edit"
+        Dim frmEdit As New frmCreateNewِAppointment(CInt(tbl.Rows(0)(0)))
+        Assert.Equal("القاعة الثانية", frmEdit.txtLocation.Text)
+        Assert.Equal("10:00 ص", frmEdit.cmbStartTime.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NewMeeting_IsStoredWithItsAttendees()
+        Dim frmNew As New frmCreateNewِMeeting(0)
+        frmNew.Show()
+        frmNew.txtTo.Text = "asem@pelnevan.org"
+        frmNew.txtSubject.Text = "اجتماع التقييم"
+        frmNew.btnSendEmail.PerformClick()
+        Dim tbl = DBClass.ExecuteSelect("select mee_To from Meetings where mee_Subject = ?", strGlobalOutlookDNS, "اجتماع التقييم")
+        Assert.Equal("asem@pelnevan.org", tbl.Rows(0)(0))
+    End Sub
+    <Fact>
+    Public Sub NewFolder_IsCreatedUnderTheChosenFolder()
+        Using frm As New frmFolder
+            frm.Show()
+            frm.txtFolderName.Text = "تقارير"
+            frm.trFolderSelect.SelectedNode = FindNode(frm.trFolderSelect.Nodes, 4)
+            frm.btnOK.PerformClick()
+        End Using
+        Assert.Equal(4, CInt(Folders("تقارير").Rows(0)("fld_Parent")))
+    End Sub
+
+    <Fact>
+    Public Sub NewFolder_RefusesANameTheFolderAlreadyHolds()
+        OutlookDB.InsertOutlookFolder("تقارير", 4, False)
+        Using frm As New frmFolder
+            frm.Show()
+            frm.txtFolderName.Text = "تقارير"
+            frm.trFolderSelect.SelectedNode = FindNode(frm.trFolderSelect.Nodes, 4)
+            AnswerMessageBox(DialogResult.OK)
+            frm.btnOK.PerformClick()
+        End Using
+        Assert.Equal(1, Folders("تقارير").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub RenameFolder_RenamesAFolderOfTheCandidate()
+        OutlookDB.InsertOutlookFolder("تقارير", 4, False)
+        Dim frm = Main()
+        frm.LoadFolders(False)
+        Dim intID As Integer = CInt(Folders("تقارير").Rows(0)("fld_ID"))
+        frm.treeViewMailFolders.SelectedNode = FindNode(frm.treeViewMailFolders.Nodes, intID)
+        AnswerNext("frmNewOutlookFolder", Sub(f)
+                                               f.Controls.Find("txtFolderName", True)(0).Text = "تقارير 2026"
+                                               Press(f, "btnOK")
+                                           End Sub)
+        frm.cmnuItemRenameFolder.PerformClick()
+        Assert.Equal(intID, CInt(Folders("تقارير 2026").Rows(0)("fld_ID")))
+    End Sub
+
+    <Fact>
+    Public Sub RenameFolder_RefusesOutlooksOwnFolders()
+        Dim frm = Main()
+        frm.treeViewMailFolders.SelectedNode = FindNode(frm.treeViewMailFolders.Nodes, 4)
+        AnswerNext("frmNewOutlookFolder", Sub(f)
+                                               f.Controls.Find("txtFolderName", True)(0).Text = "الوارد"
+                                               Press(f, "btnOK")
+                                           End Sub)
+        AnswerMessageBox(DialogResult.OK)
+        frm.cmnuItemRenameFolder.PerformClick()
+        Assert.Equal(1, Folders("علبة الوارد").Rows.Count)
+        Assert.Equal(0, Folders("الوارد").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteFolder_MovesItToDeletedItems()
+        OutlookDB.InsertOutlookFolder("تقارير", 4, False)
+        Dim frm = Main()
+        frm.LoadFolders(False)
+        frm.treeViewMailFolders.SelectedNode = FindNode(frm.treeViewMailFolders.Nodes, CInt(Folders("تقارير").Rows(0)("fld_ID")))
+        AnswerMessageBox(DialogResult.Yes)
+        frm.cmnuItemDeleteFolder.PerformClick()
+        Assert.Equal(7, CInt(Folders("تقارير").Rows(0)("fld_Parent")))
+    End Sub
+
+    <Fact>
+    Public Sub NewTask_IsStored()
+        Main()
+        Dim frmTask As New frmCreateNewTasks(0)
+        frmTask.Show()
+        frmTask.txtSubject.Text = "تحضير العرض"
+        Press(frmTask, "btnSaveAndClose")
+        Assert.Equal(1, DBClass.ExecuteSelect("select * from Tasks where Task_Subject = ?", strGlobalOutlookDNS, "تحضير العرض").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub NewNote_IsStoredWhenItsWindowCloses()
+        Main()
+        strEditCase = "New"
+        Dim frmNote As New frmNotes
+        frmNote.Show()
+        frmNote.txtNoteText.Text = "شراء الورق"
+        frmNote.Close()
+        Assert.Equal(1, DBClass.ExecuteSelect("select * from Notes where Note_Text = ?", strGlobalOutlookDNS, "شراء الورق").Rows.Count)
+    End Sub
+    <Fact>
+    Public Sub NewContact_IsStoredWithItsEmail()
+        Main()
+        strEditCase = "New"
+        Dim frmContact = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactsSimulator
+        frmContact.Show()
+        frmContact.txtAllName.Text = "سامي علي حسن"
+        frmContact.comCalsification.Text = "سامي علي حسن"
+        frmContact.txtEmailAddress.Text = "sami@solneren.com"
+        frmContact.txtEmailAddress.Focus()
+        frmContact.txtAllName.Focus()
+        Press(frmContact, "btnSaveAndClose")
+        Dim tbl = DBClass.ExecuteSelect("select cnt_id, cnt_LastName from Contacts where cnt_FirstName = ?", strGlobalOutlookDNS, "سامي")
+        Assert.Equal("حسن", tbl.Rows(0)("cnt_LastName"))
+        Assert.Equal("sami@solneren.com", DBClass.ExecuteSelect("select eml_Address from ContactEmails where eml_cnt_id = ?", strGlobalOutlookDNS, tbl.Rows(0)("cnt_id")).Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub NewContact_AsksBeforeKeepingAnInvalidEmail()
+        Main()
+        strEditCase = "New"
+        Dim frmContact = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactsSimulator
+        frmContact.Show()
+        frmContact.txtEmailAddress.Text = "sami-at-solneren"
+        AnswerMessageBox(DialogResult.No)
+        frmContact.txtEmailAddress.Focus()
+        frmContact.txtAllName.Focus()
+        Assert.Equal(0, frmContact.lstEmails.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub NewGroup_IsStoredInTheChosenFolder()
+        Dim frm = Main()
+        strEntryCase = ""
+        Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator
+        frmGroup.Show()
+        frmGroup.txtGroupName.Text = "فريق المراجعة"
+        Press(frmGroup, "btnSaveAndClose")
+        Assert.Equal(1, DBClass.ExecuteSelect("select * from ContactGroups where grp_name = ?", strGlobalOutlookDNS, "فريق المراجعة").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub CreateRule_StoresTheSenderOfTheSelectedMessage()
+        Dim frm = Main()
+        SelectMessage(frm, "تقرير الشهر")
+        Dim frmRule = Global.FenlaNia.My.MyProject.Forms.frmCreateRule
+        frmRule.Show()
+        frmRule.chkbSenderEmail.Checked = True
+        frmRule.chkbAlertWindows.Checked = True
+        AnswerNext("frmEVVENIXMessage", Sub(f) Press(f, "btnOK"))
+        Press(frmRule, "btnOk")
+        Dim tbl = DBClass.ExecuteSelect("select * from Rules", strGlobalOutlookDNS)
+        Assert.True(CBool(tbl.Rows(0)("rule_FromSender")))
+        Assert.Equal(31, CInt(tbl.Rows(0)("rule_Sender_ID")))
+    End Sub
+End Class
