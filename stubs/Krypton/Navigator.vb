@@ -566,6 +566,7 @@ Namespace ComponentFactory.Krypton.Navigator
         End Sub
 
         Private Sub ShowSelected()
+            If _mode = NavigatorMode.HeaderBarCheckButtonGroup Then BuildSpecButtons(Me, EventArgs.Empty)
             PerformLayout()
             For Each p In _pages
                 p.ShowPage(p Is _selected)
@@ -579,7 +580,10 @@ Namespace ComponentFactory.Krypton.Navigator
                 b.Dispose()
             Next
             _specButtons.Clear()
-            For Each spec In _button.ButtonSpecs
+            ' The navigator's own header buttons, then those of the page shown.
+            Dim specs As New List(Of ButtonSpecAny)(_button.ButtonSpecs)
+            If _selected IsNot Nothing Then specs.AddRange(_selected.ButtonSpecs)
+            For Each spec In specs
                 Dim b = spec.MakeButton()
                 b.BackColor = Color.Transparent
                 _specButtons.Add(b)
@@ -608,13 +612,11 @@ Namespace ComponentFactory.Krypton.Navigator
                 _barRect = New Rectangle(0, 0, Width, TabHeight)
                 top = TabHeight
                 Dim x = 2
-                Using g = CreateGraphics()
-                    For Each p In visiblePages
-                        Dim w = TextRenderer.MeasureText(g, If(p.Text, ""), Font).Width + 18
-                        _items.Add(New KeyValuePair(Of KryptonPage, Rectangle)(p, Mirror(New Rectangle(x, 3, w, TabHeight - 3))))
-                        x += w + 1
-                    Next
-                End Using
+                For Each p In visiblePages
+                    Dim w = TextRenderer.MeasureText(If(p.Text, ""), Font).Width + 18
+                    _items.Add(New KeyValuePair(Of KryptonPage, Rectangle)(p, Mirror(New Rectangle(x, 3, w, TabHeight - 3))))
+                    x += w + 1
+                Next
             Else
                 If _header.HeaderPositionBar = VisualOrientation.Bottom Then
                     _barRect = New Rectangle(0, bottom - BarHeight, Width, BarHeight) : bottom -= BarHeight
@@ -645,10 +647,12 @@ Namespace ComponentFactory.Krypton.Navigator
                 b.Visible = _mode <> NavigatorMode.BarRibbonTabGroup
             Next
             _pageRect = New Rectangle(0, top, Width, Math.Max(0, bottom - top))
+            MyBase.OnLayout(levent)
+            ' The navigator places its pages itself, whatever Dock they were given.
             For Each p In _pages
+                If p.Dock <> DockStyle.None Then p.Dock = DockStyle.None
                 If p.Bounds <> _pageRect Then p.Bounds = _pageRect
             Next
-            MyBase.OnLayout(levent)
         End Sub
 
         Private Shared Function IsDark(c As Color) As Boolean
