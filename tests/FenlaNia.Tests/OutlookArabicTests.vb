@@ -340,4 +340,43 @@ Public Class OutlookArabicTests
         Assert.True(CBool(tbl.Rows(0)("rule_FromSender")))
         Assert.Equal(31, CInt(tbl.Rows(0)("rule_Sender_ID")))
     End Sub
+    ''' <summary>Grades part 45 on the database as it stands and returns the part's mark.</summary>
+    Private Function GradePart45() As Integer
+        ' The exam database lies beside the program, here the test runner, made from its script.
+        Dim strExamDatabase As String = IO.Path.Combine(IO.Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location), "EVVENIXExams.db")
+        If Not IO.File.Exists(strExamDatabase) Then
+            IO.File.WriteAllBytes(strExamDatabase, {})
+            DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(OutlookArabicTests).Assembly.Location), "EVVENIXExams.sql")), strProvider & strExamDatabase)
+        End If
+        objGlobalExam = New Exam(0, "") With {.EXAM_PARTS_NO = 1}
+        objGlobalCandidate.Can_Mark = 0
+        If tblGlobalQuestionReport.Columns.Count = 0 Then
+            For Each strColumn As String In {"rep_sub_ques_id", "rep_answer", "rep_ques_report", "rep_part_id", "rep_part_number", "rep_ques_id"}
+                tblGlobalQuestionReport.Columns.Add(strColumn, GetType(String))
+            Next
+        End If
+        tblGlobalQuestionReport.Rows.Clear()
+        Main()
+        Call New Part_45().CorrectPart(45)
+        Return objGlobalCandidate.Can_Part_Mark
+    End Function
+
+    <Fact>
+    Public Sub Part45_GivesFullMarksWhenTheTaskIsDone()
+        strArabicFolderPath = "C:\Exam"
+        OutlookDB.ReadMsg(33)
+        OutlookDB.ReadMsg(35)
+        intMessageID = 34
+        OutlookDB.ReplayMsg(34, "info@solneren.com", "", 6, "تحية وبعد، استلمت رسالتكم مع الشكر، مرفق طيه السيرة الذاتية للأستاذ سعيد وشكرا.", "Re: طلب السيرة الذاتية", False, "Black")
+        OutlookDB.ForwardMsg(34, "EVVENIX@pelnevan.org", "", 6, "", "Fw: طلب السيرة الذاتية", False, "Black")
+        OutlookDB.ForwardMsg(-1, "assistant@mail.example", "C:\Exam\المجمع العربي.docx;", 6, "صباح الخير، أرجو الرد على الأستاذ عاصم بالسرعة الممكنة.", "عاصم", False, "Black")
+        Assert.Equal(100, GradePart45())
+        Assert.Equal("True", CStr(tblGlobalQuestionReport.Rows(0)("rep_answer")))
+    End Sub
+
+    <Fact>
+    Public Sub Part45_GivesNothingWhenTheTaskIsNotDone()
+        Assert.Equal(0, GradePart45())
+        Assert.Equal(6, tblGlobalQuestionReport.Rows.Count)
+    End Sub
 End Class
