@@ -3,15 +3,16 @@ Partial Class frmOutLookMainSimulator
     Private tblTip As DataTable
 
     ''' <summary>
-    ''' The task views list lies in the tools pane, which starts collapsed. Mono keeps a list
-    ''' view's selection only once its window exists, and the Tasks module selects the stored
-    ''' view in it, so the window is made here.
+    ''' The task and note view lists lie in the tools pane, which starts collapsed. Mono keeps a
+    ''' list view's selection only once its window exists, and the Tasks and Notes modules select
+    ''' the stored view in them, so their windows are made here.
     ''' </summary>
-    Private Sub CreateTaskViewsList(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        ListViewTasks.CreateControl()
-        If Not ListViewTasks.IsHandleCreated Then
-            Dim hList As IntPtr = ListViewTasks.Handle
-        End If
+    Private Sub CreateViewLists(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        For Each lstViews As ListView In {ListViewTasks, lstNoteCurrentView}
+            If Not lstViews.IsHandleCreated Then
+                Dim hList As IntPtr = lstViews.Handle
+            End If
+        Next
     End Sub
 
     Private Const LVIF_IMAGE As Integer = &H2
