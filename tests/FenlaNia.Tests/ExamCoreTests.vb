@@ -98,9 +98,15 @@ Public Class ExamCoreTests
 
     <Fact>
     Public Sub GlobalCheckExamFiles_NeedsThePackedFilesOfEveryPart()
-        Assert.True(GlobalCheckExamFiles(New ArrayList From {117, 42}))
-        ' Part 27's database is not packed.
-        Assert.False(GlobalCheckExamFiles(New ArrayList From {117, 27}))
+        Assert.True(GlobalCheckExamFiles(New ArrayList From {117, 27}))
+        ' Without the key (.jar) of part 27's database the exam may not start.
+        Dim strKey As String = IO.Path.Combine(Application.StartupPath, "EVVENIX Files", "الأكاديميات.jar")
+        IO.File.Move(strKey, strKey & ".away")
+        Try
+            Assert.False(GlobalCheckExamFiles(New ArrayList From {117, 27}))
+        Finally
+            IO.File.Move(strKey & ".away", strKey)
+        End Try
     End Sub
 
 End Class
