@@ -67,6 +67,8 @@ Public Class frmExams
             For Each strColumn As String In {"rep_sub_ques_id", "rep_answer", "rep_ques_report", "rep_part_id", "rep_part_number", "rep_ques_id"}
                 tblGlobalQuestionReport.Columns.Add(strColumn, GetType(String))
             Next
+        End If
+        If tblGlobalQuestionReportInfo.Columns.Count = 0 Then
             tblGlobalQuestionReportInfo.Columns.Add("rep_can_id", GetType(Int64))
             For Each strColumn As String In {"rep_can_code", "rep_can_name", "rep_computer_name", "rep_cct_id", "rep_exam"}
                 tblGlobalQuestionReportInfo.Columns.Add(strColumn, GetType(String))
@@ -116,9 +118,14 @@ Public Class frmExams
         Dim objCompressor As New TextCompressor
         Dim bolCopied As Boolean = True
         For Each drFile As DataRow In objSDFData.GetPartFilesByPartID(intPartID).Rows
-            If Not objCompressor.DecompressFile(CStr(drFile("tefl_filePath")).Replace("[Temp]", IO.Path.GetTempPath())) Then
+            Try
+                If Not objCompressor.DecompressFile(CStr(drFile("tefl_filePath")).Replace("[Temp]", IO.Path.GetTempPath())) Then
+                    bolCopied = False
+                End If
+            Catch ex As Exception
+                objUnhandledExceptionRegister.UnhandledExceptionWrite(ex)
                 bolCopied = False
-            End If
+            End Try
         Next
         Return bolCopied
     End Function

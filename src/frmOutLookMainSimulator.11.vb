@@ -2,6 +2,19 @@ Partial Class frmOutLookMainSimulator
     ' Tips of the day read at Load.
     Private tblTip As DataTable
 
+    ''' <summary>
+    ''' The task and note view lists lie in the tools pane, which starts collapsed. Mono keeps a
+    ''' list view's selection only once its window exists, and the Tasks and Notes modules select
+    ''' the stored view in them, so their windows are made here.
+    ''' </summary>
+    Private Sub CreateViewLists(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        For Each lstViews As ListView In {ListViewTasks, lstNoteCurrentView}
+            If Not lstViews.IsHandleCreated Then
+                Dim hList As IntPtr = lstViews.Handle
+            End If
+        Next
+    End Sub
+
     Private Const LVIF_IMAGE As Integer = &H2
     Private Const LVM_SETEXTENDEDLISTVIEWSTYLE As Integer = &H1036
 

@@ -557,8 +557,12 @@ Namespace ComponentFactory.Krypton.Navigator
 
         Friend Sub PageVisibilityChanged(page As KryptonPage)
             If page Is _selected AndAlso Not page.Visible Then
+                ' The next visible page takes its place, else the nearest one before it.
+                Dim i = _pages.IndexOf(page)
+                Dim nextPage = _pages.Skip(i + 1).FirstOrDefault(Function(p) p.Visible)
+                If nextPage Is Nothing Then nextPage = _pages.Take(i).LastOrDefault(Function(p) p.Visible)
                 _selected = Nothing
-                SelectFirstVisible()
+                If nextPage IsNot Nothing Then SelectedPage = nextPage
             ElseIf _selected Is Nothing AndAlso page.Visible Then
                 SelectedPage = page
             End If
@@ -566,6 +570,7 @@ Namespace ComponentFactory.Krypton.Navigator
         End Sub
 
         Private Sub ShowSelected()
+            If _mode = NavigatorMode.HeaderBarCheckButtonGroup Then BuildSpecButtons(Me, EventArgs.Empty)
             PerformLayout()
             For Each p In _pages
                 p.ShowPage(p Is _selected)
@@ -579,7 +584,10 @@ Namespace ComponentFactory.Krypton.Navigator
                 b.Dispose()
             Next
             _specButtons.Clear()
-            For Each spec In _button.ButtonSpecs
+            ' The navigator's own header buttons, then those of the page shown.
+            Dim specs As New List(Of ButtonSpecAny)(_button.ButtonSpecs)
+            If _selected IsNot Nothing Then specs.AddRange(_selected.ButtonSpecs)
+            For Each spec In specs
                 Dim b = spec.MakeButton()
                 b.BackColor = Color.Transparent
                 _specButtons.Add(b)
@@ -608,13 +616,11 @@ Namespace ComponentFactory.Krypton.Navigator
                 _barRect = New Rectangle(0, 0, Width, TabHeight)
                 top = TabHeight
                 Dim x = 2
-                Using g = CreateGraphics()
-                    For Each p In visiblePages
-                        Dim w = TextRenderer.MeasureText(g, If(p.Text, ""), Font).Width + 18
-                        _items.Add(New KeyValuePair(Of KryptonPage, Rectangle)(p, Mirror(New Rectangle(x, 3, w, TabHeight - 3))))
-                        x += w + 1
-                    Next
-                End Using
+                For Each p In visiblePages
+                    Dim w = TextRenderer.MeasureText(If(p.Text, ""), Font).Width + 18
+                    _items.Add(New KeyValuePair(Of KryptonPage, Rectangle)(p, Mirror(New Rectangle(x, 3, w, TabHeight - 3))))
+                    x += w + 1
+                Next
             Else
                 If _header.HeaderPositionBar = VisualOrientation.Bottom Then
                     _barRect = New Rectangle(0, bottom - BarHeight, Width, BarHeight) : bottom -= BarHeight
@@ -645,10 +651,12 @@ Namespace ComponentFactory.Krypton.Navigator
                 b.Visible = _mode <> NavigatorMode.BarRibbonTabGroup
             Next
             _pageRect = New Rectangle(0, top, Width, Math.Max(0, bottom - top))
+            MyBase.OnLayout(levent)
+            ' The navigator places its pages itself, whatever Dock they were given.
             For Each p In _pages
+                If p.Dock <> DockStyle.None Then p.Dock = DockStyle.None
                 If p.Bounds <> _pageRect Then p.Bounds = _pageRect
             Next
-            MyBase.OnLayout(levent)
         End Sub
 
         Private Shared Function IsDark(c As Color) As Boolean
@@ -715,8 +723,9 @@ Namespace ComponentFactory.Krypton.Navigator
             End If
             Dim img = If(p.ImageSmall, p.ImageMedium)
             Dim text = p.Text
-            ' Text only when the button has room for it beside the image.
-            If String.IsNullOrEmpty(text) OrElse TextRenderer.MeasureText(g, text, Font).Width + If(img IsNot Nothing, img.Width + 6, 0) > r.Width - 4 Then text = ""
+            ' The text, with the image beside it when both fit.
+            Dim textW = If(String.IsNullOrEmpty(text), 0, TextRenderer.MeasureText(g, text, Font).Width)
+            If img IsNot Nothing AndAlso textW > 0 AndAlso textW + img.Width + 6 > r.Width - 4 Then img = Nothing
             Dim gap = If(_stateCommon.CheckButton.Content.AdjacentGap >= 0, _stateCommon.CheckButton.Content.AdjacentGap, 3)
             DrawContent(g, Rectangle.Inflate(r, -2, -2), text, img, Color.Empty, Font, ForeColor, PaletteRelativeAlign.Center, PaletteRelativeAlign.Center,
                         PaletteRelativeAlign.Center, PaletteRelativeAlign.Center, False, gap, Rtl(), Enabled)
