@@ -169,6 +169,19 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub NewNote_ClosingSavesItAndShowsItsCardInTheEnglishWindow()
+        Dim frm = StartOutlook()
+        strEditCase = "New"
+        Dim note = Global.FenlaNia.My.MyProject.Forms.frmNotes
+        note.Show()
+        note.txtNoteText.Text = "Call the print shop"
+        note.Close()
+        Assert.Contains("Call the print shop", OutlookDB.GetAllNotes().Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Note_Text"))))
+        Dim cards = frm.pnlListViewMessages.Controls.OfType(Of TableLayoutPanel)().SelectMany(Function(t) t.Controls.OfType(Of UserControlHomeNoteDetailsButton_En)())
+        Assert.Equal(3, cards.Count())
+    End Sub
+
+    <Fact>
     Public Sub Part120_GivesNoMarkWhenNothingWasDone()
         StartOutlook()
         Assert.Equal(0, Grade())
