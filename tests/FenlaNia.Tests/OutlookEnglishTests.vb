@@ -182,6 +182,21 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub NewContactGroup_SaveAndCloseFilesItsMembersUnderIt()
+        StartOutlook()
+        strEntryCase = ""
+        Dim frm = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
+        frm.Show()
+        frm.txtGroupName.Text = "Course team"
+        ' The member the address book would add: Hala, contact 32.
+        frm.lstViewMembers.Items.Add(New ListViewItem("Hala Samir Ali") With {.Tag = 32})
+        frm.btnSaveAndClose.PerformClick()
+        Dim intGroupID As Integer = OutlookDB.getLastGroup()
+        Assert.Equal("Course team", OutlookDB.getGroups().Select("grp_ID = " & intGroupID)(0)("grp_Name"))
+        Assert.Equal(32, CInt(OutlookDB.GetByGroup(intGroupID).Rows(0)("cnt_id")))
+    End Sub
+
+    <Fact>
     Public Sub Part120_GivesNoMarkWhenNothingWasDone()
         StartOutlook()
         Assert.Equal(0, Grade())
