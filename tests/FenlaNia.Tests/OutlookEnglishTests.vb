@@ -197,6 +197,17 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub NewMailFolder_NamedInTheTreeIsStoredUnderTheSelectedFolder()
+        Dim frm = StartOutlook()
+        frm.treeViewMailFolders.SelectedNode = frm.treeViewMailFolders.Nodes(0).Nodes(0).Nodes(0)
+        frm.tsMailNewFolder.PerformClick()
+        frm.txtFolderName.Text = "Courses"
+        Raise(frm.txtFolderName, "OnLostFocus")
+        Dim row = OutlookDB.GetOutFolders(0).Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("fld_Name")) = "Courses")
+        Assert.Equal(4, CInt(row("fld_Parent")))
+    End Sub
+
+    <Fact>
     Public Sub Part120_GivesNoMarkWhenNothingWasDone()
         StartOutlook()
         Assert.Equal(0, Grade())
