@@ -862,6 +862,62 @@ Partial Class frmCreateNewContactsSimulator_En
         '
         Me.ToolStripMenuItem9.Name = "ToolStripMenuItem9"
         resources.ApplyResources(Me.ToolStripMenuItem9, "ToolStripMenuItem9")
+        resources.ApplyResources(Me.lblCalsification, "lblCalsification")
+        Me.lblCalsification.Name = "lblCalsification"
+        Me.btnName.ButtonStyle = ComponentFactory.Krypton.Toolkit.ButtonStyle.LowProfile
+        resources.ApplyResources(Me.btnName, "btnName")
+        Me.btnName.Name = "btnName"
+        Me.btnName.StateCommon.Content.LongText.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnName.StateCommon.Content.ShortText.Font = New System.Drawing.Font("Tahoma", 8.0!)
+        Me.btnName.StateCommon.Content.ShortText.TextH = ComponentFactory.Krypton.Toolkit.PaletteRelativeAlign.Near
+        Me.btnName.Values.Text = resources.GetString("btnName.Values.Text")
+        Me.txtCompany.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        resources.ApplyResources(Me.txtCompany, "txtCompany")
+        Me.txtCompany.Name = "txtCompany"
+        Me.txtAllName.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        resources.ApplyResources(Me.txtAllName, "txtAllName")
+        Me.txtAllName.Name = "txtAllName"
+        resources.ApplyResources(Me.lblJob, "lblJob")
+        Me.lblJob.Name = "lblJob"
+        resources.ApplyResources(Me.lblCompany, "lblCompany")
+        Me.lblCompany.ForeColor = System.Drawing.Color.Black
+        Me.lblCompany.Name = "lblCompany"
+        resources.ApplyResources(Me.txtJob, "txtJob")
+        Me.txtJob.Name = "txtJob"
+        Me.imageListSmall.ImageStream = CType(resources.GetObject("imageListSmall.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.imageListSmall.TransparentColor = System.Drawing.Color.Magenta
+        Me.imageListSmall.Images.SetKeyName(0, "outlook_Mail_SendItems.png")
+        Me.imageListSmall.Images.SetKeyName(1, "outlook_Mail_DeletedItems.png")
+        Me.imageListSmall.Images.SetKeyName(2, "outlook_Mail_Inbox.png")
+        Me.imageListSmall.Images.SetKeyName(3, "outlook_Mail_OutBox.png")
+        Me.imageListSmall.Images.SetKeyName(4, "outlook_Mail_Drafts.png")
+        Me.imageListSmall.Images.SetKeyName(5, "outlook_Mail_SearchFolders.png")
+        Me.imageListSmall.Images.SetKeyName(6, "outlook_Mail_Junk.png")
+        Me.imageListSmall.Images.SetKeyName(7, "VSFolder_closed.bmp")
+        Me.imageListSmall.Images.SetKeyName(8, "OpendedClosed.bmp")
+        Me.imageListSmall.Images.SetKeyName(9, "eps_openHS.png")
+        Me.KryManager.GlobalPaletteMode = ComponentFactory.Krypton.Toolkit.PaletteModeManager.Office2010Silver
+        Me.imgListStyleBox.ImageStream = CType(resources.GetObject("imgListStyleBox.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.imgListStyleBox.TransparentColor = System.Drawing.Color.Transparent
+        Me.imgListStyleBox.Images.SetKeyName(0, "outlook_NewEmail_TextFormat_Style_Heading6_Ar.png")
+        Me.imgListStyleBox.Images.SetKeyName(1, "outlook_NewEmail_TextFormat_Style_Heading5_Ar.png")
+        Me.imgListStyleBox.Images.SetKeyName(2, "outlook_NewEmail_TextFormat_Style_Heading4_Ar.png")
+        Me.imgListStyleBox.Images.SetKeyName(3, "outlook_NewEmail_TextFormat_Style_Heading3_Ar.png")
+        Me.imgListStyleBox.Images.SetKeyName(4, "outlook_NewEmail_TextFormat_Style_Heading2_Ar.png")
+        Me.imgListStyleBox.Images.SetKeyName(5, "outlook_NewEmail_TextFormat_Style_Heading1_Ar.png")
+        Me.tolTip.BackColor = System.Drawing.Color.FromArgb(CType(CType(235, Byte), Integer), CType(CType(235, Byte), Integer), CType(CType(244, Byte), Integer))
+        Me.tolTip.ForeColor = System.Drawing.Color.FromArgb(CType(CType(76, Byte), Integer), CType(CType(76, Byte), Integer), CType(CType(76, Byte), Integer))
+        Me.KryptonContextMenuMonthCalendar1.SelectionEnd = New Date(2012, 2, 7, 0, 0, 0, 0)
+        Me.KryptonContextMenuMonthCalendar1.SelectionStart = New Date(2012, 2, 7, 0, 0, 0, 0)
+        Me.KryptonContextMenuMonthCalendar1.TodayDate = New Date(2012, 2, 7, 0, 0, 0, 0)
+        Me.KryptonContextMenuItems14.Items.AddRange(New ComponentFactory.Krypton.Toolkit.KryptonContextMenuItemBase() {Me.KryptonContextMenuItem1})
+        Me.imgHomeListIcons.ImageStream = CType(resources.GetObject("imgHomeListIcons.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.imgHomeListIcons.TransparentColor = System.Drawing.Color.Transparent
+        Me.imgHomeListIcons.Images.SetKeyName(0, "outlook_Forward.png")
+        Me.imgHomeListIcons.Images.SetKeyName(1, "outlook_qs_reply_delete.png")
+        Me.imgHomeListIcons.Images.SetKeyName(2, "outlook_qs_create_new.png")
+        Me.imgHomeListIcons.Images.SetKeyName(3, "outlook_Home_Tags_Follow_CompletionMarked.png")
+        Me.TimerEnabeld.Enabled = True
         Me.InitializeComponentPart2()
         Me.InitializeComponentPart3()
         Me.InitializeComponentPart4()
