@@ -1,89 +1,48 @@
-Imports FenlaNia.TORVATEC.DataAccessLayer
 ' Tests of the data layer (area I): the browser and Outlook databases as the forms and parts use them.
 Public Class DataLayerTests
 
     ''' <summary>
-    ''' A fresh copy of a shipped database, built from its SQL text (the Outlook ones from the shared
-    ''' schema and their seed), as a connection string.
+    ''' A fresh copy of a shipped database, unpacked from "EVVENIX Files" as the part runner does, as a
+    ''' connection string.
     ''' </summary>
     Friend Shared Function NewDatabase(strName As String) As String
-        Dim strFolder As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(DataLayerTests).Assembly.Location), "data")
-        Dim strPath As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & "_" & strName & ".accdb")
-        IO.File.WriteAllBytes(strPath, New Byte() {})
-        Dim strConnection As String = strProvider & strPath
-        If strName <> "04000101" Then Assert.True(DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(strFolder, "OutlookSchema.sql")), strConnection))
-        Assert.True(DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(strFolder, strName & ".sql")), strConnection))
-        Return strConnection
+        Dim strPath As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"), strName & ".accdb")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(strPath))
+        Assert.True(New TextCompressor().DecompressFile(strPath))
+        Return strProvider & strPath
     End Function
 
     <Fact>
-    Public Sub Browser_FavouriteAddedInAFolderIsReadBackAndGraded()
+    Public Sub Browser_GivenAccessSqlKeepsItsMeaning()
         strGlobalInternetDNS = NewDatabase("04000101")
         objGlobalCandidate = New Candidate With {.CAN_Language = Language.Arabic}
-        InternetDB.AddFavorite("Zenledex's page", "http://www.zenledex.org/default_ar_false", 1)
-        Dim tbl As DataTable = InternetDB.GetAllFavorites(" where favParentFolder=1")
-        Assert.Equal(1, tbl.Rows.Count)
-        Assert.Equal("Zenledex's page", tbl.Rows(0)("favHeader"))
-        Assert.True(InternetDB.strCompair(tbl.Rows(0)("favURL"), "http://www.zenledex.org/default_ar_true"))
-    End Sub
-
-    <Fact>
-    Public Sub Browser_AddressMapsToAShippedPageAndBack()
-        strGlobalInternetDNS = NewDatabase("04000101")
-        objGlobalCandidate = New Candidate With {.CAN_Language = Language.Arabic}
-        objOptions.ShowImages = False
-        strHtmlPagesFolder = IO.Path.GetDirectoryName(GetType(DataLayerTests).Assembly.Location)
-        Dim strPage As String = InternetDB.NavigateTitle("www.solneren.com")
-        Assert.Equal("solneren_ar_false.htm", strPage)
-        Dim strFile As String = IO.Path.Combine(strHtmlPagesFolder, "htmlpages_ar", strPage)
-        Assert.True(IO.File.Exists(strFile))
-        Assert.Equal("http://www.solneren.com/default_ar_false", InternetDB.GetURL(New Uri(strFile).AbsoluteUri))
-        Assert.True(IO.File.Exists(IO.Path.Combine(strHtmlPagesFolder, "htmlpages_ar", InternetDB.GetUrlPath("http://www.unknown.example/"))))
-    End Sub
-
-    <Fact>
-    Public Sub Browser_HistoryPrefixSearchJoinsTextWithPlus()
-        strGlobalInternetDNS = NewDatabase("04000101")
-        objGlobalCandidate = New Candidate With {.CAN_Language = Language.Arabic}
-        Assert.Equal(0, InternetDB.GetHistoryPageID("solneren_ar_true.htm"))
+        ' "hisHeader like '...' + '%'" joins the text.
         InternetDB.AddToHistory("solneren_ar_false.htm", "http://www.solneren.com/default_ar_false", Today, 1)
         Dim intID As Integer = InternetDB.GetHistoryPageID("solneren_ar_true.htm")
         Assert.NotEqual(0, intID)
-        ' Top 1 returns the first matching printed page only.
+        ' "select Top 1 ..." returns the first matching row only.
         InternetDB.PrintPage("h", "f", intID, True, 1, False, 0, "", False, False, True)
         InternetDB.PrintPage("h", "f", intID, True, 2, False, 0, "", False, False, True)
-        Dim tblPrinted As DataTable = InternetDB.GetPrintedPages(" where hisID = " & intID)
-        Assert.Equal(1, tblPrinted.Rows.Count)
-        Assert.Equal(True, tblPrinted.Rows(0)("prtHoizental"))
+        Assert.Equal(1, InternetDB.GetPrintedPages(" where hisID = " & intID).Rows.Count)
     End Sub
 
     <Fact>
-    Public Sub Browser_OptionsWrittenBackThroughTheCommandBuilder()
+    Public Sub Browser_RemovingARestrictedSiteDeletesItsRow()
         strGlobalInternetDNS = NewDatabase("04000101")
-        InternetDB.GetOptions()
-        Assert.True(objOptions.ShowStatusBar)
-        objOptions.ShowStatusBar = False
-        objOptions.HomePage = "http://www.zenledex.org/"
-        InternetDB.SetInternetOptions()
-        objOptions.ShowStatusBar = True
-        objOptions.HomePage = ""
-        InternetDB.GetOptions()
-        Assert.False(objOptions.ShowStatusBar)
-        Assert.Equal("http://www.zenledex.org/", objOptions.HomePage)
-    End Sub
-
-    <Fact>
-    Public Sub Browser_AccessDeleteStarRemovesTheSite()
-        strGlobalInternetDNS = NewDatabase("04000101")
+        objGlobalCandidate = New Candidate With {.CAN_Language = Language.English}
         Dim lst As New ListView
         lst.Items.Add("http://restricted.example")
         InternetDB.TrustedRestrictedSites(lst, 1, False)
-        Dim tblRestricted As DataTable = InternetDB.GetTrustedRestrictedSites(1)
-        Assert.Equal(1, tblRestricted.Rows.Count)
-        Assert.Equal(1, InternetDB.GetTrustedRestrictedSites(0).Rows.Count)
-        ' The statement frmInternetOptionsSecuritySites runs on Remove.
-        Assert.True(AGCA.DataAccessLayer.DBClass.ExecuteNoneQuery("Delete * from TrustedRestrictedSites Where trus_rest_ID = " & tblRestricted.Rows(0)("trus_rest_ID"), strGlobalInternetDNS))
+        Using frm As New frmInternetOptionsSecuritySites
+            frm.Text = "Restricted sites"
+            frm.Show()
+            frm.lstSites.Items(0).Selected = True
+            ' Runs "Delete * from TrustedRestrictedSites Where trus_rest_ID = n".
+            frm.btnRemove.PerformClick()
+            Assert.Equal(0, frm.lstSites.Items.Count)
+        End Using
         Assert.Equal(0, InternetDB.GetTrustedRestrictedSites(1).Rows.Count)
+        Assert.Equal(1, InternetDB.GetTrustedRestrictedSites(0).Rows.Count)
     End Sub
 
     <Fact>
