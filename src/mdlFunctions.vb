@@ -30,11 +30,20 @@ Module mdlFunctions
 
     ''' <summary>The rows strSQL selects from the Access database file (an SQLite file here).</summary>
     Public Function AccessExecuteSQLNewOffice(ByVal strPath As String, ByVal strSQL As String) As DataTable
-        Return TORVATEC.DataAccessLayer.DBClass.ExecuteSelect(strSQL, strProvider & strPath)
+        Return TORVATEC.DataAccessLayer.DBClass.ExecuteSelect(strSQL, strProvider & LocalPath(strPath))
     End Function
 
+    ''' <summary>True when the file is there. The program's paths are Windows paths, in which the
+    ''' letter case does not count and "\" separates folders; each name of the path is found so.</summary>
     Public Function FileExists(ByVal strFileName As String) As Boolean
-        Return My.Computer.FileSystem.FileExists(strFileName)
+        If IO.File.Exists(strFileName) Then Return True
+        Dim strFound As String = If(strFileName.StartsWith("\") OrElse strFileName.StartsWith("/"), "/", ".")
+        For Each strName As String In strFileName.Split({"\"c, "/"c}, StringSplitOptions.RemoveEmptyEntries)
+            If Not IO.Directory.Exists(strFound) Then Return False
+            strFound = Array.Find(IO.Directory.GetFileSystemEntries(strFound), Function(strEntry) String.Equals(IO.Path.GetFileName(strEntry), strName, StringComparison.OrdinalIgnoreCase))
+            If strFound Is Nothing Then Return False
+        Next
+        Return IO.File.Exists(strFound)
     End Function
 
     ''' <summary>True when strWord stands in strText as a whole word.</summary>
