@@ -201,27 +201,27 @@ Public Class OutlookArabicTests
         Dim tbl = DBClass.ExecuteSelect("select mee_To from Meetings where mee_Subject = ?", strGlobalOutlookDNS, "اجتماع التقييم")
         Assert.Equal("asem@pelnevan.org", tbl.Rows(0)(0))
     End Sub
-    <Fact>
-    Public Sub NewFolder_IsCreatedUnderTheChosenFolder()
+    ''' <summary>Names a new folder in the Inbox through the new-folder dialog.</summary>
+    Private Shared Sub NewFolderInInbox(ByVal strName As String)
         Using frm As New frmFolder
             frm.Show()
-            frm.txtFolderName.Text = "تقارير"
+            frm.txtFolderName.Text = strName
             frm.trFolderSelect.SelectedNode = FindNode(frm.trFolderSelect.Nodes, 4)
             frm.btnOK.PerformClick()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewFolder_IsCreatedUnderTheChosenFolder()
+        NewFolderInInbox("تقارير")
         Assert.Equal(4, CInt(Folders("تقارير").Rows(0)("fld_Parent")))
     End Sub
 
     <Fact>
     Public Sub NewFolder_RefusesANameTheFolderAlreadyHolds()
         OutlookDB.InsertOutlookFolder("تقارير", 4, False)
-        Using frm As New frmFolder
-            frm.Show()
-            frm.txtFolderName.Text = "تقارير"
-            frm.trFolderSelect.SelectedNode = FindNode(frm.trFolderSelect.Nodes, 4)
-            AnswerMessageBox(DialogResult.OK)
-            frm.btnOK.PerformClick()
-        End Using
+        AnswerMessageBox(DialogResult.OK)
+        NewFolderInInbox("تقارير")
         Assert.Equal(1, Folders("تقارير").Rows.Count)
     End Sub
 
