@@ -41,6 +41,10 @@ Public Class OutlookEnglishTests
         CType(frm.GetType().GetField(strButton, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm), Button).PerformClick()
     End Sub
 
+    Private Shared Sub Raise(ctl As Control, strOnEvent As String)
+        GetType(Control).GetMethod(strOnEvent, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(ctl, {EventArgs.Empty})
+    End Sub
+
     Private Shared Sub SelectMessage(frm As frmOutLookMainSimulator_En, intMessageID As Integer)
         frm.lstViewMessages.SelectedItems.Clear()
         frm.lstViewMessages.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.Tag) = intMessageID).Selected = True
@@ -124,6 +128,83 @@ Public Class OutlookEnglishTests
         frm.btnSaveAndClose.PerformClick()
         Dim tbl As DataTable = OutlookDB.GetAllTaks()
         Assert.Contains("Book the second hall", tbl.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Task_Subject"))))
+    End Sub
+
+    <Fact>
+    Public Sub NewContact_SaveAndCloseStoresTheContact()
+        StartOutlook()
+        Dim frm = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactsSimulator_En
+        frm.Show()
+        ' The full name, as typed; leaving the box offers the display names to file it under.
+        frm.txtAllName.Text = "Omar Saleh"
+        Raise(frm.txtAllName, "OnLostFocus")
+        Assert.Equal("Omar Saleh", frm.comCalsification.Text)
+        frm.btnSaveAndClose.PerformClick()
+        Assert.Single(OutlookDB.GetAllContacts().Rows.Cast(Of DataRow)(), Function(r) CStr(r("cnt_FirstName")) = "Omar" AndAlso CStr(r("cnt_LastName")) = "Saleh")
+    End Sub
+
+    <Fact>
+    Public Sub NewAppointment_SaveAndCloseStoresItOnTheDay()
+        StartOutlook()
+        dateAppointment = "12/16/2026"
+        Dim frm As New frmCreateNewِAppointment_En(WindowsFormType.OutlookSimulator)
+        frm.Show()
+        frm.txtSubject.Text = "Course opening"
+        frm.btnSaveAndClose.PerformClick()
+        Dim tbl As DataTable = OutlookDB.getAppointments(Nothing, #12/16/2026#)
+        Assert.Equal("Course opening", tbl.Rows(0)("app_Subject"))
+    End Sub
+
+    <Fact>
+    Public Sub NewMeeting_SendStoresItWithItsAttendees()
+        StartOutlook()
+        dateAppointment = "12/17/2026"
+        Dim frm As New frmCreateNewِMeeting_En(WindowsFormType.OutlookSimulator)
+        frm.Show()
+        frm.txtTo.Text = "asem@pelnevan.org"
+        frm.txtSubject.Text = "Plan review"
+        frm.btnSendEmail.PerformClick()
+        Dim tbl As DataTable = OutlookDB.getMeeting(Nothing, #12/17/2026#)
+        Assert.Equal("asem@pelnevan.org", tbl.Rows(0)("mee_To"))
+    End Sub
+
+    <Fact>
+    Public Sub NewNote_ClosingSavesItAndShowsItsCardInTheEnglishWindow()
+        Dim frm = StartOutlook()
+        strEditCase = "New"
+        Dim note = Global.FenlaNia.My.MyProject.Forms.frmNotes
+        note.Show()
+        note.txtNoteText.Text = "Call the print shop"
+        note.Close()
+        Assert.Contains("Call the print shop", OutlookDB.GetAllNotes().Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Note_Text"))))
+        Dim cards = frm.pnlListViewMessages.Controls.OfType(Of TableLayoutPanel)().SelectMany(Function(t) t.Controls.OfType(Of UserControlHomeNoteDetailsButton_En)())
+        Assert.Equal(3, cards.Count())
+    End Sub
+
+    <Fact>
+    Public Sub NewContactGroup_SaveAndCloseFilesItsMembersUnderIt()
+        StartOutlook()
+        strEntryCase = ""
+        Dim frm = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
+        frm.Show()
+        frm.txtGroupName.Text = "Course team"
+        ' The member the address book would add: Hala, contact 32.
+        frm.lstViewMembers.Items.Add(New ListViewItem("Hala Samir Ali") With {.Tag = 32})
+        frm.btnSaveAndClose.PerformClick()
+        Dim intGroupID As Integer = OutlookDB.getLastGroup()
+        Assert.Equal("Course team", OutlookDB.getGroups().Select("grp_ID = " & intGroupID)(0)("grp_Name"))
+        Assert.Equal(32, CInt(OutlookDB.GetByGroup(intGroupID).Rows(0)("cnt_id")))
+    End Sub
+
+    <Fact>
+    Public Sub NewMailFolder_NamedInTheTreeIsStoredUnderTheSelectedFolder()
+        Dim frm = StartOutlook()
+        frm.treeViewMailFolders.SelectedNode = frm.treeViewMailFolders.Nodes(0).Nodes(0).Nodes(0)
+        frm.tsMailNewFolder.PerformClick()
+        frm.txtFolderName.Text = "Courses"
+        Raise(frm.txtFolderName, "OnLostFocus")
+        Dim row = OutlookDB.GetOutFolders(0).Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("fld_Name")) = "Courses")
+        Assert.Equal(4, CInt(row("fld_Parent")))
     End Sub
 
     <Fact>
