@@ -340,8 +340,8 @@ Public Class OutlookArabicTests
         Assert.True(CBool(tbl.Rows(0)("rule_FromSender")))
         Assert.Equal(31, CInt(tbl.Rows(0)("rule_Sender_ID")))
     End Sub
-    ''' <summary>Grades part 45 on the database as it stands and returns the part's mark.</summary>
-    Private Function GradePart45() As Integer
+    ''' <summary>The exam database and the report table the grading reads and fills.</summary>
+    Private Shared Sub PrepareGrading()
         ' The exam database lies beside the program, here the test runner, made from its script.
         Dim strExamDatabase As String = IO.Path.Combine(IO.Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location), "EVVENIXExams.db")
         If Not IO.File.Exists(strExamDatabase) Then
@@ -356,10 +356,27 @@ Public Class OutlookArabicTests
             Next
         End If
         tblGlobalQuestionReport.Rows.Clear()
+    End Sub
+
+    ''' <summary>Grades part 45 on the database as it stands and returns the part's mark.</summary>
+    Private Function GradePart45() As Integer
+        PrepareGrading()
         Main()
         Call New Part_45().CorrectPart(45)
         Return objGlobalCandidate.Can_Part_Mark
     End Function
+
+    <Fact>
+    Public Sub Part45_OpensTheArabicWindowOnItsDatabaseAndGradingClosesIt()
+        IO.File.Copy(strDBFile, IO.Path.Combine(IO.Path.GetTempPath(), "04010105.accdb"), True)
+        Dim part As New Part_45
+        part.StartPart(45)
+        Dim frm As frmOutLookMainSimulator = Global.FenlaNia.My.MyProject.Forms.frmOutLookMainSimulator
+        Assert.Equal(5, frm.lstViewMessages.Items.Count)
+        PrepareGrading()
+        part.CorrectPart(45)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is frmOutLookMainSimulator)
+    End Sub
 
     <Fact>
     Public Sub Part45_GivesFullMarksWhenTheTaskIsDone()
