@@ -340,6 +340,19 @@ Public Class OutlookArabicTests
         Assert.True(CBool(tbl.Rows(0)("rule_FromSender")))
         Assert.Equal(31, CInt(tbl.Rows(0)("rule_Sender_ID")))
     End Sub
+    <Fact>
+    Public Sub ContactProperties_OkStoresTheEditedContact()
+        strEditCase = "Edit"
+        intContactID = 32
+        Using frm As New frmProperties
+            frm.Show()
+            Assert.Equal("هالة", frm.txtFirst.Text)
+            frm.txtNickName.Text = "هلا"
+            frm.btnOK.PerformClick()
+        End Using
+        Assert.Equal("هلا", DBClass.ExecuteSelect("select cnt_NickName from Contacts where cnt_id = 32", strGlobalOutlookDNS).Rows(0)(0))
+    End Sub
+
     ''' <summary>The exam database and the report table the grading reads and fills.</summary>
     Private Shared Sub PrepareGrading()
         ' The exam database lies beside the program, here the test runner, made from its script.
