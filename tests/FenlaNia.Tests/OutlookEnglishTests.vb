@@ -66,17 +66,9 @@ Public Class OutlookEnglishTests
     End Sub
 
     ''' <summary>
-    ''' Grades the part as the runner does. The exam database is made beside the tests, from the
-    ''' same seed the program ships, since the test runner is not the program's folder.
+    ''' Grades the part as the runner does.
     ''' </summary>
     Private Shared Function Grade() As Integer
-        Dim strFolder As String = IO.Path.GetDirectoryName(GetType(OutlookEnglishTests).Assembly.Location)
-        Dim strExamDb As String = IO.Path.Combine(strFolder, "EVVENIXExams.db")
-        If Not IO.File.Exists(strExamDb) Then
-            IO.File.WriteAllBytes(strExamDb, New Byte() {})
-            TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(strFolder, "EVVENIXExams.sql")), strProvider & strExamDb)
-        End If
-        GetType(GetSDFData).GetField("strDatabasePath", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, strExamDb)
         objGlobalExam = New Exam(3, "")
         objGlobalCandidate.Can_Part_Mark = 0
         Call New Part_120().CorrectPart(120)
