@@ -22,7 +22,6 @@ Public Class InternetTests
     ' An exception out of a form's event handler is written out here; left to Mono's own handling,
     ' it upsets the message boxes of later tests.
     Private ReadOnly hdlThreadException As Threading.ThreadExceptionEventHandler = Sub(s, e) Console.WriteLine(e.Exception)
-    Private strExamFiles() As String = {}
 
     ' The browser's windows a test leaves open are closed, and a dialog it waited for is no longer.
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -33,9 +32,6 @@ Public Class InternetTests
         Next
         IO.File.Delete(strDatabase)
         IO.File.Delete(strInternetFilePath)
-        For Each strFile As String In strExamFiles
-            IO.File.Delete(strFile)
-        Next
     End Sub
 
     ' Runs once when the next modal dialog is idle: hands it to the action, which closes it.
@@ -211,15 +207,8 @@ Public Class InternetTests
         frm.mnStatusBar.PerformClick()
     End Sub
 
-    ' Starts the part as the exam runner does, with this test's database unpacked in its place
-    ' and the exam database beside the program (here the test runner) when it is not there.
+    ' Starts the part as the exam runner does, with this test's database unpacked in its place.
     Private Function StartPart(ByVal part As PartsBase, ByVal intPartID As Integer) As PartsBase
-        Dim strExamDatabase As String = IO.Path.Combine(IO.Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location), "EVVENIXExams.db")
-        If Not IO.File.Exists(strExamDatabase) Then
-            IO.File.WriteAllBytes(strExamDatabase, New Byte() {})
-            strExamFiles = {strExamDatabase}
-            TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(InternetTests).Assembly.Location), "EVVENIXExams.sql")), strProvider & strExamDatabase)
-        End If
         If tblGlobalQuestionReport.Columns.Count = 0 Then
             For Each strColumn As String In {"rep_sub_ques_id", "rep_answer", "rep_ques_report", "rep_part_id", "rep_part_number", "rep_ques_id"}
                 tblGlobalQuestionReport.Columns.Add(strColumn)
