@@ -463,14 +463,14 @@ INSERT INTO ExamsSubQuestions2013 VALUES (1603, 148, 16, 'cSncHiTbyUpnoo6/myah2O
 -- language (the exam list asks for the parts of the candidate's language). A part's first file is
 -- the text to copy, its second takes the typed text.
 INSERT INTO ExamsParts2013 VALUES (130, 6, 1, 0);
-INSERT INTO ExamsFiles2013 VALUES (34, 130, 'Typing Arabic.docx', 'C:\الشهادة الدولية\Typing Arabic.docx');
-INSERT INTO ExamsFiles2013 VALUES (35, 130, 'Typing Arabic Answer.docx', 'C:\الشهادة الدولية\Typing Arabic Answer.docx');
+INSERT INTO ExamsFiles2013 VALUES (42, 130, 'Typing Arabic.docx', 'C:\الشهادة الدولية\Typing Arabic.docx');
+INSERT INTO ExamsFiles2013 VALUES (43, 130, 'Typing Arabic Answer.docx', 'C:\الشهادة الدولية\Typing Arabic Answer.docx');
 INSERT INTO ExamsParts2013 VALUES (131, 6, 1, 0);
-INSERT INTO ExamsFiles2013 VALUES (36, 131, 'Typing English.docx', 'C:\EVVENIX\Typing English.docx');
-INSERT INTO ExamsFiles2013 VALUES (37, 131, 'Typing English Answer.docx', 'C:\EVVENIX\Typing English Answer.docx');
+INSERT INTO ExamsFiles2013 VALUES (44, 131, 'Typing English.docx', 'C:\EVVENIX\Typing English.docx');
+INSERT INTO ExamsFiles2013 VALUES (45, 131, 'Typing English Answer.docx', 'C:\EVVENIX\Typing English Answer.docx');
 INSERT INTO ExamsParts2013 VALUES (132, 6, 2, 0);
-INSERT INTO ExamsFiles2013 VALUES (38, 132, 'Typing Arabic.docx', 'C:\EVVENIX\Typing Arabic.docx');
-INSERT INTO ExamsFiles2013 VALUES (39, 132, 'Typing Arabic Answer.docx', 'C:\EVVENIX\Typing Arabic Answer.docx');
+INSERT INTO ExamsFiles2013 VALUES (46, 132, 'Typing Arabic.docx', 'C:\EVVENIX\Typing Arabic.docx');
+INSERT INTO ExamsFiles2013 VALUES (47, 132, 'Typing Arabic Answer.docx', 'C:\EVVENIX\Typing Arabic Answer.docx');
 INSERT INTO ExamsParts2013 VALUES (133, 6, 2, 0);
-INSERT INTO ExamsFiles2013 VALUES (40, 133, 'Typing English.docx', 'C:\EVVENIX\Typing English.docx');
-INSERT INTO ExamsFiles2013 VALUES (41, 133, 'Typing English Answer.docx', 'C:\EVVENIX\Typing English Answer.docx');
+INSERT INTO ExamsFiles2013 VALUES (48, 133, 'Typing English.docx', 'C:\EVVENIX\Typing English.docx');
+INSERT INTO ExamsFiles2013 VALUES (49, 133, 'Typing English Answer.docx', 'C:\EVVENIX\Typing English Answer.docx');
