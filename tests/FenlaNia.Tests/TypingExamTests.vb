@@ -137,4 +137,18 @@ Public Class TypingExamTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Result_ACandidateWhoFailedSeesTheFailTextAndMark()
+        OpenArabicPart().Dispose()
+        objGlobalCandidate.Can_Mark = 0
+        tblGlobalQuestionReport = New DataTable
+        tblGlobalQuestionReportInfo = New DataTable
+        Using frm As New frmResultTypingExam
+            frm.Show()
+            Assert.Equal({"0", objGlobalKeys.GetKey(17, EVVENIXLanguage.[Nothing]).Replace("####", vbNewLine)}, {frm.lblMarkAr.Text, frm.lblResultDesc.Text})
+        End Using
+        tblGlobalQuestionReport = New DataTable
+        tblGlobalQuestionReportInfo = New DataTable
+    End Sub
+
 End Class

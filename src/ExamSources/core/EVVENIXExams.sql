@@ -19,7 +19,7 @@ INSERT INTO examsInfo VALUES (2, 'الجداول الإلكترونية', 'Sprea
 INSERT INTO examsInfo VALUES (3, 'الإنترنت والبريد الإلكتروني', 'Internet and E-mail', 30, 2, 70);
 INSERT INTO examsInfo VALUES (4, 'تقنية المعلومات', 'Information Technology', 60, 5, 70);
 INSERT INTO examsInfo VALUES (5, 'العروض التقديمية', 'Presentations', 50, 3, 70);
-INSERT INTO examsInfo VALUES (6, 'الطباعة', 'Typing', 15, 2, 1);
+INSERT INTO examsInfo VALUES (6, 'الطباعة', 'Typing', 15, 2, 70);
 INSERT INTO examsInfo VALUES (8, 'معالجة النصوص', 'Word Processing', 50, 3, 70);
 INSERT INTO ExamsParts2013 VALUES (1, 8, 1, 0);
 INSERT INTO ExamsFiles2013 VALUES (1, 1, 'اعتماد الشهادة الدولية.docx', 'C:\الشهادة الدولية\اعتماد الشهادة الدولية.docx');
@@ -461,7 +461,8 @@ INSERT INTO ExamsQuestions2013 VALUES (148, 129, 'Save the document as the templ
 INSERT INTO ExamsSubQuestions2013 VALUES (1603, 148, 16, 'cSncHiTbyUpnoo6/myah2Oxze2mWYu+GwiFFhLJzG46Lo5C96y9GxDl4reQFU3Wn3kp3FqsheetMAoTNOuwrROX3xOTPMxd10YiBm8AgIvERgaSJWj2tjv6Oz7rztf+14p899e4L15RnhddQOEUIUpppOC4E/4kp1t7Gu+YheNQTOonckYhmbhQTS9IxTgvlkfLJ66Fv1Sw5Dr3a99RCJomPDVS+jr1I1242azfdpMcv5F30xrxmmI5b6PRTDl1jOtgx1DIJHoEZzAALgBwNDZ2gCj2QSu1QM4roWZS50mQ=', 'Tt3Dr1Mj3Wh6Rs2Az1Ma4Ba3Xl4');
 -- Typing (exam 6, frmTypingExam): the Arabic text, then the English text, for candidates of either
 -- language (the exam list asks for the parts of the candidate's language). A part's first file is
--- the text to copy, its second takes the typed text.
+-- the text to copy, its second takes the typed text. The typing mark is 1 (passed) or 0, so the
+-- exam's pass mark is kept above 5, where the result's lift of marks within 5 of it leaves both as they are.
 INSERT INTO ExamsParts2013 VALUES (130, 6, 1, 0);
 INSERT INTO ExamsFiles2013 VALUES (42, 130, 'Typing Arabic.docx', 'C:\الشهادة الدولية\Typing Arabic.docx');
 INSERT INTO ExamsFiles2013 VALUES (43, 130, 'Typing Arabic Answer.docx', 'C:\الشهادة الدولية\Typing Arabic Answer.docx');
