@@ -355,12 +355,6 @@ Public Class OutlookArabicTests
 
     ''' <summary>The exam database and the report table the grading reads and fills.</summary>
     Private Shared Sub PrepareGrading()
-        ' The exam database lies beside the program, here the test runner, made from its script.
-        Dim strExamDatabase As String = IO.Path.Combine(IO.Path.GetDirectoryName(Reflection.Assembly.GetEntryAssembly().Location), "EVVENIXExams.db")
-        If Not IO.File.Exists(strExamDatabase) Then
-            IO.File.WriteAllBytes(strExamDatabase, {})
-            DBClass.ExecuteNoneQuery(IO.File.ReadAllText(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(OutlookArabicTests).Assembly.Location), "EVVENIXExams.sql")), strProvider & strExamDatabase)
-        End If
         objGlobalExam = New Exam(0, "") With {.EXAM_PARTS_NO = 1}
         objGlobalCandidate.Can_Mark = 0
         If tblGlobalQuestionReport.Columns.Count = 0 Then

@@ -377,7 +377,7 @@ INSERT INTO ExamsQuestions2013 VALUES (115, 107, 'Save the presentation as the s
 INSERT INTO ExamsSubQuestions2013 VALUES (1330, 115, 20, 'm7Orxka4cFiYuBe0c69fuXLxcBYBygIJU4C2vgzgq6YGv4XKYzy4i1xRQrWRd1wGMt7AdAc5qK0Oc+WpVK6u3l/yNL6y9xlHSr+ZwwI/7NNHfWYSHS7NrctG6bGZ9Rg8i6TyMuSg0SPbhrSiSu9KM6VVlAsVvO2vyTnTi7iV0PJrl4RJ4ABpQFX7wYdu8UyVuxVTbuB5tgoOw6rOgtw4ZK6u05B1R2mcMVMqehehTxSfmhnUMLJtqRIlVBAwriK2efGwI6wZEAvuEhRMyDAJEONoCcAsseu3x7uYVnVGTpQ=', 'Kb3Uu5Ot2Dj6Ls9Hz5Wy1Tt7Vw4');
 INSERT INTO ExamsParts2013 VALUES (110, 5, 2, 0);
 INSERT INTO ExamsFiles2013 VALUES (27, 110, 'About the Exam.pptx', 'C:\EVVENIX\About the Exam.pptx');
-INSERT INTO ExamsFiles2013 VALUES (38, 110, 'Northwind Academy International Certificate in Information Technology.pptx', 'C:\EVVENIX\Northwind Academy International Certificate in Information Technology.pptx');
+INSERT INTO ExamsFiles2013 VALUES (50, 110, 'Northwind Academy International Certificate in Information Technology.pptx', 'C:\EVVENIX\Northwind Academy International Certificate in Information Technology.pptx');
 INSERT INTO ExamsQuestions2013 VALUES (116, 110, 'Open the required presentation.');
 INSERT INTO ExamsSubQuestions2013 VALUES (1349, 116, 17, 'Rt3wzOoNt5TSX5zckhxhWgT+3kPwojMEu4y+8hPsztg/wIysGtlXXaSIuf8g5E80i2jJ69wVvmxOld1yIRkaNSva0Nt8YpdwIqfFDN/QM8NfE42hrMUmPsPXDSrCldWZ/CIoTJj2bOWcOKcQ72eyzslmNsRRoih8ZdxH289wC7Lq1g49HdY5i0IHiIIodCCk7mH/j6WAnUnz17gcRhtC9JPl2tl65nM+h0bFQN5IPx4=', 'Ca7Hs6Up2Sx7Ma5Lo9');
 INSERT INTO ExamsQuestions2013 VALUES (117, 110, 'Change the required text on the slide.');
