@@ -9,7 +9,7 @@ Public Class frmITExam
 
     Protected Overrides Sub LoadParts()
         Dim objSDFData As New GetSDFData
-        For Each intExamID As Integer In {Exam.access2, Exam.ms_excel, Exam.ms_powerpoint, Exam.ms_word, Exam.ic3_ie}
+        For Each intExamID As Integer In {Exam.access2, Exam.ms_excel, Exam.ms_powerpoint, Exam.ms_access, Exam.ic3_ie}
             Dim tblParts As DataTable = objSDFData.GetPartsByExamIDAndLanguageID(intExamID, objGlobalCandidate.CAN_Language)
             If tblParts.Rows.Count > 0 Then arrParts.Add(CInt(tblParts.Rows(0)("texp_id")))
         Next

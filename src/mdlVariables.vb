@@ -39,8 +39,8 @@ Module mdlVariables
     Public intCorrectWord, intWrongWord, intForgetWord, intSpeedOfTyping As Integer
     Public intCorrectWordAr, intWrongWordAr, intForgetWordAr, intSpeedOfTypingAr As Integer
     ' The part times in minutes, as the exam list sets them for the Arabic and the English part.
-    Public intArabicPartTime As Integer = 10
-    Public intEnglishPartTime As Integer = 5
+    Public intArabicPartTime As Integer
+    Public intEnglishPartTime As Integer
 
     ' Internet Explorer simulator.
     Public strFavoriteName As String = ""

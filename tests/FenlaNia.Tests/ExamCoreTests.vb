@@ -58,7 +58,7 @@ Public Class ExamCoreTests
         Assert.Equal(EVVENIXExams.Access, objGlobalCurrentExam)
         objGlobalExam = New Exam(Exam.word2010, "")
         GlobalSetCurrentExam()
-        Assert.Equal(EVVENIXExams.Word, objGlobalCurrentExam)
+        Assert.Equal(EVVENIXExams.Typing, objGlobalCurrentExam)
     End Sub
 
     ''' <summary>

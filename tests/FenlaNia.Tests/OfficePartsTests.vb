@@ -10,7 +10,7 @@ Public Class OfficePartsTests
     Private Shared Function StartPart(ByVal objPart As PartsBase, ByVal intPartID As Integer) As PartsBase
         Environment.CurrentDirectory = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "office-parts-" & Guid.NewGuid().ToString("N"))).FullName
         objGlobalCandidate = New Candidate
-        objGlobalExam = New Exam(Exam.ms_word, "") With {.EXAM_PARTS_NO = 1}
+        objGlobalExam = New Exam(Exam.ms_access, "") With {.EXAM_PARTS_NO = 1}
         tblGlobalQuestionReport = New DataTable
         For Each strColumn As String In {"rep_sub_ques_id", "rep_answer", "rep_ques_report", "rep_part_id", "rep_part_number", "rep_ques_id"}
             tblGlobalQuestionReport.Columns.Add(strColumn, GetType(String))
