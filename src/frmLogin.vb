@@ -45,6 +45,7 @@ Public Class frmLogin
         CandidateCode = objGlobalCandidate.CAN_Code
         LanguageID = objGlobalCandidate.CAN_Language
         CultureProject = If(objGlobalCandidate.CAN_Language = Language.Arabic, "ar-JO", "en-US")
+        System.Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(CultureProject)
 
         Dim drCenter As DataRow = objSDFData.GetCenterByID(drCandidate("can_tcnt_id")).Rows(0)
         objGlobalCenter = New Center
