@@ -26,9 +26,9 @@ Public Class frmFolder
     End Sub
 
     Private Sub btnCancle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancle.Click
-
-        Dispose(True)
+        ' Closed before it is disposed: a modal dialog disposed first leaves its owner disabled (Mono).
         Me.Close()
+        Dispose(True)
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
