@@ -177,6 +177,28 @@ Public Class OutlookArabicTests
     End Sub
 
     <Fact>
+    Public Sub Move_PutsTheSelectedMessageInTheChosenFolder()
+        Dim frm = Main()
+        SelectMessage(frm, "اجتماع الأسبوع")
+        frm.cmnuItemMoveToFolder.PerformClick()
+        Dim frmMove = Application.OpenForms.OfType(Of frmEdit).Single()
+        frmMove.treeFolders.SelectedNode = FindNode(frmMove.treeFolders.Nodes, 9)
+        frmMove.btnOK.PerformClick()
+        Assert.Equal(9, CInt(OutlookDB.GetOneMessage(31).Rows(0)("msgFolder")))
+    End Sub
+
+    <Fact>
+    Public Sub EmptyDeletedItems_RemovesEveryMessageThere()
+        Dim frm = Main()
+        mdlVariables.intMessageFolder = 7
+        frm.FillMessages(7, 0)
+        AnswerNext("frmEVVENIXMessage", Sub(f) Press(f, "btnYes"))
+        frm.tsMailEmptyItems.PerformClick()
+        Assert.Equal(0, Message("msgFolder = 7").Rows.Count)
+        Assert.Equal(5, Message("msgFolder = 4").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub NewAppointment_IsStoredAndOpensAgain()
         Dim frmNew As New frmCreateNewِAppointment(0)
         frmNew.Show()
