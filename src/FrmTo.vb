@@ -5,12 +5,11 @@ Public Class FrmTo
     Private Sub FrmTo_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim dtContacts As DataTable, odb As OutlookDB
 
-        cmbContentIdentity.SelectedIndex = 1
-
         dtContacts = OutlookDB.getFolders()
         cmbContentIdentity.DataSource = dtContacts
         cmbContentIdentity.ValueMember = "fld_id"
         cmbContentIdentity.DisplayMember = "fld_name"
+        cmbContentIdentity.SelectedIndex = 1
         odb = New OutlookDB
         dtContacts = OutlookDB.GetByFolder(cmbContentIdentity.SelectedValue)
         LoadContacts(dtContacts)

@@ -100,6 +100,18 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub SelectNames_OpensOnTheContactsAndGivesTheChosenAddress()
+        StartOutlook()
+        strMessageTo = ""
+        Dim frm = Global.FenlaNia.My.MyProject.Forms.FrmTo
+        frm.Show()
+        frm.lstContact.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text.StartsWith("Hala")).Selected = True
+        frm.btnTo.PerformClick()
+        frm.btnOk.PerformClick()
+        Assert.Equal("hala@solneren.com", strMessageTo)
+    End Sub
+
+    <Fact>
     Public Sub OpenMessage_ShowsItAndRepliesFromIt()
         StartOutlook()
         Dim viewer As New frmOpenMessageSimulator_En(4, 35)
