@@ -344,6 +344,17 @@ Partial Class frmCreateNewِMeeting_En
         Me.grpFieldsHeaderMessage.Controls.Add(Me.txtTo)
         Me.grpFieldsHeaderMessage.Controls.Add(Me.lblSubject)
         Me.grpFieldsHeaderMessage.Controls.Add(Me.txtSubject)
+        Me.grpFieldsHeaderMessage.Controls.Add(Me.lblLocation)
+        Me.grpFieldsHeaderMessage.Controls.Add(Me.txtLocation)
+        Me.grpFieldsHeaderMessage.Controls.Add(Me.lblStartTime)
+        Me.grpFieldsHeaderMessage.Controls.Add(Me.dtpStart)
+        Me.grpFieldsHeaderMessage.Controls.Add(Me.txtStartDate)
+        Me.grpFieldsHeaderMessage.Controls.Add(Me.cmbStartTime)
+        Me.grpFieldsHeaderMessage.Controls.Add(Me.chbAllDayEvent)
+        Me.grpFieldsHeaderMessage.Controls.Add(Me.lblEndTime)
+        Me.grpFieldsHeaderMessage.Controls.Add(Me.dtpEnd)
+        Me.grpFieldsHeaderMessage.Controls.Add(Me.txtEndDate)
+        Me.grpFieldsHeaderMessage.Controls.Add(Me.cmbEndTime)
         resources.ApplyResources(Me.grpFieldsHeaderMessage, "grpFieldsHeaderMessage")
         Me.grpFieldsHeaderMessage.Name = "grpFieldsHeaderMessage"
         Me.grpFieldsHeaderMessage.TabStop = False

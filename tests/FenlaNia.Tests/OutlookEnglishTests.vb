@@ -167,9 +167,13 @@ Public Class OutlookEnglishTests
         frm.Show()
         frm.txtTo.Text = "asem@pelnevan.org"
         frm.txtSubject.Text = "Plan review"
+        ' The place and the times are fields of the window, below the subject.
+        Assert.All({frm.txtLocation, frm.cmbStartTime, frm.cmbEndTime}, Sub(c) Assert.Same(frm, c.FindForm()))
+        frm.txtLocation.Text = "First hall"
         frm.btnSendEmail.PerformClick()
         Dim tbl As DataTable = OutlookDB.getMeeting(Nothing, #12/17/2026#)
         Assert.Equal("asem@pelnevan.org", tbl.Rows(0)("mee_To"))
+        Assert.Equal("First hall", tbl.Rows(0)("mee_Location"))
     End Sub
 
     <Fact>
