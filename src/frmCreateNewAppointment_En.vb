@@ -74,11 +74,13 @@ Partial Public Class frmCreateNewِAppointment_En
 
     Private Sub btnsaStartDate_Click(sender As Object, e As EventArgs) Handles btnsaStartDate.Click
         dtpStart.Visible = True
+        dtpStart.BringToFront()
         dtpStart.Focus()
     End Sub
 
     Private Sub btnsaEndDate_Click(sender As Object, e As EventArgs) Handles btnsaEndDate.Click
         dtpEnd.Visible = True
+        dtpEnd.BringToFront()
         dtpEnd.Focus()
     End Sub
 
