@@ -51,8 +51,8 @@ Partial Public Class frmCreateNewTasks_En
                 ' 0 means no reminder sound was picked. btnReminderAudio_Click sets it to 1, and
                 ' NewTask receives it.
                 Me.btnReminderAudio.Tag = 0
-                cmbPriority.SelectedValue = OutlookDB.TaskPriorities.Normal
-                cmbStatus.SelectedValue = OutlookDB.TaskStatus.Not_Started
+                cmbPriority.SelectedValue = CLng(OutlookDB.TaskPriorities.Normal)
+                cmbStatus.SelectedValue = CLng(OutlookDB.TaskStatus.Not_Started)
                 txtStartDate.Text = dtpStart.Value.DayOfWeek.ToString & " " & dtpStart.Value.Date
                 txtDueDate.Text = dtpEnd.Value.DayOfWeek.ToString & " " & dtpEnd.Value.Date
 
@@ -260,11 +260,11 @@ Partial Public Class frmCreateNewTasks_En
         ' Only the exact steps 0, 25, 50, 75 and 100 change the status. Any other value, such as
         ' 30, leaves the status as it is.
         If nComplete.Value = 0 Then
-            cmbStatus.SelectedValue = OutlookDB.TaskStatus.Not_Started
+            cmbStatus.SelectedValue = CLng(OutlookDB.TaskStatus.Not_Started)
         ElseIf nComplete.Value = 25 Or nComplete.Value = 50 Or nComplete.Value = 75 Then
-            cmbStatus.SelectedValue = OutlookDB.TaskStatus.In_Progress
+            cmbStatus.SelectedValue = CLng(OutlookDB.TaskStatus.In_Progress)
         ElseIf nComplete.Value = 100 Then
-            cmbStatus.SelectedValue = OutlookDB.TaskStatus.Completed
+            cmbStatus.SelectedValue = CLng(OutlookDB.TaskStatus.Completed)
         End If
     End Sub
 
@@ -275,7 +275,7 @@ Partial Public Class frmCreateNewTasks_En
     Private Sub btnMarkComplete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMarkComplete.Click
         ' This marks the task completed and saves through the same path as Save and Close. The
         ' percent complete is left unchanged.
-        cmbStatus.SelectedValue = OutlookDB.TaskStatus.Completed
+        cmbStatus.SelectedValue = CLng(OutlookDB.TaskStatus.Completed)
         btnSaveAndClose_Click(sender, e)
     End Sub
 
@@ -371,8 +371,9 @@ Partial Public Class frmCreateNewTasks_En
         Dim dtblStatus As DataTable = OutlookDB.getTaskStates()
 
         cmbStatus.DataSource = dtblStatus
-        ' Status_NameAr is the text shown, and Status_ID is the value stored.
-        cmbStatus.DisplayMember = "Status_NameAr"
+        ' Status_Name is the text shown, and Status_ID is the value stored. The ids are the
+        ' database's Long values, so the values set from the enums are made Long to match them.
+        cmbStatus.DisplayMember = "Status_Name"
         cmbStatus.ValueMember = "Status_ID"
     End Sub
 
@@ -380,7 +381,7 @@ Partial Public Class frmCreateNewTasks_En
         Dim dtblPriority As DataTable = OutlookDB.getTaskPriorities()
 
         cmbPriority.DataSource = dtblPriority
-        cmbPriority.DisplayMember = "Priority_NameAr"
+        cmbPriority.DisplayMember = "Priority_Name"
         cmbPriority.ValueMember = "priority_ID"
     End Sub
 

@@ -129,9 +129,11 @@ Public Class OutlookEnglishTests
         StartOutlook()
         Dim frm As New frmCreateNewTasks_En(0)
         frm.txtSubject.Text = "Book the second hall"
+        ' A new task starts at normal priority, not started.
+        Assert.Equal("Normal", frm.cmbPriority.Text)
         frm.btnSaveAndClose.PerformClick()
-        Dim tbl As DataTable = OutlookDB.GetAllTaks()
-        Assert.Contains("Book the second hall", tbl.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Task_Subject"))))
+        Dim row = OutlookDB.GetAllTaks().Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("Task_Subject")) = "Book the second hall")
+        Assert.Equal({2, 1}, {CInt(row("Task_PriorityID")), CInt(row("Task_StatusID"))})
     End Sub
 
     <Fact>
