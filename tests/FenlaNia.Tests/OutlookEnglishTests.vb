@@ -218,6 +218,23 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub NewSearchFolder_IsStoredUnderTheEnglishNameOfTheChosenKind()
+        StartOutlook()
+        ' The English resources, as the login sets them for an English candidate.
+        Dim objCulture = Threading.Thread.CurrentThread.CurrentUICulture
+        Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("en-US")
+        Try
+            Dim frm As New frmOutlookSearchFolder
+            frm.Show()
+            frm.lstvOutlookSearchFolder.Items(0).Selected = True
+            frm.btnOk.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentUICulture = objCulture
+        End Try
+        Assert.Contains("Unread mail", OutlookDB.GetOutFoldersSearch(True, 0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("fld_Name"))))
+    End Sub
+
+    <Fact>
     Public Sub Delete_MovesToDeletedItemsAndDeletingThereRemovesIt()
         Dim frm = StartOutlook()
         Dim intID As Integer = CInt(frm.lstViewMessages.Items(0).Tag)
