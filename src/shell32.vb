@@ -58,9 +58,14 @@ Public Class Shell32
 
         ' Marshal.SizeOf gives the native side the structure size it expects.
         Dim fi As New SHFILEINFO
-        SHGetFileInfo(fileExtension, 128, fi, _
-            System.Convert.ToUInt32(Marshal.SizeOf(fi)), _
-            System.Convert.ToUInt32(&H111))
+        Try
+            SHGetFileInfo(fileExtension, 128, fi, _
+                System.Convert.ToUInt32(Marshal.SizeOf(fi)), _
+                System.Convert.ToUInt32(&H111))
+        Catch ex As DllNotFoundException
+            ' Without the Windows shell (Mono) the file type has a blank placeholder icon.
+            Return System.Drawing.Icon.FromHandle(New System.Drawing.Bitmap(16, 16).GetHicon())
+        End Try
         ' The Icon wraps the native handle without owning it; disposing the Icon does not destroy
         ' that handle.
         noIcon = System.Drawing.Icon.FromHandle(fi.hIcon)

@@ -112,6 +112,12 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub AttachedFile_GetsAnIconWithoutTheWindowsShell()
+        ' The compose window lists an attached file with the icon of its type.
+        Assert.NotNull(Shell32.GetIcon("Arab Society.docx"))
+    End Sub
+
+    <Fact>
     Public Sub OpenMessage_ShowsItAndRepliesFromIt()
         StartOutlook()
         Dim viewer As New frmOpenMessageSimulator_En(4, 35)
