@@ -8,13 +8,14 @@ Public Class frmEdit
         Else
             Dim tblMsg As DataTable = OutlookDB.GetOneMessage(intMsgId)
             Dim strTo As String = ""
-            ' Concatenating with "" turns a DBNull column into an empty string; msgFolder below
-            ' has no such guard. Rows(0) needs the message to still exist.
+            ' Concatenating with "" turns a DBNull column into an empty string. Rows(0) needs the
+            ' message to still exist.
             strTo = "" & tblMsg.Rows(0)("msgTo")
             Dim strAttachment As String = ""
             strAttachment = "" & tblMsg.Rows(0)("msgAttachment")
             Dim intFolder As Integer
-            intFolder = tblMsg.Rows(0)("msgFolder")
+            ' The copy goes to the chosen folder, as the dialog's label says.
+            intFolder = Me.treeFolders.SelectedNode.Tag
             Dim strBody As String = ""
             strBody = "" & tblMsg.Rows(0)("msgBody")
             Dim strSubject As String = ""

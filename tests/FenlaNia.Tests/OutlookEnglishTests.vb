@@ -50,6 +50,25 @@ Public Class OutlookEnglishTests
         frm.lstViewMessages.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.Tag) = intMessageID).Selected = True
     End Sub
 
+    ''' <summary>Runs the action on the next form of this type once it is shown (a modal dialog blocks until then).</summary>
+    Private Shared Sub AnswerNext(Of T As Form)(action As Action(Of T))
+        Dim tmr As New Timer With {.Interval = 50, .Enabled = True}
+        AddHandler tmr.Tick, Sub()
+                                 Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                 If frm Is Nothing Then Exit Sub
+                                 tmr.Dispose()
+                                 action(frm)
+                             End Sub
+    End Sub
+
+    ''' <summary>Opens the move/copy dialog from the message's menu item, picks the folder and presses OK.</summary>
+    Private Shared Sub ToFolder(mnuItem As ToolStripMenuItem, intFolder As Integer)
+        mnuItem.PerformClick()
+        Dim frmPick = Application.OpenForms.OfType(Of frmEdit)().Single()
+        frmPick.treeFolders.SelectedNode = frmPick.getParentNode(intFolder, frmPick.treeFolders)
+        frmPick.btnOK.PerformClick()
+    End Sub
+
     Private Shared Function LastCompose() As frmCreateMessageSimulator_En
         Return Application.OpenForms.OfType(Of frmCreateMessageSimulator_En)().Last()
     End Function
@@ -174,15 +193,21 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
-    Public Sub NewContactGroup_SaveAndCloseFilesItsMembersUnderIt()
-        StartOutlook()
+    Public Sub NewContactGroup_MemberPickedInTheAddressBookIsFiledUnderIt()
+        Dim frm = StartOutlook()
         strEntryCase = ""
-        Dim frm = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
-        frm.Show()
-        frm.txtGroupName.Text = "Course team"
-        ' The member the address book would add: Hala, contact 32.
-        frm.lstViewMembers.Items.Add(New ListViewItem("Hala Samir Ali") With {.Tag = 32})
-        frm.btnSaveAndClose.PerformClick()
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Click(frm, "_btnHomeContactNewGroup")
+        Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
+        frmGroup.txtGroupName.Text = "Course team"
+        ' In the address book: Hala (contact 32), Members ->, OK.
+        AnswerNext(Of frmAddressBook)(Sub(book)
+                                          book.lstContacts.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.Tag) = 32).Selected = True
+                                          book.btnMembers.PerformClick()
+                                          book.btnOk.PerformClick()
+                                      End Sub)
+        frmGroup.tsAddressBook.PerformClick()
+        frmGroup.btnSaveAndClose.PerformClick()
         Dim intGroupID As Integer = OutlookDB.getLastGroup()
         Assert.Equal("Course team", OutlookDB.getGroups().Select("grp_ID = " & intGroupID)(0)("grp_Name"))
         Assert.Equal(32, CInt(OutlookDB.GetByGroup(intGroupID).Rows(0)("cnt_id")))
@@ -215,6 +240,23 @@ Public Class OutlookEnglishTests
             Click(frm, "_btnDelete")
         End Using
         Assert.Equal(0, OutlookDB.GetOneMessage(intID).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub MoveToFolder_PutsTheSelectedMessageInTheChosenFolder()
+        Dim frm = StartOutlook()
+        SelectMessage(frm, 31)
+        ToFolder(frm.cmnuItemMoveToFolder, 9)
+        Assert.Equal(9, CInt(OutlookDB.GetOneMessage(31).Rows(0)("msgFolder")))
+    End Sub
+
+    <Fact>
+    Public Sub CopyToFolder_PutsACopyInTheChosenFolderAndKeepsTheMessage()
+        Dim frm = StartOutlook()
+        SelectMessage(frm, 31)
+        ToFolder(frm.cmnuItemCopyToFolder, 9)
+        Assert.Equal(4, CInt(OutlookDB.GetOneMessage(31).Rows(0)("msgFolder")))
+        Assert.Equal("Weekly meeting", CStr(OutlookDB.GetMessages(9).Rows(0)("msgSubject")))
     End Sub
 
     <Fact>
