@@ -13,6 +13,8 @@ Public Class ExamCoreTests
         GlobalSetCurrentExam()
         Dim objSDFData As New GetSDFData
         objSDFData.ClearHistory(2, Exam.ie)
+        ' The same part written twice, as after an exam left unfinished, is one part.
+        objSDFData.InsertExamHistory(2, CStr(Now), 0.0, 30, Exam.ie, 117, False)
         objSDFData.InsertExamHistory(2, CStr(Now), 0.0, 30, Exam.ie, 117, False)
         Dim strUnpacked As String = IO.Path.Combine(IO.Path.GetTempPath(), "04000101.accdb")
         IO.File.Delete(strUnpacked)
