@@ -335,8 +335,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             Dim ts = If(String.IsNullOrEmpty(text), Size.Empty, TextRenderer.MeasureText(text, FirstFont(Font, com.ShortText.Font)))
             Dim img = If(_values.Image IsNot Nothing, _values.Image.Size, Size.Empty)
             Dim gap = If(img.IsEmpty OrElse ts.IsEmpty, 0, FirstGap(com.AdjacentGap))
-            Dim stacked = com.Image.ImageV <> PaletteRelativeAlign.Inherit AndAlso com.Image.ImageV <> PaletteRelativeAlign.Center AndAlso
-                          com.Image.ImageV <> com.ShortText.TextV
+            Dim stacked = FirstAlign(PaletteRelativeAlign.Center, com.Image.ImageV) <> FirstAlign(PaletteRelativeAlign.Center, com.ShortText.TextV)
             Dim w, h As Integer
             If stacked Then
                 w = Math.Max(img.Width, ts.Width) : h = img.Height + gap + ts.Height

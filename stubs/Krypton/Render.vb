@@ -119,7 +119,8 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         ''' <summary>
         ''' Lays out an image and a text inside rect as the palette alignments ask: the image above the
-        ''' text when their vertical alignments differ and both fit, else beside it. Near means right
+        ''' text when their vertical alignments differ and both fit, else beside it. A text too wide for
+        ''' one line breaks between its words, as a ribbon label does, when the lines fit. Near means right
         ''' on a right-to-left control.
         ''' </summary>
         Friend Sub DrawContent(g As Graphics, rect As Rectangle, text As String, image As Image, transparent As Color,
@@ -146,19 +147,31 @@ Namespace ComponentFactory.Krypton.Toolkit
             End If
             Dim textSize As Size = Size.Empty
             If text.Length > 0 Then textSize = TextRenderer.MeasureText(g, text, font, New Size(rect.Width, Integer.MaxValue), flags)
+            Dim canStack As Boolean = image Is Nothing OrElse imageV <> textV
+            Dim room As Integer = If(canStack, rect.Width, rect.Width - imgSize.Width - gap)
+            If Not multiLine AndAlso textSize.Width > room AndAlso text.Contains(" ") AndAlso
+               text.Split(" "c).All(Function(w) TextRenderer.MeasureText(g, w, font).Width <= room) Then
+                Dim wrapFlags As TextFormatFlags = (flags And Not (TextFormatFlags.SingleLine Or TextFormatFlags.EndEllipsis)) Or TextFormatFlags.WordBreak
+                Dim wrapped As Size = TextRenderer.MeasureText(g, text, font, New Size(room, Integer.MaxValue), wrapFlags)
+                If wrapped.Height + If(canStack AndAlso image IsNot Nothing, imgSize.Height + gap, 0) <= rect.Height Then
+                    flags = wrapFlags : textSize = wrapped
+                End If
+            End If
             Dim textRect As Rectangle = rect
             If image IsNot Nothing Then
                 Dim imgRect As Rectangle
-                Dim stacked As Boolean = text.Length > 0 AndAlso imageV <> textV AndAlso imageV <> PaletteRelativeAlign.Center AndAlso
-                                         imgSize.Height + gap + textSize.Height <= rect.Height
+                Dim stacked As Boolean = text.Length > 0 AndAlso imageV <> textV AndAlso imgSize.Height + gap + textSize.Height <= rect.Height
                 If text.Length = 0 Then
                     imgRect = New Rectangle(Place(rect.X, rect.Width, imgSize.Width, If(imageH = PaletteRelativeAlign.Near AndAlso textH <> PaletteRelativeAlign.Near, PaletteRelativeAlign.Center, imageH)),
                                             Place(rect.Y, rect.Height, imgSize.Height, imageV), imgSize.Width, imgSize.Height)
                 ElseIf stacked Then
                     imgRect = New Rectangle(Place(rect.X, rect.Width, imgSize.Width, imageH), Place(rect.Y, rect.Height, imgSize.Height, imageV), imgSize.Width, imgSize.Height)
-                    If imageV = PaletteRelativeAlign.Near Then
+                    ' A centred image moves off the text's side to leave the text its room.
+                    If imageV = PaletteRelativeAlign.Near OrElse textV = PaletteRelativeAlign.Far Then
+                        imgRect.Y = Math.Min(imgRect.Y, rect.Bottom - textSize.Height - gap - imgSize.Height)
                         textRect = New Rectangle(rect.X, imgRect.Bottom + gap, rect.Width, rect.Bottom - imgRect.Bottom - gap)
                     Else
+                        imgRect.Y = Math.Max(imgRect.Y, rect.Y + textSize.Height + gap)
                         textRect = New Rectangle(rect.X, rect.Y, rect.Width, imgRect.Top - gap - rect.Y)
                     End If
                 Else
