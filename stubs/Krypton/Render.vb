@@ -149,7 +149,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             If text.Length > 0 Then textSize = TextRenderer.MeasureText(g, text, font, New Size(rect.Width, Integer.MaxValue), flags)
             Dim canStack As Boolean = image Is Nothing OrElse imageV <> textV
             Dim room As Integer = If(canStack, rect.Width, rect.Width - imgSize.Width - gap)
-            If Not multiLine AndAlso textSize.Width > room AndAlso text.Contains(" ") AndAlso
+            If Not multiLine AndAlso TextRenderer.MeasureText(g, text, font).Width > room AndAlso text.Contains(" ") AndAlso
                text.Split(" "c).All(Function(w) TextRenderer.MeasureText(g, w, font).Width <= room) Then
                 Dim wrapFlags As TextFormatFlags = (flags And Not (TextFormatFlags.SingleLine Or TextFormatFlags.EndEllipsis)) Or TextFormatFlags.WordBreak
                 Dim wrapped As Size = TextRenderer.MeasureText(g, text, font, New Size(room, Integer.MaxValue), wrapFlags)
