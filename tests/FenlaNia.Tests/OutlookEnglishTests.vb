@@ -136,6 +136,20 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub People_ShowsTheCardsBesideTheLetterIndexAgainAfterMail()
+        Dim frm = StartOutlook()
+        ' People, Mail, People: the second visit builds the cards again.
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonNavigatorMain.Pages(0)
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Application.DoEvents()
+        Dim uc = frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeContactDetailButtons_En)().Single()
+        Dim grid = uc.tlpUserControlHomeContactDetailButtons_Sub.Controls.OfType(Of TableLayoutPanel)().Single()
+        Assert.Equal(4, grid.Controls.Count)
+        Assert.True(grid.Left >= uc.tlpCharSort.Right)
+    End Sub
+
+    <Fact>
     Public Sub NewAppointment_SaveAndCloseStoresItOnTheDay()
         StartOutlook()
         dateAppointment = "12/16/2026"
