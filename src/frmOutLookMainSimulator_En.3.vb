@@ -510,12 +510,9 @@ Partial Public Class frmOutLookMainSimulator_En
                 End If
                 bolGetAllContact = False
                 bolSetSearchContact = False
-                ' Selecting Tasks and then Contacts raises the Selected handler twice, so the
-                ' contacts view is rebuilt with the current search text. Both flags are cleared
-                ' first, so the rebuild leaves the typed text in place and does not write the
-                ' placeholder back.
-                kryptonNavigatorMain.SelectedPage = kryptonPageTasks
-                kryptonNavigatorMain.SelectedPage = kryptonPageContacts
+                ' The contacts view is rebuilt with the current search text. (A detour through the
+                ' Tasks page wrote the Tasks placeholder over the typed text.)
+                DeleteUserControlHomeContactDetailButtons()
 
 
             End If

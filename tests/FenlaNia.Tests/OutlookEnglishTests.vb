@@ -65,6 +65,13 @@ Public Class OutlookEnglishTests
         frm.btnSendEmail.PerformClick()
     End Sub
 
+    ''' <summary>The grid of contact cards that the People module shows.</summary>
+    Private Shared Function CardGrid(frm As frmOutLookMainSimulator_En) As TableLayoutPanel
+        Application.DoEvents()
+        Dim uc = frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeContactDetailButtons_En)().Single()
+        Return uc.tlpUserControlHomeContactDetailButtons_Sub.Controls.OfType(Of TableLayoutPanel)().Single()
+    End Function
+
     ''' <summary>
     ''' Grades the part as the runner does.
     ''' </summary>
@@ -142,11 +149,18 @@ Public Class OutlookEnglishTests
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonNavigatorMain.Pages(0)
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
-        Application.DoEvents()
-        Dim uc = frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeContactDetailButtons_En)().Single()
-        Dim grid = uc.tlpUserControlHomeContactDetailButtons_Sub.Controls.OfType(Of TableLayoutPanel)().Single()
+        Dim grid = CardGrid(frm)
         Assert.Equal(4, grid.Controls.Count)
-        Assert.True(grid.Left >= uc.tlpCharSort.Right)
+        Assert.True(grid.Left >= CType(grid.Parent.Parent.Parent, UserControlHomeContactDetailButtons_En).tlpCharSort.Right)
+    End Sub
+
+    <Fact>
+    Public Sub People_SearchBoxShowsTheContactsWhoseNameHoldsTheText()
+        Dim frm = StartOutlook()
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.txtSearch.Text = "Hala"
+        Assert.Equal("Hala", frm.txtSearch.Text)
+        Assert.Equal({"Hala Samir Ali"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
     End Sub
 
     <Fact>
