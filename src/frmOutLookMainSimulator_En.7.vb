@@ -447,6 +447,8 @@ Partial Public Class frmOutLookMainSimulator_En
                     nxC.Tag = _dt.Rows(i).Item("fld_id")
                 End If
             Next
+            ' The groups go under their folders, as the drag and drop and the card list expect.
+            LoadGroups()
             If Not trContactsFolders.Nodes Is Nothing Then
                 trContactsFolders.ExpandAll()
             End If

@@ -54,9 +54,9 @@ Partial Public Class frmOutLookMainSimulator_En
                 SelectedNode = e.Node
                 btnHomeContactDelete.Enabled = True
             Else
-                ' Abs of the parent tag. The other path writes 0 here.
-                Me.intCurrentContactsGroup = CStr(Math.Abs(CInt(e.Node.Parent.Tag)))
-                Me.intCurrentContactsFolder = CInt(e.Node.Tag)
+                ' A group node's tag is its negated group id; its parent is the group's folder.
+                Me.intCurrentContactsGroup = CStr(Math.Abs(CInt(e.Node.Tag)))
+                Me.intCurrentContactsFolder = CInt(e.Node.Parent.Tag)
                 SelectedNode = e.Node
                 btnHomeContactDelete.Enabled = False
             End If

@@ -164,6 +164,17 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub People_FolderTreeHoldsTheGroupAndSelectingItShowsItsMembers()
+        Dim frm = StartOutlook()
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Assert.False(frm.txtContactFolderName.Visible)
+        Dim group = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
+        Assert.Equal("Training Team", group.Text)
+        frm.trContactsFolders.SelectedNode = group
+        Assert.Equal({"Saeed Mahmoud Khatib", "Asem Yousef Najjar"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+    End Sub
+
+    <Fact>
     Public Sub NewAppointment_SaveAndCloseStoresItOnTheDay()
         StartOutlook()
         dateAppointment = "12/16/2026"
