@@ -188,8 +188,11 @@ Public Class OutlookEnglishTests
     <Fact>
     Public Sub People_SearchBoxShowsTheContactsWhoseNameHoldsTheText()
         Dim frm = StartOutlook()
+        ' Through Tasks, whose placeholder stays in the box; focusing the box clears it.
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageTasks
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
-        frm.txtSearch.Text = "Hala"
+        Raise(frm.txtSearch, "OnGotFocus")
+        frm.txtSearch.Text &= "Hala"
         Assert.Equal("Hala", frm.txtSearch.Text)
         Assert.Equal({"Hala Samir Ali"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
     End Sub
