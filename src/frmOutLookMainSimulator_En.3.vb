@@ -484,7 +484,7 @@ Partial Public Class frmOutLookMainSimulator_En
             ' These strings must match the placeholders set in the Selected handler character for
             ' character, including the double spaces and the "Ctrl +E" spacing. Any other text is
             ' left as typed.
-            If txtSearch.Text.Trim = "البحث في جهات الاتصال  (Ctrl + E)" Or txtSearch.Text.Trim = "Search Contact (Ctrl +E)" Or txtSearch.Text.Trim = "البحث في علبة الوارد (Ctrl + E)" Or txtSearch.Text.Trim = "Search Current Mailbox (Ctrl + E)" Or txtSearch.Text.Trim = "البحث في التقويم  (Ctrl + E)" Or txtSearch.Text.Trim = "Search Calender (Ctrl +E)" Then
+            If txtSearch.Text.Trim = "البحث في جهات الاتصال  (Ctrl + E)" Or txtSearch.Text.Trim = "Search Contact (Ctrl +E)" Or txtSearch.Text.Trim = "البحث في علبة الوارد (Ctrl + E)" Or txtSearch.Text.Trim = "Search Current Mailbox (Ctrl + E)" Or txtSearch.Text.Trim = "البحث في التقويم  (Ctrl + E)" Or txtSearch.Text.Trim = "Search Calender (Ctrl +E)" Or txtSearch.Text.Trim = "البحث في الملاحظات  (Ctrl + E)" Or txtSearch.Text.Trim = "Search Notes (Ctrl +E)" Then
                 txtSearch.Text = ""
             End If
         Catch exp As Exception
@@ -510,12 +510,9 @@ Partial Public Class frmOutLookMainSimulator_En
                 End If
                 bolGetAllContact = False
                 bolSetSearchContact = False
-                ' Selecting Tasks and then Contacts raises the Selected handler twice, so the
-                ' contacts view is rebuilt with the current search text. Both flags are cleared
-                ' first, so the rebuild leaves the typed text in place and does not write the
-                ' placeholder back.
-                kryptonNavigatorMain.SelectedPage = kryptonPageTasks
-                kryptonNavigatorMain.SelectedPage = kryptonPageContacts
+                ' The contacts view is rebuilt with the current search text. (A detour through the
+                ' Tasks page wrote the Tasks placeholder over the typed text.)
+                DeleteUserControlHomeContactDetailButtons()
 
 
             End If

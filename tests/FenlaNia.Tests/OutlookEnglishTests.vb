@@ -84,6 +84,13 @@ Public Class OutlookEnglishTests
         frm.btnSendEmail.PerformClick()
     End Sub
 
+    ''' <summary>The grid of contact cards that the People module shows.</summary>
+    Private Shared Function CardGrid(frm As frmOutLookMainSimulator_En) As TableLayoutPanel
+        Application.DoEvents()
+        Dim uc = frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeContactDetailButtons_En)().Single()
+        Return uc.tlpUserControlHomeContactDetailButtons_Sub.Controls.OfType(Of TableLayoutPanel)().Single()
+    End Function
+
     ''' <summary>
     ''' Grades the part as the runner does.
     ''' </summary>
@@ -164,6 +171,41 @@ Public Class OutlookEnglishTests
         Assert.Equal("Omar Saleh", frm.comCalsification.Text)
         frm.btnSaveAndClose.PerformClick()
         Assert.Single(OutlookDB.GetAllContacts().Rows.Cast(Of DataRow)(), Function(r) CStr(r("cnt_FirstName")) = "Omar" AndAlso CStr(r("cnt_LastName")) = "Saleh")
+    End Sub
+
+    <Fact>
+    Public Sub People_ShowsTheCardsBesideTheLetterIndexAgainAfterMail()
+        Dim frm = StartOutlook()
+        ' People, Mail, People: the second visit builds the cards again.
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonNavigatorMain.Pages(0)
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Dim grid = CardGrid(frm)
+        Assert.Equal(4, grid.Controls.Count)
+        Assert.True(grid.Left >= CType(grid.Parent.Parent.Parent, UserControlHomeContactDetailButtons_En).tlpCharSort.Right)
+    End Sub
+
+    <Fact>
+    Public Sub People_SearchBoxShowsTheContactsWhoseNameHoldsTheText()
+        Dim frm = StartOutlook()
+        ' Through Tasks, whose placeholder stays in the box; focusing the box clears it.
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageTasks
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Raise(frm.txtSearch, "OnGotFocus")
+        frm.txtSearch.Text &= "Hala"
+        Assert.Equal("Hala", frm.txtSearch.Text)
+        Assert.Equal({"Hala Samir Ali"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+    End Sub
+
+    <Fact>
+    Public Sub People_FolderTreeHoldsTheGroupAndSelectingItShowsItsMembers()
+        Dim frm = StartOutlook()
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Assert.False(frm.txtContactFolderName.Visible)
+        Dim group = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
+        Assert.Equal("Training Team", group.Text)
+        frm.trContactsFolders.SelectedNode = group
+        Assert.Equal({"Saeed Mahmoud Khatib", "Asem Yousef Najjar"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
     End Sub
 
     <Fact>
