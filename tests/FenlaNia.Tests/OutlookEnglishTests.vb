@@ -155,9 +155,11 @@ Public Class OutlookEnglishTests
         StartOutlook()
         Dim frm As New frmCreateNewTasks_En(0)
         frm.txtSubject.Text = "Book the second hall"
+        ' A new task starts at normal priority, not started.
+        Assert.Equal("Normal", frm.cmbPriority.Text)
         frm.btnSaveAndClose.PerformClick()
-        Dim tbl As DataTable = OutlookDB.GetAllTaks()
-        Assert.Contains("Book the second hall", tbl.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Task_Subject"))))
+        Dim row = OutlookDB.GetAllTaks().Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("Task_Subject")) = "Book the second hall")
+        Assert.Equal({2, 1}, {CInt(row("Task_PriorityID")), CInt(row("Task_StatusID"))})
     End Sub
 
     <Fact>
@@ -228,9 +230,13 @@ Public Class OutlookEnglishTests
         frm.Show()
         frm.txtTo.Text = "asem@pelnevan.org"
         frm.txtSubject.Text = "Plan review"
+        ' The place and the times are fields of the window, below the subject.
+        Assert.All({frm.txtLocation, frm.cmbStartTime, frm.cmbEndTime}, Sub(c) Assert.Same(frm, c.FindForm()))
+        frm.txtLocation.Text = "First hall"
         frm.btnSendEmail.PerformClick()
         Dim tbl As DataTable = OutlookDB.getMeeting(Nothing, #12/17/2026#)
         Assert.Equal("asem@pelnevan.org", tbl.Rows(0)("mee_To"))
+        Assert.Equal("First hall", tbl.Rows(0)("mee_Location"))
     End Sub
 
     <Fact>
