@@ -6,7 +6,7 @@ Public Class frmEditProperties
     Inherits OutlookDialogForm
 
     Friend txtName As New TextBox
-    Private lblItems As New Label With {.AutoSize = True}
+    Private lblItems As New Label With {.TextAlign = ContentAlignment.MiddleLeft}
     Private txtDescription As New TextBox With {.Multiline = True}
 
     Public Sub New()

@@ -237,6 +237,23 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub RenameFolder_TheNameTypedInTheDialogRenamesTheFolder()
+        Dim frm = StartOutlook()
+        OutlookDB.InsertOutlookFolder("Reports", 4, False)
+        frm.LoadFolders(False)
+        frm.treeViewMailFolders.SelectedNode = frm.treeViewMailFolders.Nodes(0).Nodes(0).Nodes(0).Nodes(0)
+        Dim bolBoxShown As Boolean
+        AnswerNext(Of frmNewOutlookFolder)(Sub(f)
+                                               bolBoxShown = f.txtFolderName.Visible
+                                               f.txtFolderName.Text = "Reports 2026"
+                                               f.btnOK.PerformClick()
+                                           End Sub)
+        frm.cmnuItemRenameFolder.PerformClick()
+        Assert.True(bolBoxShown)
+        Assert.Equal(1, OutlookDB.GetOutFolders(0).Select("fld_Name = 'Reports 2026'").Length)
+    End Sub
+
+    <Fact>
     Public Sub Delete_MovesToDeletedItemsAndDeletingThereRemovesIt()
         Dim frm = StartOutlook()
         Dim intID As Integer = CInt(frm.lstViewMessages.Items(0).Tag)
