@@ -376,6 +376,10 @@ Partial Public Class frmOutLookMainSimulator_En
                     Else
                         txtSearch.Text = "Search Notes (Ctrl +E)"
                     End If
+                    ' As on leaving Contacts for Mail or Calendar: the next visit lists all contacts
+                    ' under the contacts placeholder, not a search for the text above.
+                    bolSetSearchContact = True
+                    bolGetAllContact = True
                     tlpListViewMessages.Visible = False
                     SplitContainerToolsInboxMessage.Panel2Collapsed = True
                     SplitContainerToolsInboxMessage.Panel1Collapsed = False
@@ -484,7 +488,7 @@ Partial Public Class frmOutLookMainSimulator_En
             ' These strings must match the placeholders set in the Selected handler character for
             ' character, including the double spaces and the "Ctrl +E" spacing. Any other text is
             ' left as typed.
-            If txtSearch.Text.Trim = "البحث في جهات الاتصال  (Ctrl + E)" Or txtSearch.Text.Trim = "Search Contact (Ctrl +E)" Or txtSearch.Text.Trim = "البحث في علبة الوارد (Ctrl + E)" Or txtSearch.Text.Trim = "Search Current Mailbox (Ctrl + E)" Or txtSearch.Text.Trim = "البحث في التقويم  (Ctrl + E)" Or txtSearch.Text.Trim = "Search Calender (Ctrl +E)" Or txtSearch.Text.Trim = "البحث في الملاحظات  (Ctrl + E)" Or txtSearch.Text.Trim = "Search Notes (Ctrl +E)" Then
+            If txtSearch.Text.Trim = "البحث في جهات الاتصال  (Ctrl + E)" Or txtSearch.Text.Trim = "Search Contact (Ctrl +E)" Or txtSearch.Text.Trim = "البحث في علبة الوارد (Ctrl + E)" Or txtSearch.Text.Trim = "Search Current Mailbox (Ctrl + E)" Or txtSearch.Text.Trim = "البحث في التقويم  (Ctrl + E)" Or txtSearch.Text.Trim = "Search Calender (Ctrl +E)" Then
                 txtSearch.Text = ""
             End If
         Catch exp As Exception

@@ -186,11 +186,14 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
-    Public Sub People_SearchBoxShowsTheContactsWhoseNameHoldsTheText()
+    Public Sub People_AfterTasksListsAllContactsAndTheSearchBoxFindsTheTypedName()
         Dim frm = StartOutlook()
-        ' Through Tasks, whose placeholder stays in the box; focusing the box clears it.
+        ' A group browsed, then Tasks (which writes its own placeholder) and People again.
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageTasks
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Assert.Equal(4, CardGrid(frm).Controls.Count)
         Raise(frm.txtSearch, "OnGotFocus")
         frm.txtSearch.Text &= "Hala"
         Assert.Equal("Hala", frm.txtSearch.Text)
