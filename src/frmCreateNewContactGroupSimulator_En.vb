@@ -419,9 +419,9 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
 
         ' Reloads the address tree and shows the Contacts page, so the main window lists the saved
         ' group.
-        frmOutLookMainSimulator.fillAddresses()
-        frmOutLookMainSimulator.trContactsFolders.ExpandAll()
-        frmOutLookMainSimulator.kryptonNavigatorMain.SelectedPage = frmOutLookMainSimulator.kryptonPageContacts
+        frmOutLookMainSimulator_En.fillAddresses()
+        frmOutLookMainSimulator_En.trContactsFolders.ExpandAll()
+        frmOutLookMainSimulator_En.kryptonNavigatorMain.SelectedPage = frmOutLookMainSimulator_En.kryptonPageContacts
         strEntryCase = ""
         ' Cleared so that removals do not carry over into the next use of this form.
         bolRemoveContact = False

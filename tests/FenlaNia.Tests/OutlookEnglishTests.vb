@@ -271,6 +271,19 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub NewContactGroup_SavedInTheSelectedFolderShowsItsCardInTheEnglishWindow()
+        Dim frm = StartOutlook()
+        strEntryCase = ""
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0)
+        Click(frm, "_btnHomeContactNewGroup")
+        Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
+        frmGroup.txtGroupName.Text = "Course team"
+        frmGroup.btnSaveAndClose.PerformClick()
+        Assert.Contains("Course team", CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+    End Sub
+
+    <Fact>
     Public Sub NewMailFolder_NamedInTheTreeIsStoredUnderTheSelectedFolder()
         Dim frm = StartOutlook()
         frm.treeViewMailFolders.SelectedNode = frm.treeViewMailFolders.Nodes(0).Nodes(0).Nodes(0)
