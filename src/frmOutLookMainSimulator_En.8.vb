@@ -44,10 +44,9 @@ Partial Public Class frmOutLookMainSimulator_En
 
     Public Sub trContactsFolders_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trContactsFolders.AfterSelect
         Try
-            ' Only tags 1 and 2 take the folder path. Every other node, including groups with
-            ' negative tags, takes the second path, which reads the parent's tag and so needs a
-            ' parent node.
-            If CInt(e.Node.Tag) > 0 And CInt(e.Node.Tag) <= 2 Then
+            ' Folders (positive tags, a new subfolder too) take the folder path. Groups, with
+            ' negative tags, take the second path, which reads the parent's tag.
+            If CInt(e.Node.Tag) > 0 Then
                 Me.intCurrentContactsFolder = CInt(e.Node.Tag)
                 ' The group number is kept as text. "0" means no group is selected.
                 Me.intCurrentContactsGroup = CStr(0)

@@ -212,6 +212,16 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub People_NewSubfolderShowsTheGroupFiledInIt()
+        Dim frm = StartOutlook()
+        OutlookDB.insertFolder("Trainers", 2)
+        OutlookDB.insertGroup("Course team", CInt(OutlookDB.getFolders().Select("fld_name = 'Trainers'")(0)("fld_id")))
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
+        Assert.Equal({"Course team"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+    End Sub
+
+    <Fact>
     Public Sub NewAppointment_SaveAndCloseStoresItOnTheDay()
         StartOutlook()
         dateAppointment = "12/16/2026"
