@@ -155,9 +155,11 @@ Public Class OutlookEnglishTests
         StartOutlook()
         Dim frm As New frmCreateNewTasks_En(0)
         frm.txtSubject.Text = "Book the second hall"
+        ' A new task starts at normal priority, not started.
+        Assert.Equal("Normal", frm.cmbPriority.Text)
         frm.btnSaveAndClose.PerformClick()
-        Dim tbl As DataTable = OutlookDB.GetAllTaks()
-        Assert.Contains("Book the second hall", tbl.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Task_Subject"))))
+        Dim row = OutlookDB.GetAllTaks().Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("Task_Subject")) = "Book the second hall")
+        Assert.Equal({2, 1}, {CInt(row("Task_PriorityID")), CInt(row("Task_StatusID"))})
     End Sub
 
     <Fact>
@@ -241,9 +243,13 @@ Public Class OutlookEnglishTests
         frm.Show()
         frm.txtTo.Text = "asem@pelnevan.org"
         frm.txtSubject.Text = "Plan review"
+        ' The place and the times are fields of the window, below the subject.
+        Assert.All({frm.txtLocation, frm.cmbStartTime, frm.cmbEndTime}, Sub(c) Assert.Same(frm, c.FindForm()))
+        frm.txtLocation.Text = "First hall"
         frm.btnSendEmail.PerformClick()
         Dim tbl As DataTable = OutlookDB.getMeeting(Nothing, #12/17/2026#)
         Assert.Equal("asem@pelnevan.org", tbl.Rows(0)("mee_To"))
+        Assert.Equal("First hall", tbl.Rows(0)("mee_Location"))
     End Sub
 
     <Fact>
@@ -302,6 +308,23 @@ Public Class OutlookEnglishTests
         Raise(frm.txtFolderName, "OnLostFocus")
         Dim row = OutlookDB.GetOutFolders(0).Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("fld_Name")) = "Courses")
         Assert.Equal(4, CInt(row("fld_Parent")))
+    End Sub
+
+    <Fact>
+    Public Sub RenameFolder_TheNameTypedInTheDialogRenamesTheFolder()
+        Dim frm = StartOutlook()
+        OutlookDB.InsertOutlookFolder("Reports", 4, False)
+        frm.LoadFolders(False)
+        frm.treeViewMailFolders.SelectedNode = frm.treeViewMailFolders.Nodes(0).Nodes(0).Nodes(0).Nodes(0)
+        Dim bolBoxShown As Boolean
+        AnswerNext(Of frmNewOutlookFolder)(Sub(f)
+                                               bolBoxShown = f.txtFolderName.Visible
+                                               f.txtFolderName.Text = "Reports 2026"
+                                               f.btnOK.PerformClick()
+                                           End Sub)
+        frm.cmnuItemRenameFolder.PerformClick()
+        Assert.True(bolBoxShown)
+        Assert.Equal(1, OutlookDB.GetOutFolders(0).Select("fld_Name = 'Reports 2026'").Length)
     End Sub
 
     <Fact>
