@@ -188,11 +188,14 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
-    Public Sub People_SearchBoxShowsTheContactsWhoseNameHoldsTheText()
+    Public Sub People_AfterTasksListsAllContactsAndTheSearchBoxFindsTheTypedName()
         Dim frm = StartOutlook()
-        ' Through Tasks, whose placeholder stays in the box; focusing the box clears it.
+        ' A group browsed, then Tasks (which writes its own placeholder) and People again.
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageTasks
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Assert.Equal(4, CardGrid(frm).Controls.Count)
         Raise(frm.txtSearch, "OnGotFocus")
         frm.txtSearch.Text &= "Hala"
         Assert.Equal("Hala", frm.txtSearch.Text)
@@ -208,6 +211,16 @@ Public Class OutlookEnglishTests
         Assert.Equal("Training Team", group.Text)
         frm.trContactsFolders.SelectedNode = group
         Assert.Equal({"Saeed Mahmoud Khatib", "Asem Yousef Najjar"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+    End Sub
+
+    <Fact>
+    Public Sub People_NewSubfolderShowsTheGroupFiledInIt()
+        Dim frm = StartOutlook()
+        OutlookDB.insertFolder("Trainers", 2)
+        OutlookDB.insertGroup("Course team", CInt(OutlookDB.getFolders().Select("fld_name = 'Trainers'")(0)("fld_id")))
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
+        Assert.Equal({"Course team"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
     End Sub
 
     <Fact>
@@ -271,6 +284,19 @@ Public Class OutlookEnglishTests
         Dim intGroupID As Integer = OutlookDB.getLastGroup()
         Assert.Equal("Course team", OutlookDB.getGroups().Select("grp_ID = " & intGroupID)(0)("grp_Name"))
         Assert.Equal(32, CInt(OutlookDB.GetByGroup(intGroupID).Rows(0)("cnt_id")))
+    End Sub
+
+    <Fact>
+    Public Sub NewContactGroup_SavedInTheSelectedFolderShowsItsCardInTheEnglishWindow()
+        Dim frm = StartOutlook()
+        strEntryCase = ""
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0)
+        Click(frm, "_btnHomeContactNewGroup")
+        Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
+        frmGroup.txtGroupName.Text = "Course team"
+        frmGroup.btnSaveAndClose.PerformClick()
+        Assert.Contains("Course team", CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
     End Sub
 
     <Fact>
