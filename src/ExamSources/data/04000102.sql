@@ -10,7 +10,7 @@ INSERT INTO Contacts (cnt_id, cnt_FirstName, cnt_middleName, cnt_LastName, cnt_T
   (32, 'Hala', 'Samir', 'Ali', 'Coordinator', 'Solneren', 'Programme Coordinator', '065553456', '0795553456', '', 'Irbid', 2, 0),
   (33, 'Layla', 'Ahmad', 'Khalil', 'Assistant Manager', 'Pelnevan', 'Assistant Manager', '065554567', '0795554567', '065554568', 'Amman', 2, 0);
 INSERT INTO ContactEmails (eml_cnt_id, eml_Address, eml_Default) VALUES (30, 'saeed@solneren.com', 1), (31, 'asem@pelnevan.org', 1), (32, 'hala@solneren.com', 1),
-  (33, 'layla.khalil@mail.example', 0), (33, 'assistant@mail.example', 1);
+  (33, 'assistant@mail.example', 1);
 INSERT INTO Messages (msgID, msgFrom, msgFromContact_ID, msgTo, msgSubject, msgBody, msgFolder, msgRead, msgRecieved, msgAccount, msgSize, msgSent) VALUES
   (30, 'hala@solneren.com', 32, 'user@mail.example', 'Course schedule', 'Hello, the course schedule for next term is attached.', 4, 1, '2026-11-20 10:05:00', 'user@mail.example', '8 KB', '2026-11-20 10:04:00'),
   (31, 'asem@pelnevan.org', 31, 'user@mail.example', 'Weekly meeting', 'A reminder of the weekly meeting on Sunday at ten.', 4, 1, '2026-11-25 08:30:00', 'user@mail.example', '6 KB', '2026-11-25 08:29:00'),
