@@ -11,7 +11,7 @@ Public Class OutlookBackstagePage
         Me.BackColor = Color.White
         Me.RightToLeft = If(bolArabic, RightToLeft.Yes, RightToLeft.No)
         Dim tlpPage As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 1, .AutoScroll = True, .Padding = New Padding(30, 20, 30, 20)}
-        tlpPage.Controls.Add(New Label With {.Text = If(bolArabic, strTitleAr, strTitleEn), .AutoSize = True,
+        tlpPage.Controls.Add(New Label With {.Text = If(bolArabic, strTitleAr, strTitleEn), .AutoSize = True, .UseMnemonic = False,
                              .Font = New Font("Segoe UI Light", 24), .ForeColor = Color.FromArgb(0, 114, 198), .Margin = New Padding(0, 0, 0, 20)})
         ' Each entry is a row of four strings: Arabic heading, Arabic text, English heading, English text.
         For i = 0 To arrEntries.GetLength(0) - 1

@@ -266,7 +266,8 @@ Namespace ComponentFactory.Krypton.Toolkit
             Dim s = CurrentPaintState
             Dim st = StateFor(s)
             Dim com = _stateCommon
-            Dim lowProfile = _buttonStyle = ButtonStyle.LowProfile
+            ' A navigator's overflow button, as a low-profile one, shows back and border only when hot, pressed or checked.
+            Dim lowProfile = _buttonStyle = ButtonStyle.LowProfile OrElse _buttonStyle = ButtonStyle.NavigatorOverflow
             Dim quiet = (s = PaintState.Normal OrElse s = PaintState.Disabled) AndAlso Not ShowsChecked
             Dim r As New Rectangle(0, 0, Width, Height)
 
