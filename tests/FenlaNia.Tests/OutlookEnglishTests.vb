@@ -50,6 +50,25 @@ Public Class OutlookEnglishTests
         frm.lstViewMessages.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.Tag) = intMessageID).Selected = True
     End Sub
 
+    ''' <summary>Runs the action on the next form of this type once it is shown (a modal dialog blocks until then).</summary>
+    Private Shared Sub AnswerNext(Of T As Form)(action As Action(Of T))
+        Dim tmr As New Timer With {.Interval = 50, .Enabled = True}
+        AddHandler tmr.Tick, Sub()
+                                 Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                 If frm Is Nothing Then Exit Sub
+                                 tmr.Dispose()
+                                 action(frm)
+                             End Sub
+    End Sub
+
+    ''' <summary>Opens the move/copy dialog from the message's menu item, picks the folder and presses OK.</summary>
+    Private Shared Sub ToFolder(mnuItem As ToolStripMenuItem, intFolder As Integer)
+        mnuItem.PerformClick()
+        Dim frmPick = Application.OpenForms.OfType(Of frmEdit)().Single()
+        frmPick.treeFolders.SelectedNode = frmPick.getParentNode(intFolder, frmPick.treeFolders)
+        frmPick.btnOK.PerformClick()
+    End Sub
+
     Private Shared Function LastCompose() As frmCreateMessageSimulator_En
         Return Application.OpenForms.OfType(Of frmCreateMessageSimulator_En)().Last()
     End Function
@@ -64,6 +83,13 @@ Public Class OutlookEnglishTests
         frm.rtbMessageBody.Text = strBody & frm.rtbMessageBody.Text
         frm.btnSendEmail.PerformClick()
     End Sub
+
+    ''' <summary>The grid of contact cards that the People module shows.</summary>
+    Private Shared Function CardGrid(frm As frmOutLookMainSimulator_En) As TableLayoutPanel
+        Application.DoEvents()
+        Dim uc = frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeContactDetailButtons_En)().Single()
+        Return uc.tlpUserControlHomeContactDetailButtons_Sub.Controls.OfType(Of TableLayoutPanel)().Single()
+    End Function
 
     ''' <summary>
     ''' Grades the part as the runner does.
@@ -156,6 +182,54 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub People_ShowsTheCardsBesideTheLetterIndexAgainAfterMail()
+        Dim frm = StartOutlook()
+        ' People, Mail, People: the second visit builds the cards again.
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonNavigatorMain.Pages(0)
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Dim grid = CardGrid(frm)
+        Assert.Equal(4, grid.Controls.Count)
+        Assert.True(grid.Left >= CType(grid.Parent.Parent.Parent, UserControlHomeContactDetailButtons_En).tlpCharSort.Right)
+    End Sub
+
+    <Fact>
+    Public Sub People_AfterTasksListsAllContactsAndTheSearchBoxFindsTheTypedName()
+        Dim frm = StartOutlook()
+        ' A group browsed, then Tasks (which writes its own placeholder) and People again.
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageTasks
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Assert.Equal(4, CardGrid(frm).Controls.Count)
+        Raise(frm.txtSearch, "OnGotFocus")
+        frm.txtSearch.Text &= "Hala"
+        Assert.Equal("Hala", frm.txtSearch.Text)
+        Assert.Equal({"Hala Samir Ali"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+    End Sub
+
+    <Fact>
+    Public Sub People_FolderTreeHoldsTheGroupAndSelectingItShowsItsMembers()
+        Dim frm = StartOutlook()
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Assert.False(frm.txtContactFolderName.Visible)
+        Dim group = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
+        Assert.Equal("Training Team", group.Text)
+        frm.trContactsFolders.SelectedNode = group
+        Assert.Equal({"Saeed Mahmoud Khatib", "Asem Yousef Najjar"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+    End Sub
+
+    <Fact>
+    Public Sub People_NewSubfolderShowsTheGroupFiledInIt()
+        Dim frm = StartOutlook()
+        OutlookDB.insertFolder("Trainers", 2)
+        OutlookDB.insertGroup("Course team", CInt(OutlookDB.getFolders().Select("fld_name = 'Trainers'")(0)("fld_id")))
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
+        Assert.Equal({"Course team"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+    End Sub
+
+    <Fact>
     Public Sub NewAppointment_SaveAndCloseStoresItOnTheDay()
         StartOutlook()
         dateAppointment = "12/16/2026"
@@ -198,18 +272,37 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
-    Public Sub NewContactGroup_SaveAndCloseFilesItsMembersUnderIt()
-        StartOutlook()
+    Public Sub NewContactGroup_MemberPickedInTheAddressBookIsFiledUnderIt()
+        Dim frm = StartOutlook()
         strEntryCase = ""
-        Dim frm = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
-        frm.Show()
-        frm.txtGroupName.Text = "Course team"
-        ' The member the address book would add: Hala, contact 32.
-        frm.lstViewMembers.Items.Add(New ListViewItem("Hala Samir Ali") With {.Tag = 32})
-        frm.btnSaveAndClose.PerformClick()
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Click(frm, "_btnHomeContactNewGroup")
+        Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
+        frmGroup.txtGroupName.Text = "Course team"
+        ' In the address book: Hala (contact 32), Members ->, OK.
+        AnswerNext(Of frmAddressBook)(Sub(book)
+                                          book.lstContacts.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.Tag) = 32).Selected = True
+                                          book.btnMembers.PerformClick()
+                                          book.btnOk.PerformClick()
+                                      End Sub)
+        frmGroup.tsAddressBook.PerformClick()
+        frmGroup.btnSaveAndClose.PerformClick()
         Dim intGroupID As Integer = OutlookDB.getLastGroup()
         Assert.Equal("Course team", OutlookDB.getGroups().Select("grp_ID = " & intGroupID)(0)("grp_Name"))
         Assert.Equal(32, CInt(OutlookDB.GetByGroup(intGroupID).Rows(0)("cnt_id")))
+    End Sub
+
+    <Fact>
+    Public Sub NewContactGroup_SavedInTheSelectedFolderShowsItsCardInTheEnglishWindow()
+        Dim frm = StartOutlook()
+        strEntryCase = ""
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0)
+        Click(frm, "_btnHomeContactNewGroup")
+        Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
+        frmGroup.txtGroupName.Text = "Course team"
+        frmGroup.btnSaveAndClose.PerformClick()
+        Assert.Contains("Course team", CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
     End Sub
 
     <Fact>
@@ -221,6 +314,23 @@ Public Class OutlookEnglishTests
         Raise(frm.txtFolderName, "OnLostFocus")
         Dim row = OutlookDB.GetOutFolders(0).Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("fld_Name")) = "Courses")
         Assert.Equal(4, CInt(row("fld_Parent")))
+    End Sub
+
+    <Fact>
+    Public Sub RenameFolder_TheNameTypedInTheDialogRenamesTheFolder()
+        Dim frm = StartOutlook()
+        OutlookDB.InsertOutlookFolder("Reports", 4, False)
+        frm.LoadFolders(False)
+        frm.treeViewMailFolders.SelectedNode = frm.treeViewMailFolders.Nodes(0).Nodes(0).Nodes(0).Nodes(0)
+        Dim bolBoxShown As Boolean
+        AnswerNext(Of frmNewOutlookFolder)(Sub(f)
+                                               bolBoxShown = f.txtFolderName.Visible
+                                               f.txtFolderName.Text = "Reports 2026"
+                                               f.btnOK.PerformClick()
+                                           End Sub)
+        frm.cmnuItemRenameFolder.PerformClick()
+        Assert.True(bolBoxShown)
+        Assert.Equal(1, OutlookDB.GetOutFolders(0).Select("fld_Name = 'Reports 2026'").Length)
     End Sub
 
     <Fact>
@@ -256,6 +366,23 @@ Public Class OutlookEnglishTests
             Click(frm, "_btnDelete")
         End Using
         Assert.Equal(0, OutlookDB.GetOneMessage(intID).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub MoveToFolder_PutsTheSelectedMessageInTheChosenFolder()
+        Dim frm = StartOutlook()
+        SelectMessage(frm, 31)
+        ToFolder(frm.cmnuItemMoveToFolder, 9)
+        Assert.Equal(9, CInt(OutlookDB.GetOneMessage(31).Rows(0)("msgFolder")))
+    End Sub
+
+    <Fact>
+    Public Sub CopyToFolder_PutsACopyInTheChosenFolderAndKeepsTheMessage()
+        Dim frm = StartOutlook()
+        SelectMessage(frm, 31)
+        ToFolder(frm.cmnuItemCopyToFolder, 9)
+        Assert.Equal(4, CInt(OutlookDB.GetOneMessage(31).Rows(0)("msgFolder")))
+        Assert.Equal("Weekly meeting", CStr(OutlookDB.GetMessages(9).Rows(0)("msgSubject")))
     End Sub
 
     <Fact>
