@@ -325,11 +325,13 @@ Partial Public Class frmCreateMessageSimulator
 
             Dim fileResult As DialogResult = fileBrowse.ShowDialog()
             If fileResult = Windows.Forms.DialogResult.OK Then
-                strAttachment = strAttachment & fileBrowse.FileName & ";"
+                ' The path with the Windows separators the program's own paths use (Mono's dialog gives "/").
+                Dim strFile As String = fileBrowse.FileName.Replace("/", "\")
+                strAttachment = strAttachment & strFile & ";"
 
                 ' The list shows the part after the last "\" only, and the icon cache is keyed by
                 ' that name. A second file with the same name reuses the first icon.
-                aTmp = fileBrowse.FileName.Split("\")
+                aTmp = strFile.Split("\")
                 sSrc = aTmp(aTmp.Length - 1)
 
                 lvwItems = lstViewAttach.Items.Add(sSrc)
