@@ -266,6 +266,20 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub NavigationOptions_HeaderButtonOpensTheMenuThatShowsTheNotes()
+        Dim frm = StartOutlook()
+        Dim nav = frm.kryptonNavigatorMain
+        nav.SelectedPage = nav.Pages.Single(Function(p) p.Name = "btnNavagitionOptions")
+        ' The one header button that shows a mark is the page's, whose menu leads to Notes.
+        nav.Controls.OfType(Of Button)().Single(Function(b) b.Visible AndAlso b.Text <> "").PerformClick()
+        Assert.True(frm.cmsNavigationOption.Visible)
+        frm.tsmNotes.PerformClick()
+        Assert.True(frm.tabHomeNote.Visible)
+        Dim cards = frm.pnlListViewMessages.Controls.OfType(Of TableLayoutPanel)().SelectMany(Function(t) t.Controls.OfType(Of UserControlHomeNoteDetailsButton_En)())
+        Assert.Equal(2, cards.Count())
+    End Sub
+
+    <Fact>
     Public Sub NewContactGroup_MemberPickedInTheAddressBookIsFiledUnderIt()
         Dim frm = StartOutlook()
         strEntryCase = ""
