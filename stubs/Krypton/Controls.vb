@@ -78,9 +78,9 @@ Namespace ComponentFactory.Krypton.Toolkit
             If ContextMenuStrip IsNot Nothing Then ContextMenuStrip.Show(shownOn, New Point(0, shownOn.Height))
         End Sub
 
-        ''' <summary>A flat WinForms button showing this spec; "..." marks one that opens a menu or, having no image, is handled (images may be blank placeholders).</summary>
+        ''' <summary>A flat WinForms button showing this spec; "..." marks one that opens a menu or is handled (its image may be a blank placeholder).</summary>
         Friend Function MakeButton() As Button
-            Dim b As New Button With {.FlatStyle = FlatStyle.Flat, .Image = Image, .Text = If(ContextMenuStrip IsNot Nothing OrElse (Image Is Nothing AndAlso ClickEvent IsNot Nothing), "...", ""),
+            Dim b As New Button With {.FlatStyle = FlatStyle.Flat, .Image = Image, .Text = If(ContextMenuStrip IsNot Nothing OrElse ClickEvent IsNot Nothing, "...", ""),
                                       .Width = If(Image IsNot Nothing, Image.Width + 6, 20), .TabStop = False, .Cursor = Cursors.Default}
             b.FlatAppearance.BorderSize = 0
             AddHandler b.Click, Sub() PerformClick(b)
