@@ -8,7 +8,7 @@ Public Class frmFolder
 
     End Sub
 
-    Private Sub frmFolder_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmFolder_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.Shown
         Dim pnode As New TreeNode
 
         ' Only indexes 0 and 3 look up a preselected parent.

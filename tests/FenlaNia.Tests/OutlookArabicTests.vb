@@ -226,9 +226,11 @@ Public Class OutlookArabicTests
     ''' <summary>Names a new folder in the Inbox through the new-folder dialog.</summary>
     Private Shared Sub NewFolderInInbox(ByVal strName As String)
         Using frm As New frmFolder
+            ' As the window's New Folder button opens it: on the Inbox, for mail items.
+            intNodeID = 4
+            frm.cmbFolderContentsType.SelectedIndex = 3
             frm.Show()
             frm.txtFolderName.Text = strName
-            frm.trFolderSelect.SelectedNode = FindNode(frm.trFolderSelect.Nodes, 4)
             frm.btnOK.PerformClick()
         End Using
     End Sub

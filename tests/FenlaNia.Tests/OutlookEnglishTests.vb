@@ -311,6 +311,23 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub NewFolderDialog_OpensOnTheSelectedFolderAndStoresTheFolderUnderIt()
+        Dim frm = StartOutlook()
+        frm.treeViewMailFolders.SelectedNode = frm.treeViewMailFolders.Nodes(0).Nodes(0).Nodes(0)
+        AnswerNext(Of frmFolder)(Sub(f)
+                                     Application.DoEvents()
+                                     If f.trFolderSelect.SelectedNode Is Nothing Then
+                                         f.btnCancle.PerformClick()
+                                     Else
+                                         f.txtFolderName.Text = "Projects"
+                                         f.btnOK.PerformClick()
+                                     End If
+                                 End Sub)
+        Raise(frm.btnNewFolder, "OnClick")
+        Assert.Equal(4, CInt(OutlookDB.GetOutFolders(0).Select("fld_Name = 'Projects'")(0)("fld_Parent")))
+    End Sub
+
+    <Fact>
     Public Sub RenameFolder_TheNameTypedInTheDialogRenamesTheFolder()
         Dim frm = StartOutlook()
         OutlookDB.InsertOutlookFolder("Reports", 4, False)
