@@ -565,6 +565,10 @@ Public Class OutlookDB
         Execute("update Layout set layout_status = ? where layout_id = ?", bolStatus, intLayoutID)
     End Sub
 
+    Public Shared Function getSignatures() As DataTable
+        Return SelectRows("select * from Signatures order by Sig_ID")
+    End Function
+
     Public Shared Function getSignatureDetailsBySignatureName(ByVal strName As String) As DataTable
         Return SelectRows("select * from Signatures where Sig_Name = ?", strName)
     End Function

@@ -29,6 +29,10 @@ Public Class frmSignature
         AddRow("حساب البريد الإلكتروني:", "E-mail account:", cmbMailACount)
         tblDefaults.Columns.Add("SigName")
         tblDefaults.Rows.Add(Tr("(بلا)", "(none)"))
+        For Each row As DataRow In OutlookDB.getSignatures().Rows
+            lstSignatures.Items.Add(CStr(row("Sig_Name")))
+            tblDefaults.Rows.Add(CStr(row("Sig_Name")))
+        Next
         For Each cmb In {cmbNewMessages, cmbRepliesAndForwards}
             cmb.DataSource = New DataView(tblDefaults)
             cmb.DisplayMember = "SigName"

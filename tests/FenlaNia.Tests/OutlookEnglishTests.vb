@@ -348,6 +348,20 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub Signatures_ListTheStoredSignatureAndRenameIt()
+        StartOutlook()
+        Dim frmSign As New frmSignature
+        frmSign.Show()
+        frmSign.lstSignatures.SelectedItem = "My signature"
+        AnswerNext(Of frmSignatureName)(Sub(f)
+                                            f.txtSignatureName.Text = "Work"
+                                            f.btnOk.PerformClick()
+                                        End Sub)
+        frmSign.btnRename.PerformClick()
+        Assert.Equal(1, OutlookDB.getSignatureDetailsBySignatureName("Work").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub RenameFolder_TheNameTypedInTheDialogRenamesTheFolder()
         Dim frm = StartOutlook()
         OutlookDB.InsertOutlookFolder("Reports", 4, False)
