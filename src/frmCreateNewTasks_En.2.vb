@@ -77,6 +77,14 @@ Partial Public Class frmCreateNewTasks_En
 
     End Sub
 
+    ''' <summary>
+    ''' The File tab stretches the ribbon over the window to show the backstage menu, as the
+    ''' compose window does; every other tab gives the ribbon back its 116 pixels.
+    ''' </summary>
+    Private Sub tabCtrlMainMenu_Selected(sender As Object, e As ComponentFactory.Krypton.Navigator.KryptonPageEventArgs) Handles tabCtrlMainMenu.Selected
+        tabCtrlMainMenu.Height = If(tabCtrlMainMenu.SelectedPage Is tabFile, Me.Height - 40, 116)
+    End Sub
+
     Private Sub frmCreateNewTasks_En_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
             ' This resets the shared task id so a closed form's id is not reused.

@@ -157,6 +157,18 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub OpenMessage_FileTabCoversTheWindow()
+        ' The File tab's menu (its Close button among them) needs the ribbon stretched over the
+        ' viewer; any other tab gives the ribbon its height back.
+        StartOutlook()
+        Dim viewer As New frmOpenMessageSimulator_En(4, 35)
+        viewer.tabCtrlMainMenu.SelectedPage = viewer.tabFile
+        Assert.Equal(viewer.Height - 40, viewer.tabCtrlMainMenu.Height)
+        viewer.tabCtrlMainMenu.SelectedIndex = 1
+        Assert.Equal(116, viewer.tabCtrlMainMenu.Height)
+    End Sub
+
+    <Fact>
     Public Sub NewTask_SaveAndCloseStoresTheTask()
         StartOutlook()
         Dim frm As New frmCreateNewTasks_En(0)
