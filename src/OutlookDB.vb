@@ -589,6 +589,10 @@ Public Class OutlookDB
                 "values (?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", bolFromSender, intSenderContactID, bolSubject, strSubject, bolSentTo, intSentToContactID, bolAlert, bolSound, bolMove, intFolderID)
     End Sub
 
+    Public Shared Function getRules() As DataTable
+        Return SelectRows("select * from Rules order by rule_ID")
+    End Function
+
     Public Shared Function getTip() As DataTable
         Return SelectRows("select * from Tips order by tip_ID")
     End Function

@@ -362,6 +362,23 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub ManageRules_ListsTheRuleMadeWithNewRule()
+        Dim frm = StartOutlook()
+        SelectMessage(frm, 35)
+        Dim frmRules As New frmMessageRules
+        frmRules.Show()
+        AnswerNext(Of frmCreateRule)(Sub(f)
+                                         f.chkbSenderEmail.Checked = True
+                                         f.chkbAlertWindows.Checked = True
+                                         Using objAnswerer As New MessageAnswerer
+                                             CType(f.Controls.Find("btnOk", True)(0), Button).PerformClick()
+                                         End Using
+                                     End Sub)
+        frmRules.btnNewRule.PerformClick()
+        Assert.Equal({"from Hala Samir Ali: display an alert"}, frmRules.lstRules.Items.Cast(Of String)())
+    End Sub
+
+    <Fact>
     Public Sub RenameFolder_TheNameTypedInTheDialogRenamesTheFolder()
         Dim frm = StartOutlook()
         OutlookDB.InsertOutlookFolder("Reports", 4, False)
