@@ -65,6 +65,9 @@ Public Class frmSignature
         Dim strName As String = frmSignatureName.txtSignatureName.Text.Trim
         frmSignatureName.Dispose()
         If strName = "" OrElse OutlookDB.getSignatureDetailsBySignatureName(strName).Rows.Count = 0 Then Exit Sub
+        ' A change of the bound list clears the combos' choice under Mono, so it is put back after.
+        Dim arrCombos() As ComboBox = {cmbNewMessages, cmbRepliesAndForwards}
+        Dim arrDefaults() As Object = {cmbNewMessages.SelectedValue, cmbRepliesAndForwards.SelectedValue}
         If strOldName <> "" Then
             lstSignatures.Items.Remove(strOldName)
             For Each row As DataRow In tblDefaults.Rows
@@ -76,5 +79,9 @@ Public Class frmSignature
             If strOldName = "" Then tblDefaults.Rows.Add(strName)
         End If
         lstSignatures.SelectedItem = strName
+        For i As Integer = 0 To 1
+            arrCombos(i).SelectedIndex = -1
+            arrCombos(i).SelectedValue = If(strOldName <> "" AndAlso strOldName.Equals(arrDefaults(i)), strName, arrDefaults(i))
+        Next
     End Sub
 End Class

@@ -362,6 +362,21 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub Signatures_NewKeepsTheChosenDefaults()
+        StartOutlook()
+        Dim frmSign As New frmSignature
+        frmSign.Show()
+        frmSign.cmbNewMessages.SelectedValue = "My signature"
+        AnswerNext(Of frmSignatureName)(Sub(f)
+                                            f.txtSignatureName.Text = "Work"
+                                            f.btnOk.PerformClick()
+                                        End Sub)
+        frmSign.btnNew.PerformClick()
+        Assert.Equal("My signature", frmSign.cmbNewMessages.SelectedValue)
+        Assert.Equal("(none)", frmSign.cmbRepliesAndForwards.SelectedValue)
+    End Sub
+
+    <Fact>
     Public Sub ManageRules_ListsTheRuleMadeWithNewRule()
         Dim frm = StartOutlook()
         SelectMessage(frm, 35)
