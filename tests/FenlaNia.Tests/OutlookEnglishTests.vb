@@ -360,21 +360,7 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
-    Public Sub Signatures_ListTheStoredSignatureAndRenameIt()
-        StartOutlook()
-        Dim frmSign As New frmSignature
-        frmSign.Show()
-        frmSign.lstSignatures.SelectedItem = "My signature"
-        AnswerNext(Of frmSignatureName)(Sub(f)
-                                            f.txtSignatureName.Text = "Work"
-                                            f.btnOk.PerformClick()
-                                        End Sub)
-        frmSign.btnRename.PerformClick()
-        Assert.Equal(1, OutlookDB.getSignatureDetailsBySignatureName("Work").Rows.Count)
-    End Sub
-
-    <Fact>
-    Public Sub Signatures_NewKeepsTheChosenDefaults()
+    Public Sub Signatures_NewKeepsTheChosenDefaultsAndRenameRenamesTheStoredOne()
         StartOutlook()
         Dim frmSign As New frmSignature
         frmSign.Show()
@@ -386,6 +372,14 @@ Public Class OutlookEnglishTests
         frmSign.btnNew.PerformClick()
         Assert.Equal("My signature", frmSign.cmbNewMessages.SelectedValue)
         Assert.Equal("(none)", frmSign.cmbRepliesAndForwards.SelectedValue)
+        frmSign.lstSignatures.SelectedItem = "My signature"
+        AnswerNext(Of frmSignatureName)(Sub(f)
+                                            f.txtSignatureName.Text = "Personal"
+                                            f.btnOk.PerformClick()
+                                        End Sub)
+        frmSign.btnRename.PerformClick()
+        Assert.Equal(1, OutlookDB.getSignatureDetailsBySignatureName("Personal").Rows.Count)
+        Assert.Equal("Personal", frmSign.cmbNewMessages.SelectedValue)
     End Sub
 
     <Fact>
