@@ -47,17 +47,7 @@ Public Class OutlookArabicTests
     ''' the test until then).
     ''' </summary>
     Private Shared Sub AnswerNext(strForm As String, action As Action(Of Form))
-        Dim tmr As New Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 For Each frm As Form In Application.OpenForms
-                                     If frm.Name = strForm AndAlso frm.Visible Then
-                                         tmr.Stop()
-                                         action(frm)
-                                         Exit For
-                                     End If
-                                 Next
-                             End Sub
-        tmr.Start()
+        NextDialog.AnswerNext(action, Function(f) f.Name = strForm)
     End Sub
 
     Private Shared Sub Press(frm As Form, strButton As String)
@@ -79,17 +69,7 @@ Public Class OutlookArabicTests
 
     ''' <summary>Answers the next message box with the button of this result.</summary>
     Private Shared Sub AnswerMessageBox(ByVal enmResult As DialogResult)
-        Dim tmr As New Timer With {.Interval = 50}
-        AddHandler tmr.Tick, Sub()
-                                 For Each frm As Form In Application.OpenForms
-                                     If frm.GetType().Name = "MessageBoxForm" AndAlso frm.Visible Then
-                                         tmr.Stop()
-                                         frm.DialogResult = enmResult
-                                         Exit For
-                                     End If
-                                 Next
-                             End Sub
-        tmr.Start()
+        NextDialog.AnswerNext(Of Form)(Sub(f) f.DialogResult = enmResult, Function(f) f.GetType().Name = "MessageBoxForm")
     End Sub
 
     Private Shared Function FindNode(ByVal nodes As TreeNodeCollection, ByVal intTag As Integer) As TreeNode

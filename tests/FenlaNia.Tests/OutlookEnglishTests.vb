@@ -50,17 +50,6 @@ Public Class OutlookEnglishTests
         frm.lstViewMessages.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.Tag) = intMessageID).Selected = True
     End Sub
 
-    ''' <summary>Runs the action on the next form of this type once it is shown (a modal dialog blocks until then).</summary>
-    Private Shared Sub AnswerNext(Of T As Form)(action As Action(Of T))
-        Dim tmr As New Timer With {.Interval = 50, .Enabled = True}
-        AddHandler tmr.Tick, Sub()
-                                 Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
-                                 If frm Is Nothing Then Exit Sub
-                                 tmr.Dispose()
-                                 action(frm)
-                             End Sub
-    End Sub
-
     ''' <summary>Opens the move/copy dialog from the message's menu item, picks the folder and presses OK.</summary>
     Private Shared Sub ToFolder(mnuItem As ToolStripMenuItem, intFolder As Integer)
         mnuItem.PerformClick()
