@@ -73,12 +73,10 @@ Partial Public Class InternetMain11
         If bolNewTab = True Then
             bolNewTab = False
             ' The checked ToolStripButton is the active tab. It takes the new address as its text
-            ' and name, and it is unchecked.
+            ' and name, and stays checked.
             For Each itemU In tsAddressBar.Items
                 If TypeOf itemU Is System.Windows.Forms.ToolStripButton Then
                     If itemU.Checked = True Then
-                        itemU.Checked = False
-                        itemU.CheckState = False
                         itemU.Text = strMsg
                         itemU.Name = strMsg
                     Else
@@ -99,8 +97,6 @@ Partial Public Class InternetMain11
                 For Each itemT In tsAddressBar.Items
                     If TypeOf itemT Is System.Windows.Forms.ToolStripButton Then
                         If itemT.Checked = True Then
-                            itemT.Checked = False
-                            itemT.CheckState = False
                             itemT.Text = strMsg
                             itemT.Name = strMsg
 
@@ -417,7 +413,7 @@ Partial Public Class InternetMain11
         CheckEnable()
     End Sub
 
-    Private Sub tsbtnHome_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnHome.Click
+    Private Sub tsbtnHome_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnHome.Click, HomeToolStripMenuItem.Click
         NavigateWeb(objOptions.HomePage)
         LastAction = eURLAction.NoAction
     End Sub

@@ -380,11 +380,12 @@ Partial Public Class InternetMain11
     End Sub
 
     ''' <summary>
-    ''' The form stands centred above the exam bar, as the Outlook simulator forms do.
+    ''' The form spans the screen's width above the exam bar, as the Outlook simulator forms do.
     ''' </summary>
     Private Sub SetSizeOfMe()
         Try
-            Me.Location = New Point((My.Computer.Screen.Bounds.Width - Me.Width) / 2, 0)
+            Me.Location = New Point(0, 0)
+            Me.Width = My.Computer.Screen.Bounds.Width
             Me.Height = (My.Computer.Screen.Bounds.Height - frmExams.Height) - 30
         Catch ex As Exception
         End Try
@@ -610,6 +611,18 @@ Partial Public Class InternetMain11
             txtAddress_Click(sender, e)
             cmsControlTabs.Show(Cursor.Position)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Right-clicking Back or Forward opens its list of pages, as conMnuBack_Opening and
+    ''' conMnuForward_Opening fill it.
+    ''' </summary>
+    Private Sub tsbtnBack_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles tsbtnBack.MouseUp
+        If e.Button = MouseButtons.Right Then conMnuBack.Show(Cursor.Position)
+    End Sub
+
+    Private Sub tsbtnForward_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles tsbtnForward.MouseUp
+        If e.Button = MouseButtons.Right Then conMnuForward.Show(Cursor.Position)
     End Sub
 
     ''' <summary>

@@ -189,6 +189,7 @@ Public Class frmAddToFavorites11
 
             'Call the Get Selected Item sub to display the text in the button.
             Call GetSelectedMenueItems(tsmFavorites.Text, tsmFavorites.Image)
+            intParentFolder = tsmFavorites.Tag
 
             Dim tsmFolder As ToolStripMenuItem
             For intRowIdx As Integer = 0 To tblFolders.Rows.Count - 1

@@ -23,7 +23,11 @@ CREATE TABLE URLLinks (Url TEXT COLLATE NOCASE, AUrl TEXT COLLATE NOCASE, urlLoc
 CREATE TABLE NewTabs (NewTabID INTEGER PRIMARY KEY AUTOINCREMENT, NewTabHeader TEXT COLLATE NOCASE, NewTabUrl TEXT COLLATE NOCASE, OpNewTab INTEGER, OpNewOpenTab INTEGER);
 
 INSERT INTO favFolders (fldID, fldName, fldParentID) VALUES (1, 'Links', 0);
-INSERT INTO InternetOptions VALUES (1, 'http://www.agcaitc.com/', 1, 1, 1, 0, 20, 250, 0, 2, 1, 2, 4, 1, 0, 0, 1, 0);
+INSERT INTO ArchFolders (fldID, fldName, fldParentID) VALUES (1, 'Last Week', 0), (2, 'Today', 0), (3, 'الأسبوع الماضي', 0), (4, 'اليوم', 0);
+INSERT INTO Archives (archHeader, archURL, archParentFolder) VALUES ('AKMS', 'http://www.akms.org/default_en_true', 1), ('TAG Academies', 'http://www.tag-academies.com/default_en_true', 1),
+  ('Home', 'http://www.agcaitc.com/default_en_true', 2), ('سولنرن', 'http://www.solneren.com/default_ar_true', 3), ('زنلدكس', 'http://www.zenledex.org/default_ar_true', 3),
+  ('الصفحة الرئيسية', 'http://www.agcaitc.com/default_ar_true', 4);
+INSERT INTO InternetOptions VALUES (1, 'http://www.agcaitc.com/', 1, 1, 1, 0, 20, 250, 0, 5, 5, 10, 20, 1, 0, 0, 1, 0);
 INSERT INTO PageSetup VALUES (1, '&w&bPage &p of &P', '&u&b&d', 0, 19, 19, 19, 19, 0, 1, 1, 0, 4, 2, 0, 6);
 INSERT INTO ExplorerHeaderFooter VALUES (0, '-Empty-', '-فارغ-'), (1, 'Title', 'العنوان'), (2, 'URL', 'عنوان URL'), (3, 'Page #', 'رقم الصفحة'),
   (4, 'Page # of total pages', 'رقم الصفحة من إجمالي الصفحات'), (5, 'Total pages', 'إجمالي الصفحات'), (6, 'Date in short format', 'التاريخ بتنسيق قصير'),
