@@ -1,13 +1,12 @@
+' Stand-in for the browser engine of the WebBrowser control (the browser simulator's WebBrowser1),
+' which shows nothing under Mono here (Navigate leaves Url empty and raises no events). PageBrowser
+' loads a local page of the simulator (src/htmlpages_ar, src/htmlpages_en), raises Navigating and
+' DocumentCompleted as WebBrowser does, and shows the page plainly: its text, with its links as
+' clickable link areas. Link clicks do not navigate by themselves: they raise the link's MouseUp,
+' which the browser form handles.
 Imports System.IO
 Imports System.Text.RegularExpressions
 
-''' <summary>
-''' STAND-IN for the browser engine of the WebBrowser control, which shows nothing under Mono here
-''' (Navigate leaves Url empty and raises no events). PageBrowser loads a local page, raises
-''' Navigating and DocumentCompleted as WebBrowser does, and shows the page plainly: its text, with
-''' its links as clickable link areas. Link clicks do not navigate by themselves: they raise the
-''' link's MouseUp, which the browser form handles.
-''' </summary>
 Public Class PageBrowser
     Inherits Panel
 
@@ -52,13 +51,6 @@ Public Class PageBrowser
         Get
             If mDocument Is Nothing Then Return ""
             Return mDocument.Html
-        End Get
-    End Property
-
-    Public ReadOnly Property DocumentTitle As String
-        Get
-            If mDocument Is Nothing Then Return ""
-            Return mDocument.Title
         End Get
     End Property
 
@@ -119,18 +111,15 @@ Public Class PageBrowser
     End Class
 End Class
 
-''' <summary>The loaded page: its html, title, plain text and links.</summary>
+''' <summary>The loaded page: its html, plain text and links.</summary>
 Public Class PageDocument
     Public ReadOnly Html As String
-    Public ReadOnly Title As String = ""
     Public ReadOnly Text As String
     Public ReadOnly Links As New List(Of PageLink)
 
     ''' <summary>Links are kept as absolute addresses, resolved against the page's own address.</summary>
     Public Sub New(ByVal strHtml As String, ByVal objUrl As Uri)
         Html = strHtml
-        Dim m As Match = Regex.Match(strHtml, "<title>(.*?)</title>", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
-        If m.Success Then Title = Net.WebUtility.HtmlDecode(m.Groups(1).Value.Trim)
         Dim body As String = Regex.Replace(strHtml, "<head>.*?</head>", "", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         body = Regex.Replace(body, "\s+", " ")
         body = Regex.Replace(body, "<(br|/p|/h\d|/li|/div|/tr|/title)[^>]*>", vbLf, RegexOptions.IgnoreCase)

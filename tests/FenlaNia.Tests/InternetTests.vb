@@ -69,8 +69,49 @@ Public Class InternetTests
             frm.cmbAddress.Text = "www.akms.org"
             frm.btnGo.Tag = 1
             frm.btnGo.PerformClick()
-            Assert.Equal("AKMS", frm.WebBrowser1.DocumentTitle)
+            Assert.Equal("http://www.akms.org/default_en_true", frm.cmbAddress.Text)
             Assert.NotEqual(0, InternetDB.GetHistoryPageID("akms_en_true.htm"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HistoryView_OpensAnArchivedPageAndRecordsItsVisitAsFromTheArchive()
+        Using frm As New InternetMain11
+            frm.Show()
+            frm.mnHistory.PerformClick()
+            frm.trHistory.SelectedNode = FindNode(frm.trHistory.Nodes, "TAG Academies")
+            Assert.Equal("http://www.tag-academies.com/default_en_true", frm.cmbAddress.Text)
+            Dim intHisID As Integer = InternetDB.GetHistoryPageID("tag-academies_en_true.htm")
+            Assert.Equal(CInt(eURLAction.Archive), CInt(InternetDB.GetActionByHistID(intHisID).Rows(0)("pac_action")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HistoryView_DeletesAFolderWithItsPages()
+        Using frm As New InternetMain11
+            frm.Show()
+            frm.mnHistory.PerformClick()
+            frm.trHistory.SelectedNode = FindNode(frm.trHistory.Nodes, "Last Week")
+            frm.cmnuItemDeleteArchive.PerformClick()
+            Assert.Null(FindNode(frm.trHistory.Nodes, "Last Week"))
+            Assert.Null(FindNode(frm.trHistory.Nodes, "AKMS"))
+            Assert.NotNull(FindNode(frm.trHistory.Nodes, "Today"))
+        End Using
+        Assert.Equal(0, InternetDB.GetArchFolders(" where fldName = 'Last Week'").Rows.Count)
+        Assert.Equal(0, InternetDB.GetAllArchives(" where archHeader = 'AKMS'").Rows.Count)
+    End Sub
+
+    ' The tab a new tab opens stays the current one, so Close tab closes it and shows the main tab.
+    <Fact>
+    Public Sub NewTab_StaysCurrentSoCloseTabClosesIt()
+        Using frm As New InternetMain11
+            frm.Show()
+            Dim intButtons As Integer = frm.tsAddressBar.Items.OfType(Of ToolStripButton).Count
+            frm.OpenNewTapToolStripMenuItem.PerformClick()
+            Assert.Equal(intButtons + 1, frm.tsAddressBar.Items.OfType(Of ToolStripButton).Count)
+            frm.CloseTabToolStripMenuItem.PerformClick()
+            Assert.Equal(intButtons, frm.tsAddressBar.Items.OfType(Of ToolStripButton).Count)
+            Assert.True(frm.txtAddress.Checked)
         End Using
     End Sub
 
