@@ -39,11 +39,16 @@ Public Class GetSDFData
     End Function
 
     Private Function GetExamParts(ByVal intPartsNo As Integer, ByVal intExamID As Integer, ByVal intLanguageID As Integer, ByVal intWindows As Integer) As DataTable
-        Return DBClass.ExecuteSelect("SELECT * FROM ExamsParts2013 WHERE texp_texi_id_examsInfo = ? AND texp_aol_id_partLevelId = ? AND texp_windows IN (0, ?) ORDER BY texp_id LIMIT ?", Connection, intExamID, intLanguageID, intWindows, intPartsNo)
+        Return DBClass.ExecuteSelect("SELECT * FROM ExamsParts2013 WHERE texp_texi_id_examsInfo = ? AND texp_lan_id = ? AND texp_windows IN (0, ?) ORDER BY texp_id LIMIT ?", Connection, intExamID, intLanguageID, intWindows, intPartsNo)
     End Function
 
+    ''' <summary>
+    ''' The parts of the exam in the language; the IE exam's parts are stored under ic3_ie, where the
+    ''' exam list loads them.
+    ''' </summary>
     Public Function GetPartsByExamIDAndLanguageID(ByVal intExamID As Integer, ByVal intLanguageID As Integer) As DataTable
-        Return DBClass.ExecuteSelect("SELECT * FROM ExamsParts2013 WHERE texp_texi_id_examsInfo = ? AND texp_aol_id_partLevelId = ? ORDER BY texp_id", Connection, intExamID, intLanguageID)
+        If intExamID = Exam.ie Then intExamID = Exam.ic3_ie
+        Return DBClass.ExecuteSelect("SELECT * FROM ExamsParts2013 WHERE texp_texi_id_examsInfo = ? AND texp_lan_id = ? ORDER BY texp_id", Connection, intExamID, intLanguageID)
     End Function
 
     Public Function GetPartFilesByPartID(ByVal intPartID As Integer) As DataTable
@@ -67,10 +72,11 @@ Public Class GetSDFData
     End Sub
 
     ''' <summary>
-    ''' The candidate's parts of the exam that are not finished, in the order they were written.
+    ''' The candidate's parts of the exam that are not finished, each once (every start of the exam
+    ''' writes them again), in the order they were first written.
     ''' </summary>
     Public Function GetDataUnfinished(ByVal intCandidateID As Integer, ByVal intExamID As Integer) As DataTable
-        Return DBClass.ExecuteSelect("SELECT * FROM ExamsHistory WHERE texh_can_id = ? AND texh_texi_id = ? AND texh_finished = 0 ORDER BY texh_id", Connection, intCandidateID, intExamID)
+        Return DBClass.ExecuteSelect("SELECT * FROM ExamsHistory WHERE texh_id IN (SELECT MIN(texh_id) FROM ExamsHistory WHERE texh_can_id = ? AND texh_texi_id = ? AND texh_finished = 0 GROUP BY texh_part_id) ORDER BY texh_id", Connection, intCandidateID, intExamID)
     End Function
 
     Public Sub ClearHistory(ByVal intCandidateID As Integer, ByVal intExamID As Integer)

@@ -3,19 +3,19 @@
 ''' database, and the exam list opens. Test parts runs parts picked in frmTestParts instead.
 ''' </summary>
 Public Class frmLogin
-    ''' <summary>The language picked on this form; it sets the texts until a candidate is loaded.</summary>
-    Public objLanguage As EVVENIXLanguage = EVVENIXLanguage.English
+    ''' <summary>The language picked on this form, as LanguageID holds it (Language); it sets the texts until a candidate is loaded.</summary>
+    Public objLanguage As Language = Language.English
 
     Private Sub frmLogin_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Me.Text = My.Application.Info.Title & " " & My.Application.Info.Version.ToString
-        ddlLanguage.SelectedIndex = If(objLanguage = EVVENIXLanguage.Arabic, 1, 0)
+        ddlLanguage.SelectedIndex = If(objLanguage = Language.Arabic, 1, 0)
     End Sub
 
     Private Sub ddlLanguage_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ddlLanguage.SelectedIndexChanged
-        objLanguage = If(ddlLanguage.SelectedIndex = 1, EVVENIXLanguage.Arabic, EVVENIXLanguage.English)
-        LanguageID = If(objLanguage = EVVENIXLanguage.Arabic, Language.Arabic, Language.English)
-        Me.RightToLeft = If(objLanguage = EVVENIXLanguage.Arabic, RightToLeft.Yes, RightToLeft.No)
-        Me.RightToLeftLayout = (objLanguage = EVVENIXLanguage.Arabic)
+        objLanguage = If(ddlLanguage.SelectedIndex = 1, Language.Arabic, Language.English)
+        LanguageID = objLanguage
+        Me.RightToLeft = If(objLanguage = Language.Arabic, RightToLeft.Yes, RightToLeft.No)
+        Me.RightToLeftLayout = (objLanguage = Language.Arabic)
     End Sub
 
     ''' <summary>

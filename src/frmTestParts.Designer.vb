@@ -139,6 +139,7 @@ Partial Class frmTestParts
         '
         'lstSelectedParts
         '
+        Me.lstSelectedParts.BackColor = System.Drawing.SystemColors.Window
         Me.lstSelectedParts.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(31, Byte), Integer), CType(CType(71, Byte), Integer))
         Me.lstSelectedParts.FormattingEnabled = True
         Me.lstSelectedParts.Location = New System.Drawing.Point(101, 179)
@@ -151,7 +152,7 @@ Partial Class frmTestParts
         Me.btnStartExam.Anchor = System.Windows.Forms.AnchorStyles.Bottom
         Me.btnStartExam.BackColor = System.Drawing.Color.Transparent
         Me.btnStartExam.BackgroundImage = My.Resources.Resources.button1
-        Me.btnStartExam.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.btnStartExam.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.btnStartExam.Cursor = System.Windows.Forms.Cursors.Hand
         Me.btnStartExam.FlatAppearance.BorderSize = 0
         Me.btnStartExam.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
@@ -170,7 +171,7 @@ Partial Class frmTestParts
         '
         Me.btnAdd.BackColor = System.Drawing.Color.Transparent
         Me.btnAdd.BackgroundImage = My.Resources.Resources.button2
-        Me.btnAdd.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.btnAdd.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.btnAdd.Cursor = System.Windows.Forms.Cursors.Hand
         Me.btnAdd.FlatAppearance.BorderSize = 0
         Me.btnAdd.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
@@ -188,7 +189,7 @@ Partial Class frmTestParts
         '
         Me.btnRemove.BackColor = System.Drawing.Color.Transparent
         Me.btnRemove.BackgroundImage = My.Resources.Resources.button2
-        Me.btnRemove.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.btnRemove.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.btnRemove.Cursor = System.Windows.Forms.Cursors.Hand
         Me.btnRemove.FlatAppearance.BorderSize = 0
         Me.btnRemove.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent

@@ -1,7 +1,7 @@
 Imports Microsoft.Win32
 Imports System.IO
 
-    ''' <summary>
+''' <summary>
 ''' This is the typing exam window. arrParts holds the candidate's unfinished part ids, and its
 ''' first item is always the part on screen. Each part's files are copied in, compared through Word,
 ''' and deleted again before the next part.
@@ -921,7 +921,7 @@ Public Class frmTypingExam
         Dim tblFiles As DataTable = objSDF.GetPartFilesByPartID(intPartID)
 
         Dim objCompressor As New TextCompressor()
-        Dim strPath1 As String = "C:\EVVENIX"
+        Dim strPath1 As String
 
         Dim bolContinue As Boolean = True
 

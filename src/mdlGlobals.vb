@@ -11,6 +11,7 @@ Public Class UnhandledExceptionRegister
     Public Sub UnhandledExceptionWrite(ByVal ex As Exception)
         frmBugReport.txtDetails.Text = ex.Message & vbNewLine & vbNewLine & ex.StackTrace
         WriteError(ex.Message, ex.StackTrace)
+        frmBugReport.Show()
     End Sub
     Private Sub WriteError(ByVal strMessage As String, ByVal strLocation As String)
         Try

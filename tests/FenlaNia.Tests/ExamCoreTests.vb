@@ -46,6 +46,8 @@ Public Class ExamCoreTests
         objUnhandledExceptionRegister.UnhandledExceptionWrite(New InvalidOperationException("Word is busy"))
         objUnhandledExceptionRegister.UnhandledExceptionWrite(New InvalidOperationException("Part file missing"))
         Assert.StartsWith("Part file missing", Global.FenlaNia.My.MyProject.Forms.frmBugReport.txtDetails.Text)
+        Assert.True(Global.FenlaNia.My.MyProject.Forms.frmBugReport.Visible)
+        Global.FenlaNia.My.MyProject.Forms.frmBugReport.btnClose.PerformClick()
         Dim strLog As String = IO.File.ReadAllText(IO.Path.Combine(strFolder, Now.Day & "-" & Now.Month & "-" & Now.Year & ".xml"))
         Assert.Contains("<bug_message>Word is busy</bug_message>", strLog)
         Assert.Contains("<bug_message>Part file missing</bug_message>", strLog)
@@ -64,22 +66,22 @@ Public Class ExamCoreTests
     End Sub
 
     ''' <summary>
-    ''' An empty question report (the columns the runner gives it) and part 117 loaded for grading.
+    ''' An empty question report (the columns the runner gives it) and the part loaded for grading.
     ''' </summary>
-    Private Shared Function LoadPart117() As PartsBase
+    Private Shared Function LoadPart(ByVal intPartID As Integer) As PartsBase
         tblGlobalQuestionReport = New DataTable
         For Each strColumn As String In {"rep_sub_ques_id", "rep_answer", "rep_ques_report", "rep_part_id", "rep_part_number", "rep_ques_id"}
             tblGlobalQuestionReport.Columns.Add(strColumn, GetType(String))
         Next
         Dim objPart As New PartsBase
-        objPart.CorrectPart(117)
+        objPart.CorrectPart(intPartID)
         Return objPart
     End Function
 
     <Fact>
     Public Sub PartsBase_MarksPassedSubQuestionsAndReportsFailedOnesWithTheirDescription()
         SetEnglishCandidate()
-        Dim objPart As PartsBase = LoadPart117()
+        Dim objPart As PartsBase = LoadPart(117)
 
         Assert.Equal(20.0, objPart.GetSubQuestionMark(1472))
         objPart.ReportQuestion(1473, False)
@@ -92,8 +94,15 @@ Public Class ExamCoreTests
     End Sub
 
     <Fact>
+    Public Sub PartsBase_ReportsAFailedArabicSubQuestionWithItsArabicDescription()
+        Dim objPart As PartsBase = LoadPart(42)
+        objPart.ReportQuestion(514)
+        Assert.Equal("زر صفحة موقع زنليدكس.", CStr(tblGlobalQuestionReport.Rows(0)("rep_ques_report")).Trim)
+    End Sub
+
+    <Fact>
     Public Sub PartsBase_ReportsAnUnknownSubQuestionAsError()
-        Dim objPart As PartsBase = LoadPart117()
+        Dim objPart As PartsBase = LoadPart(117)
         objPart.ReportQuestion(9999)
         Assert.Equal({"9999", "Error", "Error"}, {tblGlobalQuestionReport.Rows(0)("rep_sub_ques_id"), tblGlobalQuestionReport.Rows(0)("rep_ques_report"), tblGlobalQuestionReport.Rows(0)("rep_ques_id")})
     End Sub

@@ -92,6 +92,38 @@ Public Class TypingExamTests
     End Sub
 
     <Fact>
+    Public Sub ExamList_ResumesAnUnfinishedTypingExamOnceAndTimesTheEnglishPartFiveMinutes()
+        ' A start left unfinished wrote both parts to the history; the exam list writes them again.
+        OpenArabicPart().Dispose()
+        intArabicPartTime = 0
+        intEnglishPartTime = 0
+        Dim frmList As New frmExamList
+        frmList.Show()
+        For Each ctl As Control In frmList.TableLayoutExams.Controls
+            If ctl.Text.Trim = "الطباعة" Then CType(ctl, Button).PerformClick()
+        Next
+        Using objAnswerer As New MessageAnswerer
+            frmList.btnStartExam.PerformClick()
+        End Using
+        Dim frm As frmTypingExam = Application.OpenForms("frmTypingExam")
+        Try
+            frm.timExamTimer.Enabled = False
+            frm.tmrPrintScreen.Enabled = False
+            Assert.Equal({10, 5}, {intArabicPartTime, intEnglishPartTime})
+            TypeAndFinish(frm, "")
+            Assert.StartsWith("Typing is a skill that grows with practice.", frm.richFileOrderd.Text)
+            Dim datStop As Date = Now.AddSeconds(3)
+            While frm.btnRemainingTime.Text <> "4:59" AndAlso Now < datStop
+                Application.DoEvents()
+            End While
+            Assert.Equal("4:59", frm.btnRemainingTime.Text)
+        Finally
+            frm.Dispose()
+            frmList.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Typing_IsCutAt300Words()
         Using frm As frmTypingExam = OpenArabicPart(), objAnswerer As New MessageAnswerer
             frm.richFileTypied.Text = String.Join(" ", Enumerable.Repeat("كلمة", 305))
