@@ -34,13 +34,12 @@ Public Class frmExams
     End Sub
 
     ''' <summary>
-    ''' The parts the exam list wrote to the candidate's history for this exam, in their order; an
-    ''' exam left unfinished before wrote the same parts again, and each is taken once.
+    ''' The parts the exam list wrote to the candidate's history for this exam, in their order.
     ''' </summary>
     Protected Overridable Sub LoadParts()
         Dim objSDFData As New GetSDFData
         For Each drHistory As DataRow In objSDFData.GetDataUnfinished(objGlobalCandidate.CAN_ID, objGlobalExam.EXAM_ID).Rows
-            If Not arrParts.Contains(CInt(drHistory("texh_part_id"))) Then arrParts.Add(CInt(drHistory("texh_part_id")))
+            arrParts.Add(CInt(drHistory("texh_part_id")))
         Next
     End Sub
 
