@@ -2,8 +2,8 @@ Public Class frmNewEntry
 
     Private Sub frmNewEntry_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lstEntryType.SelectedIndex = 0
-        cmbBookAddresses.SelectedValue = intFolderID
         Call PopulateBookAddressesFolders()
+        cmbBookAddresses.SelectedValue = intFolderID
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click

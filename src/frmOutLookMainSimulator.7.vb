@@ -49,10 +49,9 @@ Partial Public Class frmOutLookMainSimulator
                 ' visited.
                 For n As Integer = lstViewMessages.Items.Count - 1 To 0 Step -1
                     ' This is an exact, case-sensitive match on the first column. The message ID
-                    ' is taken from the text of column 2, so the list layout must keep the ID
-                    ' there.
+                    ' is taken from the row's Tag, where FillMessages keeps it.
                     If lstViewMessages.Items.Item(n).SubItems(0).Text = strAddressee Then
-                        OutlookDB.ChangeMsgFolder(9, lstViewMessages.Items.Item(n).SubItems(2).Text)
+                        OutlookDB.ChangeMsgFolder(9, lstViewMessages.Items.Item(n).Tag)
                         lstViewMessages.Items.RemoveAt(n)
                     End If
 
@@ -68,7 +67,7 @@ Partial Public Class frmOutLookMainSimulator
     ''' Unblocks only the selected message by moving it to folder 4. Other messages from the same
     ''' sender stay where they are.
     ''' </summary>
-    Private Sub ToolStripcmsHomeCleanJunk2_Click(sender As Object, e As EventArgs) Handles ToolStripcmsHomeCleanJunk2.Click
+    Private Sub ToolStripcmsHomeCleanJunk2_Click(sender As Object, e As EventArgs) Handles ToolStripcmsHomeCleanJunk2.Click, ToolStripcmsHomeCleanJunk5.Click
         Try
             Dim intID As Integer = lstViewMessages.SelectedItems(0).Tag
             Dim dtMessageInfo As DataTable

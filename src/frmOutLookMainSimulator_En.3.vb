@@ -462,7 +462,7 @@ Partial Public Class frmOutLookMainSimulator_En
 
         End Try
     End Sub
-    Private Sub btnProcedureCopyFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnProcedureCopyFolder.Click
+    Private Sub btnProcedureCopyFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnProcedureCopyFolder.Click, ToolStripcmsHomeTransfer3.Click
         Try
             ' frmEdit serves both copy and move. Only its title and label differ, and both are set
             ' before it is shown.
@@ -473,7 +473,7 @@ Partial Public Class frmOutLookMainSimulator_En
             objEx.DoMyExceptionEvent("14:" & exp.Message)
         End Try
     End Sub
-    Private Sub btnProcedureMoveFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnProcedureMoveFolder.Click
+    Private Sub btnProcedureMoveFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnProcedureMoveFolder.Click, ToolStripcmsHomeTransfer2.Click, ToolStripcmsHomeTransfer4.Click
         Try
             frmEdit.Text = "Move"
             frmEdit.lblInfo.Text = "Move the item(s) to selected Folder:"

@@ -116,10 +116,10 @@ Partial Public Class frmOutLookMainSimulator_En
 
                 ' Walks backwards so that RemoveAt does not shift rows that are still to be
                 ' checked. Each row whose first column matches the sender is moved to folder 9 by
-                ' the ID held in its third column, then taken out of the list.
+                ' the ID held in its Tag, then taken out of the list.
                 For i As Integer = lstViewMessages.Items.Count - 1 To 0 Step -1
                     If lstViewMessages.Items(i).SubItems(0).Text = strFrom Then
-                        OutlookDB.ChangeMsgFolder(9, lstViewMessages.Items(i).SubItems(2).Text)
+                        OutlookDB.ChangeMsgFolder(9, lstViewMessages.Items(i).Tag)
                         lstViewMessages.Items.RemoveAt(i)
                     End If
                 Next
@@ -131,7 +131,7 @@ Partial Public Class frmOutLookMainSimulator_En
         End Try
     End Sub
 
-    Private Sub ToolStripcmsHomeCleanJunk2_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripcmsHomeCleanJunk2.Click
+    Private Sub ToolStripcmsHomeCleanJunk2_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripcmsHomeCleanJunk2.Click, ToolStripcmsHomeCleanJunk5.Click
         Try
             Dim MessageID As Integer
             Dim dtAC As DataTable

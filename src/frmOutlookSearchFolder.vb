@@ -7,7 +7,15 @@ Public Class frmOutlookSearchFolder
     Private strFolderSearchName As String
 
     Private Sub frmOutlookSearchFolder_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-
+        ' Each kind gets its own Tag, its place in the list, and its group: four kinds for reading
+        ' mail, four for mail from people and lists, five for organizing mail, then the custom one.
+        Dim intGroups() As Integer = {0, 0, 0, 0, 1, 1, 1, 1, 2, 2, 2, 2, 2, 3}
+        lstvOutlookSearchFolder.BeginUpdate()
+        For Each item As ListViewItem In lstvOutlookSearchFolder.Items
+            item.Tag = item.Index
+            item.Group = lstvOutlookSearchFolder.Groups(intGroups(item.Index))
+        Next
+        lstvOutlookSearchFolder.EndUpdate()
     End Sub
 
     Private Sub lstvOutlookSearchFolder_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles lstvOutlookSearchFolder.SelectedIndexChanged
