@@ -3,7 +3,7 @@ Public Class frmNewEntry
     Private Sub frmNewEntry_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lstEntryType.SelectedIndex = 0
         Call PopulateBookAddressesFolders()
-        cmbBookAddresses.SelectedValue = intFolderID
+        cmbBookAddresses.SelectedValue = CLng(intFolderID)
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click

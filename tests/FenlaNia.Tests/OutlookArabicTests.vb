@@ -168,6 +168,17 @@ Public Class OutlookArabicTests
     End Sub
 
     <Fact>
+    Public Sub BlockSender_MovesEveryMessageOfTheSenderToJunk()
+        Dim frm = Main()
+        SelectMessage(frm, "موعد الدورة")
+        Using objAnswerer As New MessageAnswerer
+            frm.ToolStripcmsHomeCleanJunk1.PerformClick()
+        End Using
+        Assert.Equal(2, Message("msgFrom = ? and msgFolder = 9", "hala@solneren.com").Rows.Count)
+        Assert.Equal(3, frm.lstViewMessages.Items.Count)
+    End Sub
+
+    <Fact>
     Public Sub EmptyDeletedItems_RemovesEveryMessageThere()
         Dim frm = Main()
         mdlVariables.intMessageFolder = 7

@@ -458,6 +458,18 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub BlockSender_MovesEveryMessageOfTheSenderToJunkEmail()
+        Dim frm = StartOutlook()
+        SelectMessage(frm, 35)
+        Using objAnswerer As New MessageAnswerer
+            frm.ToolStripcmsHomeCleanJunk1.PerformClick()
+        End Using
+        ' Course date (35) and Course schedule (30) are both from hala@solneren.com.
+        Assert.Equal({9, 9}, {CInt(OutlookDB.GetOneMessage(35).Rows(0)("msgFolder")), CInt(OutlookDB.GetOneMessage(30).Rows(0)("msgFolder"))})
+        Assert.Equal(3, frm.lstViewMessages.Items.Count)
+    End Sub
+
+    <Fact>
     Public Sub CreateRule_StoresTheSenderOfTheSelectedMessage()
         Dim frm = StartOutlook()
         Dim intID As Integer = CInt(frm.lstViewMessages.Items(0).Tag)
