@@ -7,8 +7,12 @@ Public Class EVVENIXMessage
         Return ShowMessage(strText, My.Application.Info.Title, enmButtons, enmIcon, enmStartPosition, bolTopMost)
     End Function
 
-    Public Shared Function Show(ByVal strText As String, ByVal strCaption As String, ByVal enmButtons As MessageBoxButtons, ByVal enmIcon As MessageBoxIcon, ByVal bolTopMost As Boolean) As DialogResult
-        Return ShowMessage(strText, strCaption, enmButtons, enmIcon, FormStartPosition.CenterScreen, bolTopMost)
+    ''' <summary>
+    ''' With a caption: the buttons and the icon are taken by their numbers (MessageBoxButtons and
+    ''' MessageBoxIcon values), as the Outlook windows pass them.
+    ''' </summary>
+    Public Shared Function Show(ByVal strText As String, ByVal strCaption As String, ByVal intButtons As Integer, ByVal intIcon As Integer, ByVal bolTopMost As Boolean) As DialogResult
+        Return ShowMessage(strText, strCaption, intButtons, intIcon, FormStartPosition.CenterScreen, bolTopMost)
     End Function
 
     Private Shared Function ShowMessage(ByVal strText As String, ByVal strCaption As String, ByVal enmButtons As MessageBoxButtons, ByVal enmIcon As MessageBoxIcon, ByVal enmStartPosition As FormStartPosition, ByVal bolTopMost As Boolean) As DialogResult

@@ -1,3 +1,5 @@
+Imports System.Runtime.InteropServices
+
 Public Class frmColumns
     ''' <summary>
     ''' Result for the caller, assigned in this form only by OK: each checked item's text followed
@@ -11,13 +13,27 @@ Public Class frmColumns
     ''' </summary>
     Public strListColumnus As String = ""
 
+    Const GWL_STYLE As Integer = (-16)
+    Const ES_NUMBER As Integer = &H2000
+    Private Declare Function SetWindowLong Lib "user32" _
+         Alias "SetWindowLongA" (ByVal hWnd As IntPtr, ByVal nIndex As Integer, _
+         ByVal dwNewint32 As Integer) As Integer
+    Private Declare Function GetWindowLong Lib "user32" _
+    Alias "GetWindowLongA" (ByVal hWnd As IntPtr, ByVal nIndex As Integer) As Integer
+
     Private Sub frmColumns_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         reset()
-    End Sub
 
-    Private Sub txtColsWidth_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtColsWidth.KeyPress
-        ' Limits typed input to digits, as the Windows ES_NUMBER edit style did.
-        e.Handled = Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
+
+        Dim bytWidth As Integer
+        ' Reading the current style and ORing in ES_NUMBER keeps the box's other styles while
+        ' limiting typed input to digits.
+        ' Where user32 is not there (Mono), the box takes any text.
+        Try
+            bytWidth = GetWindowLong(txtColsWidth.Handle, GWL_STYLE)
+            SetWindowLong(txtColsWidth.Handle, GWL_STYLE, bytWidth Or ES_NUMBER)
+        Catch ex As Exception When TypeOf ex Is EntryPointNotFoundException OrElse TypeOf ex Is DllNotFoundException
+        End Try
     End Sub
 
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click

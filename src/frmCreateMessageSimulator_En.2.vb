@@ -33,7 +33,7 @@ Partial Public Class frmCreateMessageSimulator_En
         wrdDoc.Close(SaveChanges:=False)
         wrdApp.Quit()
 
-        If objGlobalCandidate.CAN_Language = Language.Arabic Then
+        If objGlobalCandidate.CAN_Language = AgcaFile2.Language.Arabic Then
             MessageBox.Show(".تم الإنتهاء من التدقيق", "التدقيق الإملائي", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             MessageBox.Show("The spelling check is complete.", "Spell Checker", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -99,7 +99,7 @@ Partial Public Class frmCreateMessageSimulator_En
                 End If
                 If Not (refDetails.Rows(0)("msgBody") Is DBNull.Value) Then
                     whatreplystring = vbCr & vbCr & vbCr & " --Original Message --"
-                    If objGlobalCandidate.CAN_Language = Language.Arabic Then
+                    If objGlobalCandidate.CAN_Language = AgcaFile2.Language.Arabic Then
                         whatreplystring = "-- الرسالة الأصلية  --" & vbCrLf
                     End If
                     rtbMessageBody.Text = whatreplystring & refDetails.Rows(0)("msgBody")

@@ -51,20 +51,20 @@ Public Class frmFolder
         If cmbFolderContentsType.SelectedIndex = 0 Then
             If Me.trFolderSelect.SelectedNode.Tag.ToString.Contains("cf") Then
                 intParentFolder = CInt(Me.trFolderSelect.SelectedNode.Tag.ToString.Substring(2))
-                OutlookDB.insertFolder(strFolderName, intParentFolder)
+                insertFolder(strFolderName, intParentFolder)
             Else
                 intParentFolder = CInt((Me.trFolderSelect.SelectedNode.Tag))
 
-                OutlookDB.InsertOutlookFolder(strFolderName, intParentFolder, False)
+                InsertOutlookFolder(strFolderName, intParentFolder, False)
             End If
         Else
             If Me.trFolderSelect.SelectedNode.Tag.ToString.Contains("cf") Then
                 intParentFolder = CInt(Me.trFolderSelect.SelectedNode.Tag.ToString.Substring(2))
-                OutlookDB.insertFolder(strFolderName, intParentFolder)
+                insertFolder(strFolderName, intParentFolder)
             Else
                 intParentFolder = CInt(Me.trFolderSelect.SelectedNode.Tag)
 
-                OutlookDB.InsertOutlookFolder(strFolderName, intParentFolder, False)
+                InsertOutlookFolder(strFolderName, intParentFolder, False)
             End If
 
         End If
@@ -80,8 +80,8 @@ Public Class frmFolder
         Dim i, j As Integer
         Me.trFolderSelect.Nodes.Clear()
 
-        Odt = OutlookDB.GetOutFoldersSearch(False, 0)
-        dt = OutlookDB.getFolders()
+        Odt = GetOutFoldersSearch(False, 0)
+        dt = getFolders()
 
         ' Mail folders are tagged with their bare numeric id, so CInt(Tag) works on them.
         For i = 0 To Odt.Rows.Count - 1

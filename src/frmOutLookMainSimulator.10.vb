@@ -72,10 +72,10 @@ Partial Public Class frmOutLookMainSimulator
 
     Private Sub btnDeleteTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteTask.Click
         Try
-            OutlookDB.DeleteTask(intTaskID)
+            DeleteTask(intTaskID)
             DeleteUserControlHomeNoteDetailButtons()
             'INPUT:/OUTPUT:/RETURN:All items
-            Dim dt As DataTable = OutlookDB.GetGeneralOptions(0)
+            Dim dt As DataTable = GetGeneralOptions(0)
             Dim intTaskViewType As Integer = -1 'default none
             If Not dt Is Nothing Then
                 ' Reads only the first options row, so the table must hold at least one row when
@@ -119,13 +119,13 @@ Partial Public Class frmOutLookMainSimulator
         If ListViewTasks.SelectedItems.Count > 0 Then
             If ListViewTasks.SelectedItems(0).Index = 0 Then
                 LoadTasksList(False)
-                OutlookDB.UpdateTasksView(0)
+                UpdateTasksView(0)
             ElseIf ListViewTasks.SelectedItems(0).Index = 1 Then
                 LoadTasksListSimple(False)
-                OutlookDB.UpdateTasksView(1)
+                UpdateTasksView(1)
             Else
                 LoadTasksList(True)
-                OutlookDB.UpdateTasksView(2)
+                UpdateTasksView(2)
             End If
         End If
     End Sub
@@ -133,19 +133,19 @@ Partial Public Class frmOutLookMainSimulator
     Private Sub btnCompleteMarkTask_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCompleteMarkTask.Click
         Try
             'INPUT:/OUTPUT:/RETURN:All items
-            Dim dt As DataTable = OutlookDB.getTaskByTaskID(intTaskID)
+            Dim dt As DataTable = getTaskByTaskID(intTaskID)
             ' When the task is not found, nothing is updated and the list stays as it is.
             If Not dt Is Nothing Then
                 ' Toggles the state: a task that is not completed gets status 3, and a completed
                 ' one gets status 1.
-                If dt.Rows(0).Item("Task_StatusID") <> OutlookDB.TaskStatus.Completed Then
-                    OutlookDB.UpdateTaskStatus(intTaskID, 3)
+                If dt.Rows(0).Item("Task_StatusID") <> TaskStatus.Completed Then
+                    UpdateTaskStatus(intTaskID, 3)
                 Else
-                    OutlookDB.UpdateTaskStatus(intTaskID, 1)
+                    UpdateTaskStatus(intTaskID, 1)
                 End If
                 'Load the list
                 DeleteUserControlHomeNoteDetailButtons()
-                Dim dt1 As DataTable = OutlookDB.GetGeneralOptions(0)
+                Dim dt1 As DataTable = GetGeneralOptions(0)
                 ' If the stored view matches none of the three cases, no list is reloaded after
                 ' the status change.
                 If Not dt1 Is Nothing Then
@@ -204,7 +204,7 @@ Partial Public Class frmOutLookMainSimulator
                             intSelectedIndex = lstViewMessages.SelectedItems(0).Index
                             intsearchFolder = CInt(lstViewMessages.SelectedItems(0).Tag)
                         End If
-                        OutlookDB.DeleteMsg(CInt(item.Tag), True)
+                        DeleteMsg(CInt(item.Tag), True)
                     Next
                 End If
             End If

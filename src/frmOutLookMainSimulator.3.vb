@@ -124,7 +124,7 @@ Partial Public Class frmOutLookMainSimulator
             If keyData = (Keys.F4 Or Keys.Alt) Then
                 ' The "###" markers in the localized text become carriage returns, giving line
                 ' breaks in the notice.
-                EVVENIXMessage.Show(GlobalDeclarations.objGlobalKeys.GetKey(35, EVVENIXLanguage.[Nothing]).Replace("###", vbCr), "Microsoft Outlook 2013", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, False)
+                EVVENIXMessage.Show(GlobalDeclarations.objGlobalKeys.GetKey(35, EVVENIXLanguage.[Nothing]).Replace("###", vbCr), "Microsoft Outlook 2013", MessageBoxIcon.None, 48, False)
                 ' Returning True marks the key as handled, so the form does not close on Alt+F4.
                 Return True
             End If

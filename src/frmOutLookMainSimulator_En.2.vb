@@ -146,7 +146,7 @@ Partial Public Class frmOutLookMainSimulator_En
             If keyData = (Keys.F4 Or Keys.Alt) Then
                 ' The stored text marks line breaks with "###", which are turned into carriage
                 ' returns before display.
-                EVVENIXMessage.Show(objGlobalKeys.GetKey(35, EVVENIXLanguage.[Nothing]).Replace("###", ControlChars.Cr), "Microsoft Outlook 2013", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, False)
+                EVVENIXMessage.Show(objGlobalKeys.GetKey(35, EVVENIXLanguage.[Nothing]).Replace("###", ControlChars.Cr), "Microsoft Outlook 2013", MessageBoxIcon.None, MessageBoxIcon.Exclamation, False)
                 bMsg = True
                 Return bMsg
             End If

@@ -9,4 +9,10 @@ Namespace Global.AgcaFile2
         End Function
     End Class
 
+    ' The library's language values, which the program compares with a candidate's language.
+    Public Enum Language
+        Arabic = 1
+        English = 2
+    End Enum
+
 End Namespace

@@ -2,7 +2,7 @@
 ' KryptonPageEventArgs, ButtonSpecNavigator and the navigator's option and state objects.
 ' The navigator shows its visible pages as a row of ribbon tabs (BarRibbonTabGroup) or as a
 ' header over the page with a bar of check buttons (HeaderBarCheckButtonGroup); clicking a tab
-' or button selects its page and raises Selected and SelectedPageChanged.
+' or button selects its page and raises Selected.
 
 Imports ComponentFactory.Krypton.Toolkit
 
@@ -419,7 +419,6 @@ Namespace ComponentFactory.Krypton.Navigator
         Private ReadOnly _specButtons As New List(Of Button)
 
         Public Event Selected As EventHandler(Of KryptonPageEventArgs)
-        Public Event SelectedPageChanged As EventHandler
 
         Public Sub New()
             SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
@@ -510,7 +509,6 @@ Namespace ComponentFactory.Krypton.Navigator
                 ShowSelected()
                 If Not _initializing Then
                     RaiseEvent Selected(Me, New KryptonPageEventArgs(value, SelectedIndex))
-                    RaiseEvent SelectedPageChanged(Me, EventArgs.Empty)
                 End If
             End Set
         End Property

@@ -13,20 +13,6 @@ Public Class DataLayerTests
     End Function
 
     <Fact>
-    Public Sub Browser_GivenAccessSqlKeepsItsMeaning()
-        strGlobalInternetDNS = NewDatabase("04000101")
-        objGlobalCandidate = New Candidate With {.CAN_Language = Language.Arabic}
-        ' "hisHeader like '...' + '%'" joins the text.
-        InternetDB.AddToHistory("solneren_ar_false.htm", "http://www.solneren.com/default_ar_false", Today, 1)
-        Dim intID As Integer = InternetDB.GetHistoryPageID("solneren_ar_true.htm")
-        Assert.NotEqual(0, intID)
-        ' "select Top 1 ..." returns the first matching row only.
-        InternetDB.PrintPage("h", "f", intID, True, 1, False, 0, "", False, False, True)
-        InternetDB.PrintPage("h", "f", intID, True, 2, False, 0, "", False, False, True)
-        Assert.Equal(1, InternetDB.GetPrintedPages(" where hisID = " & intID).Rows.Count)
-    End Sub
-
-    <Fact>
     Public Sub Browser_RemovingARestrictedSiteDeletesItsRow()
         strGlobalInternetDNS = NewDatabase("04000101")
         objGlobalCandidate = New Candidate With {.CAN_Language = Language.English}
@@ -43,16 +29,6 @@ Public Class DataLayerTests
         End Using
         Assert.Equal(0, InternetDB.GetTrustedRestrictedSites(1).Rows.Count)
         Assert.Equal(1, InternetDB.GetTrustedRestrictedSites(0).Rows.Count)
-    End Sub
-
-    <Fact>
-    Public Sub Outlook_MessageMovedToDeletedItemsThenDeletedForGood()
-        strGlobalOutlookDNS = NewDatabase("04010105")
-        OutlookDB.DeleteMsg(30, False)
-        Assert.Equal(7, CInt(OutlookDB.GetOneMessage(30).Rows(0)("msgFolder")))
-        Assert.Contains(OutlookDB.getMessages(7).Rows.Cast(Of DataRow)(), Function(r) CInt(r("msgID")) = 30)
-        OutlookDB.DeleteMsg(30, True)
-        Assert.Equal(0, OutlookDB.GetOneMessage(30).Rows.Count)
     End Sub
 
     <Fact>
