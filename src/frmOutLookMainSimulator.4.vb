@@ -329,6 +329,10 @@ Partial Public Class frmOutLookMainSimulator
                     Else
                         txtSearch.Text = "Search Notes (Ctrl +E)"
                     End If
+                    ' As on leaving Contacts for Mail or Calendar: the next visit lists all contacts
+                    ' under the contacts placeholder, not a search for the text above.
+                    bolSetSearchContact = True
+                    bolGetAllContact = True
 
                     tlpListViewMessages.Visible = False
 
@@ -486,8 +490,9 @@ Partial Public Class frmOutLookMainSimulator
                 bolGetAllContact = False
                 bolSetSearchContact = False
 
-                kryptonNavigatorMain.SelectedPage = kryptonPageTasks
-                kryptonNavigatorMain.SelectedPage = kryptonPageContacts
+                ' The contacts view is rebuilt with the current search text. (A detour through the
+                ' Tasks page wrote the Tasks placeholder over the typed text.)
+                DeleteUserControlHomeContactDetailButtons()
 
             End If
 

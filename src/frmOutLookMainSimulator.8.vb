@@ -449,6 +449,8 @@ Partial Public Class frmOutLookMainSimulator
                 If i = 0 Then
                 End If
             Next
+            ' The groups go under their folders, as the drag and drop and the card list expect.
+            LoadGroups()
             If Me.trContactsFolders.Nodes IsNot Nothing Then
                 Me.trContactsFolders.ExpandAll()
             End If
@@ -539,19 +541,18 @@ Partial Public Class frmOutLookMainSimulator
     End Sub
     Public Sub trContactsFolders_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trContactsFolders.AfterSelect
         Try
-            ' Only tags 1 and 2 count as top folders here. Every other node, including groups with
-            ' negative tags and subfolders with tags above 2, takes the Else branch.
-            If CInt(e.Node.Tag) > 0 And CInt(e.Node.Tag) <= 2 Then
+            ' Folders (positive tags, a new subfolder too) take the folder path. Groups, with
+            ' negative tags, take the Else branch.
+            If CInt(e.Node.Tag) > 0 Then
                 intCurrentContactsFolder = e.Node.Tag
                 ' intCurrentContactsGroup is a String, so this stores "0".
                 intCurrentContactsGroup = 0
                 SelectedNode = e.Node
                 Me.btnHomeContactDelete.Enabled = True
             Else
-                ' A root node whose tag is outside 1..2 has no Parent. The exception is swallowed,
-                ' and fillAddresses is skipped.
-                intCurrentContactsGroup = Math.Abs(CInt(e.Node.Parent.Tag))
-                intCurrentContactsFolder = e.Node.Tag
+                ' A group node's tag is its negated group id; its parent is the group's folder.
+                intCurrentContactsGroup = Math.Abs(CInt(e.Node.Tag))
+                intCurrentContactsFolder = e.Node.Parent.Tag
                 SelectedNode = e.Node
                 Me.btnHomeContactDelete.Enabled = False
             End If

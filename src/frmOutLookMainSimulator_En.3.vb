@@ -421,7 +421,9 @@ Partial Public Class frmOutLookMainSimulator_En
                     ' needs a row for every stored value.
                     ListViewTasks.Items(SortIndex).Selected = True
                     ListViewTasks.Items(SortIndex).Checked = True
-                    ListViewTasks.Items(SortIndex).BackColor = Color.LightSkyBlue
+                    ListViewTasks.SelectedItems(0).Selected = True
+                    ListViewTasks.SelectedItems(0).Checked = True
+                    ListViewTasks.SelectedItems(0).BackColor = Color.LightSkyBlue
 
                 End If
 

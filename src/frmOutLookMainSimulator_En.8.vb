@@ -453,7 +453,9 @@ Partial Public Class frmOutLookMainSimulator_En
                 ' reloads the view and stores the code again.
                 lstNoteCurrentView.Items(intOptNotesView).Selected = True
                 lstNoteCurrentView.Items(intOptNotesView).Checked = True
-                lstNoteCurrentView.Items(intOptNotesView).BackColor = Color.LightSkyBlue
+                lstNoteCurrentView.SelectedItems(0).Selected = True
+                lstNoteCurrentView.SelectedItems(0).Checked = True
+                lstNoteCurrentView.SelectedItems(0).BackColor = Color.LightSkyBlue
             End If
         Catch ex As Exception
             objEx.DoMyExceptionEvent("11:" & ex.Message)
