@@ -330,6 +330,32 @@ Public Class OutlookArabicTests
         Assert.Equal(1, DBClass.ExecuteSelect("select * from ContactGroups where grp_name = ?", strGlobalOutlookDNS, "فريق المراجعة").Rows.Count)
     End Sub
 
+    ''' <summary>The names on the cards that the People module shows.</summary>
+    Private Shared Function Cards(frm As frmOutLookMainSimulator) As List(Of String)
+        Application.DoEvents()
+        Dim lst As New List(Of String)
+        Dim uc = frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeContactDetailButtons)().Single()
+        For Each card In uc.tlpUserControlHomeContactDetailButtons_Sub.Controls.OfType(Of TableLayoutPanel)().Single().Controls.OfType(Of UserControlHomeContactDetailButtons2)()
+            lst.Add(card.lblHome_Contacts_Details_Info_Header.Text)
+        Next
+        Return lst
+    End Function
+
+    <Fact>
+    Public Sub People_GroupShowsItsMembersAndAfterTasksTheSearchBoxFindsTheTypedName()
+        Dim frm = Main()
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        ' The group (tag -1) is in the tree under its folder.
+        frm.trContactsFolders.SelectedNode = FindNode(frm.trContactsFolders.Nodes, -1)
+        Assert.Equal({"سعيد محمود الخطيب", "عاصم يوسف النجار"}, Cards(frm))
+        ' Tasks writes its own placeholder; People lists all contacts again and searches the typed name.
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageTasks
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        Assert.Equal(4, Cards(frm).Count)
+        frm.txtSearch.Text = "هالة"
+        Assert.Equal({"هالة سمير العلي"}, Cards(frm))
+    End Sub
+
     <Fact>
     Public Sub CreateRule_StoresTheSenderOfTheSelectedMessage()
         Dim frm = Main()
