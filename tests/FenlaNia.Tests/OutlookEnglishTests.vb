@@ -80,6 +80,10 @@ Public Class OutlookEnglishTests
         Return uc.tlpUserControlHomeContactDetailButtons_Sub.Controls.OfType(Of TableLayoutPanel)().Single()
     End Function
 
+    Private Shared Function CardName(card As UserControlHomeContactDetailButtons2_En) As String
+        Return card.lblHome_Contacts_Details_Info_Header.Text
+    End Function
+
     ''' <summary>
     ''' Grades the part as the runner does.
     ''' </summary>
@@ -171,7 +175,7 @@ Public Class OutlookEnglishTests
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonNavigatorMain.Pages(0)
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
-        Assert.Equal({"Saeed Mahmoud Khatib", "Asem Yousef Najjar", "Hala Samir Ali", "Layla Ahmad Khalil"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+        Assert.Equal({"Saeed Mahmoud Khatib", "Asem Yousef Najjar", "Hala Samir Ali", "Layla Ahmad Khalil"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(AddressOf CardName))
     End Sub
 
     <Fact>
