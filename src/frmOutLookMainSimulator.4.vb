@@ -427,7 +427,7 @@ Partial Public Class frmOutLookMainSimulator
     End Sub
 
 
-    Private Sub btnProcedureCopyFolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnProcedureCopyFolder.Click
+    Private Sub btnProcedureCopyFolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnProcedureCopyFolder.Click, ToolStripcmsHomeTransfer3.Click
 
         Try
 
@@ -444,7 +444,7 @@ Partial Public Class frmOutLookMainSimulator
 
     End Sub
 
-    Private Sub btnProcedureMoveFolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnProcedureMoveFolder.Click
+    Private Sub btnProcedureMoveFolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnProcedureMoveFolder.Click, ToolStripcmsHomeTransfer2.Click, ToolStripcmsHomeTransfer4.Click
 
 
         Try
