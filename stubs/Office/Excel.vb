@@ -1,15 +1,15 @@
 ' Stand-in for Excel.Application (Microsoft Excel over COM), which is not available here. CreateObject
 ' ("Excel.Application") makes this class. It keeps each opened workbook as a plain model in memory:
 ' its sheets and their cells with value, formula, number format and font, read from a part file in
-' this stand-in's own XML form and written back in it on save:
+' this stand-in's own XML form, and again whenever the file changes on disk:
 '   <workbook>
 '     <sheet name="Sheet1">
 '       <cell ref="C12" formula="=SUM(C5:C11)" format="#,##0.00" bold="1" italic="0" size="11" colorindex="23" color="0">value</cell>
 '     </sheet>
 '   </workbook>
 ' A formula's value is worked out for SUM over a range and for cells and numbers joined by + - * /.
-' Only the members the exam parts call are here, with the ones a candidate's editing sets. After
-' Quit every call fails as a call to a closed Excel does.
+' The workbooks open are taken from the exam folders as OfficeFiles tells. Only the members the exam
+' parts call are here. After Quit every call fails as a call to a closed Excel does.
 Imports System.Xml.Linq
 Imports FenlaNia
 
@@ -25,6 +25,7 @@ Namespace Global.Excel
         Public ReadOnly Property Workbooks As Workbooks
             Get
                 CheckRunning(bolQuit)
+                objWorkbooks.Refresh()
                 Return objWorkbooks
             End Get
         End Property
@@ -47,16 +48,18 @@ Namespace Global.Excel
     End Class
 
     Public Class Workbooks
-        Inherits OfficeItems(Of Workbook)
+        Inherits OfficeFiles(Of Workbook)
 
         Friend Sub New()
-            MyBase.New(Function(o) o.Name)
+            MyBase.New(".xlsx")
         End Sub
 
         Public Function Open(ByVal Filename As Object) As Workbook
-            Dim objWorkbook As New Workbook(CStr(Filename))
-            List.Add(objWorkbook)
-            Return objWorkbook
+            Return OpenFile(CStr(Filename))
+        End Function
+
+        Protected Overrides Function NewFile() As Workbook
+            Return New Workbook
         End Function
     End Class
 
@@ -64,9 +67,9 @@ Namespace Global.Excel
         Inherits OfficeFile
         Public ReadOnly Property Worksheets As New OfficeItems(Of Worksheet)(Function(s) s.Name)
 
-        Friend Sub New(ByVal strFileName As String)
-            FullName = strFileName
-            For Each xsheet As XElement In XDocument.Load(strFileName).Root.Elements("sheet")
+        Protected Overrides Sub Load(ByVal xroot As XElement)
+            Worksheets.List.Clear()
+            For Each xsheet As XElement In xroot.Elements("sheet")
                 Dim objSheet As New Worksheet With {.Name = Attr(xsheet, "name")}
                 For Each xcell As XElement In xsheet.Elements("cell")
                     Dim objCell As Range = objSheet.Range(Attr(xcell, "ref"))
@@ -85,23 +88,6 @@ Namespace Global.Excel
         End Sub
 
         Public Sub Activate()
-        End Sub
-
-        Public Overrides Sub Save()
-            Dim xroot As New XElement("workbook")
-            For Each objSheet As Worksheet In Worksheets
-                Dim xsheet As New XElement("sheet", New XAttribute("name", objSheet.Name))
-                For Each objCell As Range In objSheet.Cells.Values
-                    With objCell.Font
-                        xsheet.Add(New XElement("cell", New XAttribute("ref", objCell.Address), New XAttribute("formula", objCell.Formula),
-                                                New XAttribute("format", objCell.NumberFormat), New XAttribute("bold", If(.Bold, 1, 0)),
-                                                New XAttribute("italic", If(.Italic, 1, 0)), New XAttribute("size", .Size),
-                                                New XAttribute("colorindex", .ColorIndex), New XAttribute("color", .Color)))
-                    End With
-                Next
-                xroot.Add(xsheet)
-            Next
-            Call New XDocument(xroot).Save(FullName)
         End Sub
     End Class
 

@@ -51,11 +51,31 @@ Friend Module OfficeServer
         Dim xat As Xml.Linq.XAttribute = xel.Attribute(strName)
         Return If(xat Is Nothing, strDefault, xat.Value)
     End Function
+
+    ''' <summary>The files of the exam folders (strEnglishFolderPath, strArabicFolderPath) with one of
+    ''' the extensions, each by its path as the parts write it, with its path on this disk: in a
+    ''' Windows path the letter case does not count.</summary>
+    Friend Function ExamFiles(ByVal strExtensions() As String) As Dictionary(Of String, String)
+        Dim dicFiles As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+        For Each strFolder As String In {strEnglishFolderPath, strArabicFolderPath}
+            Dim strFound As String = If(strFolder = "" OrElse IO.Directory.Exists(strFolder), strFolder, ".")
+            For Each strName As String In If(strFound = ".", strFolder.Split("\"c), {})
+                If strFound IsNot Nothing Then strFound = Array.Find(IO.Directory.GetDirectories(strFound), Function(s) String.Equals(IO.Path.GetFileName(s), strName, StringComparison.OrdinalIgnoreCase))
+            Next
+            If strFound = "" Then Continue For
+            For Each strFile As String In IO.Directory.GetFiles(strFound)
+                If Array.IndexOf(strExtensions, IO.Path.GetExtension(strFile).ToLowerInvariant()) >= 0 Then dicFiles(strFolder & "\" & IO.Path.GetFileName(strFile)) = strFile
+            Next
+        Next
+        Return dicFiles
+    End Function
 End Module
 
-''' <summary>A document, workbook or presentation: the file it was read from or saved to last.</summary>
+''' <summary>A document, workbook or presentation: the file it stands for, read again whenever it
+''' was written since it was read last.</summary>
 Public MustInherit Class OfficeFile
     Public Property FullName As String
+    Private datRead As Date
 
     Public ReadOnly Property Name As String
         Get
@@ -63,10 +83,78 @@ Public MustInherit Class OfficeFile
         End Get
     End Property
 
-    Public Sub SaveAs(ByVal FileName As Object)
-        FullName = CStr(FileName)
-        Save()
+    Friend Sub Read(ByVal strLocalFile As String)
+        Dim datWritten As Date = IO.File.GetLastWriteTimeUtc(strLocalFile)
+        If datWritten = datRead Then Exit Sub
+        datRead = datWritten
+        Load(Xml.Linq.XDocument.Load(strLocalFile).Root)
     End Sub
 
-    Public MustOverride Sub Save()
+    ''' <summary>Takes the model from the root element of the file.</summary>
+    Protected MustOverride Sub Load(ByVal xroot As Xml.Linq.XElement)
+End Class
+
+''' <summary>
+''' The documents open in an application, taken from the disk each time the part asks for them (the
+''' rule of the README's Stand-ins section): the files the part opened, and each file of the
+''' application's kinds in the exam folders that the candidate writes after the application started.
+''' An open document whose file is gone was renamed: it is the file newly named in its folder.
+''' </summary>
+Public MustInherit Class OfficeFiles(Of T As OfficeFile)
+    Inherits OfficeItems(Of T)
+    Private ReadOnly strExtensions() As String
+    Private ReadOnly dicStarted As New Dictionary(Of String, Date)(StringComparer.OrdinalIgnoreCase)
+
+    Friend Sub New(ByVal ParamArray strFileExtensions() As String)
+        MyBase.New(Function(o) o.Name)
+        strExtensions = strFileExtensions
+        Dim dicFiles As Dictionary(Of String, String) = ExamFiles(strExtensions)
+        For Each strFile As String In dicFiles.Keys
+            dicStarted(strFile) = IO.File.GetLastWriteTimeUtc(dicFiles(strFile))
+        Next
+    End Sub
+
+    Protected MustOverride Function NewFile() As T
+
+    Private Function AddFile(ByVal strFileName As String) As T
+        Dim objFile As T = NewFile()
+        objFile.FullName = strFileName
+        List.Add(objFile)
+        Return objFile
+    End Function
+
+    ''' <summary>Reads the file into a new open document.</summary>
+    Protected Function OpenFile(ByVal strFileName As String) As T
+        Dim objFile As T = AddFile(strFileName)
+        objFile.Read(LocalPath(strFileName))
+        Return objFile
+    End Function
+
+    Friend Sub Refresh()
+        Dim dicFiles As Dictionary(Of String, String) = ExamFiles(strExtensions)
+        Dim lstWritten As New List(Of String)
+        For Each strFile As String In dicFiles.Keys
+            If Not dicStarted.ContainsKey(strFile) OrElse dicStarted(strFile) <> IO.File.GetLastWriteTimeUtc(dicFiles(strFile)) Then lstWritten.Add(strFile)
+        Next
+        lstWritten.Sort(Function(a, b) IO.File.GetLastWriteTimeUtc(dicFiles(a)).CompareTo(IO.File.GetLastWriteTimeUtc(dicFiles(b))))
+        For Each objFile As T In List
+            lstWritten.RemoveAll(Function(s) String.Equals(s, objFile.FullName, StringComparison.OrdinalIgnoreCase))
+        Next
+        For Each objFile As T In List
+            If Not dicFiles.ContainsKey(objFile.FullName) AndAlso Not IO.File.Exists(LocalPath(objFile.FullName)) Then
+                Dim strFolder As String = objFile.FullName.Substring(0, objFile.FullName.LastIndexOf("\"c) + 1)
+                Dim strRenamed As String = lstWritten.Find(Function(s) Not dicStarted.ContainsKey(s) AndAlso String.Equals(s.Substring(0, s.LastIndexOf("\"c) + 1), strFolder, StringComparison.OrdinalIgnoreCase))
+                If strRenamed IsNot Nothing Then
+                    objFile.FullName = strRenamed
+                    lstWritten.Remove(strRenamed)
+                End If
+            End If
+        Next
+        For Each strFile As String In lstWritten
+            AddFile(strFile)
+        Next
+        For Each objFile As T In List
+            If dicFiles.ContainsKey(objFile.FullName) Then objFile.Read(dicFiles(objFile.FullName))
+        Next
+    End Sub
 End Class

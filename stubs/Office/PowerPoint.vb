@@ -1,15 +1,15 @@
 ' Stand-in for PowerPoint.Application (Microsoft PowerPoint over COM), which is not available here.
 ' CreateObject("PowerPoint.Application") makes this class. It keeps each opened presentation as a
 ' plain model in memory: its theme, orientation and slides, each slide with its id, layout, footer,
-' slide number and shapes, read from a part file in this stand-in's own XML form and written back
-' in it on save:
+' slide number and shapes, read from a part file in this stand-in's own XML form, and again whenever
+' the file changes on disk:
 '   <presentation template="Office Theme" orientation="1">
 '     <slide id="256" layout="1" footer="" footervisible="0" numbervisible="0">
 '       <shape name="Title 1" textframe="-1" bold="0" italic="0" size="18">text</shape>
 '     </slide>
 '   </presentation>
-' Only the members the exam parts call are here, with the ones a candidate's editing sets. After
-' Quit every call fails as a call to a closed PowerPoint does.
+' The presentations open are taken from the exam folders as OfficeFiles tells. Only the members the
+' exam parts call are here. After Quit every call fails as a call to a closed PowerPoint does.
 Imports System.Xml.Linq
 Imports FenlaNia
 
@@ -25,6 +25,7 @@ Namespace Global.PowerPoint
         Public ReadOnly Property Presentations As Presentations
             Get
                 CheckRunning(bolQuit)
+                objPresentations.Refresh()
                 Return objPresentations
             End Get
         End Property
@@ -39,30 +40,31 @@ Namespace Global.PowerPoint
     End Class
 
     Public Class Presentations
-        Inherits OfficeItems(Of Presentation)
+        Inherits OfficeFiles(Of Presentation)
 
         Friend Sub New()
-            MyBase.New(Function(o) o.Name)
+            MyBase.New(".pptx", ".ppsx")
         End Sub
 
         Public Function Open(ByVal FileName As Object, Optional ByVal [ReadOnly] As Object = Nothing, Optional ByVal Untitled As Object = Nothing, Optional ByVal WithWindow As Object = Nothing) As Presentation
-            Dim objPresentation As New Presentation(CStr(FileName))
-            List.Add(objPresentation)
-            Return objPresentation
+            Return OpenFile(CStr(FileName))
+        End Function
+
+        Protected Overrides Function NewFile() As Presentation
+            Return New Presentation
         End Function
     End Class
 
     Public Class Presentation
         Inherits OfficeFile
-        ''' <summary>msoTrue when nothing has changed since the last open or save.</summary>
+        ''' <summary>msoTrue: a presentation is its file as saved.</summary>
         Public Property Saved As Integer = -1
         Public Property TemplateName As String = ""
         Public ReadOnly Property PageSetup As New PageSetup
         Public ReadOnly Property Slides As New OfficeItems(Of Slide)
 
-        Friend Sub New(ByVal strFileName As String)
-            FullName = strFileName
-            Dim xroot As XElement = XDocument.Load(strFileName).Root
+        Protected Overrides Sub Load(ByVal xroot As XElement)
+            Slides.List.Clear()
             TemplateName = Attr(xroot, "template")
             PageSetup.SlideOrientation = CInt(Attr(xroot, "orientation", "1"))
             For Each xslide As XElement In xroot.Elements("slide")
@@ -84,24 +86,6 @@ Namespace Global.PowerPoint
                 Next
                 Slides.List.Add(objSlide)
             Next
-        End Sub
-
-        Public Overrides Sub Save()
-            Dim xroot As New XElement("presentation", New XAttribute("template", TemplateName), New XAttribute("orientation", PageSetup.SlideOrientation))
-            For Each objSlide As Slide In Slides
-                Dim xslide As New XElement("slide", New XAttribute("id", objSlide.SlideID), New XAttribute("layout", objSlide.Layout),
-                                           New XAttribute("footer", objSlide.HeadersFooters.Footer.Text), New XAttribute("footervisible", objSlide.HeadersFooters.Footer.Visible),
-                                           New XAttribute("numbervisible", objSlide.HeadersFooters.SlideNumber.Visible))
-                For Each objShape As Shape In objSlide.Shapes
-                    With objShape.TextFrame.TextRange
-                        xslide.Add(New XElement("shape", New XAttribute("name", objShape.Name), New XAttribute("textframe", objShape.HasTextFrame),
-                                                New XAttribute("bold", .Font.Bold), New XAttribute("italic", .Font.Italic), New XAttribute("size", .Font.Size), .Text))
-                    End With
-                Next
-                xroot.Add(xslide)
-            Next
-            Call New XDocument(xroot).Save(FullName)
-            Saved = -1
         End Sub
     End Class
 

@@ -1,14 +1,14 @@
 ' Stand-in for Word.Application (Microsoft Word over COM), which is not available here. CreateObject
 ' ("Word.Application") makes this class. It keeps each opened document as a plain model in memory:
 ' the paragraphs with their text, alignment and font, the text boxes and the page background, read
-' from a part file in this stand-in's own XML form and written back in it on save:
+' from a part file in this stand-in's own XML form, and again whenever the file changes on disk:
 '   <document>
 '     <background type="1" rgb="5287936" theme="-1" visible="-1" />
 '     <shape type="17">text of a text box</shape>
 '     <p align="0" font="Arial" size="12" bold="0" italic="0" reflection="0">text</p>
 '   </document>
-' Only the members the exam parts and the typing exam call are here, with the ones a candidate's
-' editing sets. After Quit every call fails as a call to a closed Word does.
+' The documents open are taken from the exam folders as OfficeFiles tells. Only the members the exam
+' parts and the typing exam call are here. After Quit every call fails as a call to a closed Word does.
 Imports System.Xml.Linq
 Imports FenlaNia
 
@@ -24,6 +24,7 @@ Namespace Global.Word
         Public ReadOnly Property Documents As Documents
             Get
                 CheckRunning(bolQuit)
+                objDocuments.Refresh()
                 Return objDocuments
             End Get
         End Property
@@ -31,8 +32,7 @@ Namespace Global.Word
         ''' <summary>The document opened last that is still open.</summary>
         Public ReadOnly Property ActiveDocument As Document
             Get
-                CheckRunning(bolQuit)
-                If objDocuments.Count = 0 Then Throw New Runtime.InteropServices.COMException("This command is not available because no document is open.")
+                If Documents.Count = 0 Then Throw New Runtime.InteropServices.COMException("This command is not available because no document is open.")
                 Return objDocuments(objDocuments.Count)
             End Get
         End Property
@@ -47,17 +47,18 @@ Namespace Global.Word
     End Class
 
     Public Class Documents
-        Inherits OfficeItems(Of Document)
+        Inherits OfficeFiles(Of Document)
 
         Friend Sub New()
-            MyBase.New(Function(o) o.Name)
+            MyBase.New(".docx", ".dotx")
         End Sub
 
-        ''' <summary>Reads the document file into a new open document.</summary>
         Public Function Open(ByVal FileName As Object, Optional ByVal ConfirmConversions As Object = Nothing, Optional ByVal [ReadOnly] As Object = Nothing) As Document
-            Dim objDocument As New Document(Me, CStr(FileName))
-            List.Add(objDocument)
-            Return objDocument
+            Return OpenFile(CStr(FileName))
+        End Function
+
+        Protected Overrides Function NewFile() As Document
+            Return New Document(Me)
         End Function
     End Class
 
@@ -69,11 +70,15 @@ Namespace Global.Word
         Public ReadOnly Property Shapes As New OfficeItems(Of Shape)
         Public ReadOnly Property Background As New Shape
 
-        Friend Sub New(ByVal objDocs As Documents, ByVal strFileName As String)
+        Friend Sub New(ByVal objDocs As Documents)
             objDocuments = objDocs
-            FullName = strFileName
-            Dim xdoc As XDocument = XDocument.Load(strFileName)
-            For Each xel As XElement In xdoc.Root.Elements()
+        End Sub
+
+        Protected Overrides Sub Load(ByVal xroot As XElement)
+            lstParagraphs.Clear()
+            Shapes.List.Clear()
+            Background.Fill.Type = 0
+            For Each xel As XElement In xroot.Elements()
                 Select Case xel.Name.LocalName
                     Case "p"
                         Dim objParagraph As New Paragraph(xel.Value)
@@ -141,27 +146,7 @@ Namespace Global.Word
             End Set
         End Property
 
-        Public Overrides Sub Save()
-            Dim xroot As New XElement("document")
-            If Background.Fill.Type <> 0 Then
-                xroot.Add(New XElement("background", New XAttribute("type", Background.Fill.Type), New XAttribute("visible", Background.Fill.Visible),
-                                       New XAttribute("rgb", Background.Fill.ForeColor.RGB), New XAttribute("theme", Background.Fill.ForeColor.ObjectThemeColor)))
-            End If
-            For Each objShape As Shape In Shapes
-                xroot.Add(New XElement("shape", New XAttribute("type", objShape.Type), objShape.TextFrame.TextRange.Text.TrimEnd(ChrW(13))))
-            Next
-            For Each objParagraph As Paragraph In lstParagraphs
-                With objParagraph.Range.Font
-                    xroot.Add(New XElement("p", New XAttribute("align", objParagraph.Alignment), New XAttribute("font", .Name), New XAttribute("size", .SizeBi),
-                                           New XAttribute("bold", If(.Bold, 1, 0)), New XAttribute("italic", If(.Italic, 1, 0)),
-                                           New XAttribute("reflection", .Reflection.Type), objParagraph.Range.Text.TrimEnd(ChrW(13))))
-                End With
-            Next
-            Call New XDocument(xroot).Save(FullName)
-        End Sub
-
         Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
-            If SaveChanges IsNot Nothing AndAlso CBool(SaveChanges) Then Save()
             objDocuments.List.Remove(Me)
         End Sub
     End Class

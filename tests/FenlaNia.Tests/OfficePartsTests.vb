@@ -1,6 +1,6 @@
-' Office exam parts (issue 10): a part starts its application through CreateObject, opens the
-' part's file in the Office stand-in, the test does the candidate's work on it, and CorrectPart
-' grades that work from the stand-in's state with the exam database's sub-questions.
+' Office exam parts (issues 10 and 16): a part starts its application through CreateObject and opens
+' the part's file in the Office stand-in, the test does the candidate's work on the files in the exam
+' folder, and CorrectPart grades that work with the exam database's sub-questions.
 Public Class OfficePartsTests
 
     ''' <summary>
@@ -43,74 +43,104 @@ Public Class OfficePartsTests
         Next
     End Sub
 
-    <Fact>
-    Public Sub WordPart_GradesTheCertificateFromTheDocument()
-        StartPart(New Part_123, 123).CorrectPart(123)
-        AssertGraded(0, 1536, 1543, False)
+    ''' <summary>Edits a part file of the English exam folder in the stand-in's XML form and saves it
+    ''' under strSavedName: under another name, the file is renamed, as the README tells.</summary>
+    Private Shared Sub EditFile(ByVal strName As String, ByVal strSavedName As String, ByVal actEdit As Action(Of Xml.Linq.XElement))
+        Dim strFile As String = IO.Path.Combine("C:", "EVVENIX", strName)
+        Dim xdoc As Xml.Linq.XDocument = Xml.Linq.XDocument.Load(strFile)
+        actEdit(xdoc.Root)
+        xdoc.Save(IO.Path.Combine("C:", "EVVENIX", strSavedName))
+        If strSavedName <> strName Then IO.File.Delete(strFile)
+    End Sub
 
+    ''' <summary>Sets the attributes written as "name=value".</summary>
+    Private Shared Sub SetAttributes(ByVal xel As Xml.Linq.XElement, ByVal ParamArray arrAttributes() As String)
+        For Each strAttribute As String In arrAttributes
+            xel.SetAttributeValue(strAttribute.Split({"="c}, 2)(0), strAttribute.Split({"="c}, 2)(1))
+        Next
+    End Sub
+
+    ''' <summary>Sets the attributes of the sheet's cell element at strRef, added where there is none.</summary>
+    Private Shared Sub SetCell(ByVal xsheet As Xml.Linq.XElement, ByVal strRef As String, ByVal ParamArray arrAttributes() As String)
+        Dim xcell As Xml.Linq.XElement = xsheet.Elements("cell").FirstOrDefault(Function(x) x.Attribute("ref").Value = strRef)
+        If xcell Is Nothing Then
+            xcell = New Xml.Linq.XElement("cell", New Xml.Linq.XAttribute("ref", strRef))
+            xsheet.Add(xcell)
+        End If
+        SetAttributes(xcell, arrAttributes)
+    End Sub
+
+    ''' <summary>Of the reported sub-questions only these passed, for a part mark between none and full.</summary>
+    Private Shared Sub AssertPassedOnly(ByVal ParamArray arrPassed() As Integer)
+        Assert.Equal(arrPassed, Reported().Where(Function(kv) kv.Value).Select(Function(kv) kv.Key).ToArray)
+        Assert.InRange(objGlobalCandidate.Can_Part_Mark, 1, 99)
+    End Sub
+
+    <Fact>
+    Public Sub WordPart_GradesTheDocumentFileAsTheCandidateSavesIt()
         Dim objPart As PartsBase = StartPart(New Part_123, 123)
-        Dim arrDocParagraphs() As Object = objWordApplication.ActiveDocument.Paragraphs
-        With arrDocParagraphs(0)
-            .Range.Text = "Northwind Computing Diploma"
-            .Alignment = 1
-            .Range.Font.Name = "Arial"
-            .Range.Font.SizeBi = 18
-            .Range.Font.Bold = True
-            .Range.Font.Italic = True
-        End With
-        Dim strMoved As String = arrDocParagraphs(3).Range.Text
-        arrDocParagraphs(3).Range.Text = arrDocParagraphs(2).Range.Text
-        arrDocParagraphs(2).Range.Text = strMoved
-        objWordApplication.ActiveDocument.SaveAs("C:\EVVENIX\northwind computing diploma.docx")
+        EditFile("international certificate.docx", "international certificate.docx", Sub(xroot) xroot.Element("p").Value = "Northwind Computing Diploma")
+        objPart.CorrectPart(123)
+        ' Only the title's text is done.
+        AssertPassedOnly(1536)
+
+        objPart = StartPart(New Part_123, 123)
+        EditFile("international certificate.docx", "northwind computing diploma.docx",
+            Sub(xroot)
+                Dim arrParagraphs() As Xml.Linq.XElement = xroot.Elements("p").ToArray
+                arrParagraphs(0).Value = "Northwind Computing Diploma"
+                SetAttributes(arrParagraphs(0), "align=1", "font=Arial", "size=18", "bold=1", "italic=1")
+                Dim strMoved As String = arrParagraphs(3).Value
+                arrParagraphs(3).Value = arrParagraphs(2).Value
+                arrParagraphs(2).Value = strMoved
+            End Sub)
         objPart.CorrectPart(123)
         AssertGraded(100, 1536, 1543, True)
     End Sub
 
     <Fact>
-    Public Sub ExcelPart_GradesTheWorkbookCellsFormulasAndFormats()
-        StartPart(New Part_91, 91).CorrectPart(91)
-        AssertGraded(0, 1135, 1144, False)
-
+    Public Sub ExcelPart_GradesTheWorkbookFileAsTheCandidateSavesIt()
         Dim objPart As PartsBase = StartPart(New Part_91, 91)
-        Dim objSheet As Object = objExcelApplication.Workbooks.Item(1).Worksheets("computer courses")
-        objSheet.Range("A1").Value = "training courses of 2009"
-        objSheet.Range("E1").Value = "reviewed"
-        For Each strCell As String In {"A1", "E1"}
-            objSheet.Range(strCell).Font.Size = 16
-            objSheet.Range(strCell).Font.Bold = True
-        Next
-        For intRow As Integer = 3 To 8
-            objSheet.Range("D" & intRow).Formula = "=B" & intRow & "*C" & intRow
-            objSheet.Range("D" & intRow).NumberFormat = "[$JOD] #,##0.00"
-        Next
-        objSheet.Range("A16").Value = Nothing
-        For Each strCell As String In {"A9", "A10"}
-            objSheet.Range(strCell).Font.ColorIndex = 23
-            objSheet.Range(strCell).Font.Bold = True
-        Next
-        objExcelApplication.Workbooks.Item(1).SaveAs("C:\EVVENIX\planning and innovation skills.xlsx")
+        IO.File.Move(IO.Path.Combine("C:", "EVVENIX", "Innovation Skills.xlsx"), IO.Path.Combine("C:", "EVVENIX", "planning and innovation skills.xlsx"))
+        objPart.CorrectPart(91)
+        ' Only saved under the new name.
+        AssertPassedOnly(1144)
+
+        objPart = StartPart(New Part_91, 91)
+        EditFile("Innovation Skills.xlsx", "planning and innovation skills.xlsx",
+            Sub(xroot)
+                Dim xsheet As Xml.Linq.XElement = xroot.Element("sheet")
+                SetCell(xsheet, "A1", "formula=training courses of 2009", "size=16", "bold=1")
+                SetCell(xsheet, "E1", "formula=reviewed", "size=16", "bold=1")
+                For intRow As Integer = 3 To 8
+                    SetCell(xsheet, "D" & intRow, "formula==B" & intRow & "*C" & intRow, "format=[$JOD] #,##0.00")
+                Next
+                SetCell(xsheet, "A16", "formula=")
+                SetCell(xsheet, "A9", "colorindex=23", "bold=1")
+                SetCell(xsheet, "A10", "colorindex=23", "bold=1")
+            End Sub)
         objPart.CorrectPart(91)
         AssertGraded(100, 1135, 1144, True)
-        Assert.Equal(480.0, objSheet.Range("D3").Value)
+        Assert.Equal(480.0, objWorkbookOneSheetOne.Range("D3").Value)
     End Sub
 
     <Fact>
-    Public Sub PowerPointPart_GradesTheSlidesAndTheSavedName()
-        StartPart(New Part_104, 104).CorrectPart(104)
-        ' Slide 261 is still there, and only its removal is asked of sub-question 1298.
-        AssertGraded(0, 1297, 1303, False)
-
+    Public Sub PowerPointPart_GradesThePresentationFileAsTheCandidateSavesIt()
         Dim objPart As PartsBase = StartPart(New Part_104, 104)
-        Dim objSlides As OfficeItems(Of PowerPoint.Slide) = objPresentation.Slides
-        objSlides(2).Layout = 16
-        objSlides(2).Shapes.Item("Rectangle 17").TextFrame.TextRange.Text = "Northwind Language Services offers translation and interpreting services."
-        With objSlides(4).Shapes(1).TextFrame.TextRange.Font
-            .Bold = Microsoft.Office.Core.MsoTriState.msoTrue
-            .Italic = Microsoft.Office.Core.MsoTriState.msoTrue
-            .Size = 40
-        End With
-        objSlides.List.Remove(objSlides(5))
-        objPresentation.SaveAs("C:\EVVENIX\action plan.pptx")
+        EditFile("Northwind Language Services.pptx", "Northwind Language Services.pptx", Sub(xroot) xroot.Elements("slide")(1).SetAttributeValue("layout", 16))
+        objPart.CorrectPart(104)
+        ' Only the layout of slide 2 is done.
+        AssertPassedOnly(1297)
+
+        objPart = StartPart(New Part_104, 104)
+        EditFile("Northwind Language Services.pptx", "action plan.pptx",
+            Sub(xroot)
+                Dim arrSlides() As Xml.Linq.XElement = xroot.Elements("slide").ToArray
+                arrSlides(1).SetAttributeValue("layout", 16)
+                arrSlides(1).Elements("shape").First(Function(x) x.Attribute("name").Value = "Rectangle 17").Value = "Northwind Language Services offers translation and interpreting services."
+                SetAttributes(arrSlides(3).Element("shape"), "bold=-1", "italic=-1", "size=40")
+                arrSlides(4).Remove()
+            End Sub)
         objPart.CorrectPart(104)
         AssertGraded(100, 1297, 1303, True)
     End Sub
