@@ -5,7 +5,7 @@ Public Class frmFind
     Dim intCount As Integer = 1
     Dim strinfo As String
     Public intCurrentFolder, intCurrentGroupe As Integer
-    Public strcolName2, strcolName3 As String
+    Public strcolName2 As String = "cnt_BusinessPhone", strcolName3 As String = "cnt_HomePhon"
 
     Private Sub SetAddress()
         lblAddress.Visible = True

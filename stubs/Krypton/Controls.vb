@@ -389,6 +389,67 @@ Namespace ComponentFactory.Krypton.Toolkit
             If Not h.Content.ShortText.Color1.IsEmpty AndAlso TitleForeColor <> h.Content.ShortText.Color1 Then TitleForeColor = h.Content.ShortText.Color1
             MyBase.OnLayout(e)
         End Sub
+
+        ' Mono's MonthCalendar draws no day cells here: the stand-in draws and picks from its own grid of
+        ' nine rows (title with the month arrows, day names, six weeks, today).
+        Private _month As Date
+
+        Private Function ShownMonth() As Date
+            If _month = Date.MinValue Then _month = New Date(SelectionStart.Year, SelectionStart.Month, 1)
+            Return _month
+        End Function
+
+        Private Function FirstShownDay() As Date
+            Dim m As Date = ShownMonth()
+            Return m.AddDays(-((m.DayOfWeek - FirstDayOfWeekShown() + 7) Mod 7))
+        End Function
+
+        Private Function FirstDayOfWeekShown() As Integer
+            If FirstDayOfWeek = Day.Default Then Return Globalization.CultureInfo.CurrentCulture.DateTimeFormat.FirstDayOfWeek
+            Return (FirstDayOfWeek + 1) Mod 7
+        End Function
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            Dim g As Graphics = e.Graphics, w As Integer = ClientSize.Width \ 7, h As Integer = ClientSize.Height \ 9
+            g.Clear(BackColor)
+            Dim title As New Rectangle(0, 0, ClientSize.Width, h)
+            FillBack(g, title, TitleBackColor, TitleBackColor)
+            DrawArrow(g, New Rectangle(0, 0, w, h), VisualOrientation.Left, TitleForeColor)
+            DrawArrow(g, New Rectangle(ClientSize.Width - w, 0, w, h), VisualOrientation.Right, TitleForeColor)
+            TextRenderer.DrawText(g, ShownMonth().ToString("MMMM yyyy"), Font, title, TitleForeColor)
+            Dim names() As String = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortestDayNames
+            Dim first As Date = FirstShownDay()
+            For i As Integer = 0 To 6
+                TextRenderer.DrawText(g, names((FirstDayOfWeekShown() + i) Mod 7), Font, New Rectangle(i * w, h, w, h), ForeColor)
+            Next
+            For i As Integer = 0 To 41
+                Dim d As Date = first.AddDays(i), cell As New Rectangle((i Mod 7) * w, (i \ 7 + 2) * h, w, h)
+                If d >= SelectionStart.Date AndAlso d <= SelectionEnd.Date Then g.FillRectangle(SystemBrushes.Highlight, cell)
+                If d = TodayDate.Date Then g.DrawRectangle(Pens.Red, cell.X, cell.Y, cell.Width - 1, cell.Height - 1)
+                TextRenderer.DrawText(g, d.Day.ToString(), Font, cell,
+                    If(d >= SelectionStart.Date AndAlso d <= SelectionEnd.Date, SystemColors.HighlightText, If(d.Month = ShownMonth().Month, ForeColor, TrailingForeColor)))
+            Next
+            TextRenderer.DrawText(g, "Today: " & TodayDate.ToShortDateString(), Font, New Rectangle(0, 8 * h, ClientSize.Width, h), ForeColor)
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            Dim w As Integer = Math.Max(1, ClientSize.Width \ 7), h As Integer = Math.Max(1, ClientSize.Height \ 9), row As Integer = e.Y \ h
+            If row = 0 AndAlso e.X < w Then
+                _month = ShownMonth().AddMonths(-1) : Invalidate()
+            ElseIf row = 0 AndAlso e.X >= ClientSize.Width - w Then
+                _month = ShownMonth().AddMonths(1) : Invalidate()
+            ElseIf row >= 2 AndAlso row <= 7 Then
+                SetDate(FirstShownDay().AddDays((row - 2) * 7 + Math.Min(6, e.X \ w)))
+            ElseIf row = 8 Then
+                SetDate(TodayDate)
+            End If
+        End Sub
+
+        Protected Overrides Sub OnDateChanged(drevent As DateRangeEventArgs)
+            _month = New Date(SelectionStart.Year, SelectionStart.Month, 1)
+            Invalidate()
+            MyBase.OnDateChanged(drevent)
+        End Sub
     End Class
 
     Public Class KryptonDataGridView
