@@ -83,4 +83,12 @@ Partial Public Class frmOpenMessageSimulator
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
+
+    ''' <summary>
+    ''' The File tab stretches the ribbon over the window to show the backstage menu, as the
+    ''' compose window does; every other tab gives the ribbon back its 116 pixels.
+    ''' </summary>
+    Private Sub tabCtrlMainMenu_Selected(sender As Object, e As ComponentFactory.Krypton.Navigator.KryptonPageEventArgs) Handles tabCtrlMainMenu.Selected
+        tabCtrlMainMenu.Height = If(tabCtrlMainMenu.SelectedPage Is tabFile, Me.Height - 40, 116)
+    End Sub
 End Class
