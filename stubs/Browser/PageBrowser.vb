@@ -108,6 +108,13 @@ Public Class PageBrowser
             Dim hit As LinkLabel.Link = PointInLink(e.X, e.Y)
             If hit IsNot Nothing Then CType(hit.LinkData, PageLink).RaiseMouseUp(e)
         End Sub
+
+        ''' <summary>A right click on a link opens the link's own menu (its MouseUp), not the page's menu too.</summary>
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            Dim pt As Point = PointToClient(Cursor.Position)
+            If m.Msg = &H7B AndAlso PointInLink(pt.X, pt.Y) IsNot Nothing Then Return
+            MyBase.WndProc(m)
+        End Sub
     End Class
 End Class
 
