@@ -111,8 +111,10 @@ Public Class PageBrowser
 
         ''' <summary>A right click on a link opens the link's own menu (its MouseUp), not the page's menu too.</summary>
         Protected Overrides Sub WndProc(ByRef m As Message)
-            Dim pt As Point = PointToClient(Cursor.Position)
-            If m.Msg = &H7B AndAlso PointInLink(pt.X, pt.Y) IsNot Nothing Then Return
+            If m.Msg = &H7B Then
+                Dim pt As Point = PointToClient(Cursor.Position)
+                If PointInLink(pt.X, pt.Y) IsNot Nothing Then Return
+            End If
             MyBase.WndProc(m)
         End Sub
     End Class

@@ -418,16 +418,17 @@ Namespace ComponentFactory.Krypton.Toolkit
             DrawArrow(g, New Rectangle(ClientSize.Width - w, 0, w, h), VisualOrientation.Right, TitleForeColor)
             TextRenderer.DrawText(g, ShownMonth().ToString("MMMM yyyy"), Font, title, TitleForeColor)
             Dim names() As String = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortestDayNames
-            Dim first As Date = FirstShownDay()
+            Dim first As Date = FirstShownDay(), firstDay As Integer = FirstDayOfWeekShown()
             For i As Integer = 0 To 6
-                TextRenderer.DrawText(g, names((FirstDayOfWeekShown() + i) Mod 7), Font, New Rectangle(i * w, h, w, h), ForeColor)
+                TextRenderer.DrawText(g, names((firstDay + i) Mod 7), Font, New Rectangle(i * w, h, w, h), ForeColor)
             Next
             For i As Integer = 0 To 41
                 Dim d As Date = first.AddDays(i), cell As New Rectangle((i Mod 7) * w, (i \ 7 + 2) * h, w, h)
-                If d >= SelectionStart.Date AndAlso d <= SelectionEnd.Date Then g.FillRectangle(SystemBrushes.Highlight, cell)
+                Dim selected As Boolean = d >= SelectionStart.Date AndAlso d <= SelectionEnd.Date
+                If selected Then g.FillRectangle(SystemBrushes.Highlight, cell)
                 If d = TodayDate.Date Then g.DrawRectangle(Pens.Red, cell.X, cell.Y, cell.Width - 1, cell.Height - 1)
                 TextRenderer.DrawText(g, d.Day.ToString(), Font, cell,
-                    If(d >= SelectionStart.Date AndAlso d <= SelectionEnd.Date, SystemColors.HighlightText, If(d.Month = ShownMonth().Month, ForeColor, TrailingForeColor)))
+                    If(selected, SystemColors.HighlightText, If(d.Month = ShownMonth().Month, ForeColor, TrailingForeColor)))
             Next
             TextRenderer.DrawText(g, "Today: " & TodayDate.ToShortDateString(), Font, New Rectangle(0, 8 * h, ClientSize.Width, h), ForeColor)
         End Sub

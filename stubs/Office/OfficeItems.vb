@@ -132,11 +132,13 @@ Public MustInherit Class OfficeFiles(Of T As OfficeFile)
 
     Friend Sub Refresh()
         Dim dicFiles As Dictionary(Of String, String) = ExamFiles(strExtensions)
-        Dim lstWritten As New List(Of String)
+        Dim dicWritten As New Dictionary(Of String, Date)(StringComparer.OrdinalIgnoreCase)
         For Each strFile As String In dicFiles.Keys
-            If Not dicStarted.ContainsKey(strFile) OrElse dicStarted(strFile) <> IO.File.GetLastWriteTimeUtc(dicFiles(strFile)) Then lstWritten.Add(strFile)
+            Dim datWritten As Date = IO.File.GetLastWriteTimeUtc(dicFiles(strFile))
+            If Not dicStarted.ContainsKey(strFile) OrElse dicStarted(strFile) <> datWritten Then dicWritten(strFile) = datWritten
         Next
-        lstWritten.Sort(Function(a, b) IO.File.GetLastWriteTimeUtc(dicFiles(a)).CompareTo(IO.File.GetLastWriteTimeUtc(dicFiles(b))))
+        Dim lstWritten As New List(Of String)(dicWritten.Keys)
+        lstWritten.Sort(Function(a, b) dicWritten(a).CompareTo(dicWritten(b)))
         For Each objFile As T In List
             lstWritten.RemoveAll(Function(s) String.Equals(s, objFile.FullName, StringComparison.OrdinalIgnoreCase))
         Next
