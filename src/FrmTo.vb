@@ -193,6 +193,7 @@ Public Class FrmTo
             intFolderID = 0
             intGroupID = 0
             frmProperties.ShowDialog()
+            frmProperties.Dispose()
 
             Dim dtContacts As DataTable, odb As New OutlookDB
 

@@ -239,6 +239,7 @@ Public Class frmFind
             intFolderID = intCurrentFolder
             intGroupID = intCurrentGroupe
             frmProperties.ShowDialog()
+            frmProperties.Dispose()
             lstAddresses.Focus()
         End If
     End Sub

@@ -131,6 +131,24 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub SelectNames_PropertiesOfTheSecondContactListOnlyItsOwnAddresses()
+        StartOutlook()
+        Dim frm = Global.FenlaNia.My.MyProject.Forms.FrmTo
+        frm.Show()
+        Dim lstAddresses As New List(Of String)
+        For Each strName As String In {"Hala", "Asem"}
+            frm.lstContact.SelectedItems.Clear()
+            frm.lstContact.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text.StartsWith(strName)).Selected = True
+            AnswerNext(Of frmProperties)(Sub(f)
+                                             lstAddresses = f.lstEmails.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToList()
+                                             f.btnCancel.PerformClick()
+                                         End Sub)
+            frm.cmnuItemPropertiesContact.PerformClick()
+        Next
+        Assert.Equal({"asem@pelnevan.org (Default E-Mail)"}, lstAddresses)
+    End Sub
+
+    <Fact>
     Public Sub OpenMessage_ShowsItAndRepliesFromIt()
         StartOutlook()
         Dim viewer As New frmOpenMessageSimulator_En(4, 35)
