@@ -474,7 +474,7 @@ Partial Public Class frmOutLookMainSimulator
         End Try
     End Sub
 
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click, ToolStripcmsHomeTransfer1.Click
         Try
             ' The row position is taken before deleting, so the reload can select the row that
             ' moves into the same place. With nothing selected this throws and is logged as "42:".
