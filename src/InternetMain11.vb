@@ -269,8 +269,10 @@ Partial Public Class InternetMain11
         ' at once.
         tblFolders = InternetDB.GetFavFolders("")
         tblPages = InternetDB.GetAllFavorites("")
+        RemoveHandler trFavorites.AfterSelect, AddressOf trFavorites_AfterSelect
         InternetDB.Procedurs.LoadFolders(trFavorites, tblFolders)
         InternetDB.Procedurs.LoadPages(trFavorites, tblPages)
+        AddHandler trFavorites.AfterSelect, AddressOf trFavorites_AfterSelect
         InternetDB.Procedurs.LoadFoldersIntoMenu(mnuItemFavorites, tblPages)
         MnuFavoritesHandler()
     End Sub
@@ -282,8 +284,10 @@ Partial Public Class InternetMain11
         ' Reloaded after organizing, so renamed, moved or deleted entries are reflected.
         tblFolders = InternetDB.GetFavFolders("")
         tblPages = InternetDB.GetAllFavorites("")
+        RemoveHandler trFavorites.AfterSelect, AddressOf trFavorites_AfterSelect
         InternetDB.Procedurs.LoadFolders(trFavorites, tblFolders)
         InternetDB.Procedurs.LoadPages(trFavorites, tblPages)
+        AddHandler trFavorites.AfterSelect, AddressOf trFavorites_AfterSelect
         InternetDB.Procedurs.LoadFoldersIntoMenu(mnuItemFavorites, tblPages)
         MnuFavoritesHandler()
     End Sub
