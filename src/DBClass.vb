@@ -53,7 +53,9 @@ Namespace TORVATEC.DataAccessLayer
             Dim cmd As New Mono.Data.Sqlite.SqliteCommand(BridgeSql(strSQL), con)
             If arrParameters IsNot Nothing Then
                 For Each objValue As Object In arrParameters
-                    cmd.Parameters.Add(New Mono.Data.Sqlite.SqliteParameter With {.Value = If(objValue, DBNull.Value)})
+                    Dim objParameter As New Mono.Data.Sqlite.SqliteParameter
+                    objParameter.Value = If(objValue, DBNull.Value)
+                    cmd.Parameters.Add(objParameter)
                 Next
             End If
             Return cmd

@@ -32,18 +32,37 @@ Public Class EVVENIXMessage
             frm.AutoSizeMode = AutoSizeMode.GrowAndShrink
             frm.Padding = New Padding(12)
 
-            Dim pnlLayout As New TableLayoutPanel With {.AutoSize = True, .ColumnCount = 2, .RowCount = 2}
+            Dim pnlLayout As New TableLayoutPanel
+            pnlLayout.AutoSize = True
+            pnlLayout.ColumnCount = 2
+            pnlLayout.RowCount = 2
             Dim imgIcon As Icon = GetIcon(enmIcon)
             If Not imgIcon Is Nothing Then
-                pnlLayout.Controls.Add(New PictureBox With {.Image = imgIcon.ToBitmap, .Size = New Size(36, 36), .SizeMode = PictureBoxSizeMode.CenterImage}, 0, 0)
+                Dim picIcon As New PictureBox
+                picIcon.Image = imgIcon.ToBitmap
+                picIcon.Size = New Size(36, 36)
+                picIcon.SizeMode = PictureBoxSizeMode.CenterImage
+                pnlLayout.Controls.Add(picIcon, 0, 0)
             End If
-            Dim lblText As New Label With {.Name = "lblText", .Text = strText, .AutoSize = True, .MaximumSize = New Size(420, 0), .Margin = New Padding(8, 10, 8, 16)}
+            Dim lblText As New Label
+            lblText.Name = "lblText"
+            lblText.Text = strText
+            lblText.AutoSize = True
+            lblText.MaximumSize = New Size(420, 0)
+            lblText.Margin = New Padding(8, 10, 8, 16)
             pnlLayout.Controls.Add(lblText, 1, 0)
 
-            Dim pnlButtons As New FlowLayoutPanel With {.AutoSize = True, .FlowDirection = FlowDirection.RightToLeft, .Dock = DockStyle.Fill}
+            Dim pnlButtons As New FlowLayoutPanel
+            pnlButtons.AutoSize = True
+            pnlButtons.FlowDirection = FlowDirection.RightToLeft
+            pnlButtons.Dock = DockStyle.Fill
             Dim arrResults() As DialogResult = GetResults(enmButtons)
             For intIndex As Integer = arrResults.Length - 1 To 0 Step -1
-                Dim btn As New Button With {.Name = "btn" & arrResults(intIndex).ToString, .Text = GetButtonText(arrResults(intIndex), bolArabic), .DialogResult = arrResults(intIndex), .Size = New Size(80, 26)}
+                Dim btn As New Button
+                btn.Name = "btn" & arrResults(intIndex).ToString
+                btn.Text = GetButtonText(arrResults(intIndex), bolArabic)
+                btn.DialogResult = arrResults(intIndex)
+                btn.Size = New Size(80, 26)
                 pnlButtons.Controls.Add(btn)
                 ' The first button takes the focus, as in a message box.
                 btn.TabIndex = intIndex

@@ -10,15 +10,34 @@ Public Class OutlookBackstagePage
         Me.Dock = DockStyle.Fill
         Me.BackColor = Color.White
         Me.RightToLeft = If(bolArabic, RightToLeft.Yes, RightToLeft.No)
-        Dim tlpPage As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 1, .AutoScroll = True, .Padding = New Padding(30, 20, 30, 20)}
-        tlpPage.Controls.Add(New Label With {.Text = If(bolArabic, strTitleAr, strTitleEn), .AutoSize = True, .UseMnemonic = False,
-                             .Font = New Font("Segoe UI Light", 24), .ForeColor = Color.FromArgb(0, 114, 198), .Margin = New Padding(0, 0, 0, 20)})
+        Dim tlpPage As New TableLayoutPanel
+        tlpPage.Dock = DockStyle.Fill
+        tlpPage.ColumnCount = 1
+        tlpPage.AutoScroll = True
+        tlpPage.Padding = New Padding(30, 20, 30, 20)
+        Dim lblTitle As New Label
+        lblTitle.Text = If(bolArabic, strTitleAr, strTitleEn)
+        lblTitle.AutoSize = True
+        lblTitle.UseMnemonic = False
+        lblTitle.Font = New Font("Segoe UI Light", 24)
+        lblTitle.ForeColor = Color.FromArgb(0, 114, 198)
+        lblTitle.Margin = New Padding(0, 0, 0, 20)
+        tlpPage.Controls.Add(lblTitle)
         ' Each entry is a row of four strings: Arabic heading, Arabic text, English heading, English text.
         For i = 0 To arrEntries.GetLength(0) - 1
-            tlpPage.Controls.Add(New Label With {.Text = arrEntries(i, If(bolArabic, 0, 2)), .AutoSize = True,
-                                 .Font = New Font("Segoe UI", 12, FontStyle.Bold), .Margin = New Padding(0, 10, 0, 2)})
-            tlpPage.Controls.Add(New Label With {.Text = arrEntries(i, If(bolArabic, 1, 3)), .AutoSize = True,
-                                 .Font = New Font("Segoe UI", 9), .ForeColor = Color.DimGray, .MaximumSize = New Size(600, 0)})
+            Dim lblHeading As New Label
+            lblHeading.Text = arrEntries(i, If(bolArabic, 0, 2))
+            lblHeading.AutoSize = True
+            lblHeading.Font = New Font("Segoe UI", 12, FontStyle.Bold)
+            lblHeading.Margin = New Padding(0, 10, 0, 2)
+            tlpPage.Controls.Add(lblHeading)
+            Dim lblEntry As New Label
+            lblEntry.Text = arrEntries(i, If(bolArabic, 1, 3))
+            lblEntry.AutoSize = True
+            lblEntry.Font = New Font("Segoe UI", 9)
+            lblEntry.ForeColor = Color.DimGray
+            lblEntry.MaximumSize = New Size(600, 0)
+            tlpPage.Controls.Add(lblEntry)
         Next
         Me.Controls.Add(tlpPage)
     End Sub

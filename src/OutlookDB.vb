@@ -377,7 +377,7 @@ Public Class OutlookDB
             arrValues(i) = CallByName(objContact, arrContactFields(i), CallType.Get)
         Next
         Execute("insert into Contacts (" & String.Join(", ", Array.ConvertAll(arrContactFields, AddressOf ContactColumn)) & ") values (" &
-                String.Join(", ", Array.ConvertAll(arrContactFields, Function(s) "?")) & ")", arrValues)
+                String.Join(", ", Linq.Enumerable.Repeat("?", arrContactFields.Length)) & ")", arrValues)
         SaveContactLists(CInt(SelectRows("select max(cnt_id) from Contacts").Rows(0)(0)), objContact)
     End Sub
 
@@ -387,7 +387,7 @@ Public Class OutlookDB
             arrValues(i) = CallByName(objContact, arrContactFields(i), CallType.Get)
         Next
         arrValues(arrContactFields.Length) = intContactID
-        Execute("update Contacts set " & String.Join(", ", Array.ConvertAll(arrContactFields, Function(s) ContactColumn(s) & " = ?")) & " where cnt_id = ?", arrValues)
+        Execute("update Contacts set " & String.Join(" = ?, ", Array.ConvertAll(arrContactFields, AddressOf ContactColumn)) & " = ? where cnt_id = ?", arrValues)
         DeleteContactLists(intContactID)
         SaveContactLists(intContactID, objContact)
     End Sub

@@ -6,10 +6,10 @@ Public Class OutlookDialogForm
     Inherits Form
 
     Protected ReadOnly bolArabic As Boolean = objGlobalCandidate Is Nothing OrElse objGlobalCandidate.CAN_Language = Language.Arabic
-    Protected tlpBody As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .Padding = New Padding(10)}
-    Protected WithEvents btnOk As New Button With {.Size = New Size(85, 25)}
-    Protected WithEvents btnCancel As New Button With {.Size = New Size(85, 25), .DialogResult = DialogResult.Cancel}
-    Protected pnlButtons As New FlowLayoutPanel With {.Dock = DockStyle.Bottom, .Height = 38, .FlowDirection = FlowDirection.RightToLeft, .Padding = New Padding(6)}
+    Protected tlpBody As New TableLayoutPanel
+    Protected WithEvents btnOk As New Button
+    Protected WithEvents btnCancel As New Button
+    Protected pnlButtons As New FlowLayoutPanel
 
     Protected Sub New(ByVal strTitleAr As String, ByVal strTitleEn As String, ByVal szClient As Size)
         Me.Text = Tr(strTitleAr, strTitleEn)
@@ -21,6 +21,16 @@ Public Class OutlookDialogForm
         Me.ClientSize = szClient
         Me.RightToLeft = If(bolArabic, RightToLeft.Yes, RightToLeft.No)
         Me.RightToLeftLayout = bolArabic
+        tlpBody.Dock = DockStyle.Fill
+        tlpBody.ColumnCount = 2
+        tlpBody.Padding = New Padding(10)
+        btnOk.Size = New Size(85, 25)
+        btnCancel.Size = New Size(85, 25)
+        btnCancel.DialogResult = DialogResult.Cancel
+        pnlButtons.Dock = DockStyle.Bottom
+        pnlButtons.Height = 38
+        pnlButtons.FlowDirection = FlowDirection.RightToLeft
+        pnlButtons.Padding = New Padding(6)
         btnOk.Text = Tr("موافق", "OK")
         btnCancel.Text = Tr("إلغاء الأمر", "Cancel")
         pnlButtons.Controls.AddRange({btnCancel, btnOk})
@@ -40,7 +50,11 @@ Public Class OutlookDialogForm
     Protected Sub AddRow(ByVal strLabelAr As String, ByVal strLabelEn As String, ByVal ctl As Control, Optional ByVal intHeight As Integer = 30)
         Dim intRow As Integer = tlpBody.RowStyles.Count
         tlpBody.RowStyles.Add(New RowStyle(SizeType.Absolute, intHeight))
-        tlpBody.Controls.Add(New Label With {.Text = Tr(strLabelAr, strLabelEn), .AutoSize = True, .Anchor = AnchorStyles.Left Or AnchorStyles.Right}, 0, intRow)
+        Dim lblRow As New Label
+        lblRow.Text = Tr(strLabelAr, strLabelEn)
+        lblRow.AutoSize = True
+        lblRow.Anchor = AnchorStyles.Left Or AnchorStyles.Right
+        tlpBody.Controls.Add(lblRow, 0, intRow)
         ctl.Dock = DockStyle.Fill
         tlpBody.Controls.Add(ctl, 1, intRow)
     End Sub

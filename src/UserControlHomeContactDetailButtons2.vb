@@ -6,24 +6,35 @@ Public Class UserControlHomeContactDetailButtons2
     Inherits UserControl
 
     Private objEx As New UnhandledExceptionRegister.cls_Exception
-    Friend WithEvents lblHome_Contacts_Details_Info_Header As New Label With {.Dock = DockStyle.Fill, .Font = New Font("Tahoma", 9, FontStyle.Bold), .TextAlign = ContentAlignment.MiddleRight}
-    Friend WithEvents lblHome_Contacts_Details_Info1 As New Label With {.Dock = DockStyle.Fill}
-    Friend WithEvents lblHome_Contacts_Details_Info2 As New Label With {.Dock = DockStyle.Fill}
-    Friend WithEvents lblHome_Contacts_Details_Info3 As New Label With {.Dock = DockStyle.Fill}
-    Friend WithEvents lblHome_Contacts_Details_Info4 As New Label With {.Dock = DockStyle.Fill}
-    Friend WithEvents lblHome_Contacts_Details_Info5 As New Label With {.Dock = DockStyle.Fill}
-    Friend WithEvents lblHome_Contacts_Details_Info6 As New Label With {.Dock = DockStyle.Fill, .Visible = False}
+    Friend WithEvents lblHome_Contacts_Details_Info_Header As New Label
+    Friend WithEvents lblHome_Contacts_Details_Info1 As New Label
+    Friend WithEvents lblHome_Contacts_Details_Info2 As New Label
+    Friend WithEvents lblHome_Contacts_Details_Info3 As New Label
+    Friend WithEvents lblHome_Contacts_Details_Info4 As New Label
+    Friend WithEvents lblHome_Contacts_Details_Info5 As New Label
+    Friend WithEvents lblHome_Contacts_Details_Info6 As New Label
 
     Public Sub New()
         Me.RightToLeft = RightToLeft.Yes
         Me.BackColor = Color.White
         Me.Size = New Size(220, 130)
         Me.BorderStyle = BorderStyle.FixedSingle
-        Dim tlpCard As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 1, .RowCount = 7}
+        lblHome_Contacts_Details_Info_Header.Dock = DockStyle.Fill
+        lblHome_Contacts_Details_Info_Header.Font = New Font("Tahoma", 9, FontStyle.Bold)
+        lblHome_Contacts_Details_Info_Header.TextAlign = ContentAlignment.MiddleRight
+        lblHome_Contacts_Details_Info6.Visible = False
+        Dim tlpCard As New TableLayoutPanel
+        tlpCard.Dock = DockStyle.Fill
+        tlpCard.ColumnCount = 1
+        tlpCard.RowCount = 7
         tlpCard.Controls.Add(lblHome_Contacts_Details_Info_Header, 0, 0)
-        Dim tlpInfo As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 1, .RowCount = 6}
+        Dim tlpInfo As New TableLayoutPanel
+        tlpInfo.Dock = DockStyle.Fill
+        tlpInfo.ColumnCount = 1
+        tlpInfo.RowCount = 6
         For Each lbl In {lblHome_Contacts_Details_Info1, lblHome_Contacts_Details_Info2, lblHome_Contacts_Details_Info3,
                          lblHome_Contacts_Details_Info4, lblHome_Contacts_Details_Info5, lblHome_Contacts_Details_Info6}
+            lbl.Dock = DockStyle.Fill
             tlpInfo.Controls.Add(lbl)
         Next
         tlpCard.RowStyles.Add(New RowStyle(SizeType.Absolute, 22))

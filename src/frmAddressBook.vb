@@ -9,17 +9,34 @@ Public Class frmAddressBook
     Friend WithEvents AddressBookMainMenu As New MenuStrip
     Friend WithEvents mnuNewContact As New ToolStripMenuItem
     Friend WithEvents mnuClose As New ToolStripMenuItem
-    Friend WithEvents txtSearch As New TextBox With {.Dock = DockStyle.Fill}
-    Friend WithEvents lstContacts As New ListView With {.Dock = DockStyle.Fill, .View = View.Details, .FullRowSelect = True, .HideSelection = False}
-    Friend WithEvents tlpMembers As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .Visible = False}
-    Friend WithEvents btnMembers As New Button With {.Dock = DockStyle.Fill}
-    Friend WithEvents txtMembers As New TextBox With {.Dock = DockStyle.Fill, .ReadOnly = True}
-    Friend WithEvents btnOk As New Button With {.Anchor = AnchorStyles.Right, .Size = New Size(80, 25)}
-    Friend WithEvents btnCancel As New Button With {.Anchor = AnchorStyles.Right, .Size = New Size(80, 25)}
-    Private lblSearch As New Label With {.AutoSize = True, .Anchor = AnchorStyles.Left Or AnchorStyles.Right}
+    Friend WithEvents txtSearch As New TextBox
+    Friend WithEvents lstContacts As New ListView
+    Friend WithEvents tlpMembers As New TableLayoutPanel
+    Friend WithEvents btnMembers As New Button
+    Friend WithEvents txtMembers As New TextBox
+    Friend WithEvents btnOk As New Button
+    Friend WithEvents btnCancel As New Button
+    Private lblSearch As New Label
     Private strMemberIDs As String = ""
 
     Public Sub New()
+        txtSearch.Dock = DockStyle.Fill
+        lstContacts.Dock = DockStyle.Fill
+        lstContacts.View = View.Details
+        lstContacts.FullRowSelect = True
+        lstContacts.HideSelection = False
+        tlpMembers.Dock = DockStyle.Fill
+        tlpMembers.ColumnCount = 2
+        tlpMembers.Visible = False
+        btnMembers.Dock = DockStyle.Fill
+        txtMembers.Dock = DockStyle.Fill
+        txtMembers.ReadOnly = True
+        btnOk.Anchor = AnchorStyles.Right
+        btnOk.Size = New Size(80, 25)
+        btnCancel.Anchor = AnchorStyles.Right
+        btnCancel.Size = New Size(80, 25)
+        lblSearch.AutoSize = True
+        lblSearch.Anchor = AnchorStyles.Left Or AnchorStyles.Right
         Dim bolArabic As Boolean = objGlobalCandidate Is Nothing OrElse objGlobalCandidate.CAN_Language = Language.Arabic
         Me.Text = If(bolArabic, "دفتر العناوين: جهات الاتصال", "Address Book: Contacts")
         Me.Size = New Size(620, 420)
@@ -43,8 +60,14 @@ Public Class frmAddressBook
         Me.AcceptButton = btnOk
         Me.CancelButton = btnCancel
 
-        Dim tlpMain As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 1, .RowCount = 4, .Padding = New Padding(6)}
-        Dim tlpSearch As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2}
+        Dim tlpMain As New TableLayoutPanel
+        tlpMain.Dock = DockStyle.Fill
+        tlpMain.ColumnCount = 1
+        tlpMain.RowCount = 4
+        tlpMain.Padding = New Padding(6)
+        Dim tlpSearch As New TableLayoutPanel
+        tlpSearch.Dock = DockStyle.Fill
+        tlpSearch.ColumnCount = 2
         tlpSearch.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 60))
         tlpSearch.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100))
         tlpSearch.Controls.Add(lblSearch, 0, 0)
@@ -53,7 +76,9 @@ Public Class frmAddressBook
         tlpMembers.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100))
         tlpMembers.Controls.Add(btnMembers, 0, 0)
         tlpMembers.Controls.Add(txtMembers, 1, 0)
-        Dim pnlButtons As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.RightToLeft}
+        Dim pnlButtons As New FlowLayoutPanel
+        pnlButtons.Dock = DockStyle.Fill
+        pnlButtons.FlowDirection = FlowDirection.RightToLeft
         pnlButtons.Controls.AddRange({btnCancel, btnOk})
         tlpMain.RowStyles.Add(New RowStyle(SizeType.Absolute, 30))
         tlpMain.RowStyles.Add(New RowStyle(SizeType.Percent, 100))

@@ -9,10 +9,13 @@ Public Class frmCreateContactsName
     Private ReadOnly arrFields As String() = {"txtTitle", "txtFirst", "txtMiddle", "txtLast", "txtSubSequent"}
     Private arrBoxes(4) As TextBox
     Private objEditor As Form
-    Private WithEvents btnOk As New Button With {.Size = New Size(80, 25)}
-    Private WithEvents btnCancel As New Button With {.Size = New Size(80, 25), .DialogResult = DialogResult.Cancel}
+    Private WithEvents btnOk As New Button
+    Private WithEvents btnCancel As New Button
 
     Public Sub New()
+        btnOk.Size = New Size(80, 25)
+        btnCancel.Size = New Size(80, 25)
+        btnCancel.DialogResult = DialogResult.Cancel
         Dim bolArabic As Boolean = objGlobalCandidate Is Nothing OrElse objGlobalCandidate.CAN_Language = Language.Arabic
         Dim arrLabels As String() = If(bolArabic, {"اللقب:", "الاسم الأول:", "الاسم الأوسط:", "اسم العائلة:", "اللاحقة:"},
                                                   {"Title:", "First:", "Middle:", "Last:", "Suffix:"})
@@ -25,17 +28,28 @@ Public Class frmCreateContactsName
         Me.ClientSize = New Size(360, 230)
         Me.RightToLeft = If(bolArabic, RightToLeft.Yes, RightToLeft.No)
         Me.RightToLeftLayout = bolArabic
-        Dim tlpName As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .RowCount = 6, .Padding = New Padding(10)}
+        Dim tlpName As New TableLayoutPanel
+        tlpName.Dock = DockStyle.Fill
+        tlpName.ColumnCount = 2
+        tlpName.RowCount = 6
+        tlpName.Padding = New Padding(10)
         tlpName.ColumnStyles.Add(New ColumnStyle(SizeType.Absolute, 100))
         tlpName.ColumnStyles.Add(New ColumnStyle(SizeType.Percent, 100))
         For i = 0 To 4
-            arrBoxes(i) = New TextBox With {.Dock = DockStyle.Fill}
-            tlpName.Controls.Add(New Label With {.Text = arrLabels(i), .AutoSize = True, .Anchor = AnchorStyles.Left Or AnchorStyles.Right}, 0, i)
+            arrBoxes(i) = New TextBox
+            arrBoxes(i).Dock = DockStyle.Fill
+            Dim lblName As New Label
+            lblName.Text = arrLabels(i)
+            lblName.AutoSize = True
+            lblName.Anchor = AnchorStyles.Left Or AnchorStyles.Right
+            tlpName.Controls.Add(lblName, 0, i)
             tlpName.Controls.Add(arrBoxes(i), 1, i)
         Next
         btnOk.Text = If(bolArabic, "موافق", "OK")
         btnCancel.Text = If(bolArabic, "إلغاء الأمر", "Cancel")
-        Dim pnlButtons As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .FlowDirection = FlowDirection.RightToLeft}
+        Dim pnlButtons As New FlowLayoutPanel
+        pnlButtons.Dock = DockStyle.Fill
+        pnlButtons.FlowDirection = FlowDirection.RightToLeft
         pnlButtons.Controls.AddRange({btnCancel, btnOk})
         tlpName.Controls.Add(pnlButtons, 0, 5)
         tlpName.SetColumnSpan(pnlButtons, 2)

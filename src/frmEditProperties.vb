@@ -6,11 +6,13 @@ Public Class frmEditProperties
     Inherits OutlookDialogForm
 
     Friend txtName As New TextBox
-    Private lblItems As New Label With {.TextAlign = ContentAlignment.MiddleLeft}
-    Private txtDescription As New TextBox With {.Multiline = True}
+    Private lblItems As New Label
+    Private txtDescription As New TextBox
 
     Public Sub New()
         MyBase.New("خصائص المجلد", "Folder Properties", New Size(380, 200))
+        lblItems.TextAlign = ContentAlignment.MiddleLeft
+        txtDescription.Multiline = True
         AddRow("الاسم:", "Name:", txtName)
         AddRow("الوصف:", "Description:", txtDescription, 60)
         AddRow("العناصر:", "Items:", lblItems)

@@ -7,10 +7,12 @@ Public Class frmFindMessage
 
     Private txtWords As New TextBox
     Private WithEvents btnFindNow As New Button
-    Private WithEvents lstResults As New ListView With {.View = View.Details, .FullRowSelect = True}
+    Private WithEvents lstResults As New ListView
 
     Public Sub New()
         MyBase.New("بحث متقدم", "Advanced Find", New Size(560, 360))
+        lstResults.View = View.Details
+        lstResults.FullRowSelect = True
         btnFindNow.Text = Tr("بحث الآن", "Find Now")
         AddRow("البحث عن الكلمات:", "Search for the word(s):", txtWords)
         AddRow("", "", btnFindNow)

@@ -5,11 +5,13 @@
 Public Class frmMessageRules
     Inherits OutlookDialogForm
 
-    Friend lstRules As New ListBox With {.HorizontalScrollbar = True}
-    Friend WithEvents btnNewRule As New Button With {.AutoSize = True}
+    Friend lstRules As New ListBox
+    Friend WithEvents btnNewRule As New Button
 
     Public Sub New()
         MyBase.New("القواعد والتنبيهات", "Rules and Alerts", New Size(560, 280))
+        lstRules.HorizontalScrollbar = True
+        btnNewRule.AutoSize = True
         btnNewRule.Text = Tr("قاعدة جديدة...", "New Rule...")
         Dim pnlRuleButtons As New FlowLayoutPanel
         pnlRuleButtons.Controls.Add(btnNewRule)

@@ -28,8 +28,8 @@ Partial Public Class frmOutLookMainSimulator_En
         If lst Is Nothing OrElse wMsg <> LVM_SETEXTENDEDLISTVIEWSTYLE Then Return 0
         If (wParam And lParam And LVS_EX_SUBITEMIMAGES) <> 0 AndAlso Not lst.OwnerDraw Then
             lst.OwnerDraw = True
-            AddHandler lst.DrawColumnHeader, Sub(s, e) e.DrawDefault = True
-            AddHandler lst.DrawItem, Sub(s, e) e.DrawDefault = (lst.View <> View.Details)
+            AddHandler lst.DrawColumnHeader, AddressOf DrawColumnHeaderDefault
+            AddHandler lst.DrawItem, AddressOf DrawItemDefaultOutsideDetails
             AddHandler lst.DrawSubItem, AddressOf DrawSubItemWithImage
         End If
         Return 1
@@ -50,6 +50,14 @@ Partial Public Class frmOutLookMainSimulator_En
         End If
         Return 1
     End Function
+
+    Private Shared Sub DrawColumnHeaderDefault(ByVal sender As Object, ByVal e As DrawListViewColumnHeaderEventArgs)
+        e.DrawDefault = True
+    End Sub
+
+    Private Shared Sub DrawItemDefaultOutsideDetails(ByVal sender As Object, ByVal e As DrawListViewItemEventArgs)
+        e.DrawDefault = (CType(sender, ListView).View <> View.Details)
+    End Sub
 
     Private Shared Sub DrawSubItemWithImage(ByVal sender As Object, ByVal e As DrawListViewSubItemEventArgs)
         Dim lst As ListView = CType(sender, ListView)

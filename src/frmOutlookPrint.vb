@@ -4,12 +4,17 @@
 Public Class frmOutlookPrint
     Inherits OutlookDialogForm
 
-    Friend cmbPrinter As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
-    Friend cmbStyle As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
-    Friend nudCopies As New NumericUpDown With {.Minimum = 1, .Maximum = 99, .Value = 1}
+    Friend cmbPrinter As New ComboBox
+    Friend cmbStyle As New ComboBox
+    Friend nudCopies As New NumericUpDown
 
     Public Sub New()
         MyBase.New("طباعة", "Print", New Size(400, 170))
+        cmbPrinter.DropDownStyle = ComboBoxStyle.DropDownList
+        cmbStyle.DropDownStyle = ComboBoxStyle.DropDownList
+        nudCopies.Minimum = 1
+        nudCopies.Maximum = 99
+        nudCopies.Value = 1
         For Each strPrinter As String In Drawing.Printing.PrinterSettings.InstalledPrinters
             cmbPrinter.Items.Add(strPrinter)
         Next

@@ -8,15 +8,20 @@ Public Class frmSignature
     Friend WithEvents lstSignatures As New ListBox
     Friend WithEvents btnNew As New Button
     Friend WithEvents btnRename As New Button
-    Friend txtSigtxt As New TextBox With {.Multiline = True, .ScrollBars = ScrollBars.Vertical}
-    Friend cmbMailACount As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
-    Friend cmbNewMessages As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
-    Friend cmbRepliesAndForwards As New ComboBox With {.DropDownStyle = ComboBoxStyle.DropDownList}
+    Friend txtSigtxt As New TextBox
+    Friend cmbMailACount As New ComboBox
+    Friend cmbNewMessages As New ComboBox
+    Friend cmbRepliesAndForwards As New ComboBox
     ' The signature names offered as defaults; "(none)" first.
     Private tblDefaults As New DataTable
 
     Public Sub New()
         MyBase.New("التوقيعات والورق الخاص", "Signatures and Stationery", New Size(520, 380))
+        txtSigtxt.Multiline = True
+        txtSigtxt.ScrollBars = ScrollBars.Vertical
+        cmbMailACount.DropDownStyle = ComboBoxStyle.DropDownList
+        cmbNewMessages.DropDownStyle = ComboBoxStyle.DropDownList
+        cmbRepliesAndForwards.DropDownStyle = ComboBoxStyle.DropDownList
         btnNew.Text = Tr("جديد", "New")
         btnRename.Text = Tr("إعادة تسمية", "Rename")
         Dim pnlSignButtons As New FlowLayoutPanel

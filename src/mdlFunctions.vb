@@ -40,7 +40,14 @@ Module mdlFunctions
         Dim strFound As String = If(strFileName.StartsWith("\") OrElse strFileName.StartsWith("/"), "/", ".")
         For Each strName As String In strFileName.Split({"\"c, "/"c}, StringSplitOptions.RemoveEmptyEntries)
             If Not IO.Directory.Exists(strFound) Then Return False
-            strFound = Array.Find(IO.Directory.GetFileSystemEntries(strFound), Function(strEntry) String.Equals(IO.Path.GetFileName(strEntry), strName, StringComparison.OrdinalIgnoreCase))
+            Dim arrEntries() As String = IO.Directory.GetFileSystemEntries(strFound)
+            strFound = Nothing
+            For Each strEntry As String In arrEntries
+                If String.Equals(IO.Path.GetFileName(strEntry), strName, StringComparison.OrdinalIgnoreCase) Then
+                    strFound = strEntry
+                    Exit For
+                End If
+            Next
             If strFound Is Nothing Then Return False
         Next
         Return IO.File.Exists(strFound)
