@@ -105,7 +105,6 @@ Namespace ComponentFactory.Krypton.Navigator
 
     Public Enum ButtonDisplay
         Hide
-        Show
     End Enum
 
     Public Enum ButtonDisplayLogic

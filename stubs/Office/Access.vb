@@ -137,7 +137,8 @@ Namespace Global.Access
                 For Each drTable As DataRow In Query("select name from sqlite_master where type = 'table' order by rowid").Rows
                     Dim strTable As String = drTable("name")
                     Dim objTable As New dao.TableDef With {.Name = strTable, .Attributes = If(strTable.StartsWith("sqlite_") OrElse strTable.StartsWith("MSys"), 2, 0)}
-                    Dim objKey As New dao.Index With {.Name = "PrimaryKey", .Primary = True}
+                    Dim objKey As New dao.Index
+                    objKey.Name = "PrimaryKey"
                     For Each drColumn As DataRow In Query("pragma table_info(" & Quoted(strTable) & ")").Rows
                         Dim objField As dao.Field = NewField(drColumn("name"), CheckNullToStr(drColumn("type")))
                         objTable.Fields.Add(objField)

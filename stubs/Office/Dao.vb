@@ -23,7 +23,6 @@ Namespace Global.dao
 
     Public Class Index
         Public Property Name As String = ""
-        Public Property Primary As Boolean
         Public ReadOnly Property Fields As New List(Of Field)
     End Class
 
