@@ -7,19 +7,13 @@ Public Class DialogsTests
     ''' </summary>
     Private Shared Function MessageAfterClick(btn As Button) As String
         Dim strText As String = Nothing
-        Dim tmr As New Timer With {.Interval = 100}
-        AddHandler tmr.Tick, Sub()
-                                 For Each frmOpen As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                     ' Mono's message box form keeps its text in msgbox_text.
-                                     If frmOpen.GetType().Name = "MessageBoxForm" Then
-                                         strText = CStr(frmOpen.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frmOpen))
-                                         frmOpen.Close()
-                                     End If
-                                 Next
-                             End Sub
-        tmr.Start()
+        ' Mono's message box form keeps its text in msgbox_text.
+        Dim tmr As Timer = AnswerNext(Of Form)(Sub(frmOpen)
+                                                   strText = CStr(frmOpen.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frmOpen))
+                                                   frmOpen.Close()
+                                               End Sub, Function(f) f.GetType().Name = "MessageBoxForm")
         btn.PerformClick()
-        tmr.Stop()
+        tmr.Dispose()
         Return strText
     End Function
 

@@ -144,19 +144,3 @@ Friend Class MessageAnswerer
         tmrAnswer.Dispose()
     End Sub
 End Class
-
-Friend Module NextDialog
-    ''' <summary>
-    ''' Runs the action on the next shown form of this type that fits (a modal dialog blocks the
-    ''' test until then).
-    ''' </summary>
-    Friend Sub AnswerNext(Of T As Form)(action As Action(Of T), Optional fits As Func(Of T, Boolean) = Nothing)
-        Dim tmr As New Timer With {.Interval = 50, .Enabled = True}
-        AddHandler tmr.Tick, Sub()
-                                 Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso (fits Is Nothing OrElse fits(f)))
-                                 If frm Is Nothing Then Exit Sub
-                                 tmr.Dispose()
-                                 action(frm)
-                             End Sub
-    End Sub
-End Module

@@ -18,14 +18,12 @@ Public Class InternetTests
         AddHandler Application.ThreadException, hdlThreadException
     End Sub
 
-    Private hdlNextDialog As EventHandler
     ' An exception out of a form's event handler is written out here; left to Mono's own handling,
     ' it upsets the message boxes of later tests.
     Private ReadOnly hdlThreadException As Threading.ThreadExceptionEventHandler = Sub(s, e) Console.WriteLine(e.Exception)
 
-    ' The browser's windows a test leaves open are closed, and a dialog it waited for is no longer.
+    ' The browser's windows a test leaves open are closed.
     Public Sub Dispose() Implements IDisposable.Dispose
-        RemoveHandler Application.Idle, hdlNextDialog
         RemoveHandler Application.ThreadException, hdlThreadException
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
             frm.Dispose()
@@ -34,32 +32,8 @@ Public Class InternetTests
         IO.File.Delete(strInternetFilePath)
     End Sub
 
-    ' Runs once when the next modal dialog is idle: hands it to the action, which closes it.
-    Private Sub OnNextDialog(ByVal action As Action(Of Form))
-        hdlNextDialog = Sub(s, e)
-                            For Each frm As Form In Application.OpenForms
-                                If frm.Modal AndAlso frm.Visible Then
-                                    RemoveHandler Application.Idle, hdlNextDialog
-        RemoveHandler Application.ThreadException, hdlThreadException
-                                    action(frm)
-                                    Exit For
-                                End If
-                            Next
-                        End Sub
-        AddHandler Application.Idle, hdlNextDialog
-    End Sub
-
     Private Shared Function FolderID(ByVal strName As String) As Integer
         Return InternetDB.GetFavFolders(" where fldName = '" & strName & "'").Rows(0)("fldID")
-    End Function
-
-    Private Shared Function FindNode(ByVal nodes As TreeNodeCollection, ByVal strText As String) As TreeNode
-        For Each node As TreeNode In nodes
-            If node.Text = strText Then Return node
-            Dim found As TreeNode = FindNode(node.Nodes, strText)
-            If found IsNot Nothing Then Return found
-        Next
-        Return Nothing
     End Function
 
     <Fact>
@@ -79,7 +53,7 @@ Public Class InternetTests
         Using frm As New InternetMain11
             frm.Show()
             frm.mnHistory.PerformClick()
-            frm.trHistory.SelectedNode = FindNode(frm.trHistory.Nodes, "TAG Academies")
+            frm.trHistory.SelectedNode = FindNode(frm.trHistory.Nodes, Function(n) n.Text = "TAG Academies")
             Assert.Equal("http://www.tag-academies.com/default_en_true", frm.cmbAddress.Text)
             Dim intHisID As Integer = InternetDB.GetHistoryPageID("tag-academies_en_true.htm")
             Assert.Equal(CInt(eURLAction.Archive), CInt(InternetDB.GetActionByHistID(intHisID).Rows(0)("pac_action")))
@@ -91,11 +65,11 @@ Public Class InternetTests
         Using frm As New InternetMain11
             frm.Show()
             frm.mnHistory.PerformClick()
-            frm.trHistory.SelectedNode = FindNode(frm.trHistory.Nodes, "Last Week")
+            frm.trHistory.SelectedNode = FindNode(frm.trHistory.Nodes, Function(n) n.Text = "Last Week")
             frm.cmnuItemDeleteArchive.PerformClick()
-            Assert.Null(FindNode(frm.trHistory.Nodes, "Last Week"))
-            Assert.Null(FindNode(frm.trHistory.Nodes, "AKMS"))
-            Assert.NotNull(FindNode(frm.trHistory.Nodes, "Today"))
+            Assert.Null(FindNode(frm.trHistory.Nodes, Function(n) n.Text = "Last Week"))
+            Assert.Null(FindNode(frm.trHistory.Nodes, Function(n) n.Text = "AKMS"))
+            Assert.NotNull(FindNode(frm.trHistory.Nodes, Function(n) n.Text = "Today"))
         End Using
         Assert.Equal(0, InternetDB.GetArchFolders(" where fldName = 'Last Week'").Rows.Count)
         Assert.Equal(0, InternetDB.GetAllArchives(" where archHeader = 'AKMS'").Rows.Count)
@@ -136,22 +110,21 @@ Public Class InternetTests
         Using frm As New frmOrganizeFavorits
             frm.Show()
             ' Rename: the label typed in the tree's editor is stored.
-            frm.treeFavorites.SelectedNode = FindNode(frm.treeFavorites.Nodes, "AKMS")
+            frm.treeFavorites.SelectedNode = FindNode(frm.treeFavorites.Nodes, Function(n) n.Text = "AKMS")
             frm.btnRename.PerformClick()
             frm.treeFavorites.Controls(0).Text = "AKMS society"
             frm.treeFavorites.SelectedNode.EndEdit(False)
             Assert.Equal(1, InternetDB.GetAllFavorites(" where favHeader = 'AKMS society'").Rows.Count)
             ' Move: the folder chosen in the move dialog becomes the favourite's folder.
-            frm.treeFavorites.SelectedNode = FindNode(frm.treeFavorites.Nodes, "AKMS society")
-            OnNextDialog(Sub(dlg)
-                             Dim tree As TreeView = CType(dlg, frmNewIntrernetMoveTo).treeFolders
-                             tree.SelectedNode = FindNode(tree.Nodes, "Study")
-                             CType(dlg, frmNewIntrernetMoveTo).btnOK.PerformClick()
-                         End Sub)
+            frm.treeFavorites.SelectedNode = FindNode(frm.treeFavorites.Nodes, Function(n) n.Text = "AKMS society")
+            AnswerNext(Of frmNewIntrernetMoveTo)(Sub(dlg)
+                                                     dlg.treeFolders.SelectedNode = FindNode(dlg.treeFolders.Nodes, Function(n) n.Text = "Study")
+                                                     dlg.btnOK.PerformClick()
+                                                 End Sub)
             frm.btnMoveToFolder.PerformClick()
             Assert.Equal(FolderID("Study"), CInt(InternetDB.GetAllFavorites(" where favHeader = 'AKMS society'").Rows(0)("favParentFolder")))
             ' Delete: a folder goes with the favourites in it.
-            frm.treeFavorites.SelectedNode = FindNode(frm.treeFavorites.Nodes, "Study")
+            frm.treeFavorites.SelectedNode = FindNode(frm.treeFavorites.Nodes, Function(n) n.Text = "Study")
             frm.btnDelete.PerformClick()
             Assert.Equal(0, InternetDB.GetFavFolders(" where fldName = 'Study'").Rows.Count)
             Assert.Equal(0, InternetDB.GetAllFavorites("").Rows.Count)
@@ -188,10 +161,10 @@ Public Class InternetTests
             frm.Show()
             frm.chkRequireServerVerification.Checked = True
             frm.txtSiteAddress.Text = "http://www.akms.org"
-            OnNextDialog(Sub(dlg)
-                             strMessage = dlg.Controls.Find("lblText", True)(0).Text
-                             dlg.Close()
-                         End Sub)
+            AnswerNext(Of Form)(Sub(dlg)
+                                    strMessage = dlg.Controls.Find("lblText", True)(0).Text
+                                    dlg.Close()
+                                End Sub, Function(f) f.Name = "frmEVVENIXMessage")
             frm.btnAdd.PerformClick()
             Assert.Equal("Sites in this zone must start with https://", strMessage)
             frm.txtSiteAddress.Text = "https://www.akms.org"
@@ -219,7 +192,7 @@ Public Class InternetTests
     Public Sub Print_RecordsThePrintedPageAgainstItsVisit()
         Dim frm As InternetMain11 = Global.FenlaNia.My.MyProject.Forms.InternetMain11
         frm.Show()
-        OnNextDialog(Sub(dlg) CType(dlg, frmInternetPrint).btnPrint.PerformClick())
+        AnswerNext(Of frmInternetPrint)(Sub(dlg) dlg.btnPrint.PerformClick())
         frm.mnPrint.PerformClick()
         frm.Close()
         Dim tblPrinted As DataTable = InternetDB.GetPrintedPages()
@@ -238,12 +211,12 @@ Public Class InternetTests
             frm.btnGo.Tag = 1
             frm.btnGo.PerformClick()
         Next
-        OnNextDialog(Sub(dlg) CType(dlg, frmAddToFavorites11).btnOK.PerformClick())
+        AnswerNext(Of frmAddToFavorites11)(Sub(dlg) dlg.btnOK.PerformClick())
         frm.mnAddToFavorites.PerformClick()
-        OnNextDialog(Sub(dlg)
-                         CType(dlg, frmNewInternetOptions).txtAddress.Text = strSecondSite
-                         CType(dlg, frmNewInternetOptions).btnOK.PerformClick()
-                     End Sub)
+        AnswerNext(Of frmNewInternetOptions)(Sub(dlg)
+                                                 dlg.txtAddress.Text = strSecondSite
+                                                 dlg.btnOK.PerformClick()
+                                             End Sub)
         frm.mnInternetOptions.PerformClick()
         frm.mnStatusBar.PerformClick()
     End Sub

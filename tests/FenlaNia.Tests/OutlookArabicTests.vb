@@ -47,7 +47,7 @@ Public Class OutlookArabicTests
     ''' the test until then).
     ''' </summary>
     Private Shared Sub AnswerNext(strForm As String, action As Action(Of Form))
-        NextDialog.AnswerNext(action, Function(f) f.Name = strForm)
+        FormHelpers.AnswerNext(action, Function(f) f.Name = strForm)
     End Sub
 
     Private Shared Sub Press(frm As Form, strButton As String)
@@ -69,17 +69,8 @@ Public Class OutlookArabicTests
 
     ''' <summary>Answers the next message box with the button of this result.</summary>
     Private Shared Sub AnswerMessageBox(ByVal enmResult As DialogResult)
-        NextDialog.AnswerNext(Of Form)(Sub(f) f.DialogResult = enmResult, Function(f) f.GetType().Name = "MessageBoxForm")
+        FormHelpers.AnswerNext(Of Form)(Sub(f) f.DialogResult = enmResult, Function(f) f.GetType().Name = "MessageBoxForm")
     End Sub
-
-    Private Shared Function FindNode(ByVal nodes As TreeNodeCollection, ByVal intTag As Integer) As TreeNode
-        For Each node As TreeNode In nodes
-            If CInt(node.Tag) = intTag Then Return node
-            Dim found = FindNode(node.Nodes, intTag)
-            If found IsNot Nothing Then Return found
-        Next
-        Return Nothing
-    End Function
 
     Private Function Folders(ByVal strName As String) As DataTable
         Return DBClass.ExecuteSelect("select * from OutlookFolders where fld_Name = ?", strGlobalOutlookDNS, strName)
@@ -162,7 +153,7 @@ Public Class OutlookArabicTests
         SelectMessage(frm, "اجتماع الأسبوع")
         frm.cmnuItemMoveToFolder.PerformClick()
         Dim frmMove = Application.OpenForms.OfType(Of frmEdit).Single()
-        frmMove.treeFolders.SelectedNode = FindNode(frmMove.treeFolders.Nodes, 9)
+        frmMove.treeFolders.SelectedNode = FindNode(frmMove.treeFolders.Nodes, Function(n) CInt(n.Tag) = 9)
         frmMove.btnOK.PerformClick()
         Assert.Equal(9, CInt(OutlookDB.GetOneMessage(31).Rows(0)("msgFolder")))
     End Sub
@@ -246,7 +237,7 @@ Public Class OutlookArabicTests
         Dim frm = Main()
         frm.LoadFolders(False)
         Dim intID As Integer = CInt(Folders("تقارير").Rows(0)("fld_ID"))
-        frm.treeViewMailFolders.SelectedNode = FindNode(frm.treeViewMailFolders.Nodes, intID)
+        frm.treeViewMailFolders.SelectedNode = FindNode(frm.treeViewMailFolders.Nodes, Function(n) CInt(n.Tag) = intID)
         AnswerNext("frmNewOutlookFolder", Sub(f)
                                                f.Controls.Find("txtFolderName", True)(0).Text = "تقارير 2026"
                                                Press(f, "btnOK")
@@ -258,7 +249,7 @@ Public Class OutlookArabicTests
     <Fact>
     Public Sub RenameFolder_RefusesOutlooksOwnFolders()
         Dim frm = Main()
-        frm.treeViewMailFolders.SelectedNode = FindNode(frm.treeViewMailFolders.Nodes, 4)
+        frm.treeViewMailFolders.SelectedNode = FindNode(frm.treeViewMailFolders.Nodes, Function(n) CInt(n.Tag) = 4)
         AnswerNext("frmNewOutlookFolder", Sub(f)
                                                f.Controls.Find("txtFolderName", True)(0).Text = "الوارد"
                                                Press(f, "btnOK")
@@ -274,7 +265,7 @@ Public Class OutlookArabicTests
         OutlookDB.InsertOutlookFolder("تقارير", 4, False)
         Dim frm = Main()
         frm.LoadFolders(False)
-        frm.treeViewMailFolders.SelectedNode = FindNode(frm.treeViewMailFolders.Nodes, CInt(Folders("تقارير").Rows(0)("fld_ID")))
+        frm.treeViewMailFolders.SelectedNode = FindNode(frm.treeViewMailFolders.Nodes, Function(n) CInt(n.Tag) = CInt(Folders("تقارير").Rows(0)("fld_ID")))
         AnswerMessageBox(DialogResult.Yes)
         frm.cmnuItemDeleteFolder.PerformClick()
         Assert.Equal(7, CInt(Folders("تقارير").Rows(0)("fld_Parent")))
@@ -357,7 +348,7 @@ Public Class OutlookArabicTests
         Dim frm = Main()
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
         ' The group (tag -1) is in the tree under its folder.
-        frm.trContactsFolders.SelectedNode = FindNode(frm.trContactsFolders.Nodes, -1)
+        frm.trContactsFolders.SelectedNode = FindNode(frm.trContactsFolders.Nodes, Function(n) CInt(n.Tag) = -1)
         Assert.Equal({"سعيد محمود الخطيب", "عاصم يوسف النجار"}, Cards(frm))
         ' Tasks writes its own placeholder; People lists all contacts again and searches the typed name.
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageTasks

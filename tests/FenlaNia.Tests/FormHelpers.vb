@@ -1,0 +1,27 @@
+' What the tests share to drive the program's forms.
+Friend Module FormHelpers
+    ''' <summary>
+    ''' Runs the action on the next shown form of this type that fits (a modal dialog blocks the
+    ''' test until then). Disposing the timer returned gives up the wait.
+    ''' </summary>
+    Friend Function AnswerNext(Of T As Form)(action As Action(Of T), Optional fits As Func(Of T, Boolean) = Nothing) As Timer
+        Dim tmr As New Timer With {.Interval = 50, .Enabled = True}
+        AddHandler tmr.Tick, Sub()
+                                 Dim frm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso (fits Is Nothing OrElse fits(f)))
+                                 If frm Is Nothing Then Exit Sub
+                                 tmr.Dispose()
+                                 action(frm)
+                             End Sub
+        Return tmr
+    End Function
+
+    ''' <summary>The first node of the tree, at any depth, that fits.</summary>
+    Friend Function FindNode(ByVal nodes As TreeNodeCollection, ByVal fits As Func(Of TreeNode, Boolean)) As TreeNode
+        For Each node As TreeNode In nodes
+            If fits(node) Then Return node
+            Dim found As TreeNode = FindNode(node.Nodes, fits)
+            If found IsNot Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
+End Module
