@@ -190,7 +190,7 @@ Public Class OutlookEnglishTests
         Raise(frm.txtSearch, "OnGotFocus")
         frm.txtSearch.Text &= "Hala"
         Assert.Equal("Hala", frm.txtSearch.Text)
-        Assert.Equal({"Hala Samir Ali"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+        Assert.Equal({"Hala Samir Ali"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(AddressOf CardName))
     End Sub
 
     <Fact>
@@ -201,7 +201,7 @@ Public Class OutlookEnglishTests
         Dim group = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
         Assert.Equal("Training Team", group.Text)
         frm.trContactsFolders.SelectedNode = group
-        Assert.Equal({"Saeed Mahmoud Khatib", "Asem Yousef Najjar"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+        Assert.Equal({"Saeed Mahmoud Khatib", "Asem Yousef Najjar"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(AddressOf CardName))
     End Sub
 
     <Fact>
@@ -211,7 +211,7 @@ Public Class OutlookEnglishTests
         OutlookDB.insertGroup("Course team", CInt(OutlookDB.getFolders().Select("fld_name = 'Trainers'")(0)("fld_id")))
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
         frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
-        Assert.Equal({"Course team"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+        Assert.Equal({"Course team"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(AddressOf CardName))
     End Sub
 
     <Fact>
@@ -287,7 +287,7 @@ Public Class OutlookEnglishTests
         Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
         frmGroup.txtGroupName.Text = "Course team"
         frmGroup.btnSaveAndClose.PerformClick()
-        Assert.Contains("Course team", CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+        Assert.Contains("Course team", CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(AddressOf CardName))
     End Sub
 
     <Fact>
