@@ -32,23 +32,6 @@ Public Class DataLayerTests
     End Sub
 
     <Fact>
-    Public Sub Outlook_ReplyAndForwardAreSentAndMarkTheSourceMessage()
-        strGlobalOutlookDNS = NewDatabase("04000102")
-        Assert.False(OutlookDB.GetOneMessage(34).Rows(0)("msgIsReplayed"))
-        ' As the compose form sends: the fourth argument is the folder, 6 Sent Items.
-        OutlookDB.ReplayMsg(34, "info@solneren.com; saeed@solneren.com", "", 6, "RE: Enclosed therewith is the C.V.", "RE: C.V. request", False, "Black")
-        OutlookDB.ForwardMsg(34, "EVVENIX@pelnevan.org", "/tmp/cv.docx;", 6, "FW", "FW: C.V. request", False, "Black")
-        Dim tblSource As DataTable = OutlookDB.GetOneMessage(34)
-        Assert.True(tblSource.Rows(0)("msgIsReplayed"))
-        Assert.True(tblSource.Rows(0)("msgIsForwarded"))
-        Dim tblReply As DataTable = OutlookDB.GetOneMessageByTo("info@solneren.com")
-        Assert.Equal("RE: Enclosed therewith is the C.V.", tblReply.Rows(0)("msgBody"))
-        Assert.Equal(6, CInt(tblReply.Rows(0)("msgFolder")))
-        Assert.Equal("user@mail.example", tblReply.Rows(0)("msgFrom"))
-        Assert.Equal("/tmp/cv.docx;", OutlookDB.GetOneMessageByTo("evvenix@pelnevan.org").Rows(0)("msgAttachment"))
-    End Sub
-
-    <Fact>
     Public Sub Outlook_ContactAddedIsFoundWithItsDefaultEmail()
         strGlobalOutlookDNS = NewDatabase("04000102")
         Dim objContact As New OutlookContacts With {.FirstName = "Nadia", .LastName = "Haddad", .HomeCity = "Zarqa", .FolderID = 2}

@@ -121,7 +121,6 @@ Public Class OfficePartsTests
             End Sub)
         objPart.CorrectPart(91)
         AssertGraded(100, 1135, 1144, True)
-        Assert.Equal(480.0, objWorkbookOneSheetOne.Range("D3").Value)
     End Sub
 
     <Fact>

@@ -415,6 +415,9 @@ Public Class OutlookArabicTests
         PrepareGrading()
         part.CorrectPart(45)
         Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) TypeOf f Is frmOutLookMainSimulator)
+        ' The task not done: no mark, and the part's six sub-questions reported.
+        Assert.Equal(0, objGlobalCandidate.Can_Part_Mark)
+        Assert.Equal(6, tblGlobalQuestionReport.Rows.Count)
     End Sub
 
     <Fact>
@@ -428,11 +431,5 @@ Public Class OutlookArabicTests
         OutlookDB.ForwardMsg(-1, "assistant@mail.example", "C:\Exam\المجمع العربي.docx;", 6, "صباح الخير، أرجو الرد على الأستاذ عاصم بالسرعة الممكنة.", "عاصم", False, "Black")
         Assert.Equal(100, GradePart45())
         Assert.Equal("True", CStr(tblGlobalQuestionReport.Rows(0)("rep_answer")))
-    End Sub
-
-    <Fact>
-    Public Sub Part45_GivesNothingWhenTheTaskIsNotDone()
-        Assert.Equal(0, GradePart45())
-        Assert.Equal(6, tblGlobalQuestionReport.Rows.Count)
     End Sub
 End Class

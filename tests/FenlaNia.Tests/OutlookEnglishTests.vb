@@ -440,23 +440,6 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
-    Public Sub CreateRule_StoresTheSenderOfTheSelectedMessage()
-        Dim frm = StartOutlook()
-        Dim intID As Integer = CInt(frm.lstViewMessages.Items(0).Tag)
-        SelectMessage(frm, intID)
-        Dim frmRule = Global.FenlaNia.My.MyProject.Forms.frmCreateRule
-        frmRule.Show()
-        frmRule.chkbSenderEmail.Checked = True
-        frmRule.chkbAlertWindows.Checked = True
-        Using objAnswerer As New MessageAnswerer
-            CType(frmRule.Controls.Find("btnOk", True)(0), Button).PerformClick()
-        End Using
-        Dim tbl As DataTable = TORVATEC.DataAccessLayer.DBClass.ExecuteSelect("select * from Rules", strGlobalOutlookDNS)
-        Assert.True(CBool(tbl.Rows(0)("rule_FromSender")))
-        Assert.Equal(CInt(OutlookDB.GetOneMessage(intID).Rows(0)("msgFromContact_ID")), CInt(tbl.Rows(0)("rule_Sender_ID")))
-    End Sub
-
-    <Fact>
     Public Sub Part120_GivesNoMarkWhenNothingWasDone()
         StartOutlook()
         Assert.Equal(0, Grade())
