@@ -372,13 +372,14 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         ''' <summary>Each side from the first padding that sets it (a negative side is not set).</summary>
         Private Shared Function FirstPadding(ParamArray pads() As Padding) As Padding
-            Dim side = Function(pick As Func(Of Padding, Integer)) As Integer
-                           For Each p In pads
-                               If pick(p) >= 0 Then Return pick(p)
-                           Next
-                           Return 0
-                       End Function
-            Return New Padding(side(Function(p) p.Left), side(Function(p) p.Top), side(Function(p) p.Right), side(Function(p) p.Bottom))
+            Dim first As New Padding(-1)
+            For Each p In pads
+                If first.Left < 0 Then first.Left = p.Left
+                If first.Top < 0 Then first.Top = p.Top
+                If first.Right < 0 Then first.Right = p.Right
+                If first.Bottom < 0 Then first.Bottom = p.Bottom
+            Next
+            Return New Padding(Math.Max(first.Left, 0), Math.Max(first.Top, 0), Math.Max(first.Right, 0), Math.Max(first.Bottom, 0))
         End Function
 
         Private Shared Function FirstGap(ParamArray gaps() As Integer) As Integer
@@ -638,20 +639,26 @@ Namespace ComponentFactory.Krypton.Toolkit
                 AddGrid(menu, _recent.ToArray())
             End If
             menu.Items.Add(New ToolStripSeparator())
-            menu.Items.Add(_strings.NoColor, Nothing, Sub() Choose(Color.Empty))
-            menu.Items.Add(_strings.MoreColors, Nothing,
-                Sub()
-                    Using dlg As New ColorDialog()
-                        dlg.Color = If(_selectedColor.IsEmpty, Color.Black, _selectedColor)
-                        If dlg.ShowDialog(FindForm()) = DialogResult.OK Then Choose(dlg.Color)
-                    End Using
-                End Sub)
-            AddHandler menu.Closed, Sub() BeginInvokeDispose(menu)
+            menu.Items.Add(_strings.NoColor, Nothing, AddressOf NoColor_Click)
+            menu.Items.Add(_strings.MoreColors, Nothing, AddressOf MoreColors_Click)
+            AddHandler menu.Closed, AddressOf Menu_Closed
             ShowBeside(Me, menu, DropDownPosition)
             Return True
         End Function
 
-        Private Sub BeginInvokeDispose(menu As ContextMenuStrip)
+        Private Sub NoColor_Click(sender As Object, e As EventArgs)
+            Choose(Color.Empty)
+        End Sub
+
+        Private Sub MoreColors_Click(sender As Object, e As EventArgs)
+            Using dlg As New ColorDialog()
+                dlg.Color = If(_selectedColor.IsEmpty, Color.Black, _selectedColor)
+                If dlg.ShowDialog(FindForm()) = DialogResult.OK Then Choose(dlg.Color)
+            End Using
+        End Sub
+
+        Private Sub Menu_Closed(sender As Object, e As ToolStripDropDownClosedEventArgs)
+            Dim menu = CType(sender, ContextMenuStrip)
             If IsHandleCreated Then BeginInvoke(New MethodInvoker(AddressOf menu.Dispose)) Else menu.Dispose()
         End Sub
 
@@ -672,17 +679,32 @@ Namespace ComponentFactory.Krypton.Toolkit
         End Sub
 
         Private Sub AddGrid(menu As ContextMenuStrip, colours() As Color)
-            Dim row As New FlowLayoutPanel With {.AutoSize = True, .WrapContents = False, .BackColor = Color.White, .Margin = Padding.Empty}
+            Dim row As New FlowLayoutPanel
+            row.AutoSize = True
+            row.WrapContents = False
+            row.BackColor = Color.White
+            row.Margin = Padding.Empty
             For Each c In colours
-                Dim swatch As New Panel With {.BackColor = c, .Size = New Size(14, 14), .Margin = New Padding(2), .BorderStyle = BorderStyle.FixedSingle, .Cursor = Cursors.Hand}
-                Dim chosen = c
-                AddHandler swatch.Click, Sub()
-                                             menu.Close()
-                                             Choose(chosen)
-                                         End Sub
+                Dim swatch As New Panel
+                swatch.BackColor = c
+                swatch.Size = New Size(14, 14)
+                swatch.Margin = New Padding(2)
+                swatch.BorderStyle = BorderStyle.FixedSingle
+                swatch.Cursor = Cursors.Hand
+                swatch.Tag = menu
+                AddHandler swatch.Click, AddressOf Swatch_Click
                 row.Controls.Add(swatch)
             Next
-            menu.Items.Add(New ToolStripControlHost(row) With {.AutoSize = True})
+            Dim host As New ToolStripControlHost(row)
+            host.AutoSize = True
+            menu.Items.Add(host)
+        End Sub
+
+        ''' <summary>A swatch closes its menu (its Tag) and chooses its colour.</summary>
+        Private Sub Swatch_Click(sender As Object, e As EventArgs)
+            Dim swatch = CType(sender, Panel)
+            CType(swatch.Tag, ContextMenuStrip).Close()
+            Choose(swatch.BackColor)
         End Sub
     End Class
 

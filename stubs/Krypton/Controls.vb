@@ -80,12 +80,21 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         ''' <summary>A flat WinForms button showing this spec; "..." marks one that opens a menu or is handled (its image may be a blank placeholder).</summary>
         Friend Function MakeButton() As Button
-            Dim b As New Button With {.FlatStyle = FlatStyle.Flat, .Image = Image, .Text = If(ContextMenuStrip IsNot Nothing OrElse ClickEvent IsNot Nothing, "...", ""),
-                                      .Width = If(Image IsNot Nothing, Image.Width + 6, 20), .TabStop = False, .Cursor = Cursors.Default}
+            Dim b As New Button
+            b.FlatStyle = FlatStyle.Flat
+            b.Image = Image
+            b.Text = If(ContextMenuStrip IsNot Nothing OrElse ClickEvent IsNot Nothing, "...", "")
+            b.Width = If(Image IsNot Nothing, Image.Width + 6, 20)
+            b.TabStop = False
+            b.Cursor = Cursors.Default
             b.FlatAppearance.BorderSize = 0
-            AddHandler b.Click, Sub() PerformClick(b)
+            AddHandler b.Click, AddressOf Button_Click
             Return b
         End Function
+
+        Private Sub Button_Click(sender As Object, e As EventArgs)
+            PerformClick(CType(sender, Control))
+        End Sub
     End Class
 
     Public Class KryptonComboBox

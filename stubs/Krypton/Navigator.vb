@@ -557,8 +557,13 @@ Namespace ComponentFactory.Krypton.Navigator
             If page Is _selected AndAlso Not page.Visible Then
                 ' The next visible page takes its place, else the nearest one before it.
                 Dim i = _pages.IndexOf(page)
-                Dim nextPage = _pages.Skip(i + 1).FirstOrDefault(Function(p) p.Visible)
-                If nextPage Is Nothing Then nextPage = _pages.Take(i).LastOrDefault(Function(p) p.Visible)
+                Dim nextPage As KryptonPage = Nothing
+                For j = i + 1 To _pages.Count - 1
+                    If _pages(j).Visible Then nextPage = _pages(j) : Exit For
+                Next
+                For j = i - 1 To 0 Step -1
+                    If nextPage Is Nothing AndAlso _pages(j).Visible Then nextPage = _pages(j)
+                Next
                 _selected = Nothing
                 If nextPage IsNot Nothing Then SelectedPage = nextPage
             ElseIf _selected Is Nothing AndAlso page.Visible Then
@@ -609,7 +614,10 @@ Namespace ComponentFactory.Krypton.Navigator
             Dim top = 0, bottom = Height
             _items.Clear()
             _headerRect = Rectangle.Empty
-            Dim visiblePages = _pages.Where(Function(p) p.Visible).ToList()
+            Dim visiblePages As New List(Of KryptonPage)
+            For Each p In _pages
+                If p.Visible Then visiblePages.Add(p)
+            Next
             If _mode = NavigatorMode.BarRibbonTabGroup Then
                 _barRect = New Rectangle(0, 0, Width, TabHeight)
                 top = TabHeight

@@ -109,6 +109,13 @@ Namespace ComponentFactory.Krypton.Toolkit
             Return a
         End Function
 
+        Private Function EachWordFits(g As Graphics, text As String, font As Font, room As Integer) As Boolean
+            For Each w In text.Split(" "c)
+                If TextRenderer.MeasureText(g, w, font).Width > room Then Return False
+            Next
+            Return True
+        End Function
+
         Private Function Place(start As Integer, length As Integer, size As Integer, a As PaletteRelativeAlign) As Integer
             Select Case a
                 Case PaletteRelativeAlign.Near : Return start
@@ -150,7 +157,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             Dim canStack As Boolean = image Is Nothing OrElse imageV <> textV
             Dim room As Integer = If(canStack, rect.Width, rect.Width - imgSize.Width - gap)
             If Not multiLine AndAlso TextRenderer.MeasureText(g, text, font).Width > room AndAlso text.Contains(" ") AndAlso
-               text.Split(" "c).All(Function(w) TextRenderer.MeasureText(g, w, font).Width <= room) Then
+               EachWordFits(g, text, font, room) Then
                 Dim wrapFlags As TextFormatFlags = (flags And Not (TextFormatFlags.SingleLine Or TextFormatFlags.EndEllipsis)) Or TextFormatFlags.WordBreak
                 Dim wrapped As Size = TextRenderer.MeasureText(g, text, font, New Size(room, Integer.MaxValue), wrapFlags)
                 If wrapped.Height + If(canStack AndAlso image IsNot Nothing, imgSize.Height + gap, 0) <= rect.Height Then
