@@ -40,17 +40,18 @@ Module mdlFunctions
         Dim strFound As String = If(strFileName.StartsWith("\") OrElse strFileName.StartsWith("/"), "/", ".")
         For Each strName As String In strFileName.Split({"\"c, "/"c}, StringSplitOptions.RemoveEmptyEntries)
             If Not IO.Directory.Exists(strFound) Then Return False
-            Dim arrEntries() As String = IO.Directory.GetFileSystemEntries(strFound)
-            strFound = Nothing
-            For Each strEntry As String In arrEntries
-                If String.Equals(IO.Path.GetFileName(strEntry), strName, StringComparison.OrdinalIgnoreCase) Then
-                    strFound = strEntry
-                    Exit For
-                End If
-            Next
+            strFound = FindEntry(IO.Directory.GetFileSystemEntries(strFound), strName)
             If strFound Is Nothing Then Return False
         Next
         Return IO.File.Exists(strFound)
+    End Function
+
+    ''' <summary>The entry (a path) whose last name is strName in any letter case, or Nothing.</summary>
+    Public Function FindEntry(ByVal arrEntries() As String, ByVal strName As String) As String
+        For Each strEntry As String In arrEntries
+            If String.Equals(IO.Path.GetFileName(strEntry), strName, StringComparison.OrdinalIgnoreCase) Then Return strEntry
+        Next
+        Return Nothing
     End Function
 
     ''' <summary>True when strWord stands in strText as a whole word.</summary>

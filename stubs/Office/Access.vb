@@ -59,8 +59,10 @@ Namespace Global.Access
         Public ReadOnly Property Forms As OfficeItems(Of Form)
             Get
                 CheckRunning(bolQuit)
-                Dim objOpenForms As New OfficeItems(Of Form)(Function(f) f.Name)
-                objOpenForms.List.AddRange(objProject.AllForms.FindAll(Function(f) f.IsLoaded))
+                Dim objOpenForms As New OfficeItems(Of Form)(AddressOf Form.ItemName)
+                For Each objForm As Form In objProject.AllForms
+                    If objForm.IsLoaded Then objOpenForms.List.Add(objForm)
+                Next
                 Return objOpenForms
             End Get
         End Property
@@ -85,6 +87,10 @@ Namespace Global.Access
         Public Property Name As String = ""
         Public Property RecordSource As String = ""
         Public Property IsLoaded As Boolean
+
+        Friend Shared Function ItemName(ByVal objForm As Form) As String
+            Return objForm.Name
+        End Function
     End Class
 
     Public Class DBEngine
@@ -136,7 +142,9 @@ Namespace Global.Access
                 Dim lstTables As New List(Of dao.TableDef)
                 For Each drTable As DataRow In Query("select name from sqlite_master where type = 'table' order by rowid").Rows
                     Dim strTable As String = drTable("name")
-                    Dim objTable As New dao.TableDef With {.Name = strTable, .Attributes = If(strTable.StartsWith("sqlite_") OrElse strTable.StartsWith("MSys"), 2, 0)}
+                    Dim objTable As New dao.TableDef
+                    objTable.Name = strTable
+                    objTable.Attributes = If(strTable.StartsWith("sqlite_") OrElse strTable.StartsWith("MSys"), 2, 0)
                     Dim objKey As New dao.Index
                     objKey.Name = "PrimaryKey"
                     For Each drColumn As DataRow In Query("pragma table_info(" & Quoted(strTable) & ")").Rows
@@ -147,9 +155,17 @@ Namespace Global.Access
                     If objKey.Fields.Count > 0 Then objTable.Indexes.Add(objKey)
                     For Each drIndex As DataRow In Query("pragma index_list(" & Quoted(strTable) & ")").Rows
                         If CStr(drIndex("origin")) = "pk" Then Continue For
-                        Dim objIndex As New dao.Index With {.Name = drIndex("name")}
+                        Dim objIndex As New dao.Index
+                        objIndex.Name = drIndex("name")
                         For Each drIndexColumn As DataRow In Query("pragma index_info(" & Quoted(drIndex("name")) & ")").Rows
-                            objIndex.Fields.Add(objTable.Fields.Find(Function(f) f.Name = CStr(drIndexColumn("name"))))
+                            Dim objColumn As dao.Field = Nothing
+                            For Each objField As dao.Field In objTable.Fields
+                                If objField.Name = CStr(drIndexColumn("name")) Then
+                                    objColumn = objField
+                                    Exit For
+                                End If
+                            Next
+                            objIndex.Fields.Add(objColumn)
                         Next
                         objTable.Indexes.Add(objIndex)
                     Next
@@ -171,7 +187,8 @@ Namespace Global.Access
         Private Shared Function NewField(ByVal strName As String, ByVal strDeclared As String) As dao.Field
             Dim mtcType As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(strDeclared.Trim().ToUpperInvariant(), "^(\w*)\s*(\((\d+)\))?")
             Dim strType As String = mtcType.Groups(1).Value
-            Dim objField As New dao.Field With {.Name = strName}
+            Dim objField As New dao.Field
+            objField.Name = strName
             Select Case strType
                 Case "TEXT", "VARCHAR", "CHAR", ""
                     objField.Type = dao.DataTypeEnum.dbText

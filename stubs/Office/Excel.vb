@@ -65,12 +65,13 @@ Namespace Global.Excel
 
     Public Class Workbook
         Inherits OfficeFile
-        Public ReadOnly Property Worksheets As New OfficeItems(Of Worksheet)(Function(s) s.Name)
+        Public ReadOnly Property Worksheets As New OfficeItems(Of Worksheet)(AddressOf Worksheet.ItemName)
 
         Protected Overrides Sub Load(ByVal xroot As XElement)
             Worksheets.List.Clear()
             For Each xsheet As XElement In xroot.Elements("sheet")
-                Dim objSheet As New Worksheet With {.Name = Attr(xsheet, "name")}
+                Dim objSheet As New Worksheet
+                objSheet.Name = Attr(xsheet, "name")
                 For Each xcell As XElement In xsheet.Elements("cell")
                     Dim objCell As Range = objSheet.Range(Attr(xcell, "ref"))
                     objCell.Formula = Attr(xcell, "formula", xcell.Value)
@@ -93,6 +94,10 @@ Namespace Global.Excel
 
     Public Class Worksheet
         Public Property Name As String = ""
+
+        Friend Shared Function ItemName(ByVal objSheet As Worksheet) As String
+            Return objSheet.Name
+        End Function
         Friend ReadOnly Cells As New Dictionary(Of String, Range)(StringComparer.OrdinalIgnoreCase)
 
         ''' <summary>The cell at the address; a block such as "A1:E15" gives its first cell.</summary>
@@ -146,7 +151,8 @@ Namespace Global.Excel
             End If
             ' Terms joined by + - * /, worked out from left to right with * and / first.
             Dim lstTerms As New List(Of Double)
-            Dim lstOperators As New List(Of Char) From {"+"c}
+            Dim lstOperators As New List(Of Char)
+            lstOperators.Add("+"c)
             For Each mtcToken As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(strExpression.Replace(" ", ""), "([+\-*/])?([A-Za-z]+\d+|\d+(\.\d+)?)")
                 If mtcToken.Index > 0 Then lstOperators.Add(mtcToken.Groups(1).Value(0))
                 Dim strTerm As String = mtcToken.Groups(2).Value

@@ -60,7 +60,7 @@ Friend Module OfficeServer
         For Each strFolder As String In {strEnglishFolderPath, strArabicFolderPath}
             Dim strFound As String = If(strFolder = "" OrElse IO.Directory.Exists(strFolder), strFolder, ".")
             For Each strName As String In If(strFound = ".", strFolder.Split("\"c), {})
-                If strFound IsNot Nothing Then strFound = Array.Find(IO.Directory.GetDirectories(strFound), Function(s) String.Equals(IO.Path.GetFileName(s), strName, StringComparison.OrdinalIgnoreCase))
+                If strFound IsNot Nothing Then strFound = FindEntry(IO.Directory.GetDirectories(strFound), strName)
             Next
             If strFound = "" Then Continue For
             For Each strFile As String In IO.Directory.GetFiles(strFound)
@@ -106,13 +106,17 @@ Public MustInherit Class OfficeFiles(Of T As OfficeFile)
     Private ReadOnly dicStarted As New Dictionary(Of String, Date)(StringComparer.OrdinalIgnoreCase)
 
     Friend Sub New(ByVal ParamArray strFileExtensions() As String)
-        MyBase.New(Function(o) o.Name)
+        MyBase.New(AddressOf FileName)
         strExtensions = strFileExtensions
         Dim dicFiles As Dictionary(Of String, String) = ExamFiles(strExtensions)
         For Each strFile As String In dicFiles.Keys
             dicStarted(strFile) = IO.File.GetLastWriteTimeUtc(dicFiles(strFile))
         Next
     End Sub
+
+    Private Shared Function FileName(ByVal objFile As T) As String
+        Return objFile.Name
+    End Function
 
     Protected MustOverride Function NewFile() As T
 
@@ -137,15 +141,26 @@ Public MustInherit Class OfficeFiles(Of T As OfficeFile)
             Dim datWritten As Date = IO.File.GetLastWriteTimeUtc(dicFiles(strFile))
             If Not dicStarted.ContainsKey(strFile) OrElse dicStarted(strFile) <> datWritten Then dicWritten(strFile) = datWritten
         Next
-        Dim lstWritten As New List(Of String)(dicWritten.Keys)
-        lstWritten.Sort(Function(a, b) dicWritten(a).CompareTo(dicWritten(b)))
+        ' The files written that are not open, in the order they were written.
         For Each objFile As T In List
-            lstWritten.RemoveAll(Function(s) String.Equals(s, objFile.FullName, StringComparison.OrdinalIgnoreCase))
+            dicWritten.Remove(objFile.FullName)
         Next
+        Dim arrWritten(dicWritten.Count - 1) As String
+        Dim arrTimes(dicWritten.Count - 1) As Date
+        dicWritten.Keys.CopyTo(arrWritten, 0)
+        dicWritten.Values.CopyTo(arrTimes, 0)
+        Array.Sort(arrTimes, arrWritten)
+        Dim lstWritten As New List(Of String)(arrWritten)
         For Each objFile As T In List
             If Not dicFiles.ContainsKey(objFile.FullName) AndAlso Not IO.File.Exists(LocalPath(objFile.FullName)) Then
                 Dim strFolder As String = objFile.FullName.Substring(0, objFile.FullName.LastIndexOf("\"c) + 1)
-                Dim strRenamed As String = lstWritten.Find(Function(s) Not dicStarted.ContainsKey(s) AndAlso String.Equals(s.Substring(0, s.LastIndexOf("\"c) + 1), strFolder, StringComparison.OrdinalIgnoreCase))
+                Dim strRenamed As String = Nothing
+                For Each strWritten As String In lstWritten
+                    If Not dicStarted.ContainsKey(strWritten) AndAlso String.Equals(strWritten.Substring(0, strWritten.LastIndexOf("\"c) + 1), strFolder, StringComparison.OrdinalIgnoreCase) Then
+                        strRenamed = strWritten
+                        Exit For
+                    End If
+                Next
                 If strRenamed IsNot Nothing Then
                     objFile.FullName = strRenamed
                     lstWritten.Remove(strRenamed)

@@ -68,14 +68,18 @@ Namespace Global.PowerPoint
             TemplateName = Attr(xroot, "template")
             PageSetup.SlideOrientation = CInt(Attr(xroot, "orientation", "1"))
             For Each xslide As XElement In xroot.Elements("slide")
-                Dim objSlide As New Slide With {.SlideID = CInt(Attr(xslide, "id")), .Layout = CInt(Attr(xslide, "layout", "1"))}
+                Dim objSlide As New Slide
+                objSlide.SlideID = CInt(Attr(xslide, "id"))
+                objSlide.Layout = CInt(Attr(xslide, "layout", "1"))
                 With objSlide.HeadersFooters
                     .Footer.Text = Attr(xslide, "footer")
                     .Footer.Visible = CInt(Attr(xslide, "footervisible", "0"))
                     .SlideNumber.Visible = CInt(Attr(xslide, "numbervisible", "0"))
                 End With
                 For Each xshape As XElement In xslide.Elements("shape")
-                    Dim objShape As New Shape With {.Name = Attr(xshape, "name"), .HasTextFrame = CInt(Attr(xshape, "textframe", "-1"))}
+                    Dim objShape As New Shape
+                    objShape.Name = Attr(xshape, "name")
+                    objShape.HasTextFrame = CInt(Attr(xshape, "textframe", "-1"))
                     With objShape.TextFrame.TextRange
                         .Text = xshape.Value
                         .Font.Bold = CInt(Attr(xshape, "bold", "0"))
@@ -96,7 +100,7 @@ Namespace Global.PowerPoint
     Public Class Slide
         Public Property SlideID As Integer
         Public Property Layout As Integer
-        Public ReadOnly Property Shapes As New OfficeItems(Of Shape)(Function(s) s.Name)
+        Public ReadOnly Property Shapes As New OfficeItems(Of Shape)(AddressOf Shape.ItemName)
         Public ReadOnly Property HeadersFooters As New HeadersFooters
     End Class
 
@@ -114,6 +118,10 @@ Namespace Global.PowerPoint
         Public Property Name As String = ""
         Public Property HasTextFrame As Integer = -1
         Public ReadOnly Property TextFrame As New TextFrame
+
+        Friend Shared Function ItemName(ByVal objShape As Shape) As String
+            Return objShape.Name
+        End Function
     End Class
 
     Public Class TextFrame

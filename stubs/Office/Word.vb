@@ -92,7 +92,8 @@ Namespace Global.Word
                         objParagraph.Alignment = CInt(Attr(xel, "align", "0"))
                         lstParagraphs.Add(objParagraph)
                     Case "shape"
-                        Shapes.List.Add(New Shape With {.Type = CInt(Attr(xel, "type", "1"))})
+                        Shapes.List.Add(New Shape)
+                        Shapes.List(Shapes.Count - 1).Type = CInt(Attr(xel, "type", "1"))
                         Shapes.List(Shapes.Count - 1).TextFrame.TextRange.Text = xel.Value
                     Case "background"
                         With Background.Fill
