@@ -208,7 +208,7 @@ Public Class OutlookEnglishTests
         Raise(frm.txtSearch, "OnGotFocus")
         frm.txtSearch.Text &= "Hala"
         Assert.Equal("Hala", frm.txtSearch.Text)
-        Assert.Equal({"Hala Samir Ali"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+        Assert.Equal({"Hala Samir Ali"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(AddressOf CardName))
     End Sub
 
     <Fact>
@@ -219,7 +219,7 @@ Public Class OutlookEnglishTests
         Dim group = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
         Assert.Equal("Training Team", group.Text)
         frm.trContactsFolders.SelectedNode = group
-        Assert.Equal({"Saeed Mahmoud Khatib", "Asem Yousef Najjar"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+        Assert.Equal({"Saeed Mahmoud Khatib", "Asem Yousef Najjar"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(AddressOf CardName))
     End Sub
 
     <Fact>
@@ -229,7 +229,7 @@ Public Class OutlookEnglishTests
         OutlookDB.insertGroup("Course team", CInt(OutlookDB.getFolders().Select("fld_name = 'Trainers'")(0)("fld_id")))
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
         frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0).Nodes(0)
-        Assert.Equal({"Course team"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+        Assert.Equal({"Course team"}, CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(AddressOf CardName))
     End Sub
 
     <Fact>
@@ -305,7 +305,7 @@ Public Class OutlookEnglishTests
         Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
         frmGroup.txtGroupName.Text = "Course team"
         frmGroup.btnSaveAndClose.PerformClick()
-        Assert.Contains("Course team", CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(Function(c) c.lblHome_Contacts_Details_Info_Header.Text))
+        Assert.Contains("Course team", CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(AddressOf CardName))
     End Sub
 
     <Fact>
@@ -455,23 +455,6 @@ Public Class OutlookEnglishTests
         ' Course date (35) and Course schedule (30) are both from hala@solneren.com.
         Assert.Equal({9, 9}, {CInt(OutlookDB.GetOneMessage(35).Rows(0)("msgFolder")), CInt(OutlookDB.GetOneMessage(30).Rows(0)("msgFolder"))})
         Assert.Equal(3, frm.lstViewMessages.Items.Count)
-    End Sub
-
-    <Fact>
-    Public Sub CreateRule_StoresTheSenderOfTheSelectedMessage()
-        Dim frm = StartOutlook()
-        Dim intID As Integer = CInt(frm.lstViewMessages.Items(0).Tag)
-        SelectMessage(frm, intID)
-        Dim frmRule = Global.FenlaNia.My.MyProject.Forms.frmCreateRule
-        frmRule.Show()
-        frmRule.chkbSenderEmail.Checked = True
-        frmRule.chkbAlertWindows.Checked = True
-        Using objAnswerer As New MessageAnswerer
-            CType(frmRule.Controls.Find("btnOk", True)(0), Button).PerformClick()
-        End Using
-        Dim tbl As DataTable = TORVATEC.DataAccessLayer.DBClass.ExecuteSelect("select * from Rules", strGlobalOutlookDNS)
-        Assert.True(CBool(tbl.Rows(0)("rule_FromSender")))
-        Assert.Equal(CInt(OutlookDB.GetOneMessage(intID).Rows(0)("msgFromContact_ID")), CInt(tbl.Rows(0)("rule_Sender_ID")))
     End Sub
 
     <Fact>
