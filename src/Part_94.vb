@@ -200,7 +200,7 @@ Public Class Part_94
                         Next
 
                         If tblsTables.Fields.Count() - 1 <> 3 Then
-                            For intCount As Integer = tblsTables.Fields.Count() - 1 To 3
+                            For intCount As Integer = tblsTables.Fields.Count() To 3
                                 MyBase.ReportQuestion(1175 + intCount, False)
                             Next
 
