@@ -2,7 +2,9 @@
 ' CreateObject("Access.Application") makes this class. Its databases are SQLite files read through
 ' the program's DBClass: CurrentDb.TableDefs gives each table of the file with its fields (type and
 ' size taken from the column's declared type: TEXT(n), MEMO, SHORT, LONG or INTEGER, YESNO or BIT,
-' DATETIME, CURRENCY, DOUBLE) and its indexes, the primary key among them. The forms a candidate
+' DATETIME, CURRENCY, DOUBLE) and its indexes, the primary key among them. Until a database is
+' opened, the candidate opens one by writing it, as with the other stand-ins: an Access file (.accdb)
+' of the exam folders written since the application started is the open database. The forms a candidate
 ' makes and opens are kept in memory for as long as the database is open. Only the members the
 ' exam parts call are here. After Quit every call fails as a call to a closed Access does.
 Imports FenlaNia
@@ -15,13 +17,22 @@ Namespace Global.Access
         Private strDatabasePath As String
         Private ReadOnly objEngine As New DBEngine(Me)
         Private ReadOnly objProject As New CurrentProject
+        Private ReadOnly dicStarted As New Dictionary(Of String, Date)(StringComparer.OrdinalIgnoreCase)
+        Private bolOpened As Boolean
 
         Public Property Visible As Integer
+
+        Public Sub New()
+            For Each kvpFile As KeyValuePair(Of String, String) In ExamFiles({".accdb"})
+                dicStarted(kvpFile.Key) = IO.File.GetLastWriteTimeUtc(kvpFile.Value)
+            Next
+        End Sub
 
         Public Sub OpenCurrentDatabase(ByVal filepath As String, Optional ByVal Exclusive As Boolean = False, Optional ByVal bstrPassword As String = "")
             CheckRunning(bolQuit)
             If Not FileExists(filepath) Then Throw New Runtime.InteropServices.COMException("Microsoft Access can't find the database file '" & filepath & "'.")
             strDatabasePath = filepath
+            bolOpened = True
         End Sub
 
         ''' <summary>Closes the database; its open forms close with it.</summary>
@@ -37,7 +48,7 @@ Namespace Global.Access
         Public ReadOnly Property CurrentDb As Database
             Get
                 CheckRunning(bolQuit)
-                Return If(strDatabasePath Is Nothing, Nothing, New Database(strDatabasePath))
+                Return If(DatabasePath Is Nothing, Nothing, New Database(strDatabasePath))
             End Get
         End Property
 
@@ -69,8 +80,18 @@ Namespace Global.Access
             bolQuit = True
         End Sub
 
+        ''' <summary>The open database; while none was ever opened, an Access file of the exam folders written since the start.</summary>
         Friend ReadOnly Property DatabasePath As String
             Get
+                If Not bolOpened Then
+                    For Each kvpFile As KeyValuePair(Of String, String) In ExamFiles({".accdb"})
+                        If Not dicStarted.ContainsKey(kvpFile.Key) OrElse dicStarted(kvpFile.Key) <> IO.File.GetLastWriteTimeUtc(kvpFile.Value) Then
+                            strDatabasePath = kvpFile.Key
+                            bolOpened = True
+                            Exit For
+                        End If
+                    Next
+                End If
                 Return strDatabasePath
             End Get
         End Property
