@@ -86,7 +86,8 @@ Namespace Global.Access
                 If Not bolOpened Then
                     For Each kvpFile As KeyValuePair(Of String, String) In ExamFiles({".accdb"})
                         If Not dicStarted.ContainsKey(kvpFile.Key) OrElse dicStarted(kvpFile.Key) <> IO.File.GetLastWriteTimeUtc(kvpFile.Value) Then
-                            strDatabasePath = kvpFile.Key
+                            ' The Windows path in the case of the folders on disk, which SQLite needs.
+                            strDatabasePath = kvpFile.Value.Substring(kvpFile.Value.Length - kvpFile.Key.Length).Replace(IO.Path.DirectorySeparatorChar, "\"c)
                             bolOpened = True
                             Exit For
                         End If
