@@ -184,9 +184,9 @@ Public Class Part_31
                         Next
 
                         If objTableDef.Fields.Count - 1 <> 2 Then
-                            ' This reports the expected positions from the last field present up
-                            ' to position 2; with two fields, for example, it reports 333 and 334.
-                            For intI As Integer = objTableDef.Fields.Count - 1 To 2
+                            ' This reports the expected positions from the first missing one up
+                            ' to position 2; with two fields, for example, it reports 334.
+                            For intI As Integer = objTableDef.Fields.Count To 2
                                 ReportQuestion(332 + intI, False)
                             Next
                         End If

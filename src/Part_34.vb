@@ -187,9 +187,9 @@ Public Class Part_34
                         'Report other questions
                         If objTable.Fields.Count - 1 <> 3 Then
                             ' Reports the sub-questions for fields the table lacks. With two
-                            ' fields the loop runs from 1 to 3 and reports 374 to 376. With more
+                            ' fields the loop runs from 2 to 3 and reports 375 and 376. With more
                             ' than four fields it does not run.
-                            For i As Integer = objTable.Fields.Count - 1 To 3
+                            For i As Integer = objTable.Fields.Count To 3
                                 MyBase.ReportQuestion(373 + i, False)
                             Next
                         End If

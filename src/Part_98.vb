@@ -142,7 +142,7 @@ Public Class Part_98
                     Next
                     If oTable.Fields.Count - 1 <> 2 Then
                         'Fields Count Not Equal 3 So Report The Missing Fields
-                        For i = oTable.Fields.Count - 1 To 2
+                        For i = oTable.Fields.Count To 2
                             ReportQuestion(1223 + i)
                         Next
                     End If
