@@ -17,16 +17,10 @@ Namespace Global.Access
         Private strDatabasePath As String
         Private ReadOnly objEngine As New DBEngine(Me)
         Private ReadOnly objProject As New CurrentProject
-        Private ReadOnly dicStarted As New Dictionary(Of String, Date)(StringComparer.OrdinalIgnoreCase)
+        Private ReadOnly objStarted As New ExamFilesAtStart(ExamFiles({".accdb"}))
         Private bolOpened As Boolean
 
         Public Property Visible As Integer
-
-        Public Sub New()
-            For Each kvpFile As KeyValuePair(Of String, String) In ExamFiles({".accdb"})
-                dicStarted(kvpFile.Key) = IO.File.GetLastWriteTimeUtc(kvpFile.Value)
-            Next
-        End Sub
 
         Public Sub OpenCurrentDatabase(ByVal filepath As String, Optional ByVal Exclusive As Boolean = False, Optional ByVal bstrPassword As String = "")
             CheckRunning(bolQuit)
@@ -86,13 +80,12 @@ Namespace Global.Access
         Friend ReadOnly Property DatabasePath As String
             Get
                 If Not bolOpened Then
-                    For Each kvpFile As KeyValuePair(Of String, String) In ExamFiles({".accdb"})
-                        If Not dicStarted.ContainsKey(kvpFile.Key) OrElse dicStarted(kvpFile.Key) <> IO.File.GetLastWriteTimeUtc(kvpFile.Value) Then
-                            ' The Windows path in the case of the folders on disk, which SQLite needs.
-                            strDatabasePath = kvpFile.Value.Substring(kvpFile.Value.Length - kvpFile.Key.Length).Replace(IO.Path.DirectorySeparatorChar, "\"c)
-                            bolOpened = True
-                            Exit For
-                        End If
+                    Dim dicFiles As Dictionary(Of String, String) = ExamFiles({".accdb"})
+                    For Each strFile As String In objStarted.Written(dicFiles).Keys
+                        ' The Windows path in the case of the folders on disk, which SQLite needs.
+                        strDatabasePath = dicFiles(strFile).Substring(dicFiles(strFile).Length - strFile.Length).Replace(IO.Path.DirectorySeparatorChar, "\"c)
+                        bolOpened = True
+                        Exit For
                     Next
                 End If
                 Return strDatabasePath

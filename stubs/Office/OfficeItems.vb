@@ -71,6 +71,34 @@ Friend Module OfficeServer
     End Function
 End Module
 
+''' <summary>The write times of the exam folders' files of some kinds (ExamFiles) when an application
+''' started, against which the files the candidate writes since are told.</summary>
+Friend Class ExamFilesAtStart
+    Private ReadOnly dicStarted As New Dictionary(Of String, Date)(StringComparer.OrdinalIgnoreCase)
+
+    Friend Sub New(ByVal dicFiles As Dictionary(Of String, String))
+        For Each strFile As String In dicFiles.Keys
+            dicStarted(strFile) = IO.File.GetLastWriteTimeUtc(dicFiles(strFile))
+        Next
+    End Sub
+
+    ''' <summary>Whether the file stood in the folders at the start.</summary>
+    Friend Function Contains(ByVal strFile As String) As Boolean
+        Return dicStarted.ContainsKey(strFile)
+    End Function
+
+    ''' <summary>The files of dicFiles (as ExamFiles gives them) new or written since the start, with
+    ''' the time each was written.</summary>
+    Friend Function Written(ByVal dicFiles As Dictionary(Of String, String)) As Dictionary(Of String, Date)
+        Dim dicWritten As New Dictionary(Of String, Date)(StringComparer.OrdinalIgnoreCase)
+        For Each strFile As String In dicFiles.Keys
+            Dim datWritten As Date = IO.File.GetLastWriteTimeUtc(dicFiles(strFile))
+            If Not dicStarted.ContainsKey(strFile) OrElse dicStarted(strFile) <> datWritten Then dicWritten(strFile) = datWritten
+        Next
+        Return dicWritten
+    End Function
+End Class
+
 ''' <summary>A document, workbook or presentation: the file it stands for, read again whenever it
 ''' was written since it was read last.</summary>
 Public MustInherit Class OfficeFile
@@ -103,15 +131,12 @@ End Class
 Public MustInherit Class OfficeFiles(Of T As OfficeFile)
     Inherits OfficeItems(Of T)
     Private ReadOnly strExtensions() As String
-    Private ReadOnly dicStarted As New Dictionary(Of String, Date)(StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly objStarted As ExamFilesAtStart
 
     Friend Sub New(ByVal ParamArray strFileExtensions() As String)
         MyBase.New(AddressOf FileName)
         strExtensions = strFileExtensions
-        Dim dicFiles As Dictionary(Of String, String) = ExamFiles(strExtensions)
-        For Each strFile As String In dicFiles.Keys
-            dicStarted(strFile) = IO.File.GetLastWriteTimeUtc(dicFiles(strFile))
-        Next
+        objStarted = New ExamFilesAtStart(ExamFiles(strExtensions))
     End Sub
 
     Private Shared Function FileName(ByVal objFile As T) As String
@@ -136,11 +161,7 @@ Public MustInherit Class OfficeFiles(Of T As OfficeFile)
 
     Friend Sub Refresh()
         Dim dicFiles As Dictionary(Of String, String) = ExamFiles(strExtensions)
-        Dim dicWritten As New Dictionary(Of String, Date)(StringComparer.OrdinalIgnoreCase)
-        For Each strFile As String In dicFiles.Keys
-            Dim datWritten As Date = IO.File.GetLastWriteTimeUtc(dicFiles(strFile))
-            If Not dicStarted.ContainsKey(strFile) OrElse dicStarted(strFile) <> datWritten Then dicWritten(strFile) = datWritten
-        Next
+        Dim dicWritten As Dictionary(Of String, Date) = objStarted.Written(dicFiles)
         ' The files written that are not open, in the order they were written.
         For Each objFile As T In List
             dicWritten.Remove(objFile.FullName)
@@ -156,7 +177,7 @@ Public MustInherit Class OfficeFiles(Of T As OfficeFile)
                 Dim strFolder As String = objFile.FullName.Substring(0, objFile.FullName.LastIndexOf("\"c) + 1)
                 Dim strRenamed As String = Nothing
                 For Each strWritten As String In lstWritten
-                    If Not dicStarted.ContainsKey(strWritten) AndAlso String.Equals(strWritten.Substring(0, strWritten.LastIndexOf("\"c) + 1), strFolder, StringComparison.OrdinalIgnoreCase) Then
+                    If Not objStarted.Contains(strWritten) AndAlso String.Equals(strWritten.Substring(0, strWritten.LastIndexOf("\"c) + 1), strFolder, StringComparison.OrdinalIgnoreCase) Then
                         strRenamed = strWritten
                         Exit For
                     End If
