@@ -8,6 +8,8 @@
 '       <shape name="Title 1" textframe="-1" bold="0" italic="0" size="18">text</shape>
 '     </slide>
 '   </presentation>
+' A slide's layout is PowerPoint's number for it: 1 "Title Slide", 11 "Title Only" (عنوان فقط),
+' 16 "Title and Content" (عنوان ومحتوى).
 ' The presentations open are taken from the exam folders as OfficeFiles tells. Only the members the
 ' exam parts call are here. After Quit every call fails as a call to a closed PowerPoint does.
 Imports System.Xml.Linq
