@@ -652,7 +652,7 @@ Namespace ComponentFactory.Krypton.Toolkit
 
         Private Sub MoreColors_Click(sender As Object, e As EventArgs)
             Using dlg As New ColorDialog()
-                dlg.Color = If(_selectedColor.IsEmpty, Color.Black, _selectedColor)
+                dlg.Color = If(_selectedColor.A = 0, Color.Black, _selectedColor)
                 If dlg.ShowDialog(FindForm()) = DialogResult.OK Then Choose(dlg.Color)
             End Using
         End Sub
