@@ -4,9 +4,12 @@
 ' size taken from the column's declared type: TEXT(n), MEMO, SHORT, LONG or INTEGER, YESNO or BIT,
 ' DATETIME, CURRENCY, DOUBLE) and its indexes, the primary key among them. Until a database is
 ' opened, the candidate opens one by writing it, as with the other stand-ins: an Access file (.accdb)
-' of the exam folders written since the application started is the open database. The forms a candidate
-' makes and opens are kept in memory for as long as the database is open. Only the members the
-' exam parts call are here. After Quit every call fails as a call to a closed Access does.
+' of the exam folders written since the application started is the open database. A candidate makes a
+' form as a view of the file named as the form, over its table (CREATE VIEW [Form name] AS SELECT *
+' FROM Table): CurrentProject.AllForms gives each view of the open database as a form, loaded, whose
+' RecordSource is the view's SELECT (the part after AS); with the database closed there is none.
+' Only the members the exam parts call are here. After Quit every call fails as a call to a closed
+' Access does.
 Imports FenlaNia
 
 Namespace Global.Access
@@ -16,7 +19,6 @@ Namespace Global.Access
         Private bolQuit As Boolean
         Private strDatabasePath As String
         Private ReadOnly objEngine As New DBEngine(Me)
-        Private ReadOnly objProject As New CurrentProject
         Private ReadOnly objStarted As New ExamFilesAtStart(ExamFiles({".accdb"}))
         Private bolOpened As Boolean
 
@@ -33,9 +35,6 @@ Namespace Global.Access
         Public Sub CloseCurrentDatabase()
             CheckRunning(bolQuit)
             strDatabasePath = Nothing
-            For Each objForm As Form In objProject.AllForms
-                objForm.IsLoaded = False
-            Next
         End Sub
 
         ''' <summary>The open database, or Nothing.</summary>
@@ -56,7 +55,7 @@ Namespace Global.Access
         Public ReadOnly Property CurrentProject As CurrentProject
             Get
                 CheckRunning(bolQuit)
-                Return objProject
+                Return New CurrentProject(CurrentDb)
             End Get
         End Property
 
@@ -65,7 +64,7 @@ Namespace Global.Access
             Get
                 CheckRunning(bolQuit)
                 Dim objOpenForms As New OfficeItems(Of Form)(AddressOf Form.ItemName)
-                For Each objForm As Form In objProject.AllForms
+                For Each objForm As Form In CurrentProject.AllForms
                     If objForm.IsLoaded Then objOpenForms.List.Add(objForm)
                 Next
                 Return objOpenForms
@@ -96,6 +95,11 @@ Namespace Global.Access
     Public Class CurrentProject
         ''' <summary>Every form of the database, open or not.</summary>
         Public ReadOnly Property AllForms As New List(Of Form)
+
+        ''' <summary>The forms of the open database, none while it is closed.</summary>
+        Friend Sub New(ByVal objDatabase As Database)
+            If objDatabase IsNot Nothing Then AllForms.AddRange(objDatabase.Forms)
+        End Sub
     End Class
 
     Public Class Form
@@ -187,6 +191,21 @@ Namespace Global.Access
                     lstTables.Add(objTable)
                 Next
                 Return lstTables
+            End Get
+        End Property
+
+        ''' <summary>The views of the file as it is now, each a loaded form of its name whose record source is its SELECT.</summary>
+        Friend ReadOnly Property Forms As List(Of Form)
+            Get
+                Dim lstForms As New List(Of Form)
+                For Each drView As DataRow In Query("select name, sql from sqlite_master where type = 'view' order by rowid").Rows
+                    Dim objForm As New Form
+                    objForm.Name = drView("name")
+                    objForm.RecordSource = Text.RegularExpressions.Regex.Match(drView("sql"), "\bAS\b\s*(.*)", Text.RegularExpressions.RegexOptions.IgnoreCase Or Text.RegularExpressions.RegexOptions.Singleline).Groups(1).Value
+                    objForm.IsLoaded = True
+                    lstForms.Add(objForm)
+                Next
+                Return lstForms
             End Get
         End Property
 

@@ -164,6 +164,17 @@ Public Class OfficePartsTests
     End Sub
 
     <Fact>
+    Public Sub AccessPart_GradesTheFormTheCandidateMakesAsAView()
+        StartPart(New Part_98, 98).CorrectPart(98)
+        Assert.False(Reported()(1233))
+
+        Dim objPart As PartsBase = StartPart(New Part_98, 98)
+        Assert.True(TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery("create view [Issued Certificates] as SELECT * FROM Certificates", strProvider & strDBPath.Replace("\", "/")))
+        objPart.CorrectPart(98)
+        Assert.True(Reported()(1233))
+    End Sub
+
+    <Fact>
     Public Sub ClosedApplication_ShowsMessage81AndFailsEverySubQuestion()
         Dim objPart As PartsBase = StartPart(New Part_91, 91)
         objExcelApplication.Quit()
