@@ -703,7 +703,8 @@ Namespace ComponentFactory.Krypton.Toolkit
         ''' <summary>A swatch closes its menu (its Tag) and chooses its colour.</summary>
         Private Sub Swatch_Click(sender As Object, e As EventArgs)
             Dim swatch = CType(sender, Panel)
-            CType(swatch.Tag, ContextMenuStrip).Close()
+            ' Closed as a clicked item closes it: under Mono, Close() leaves the keyboard held by the menu that Menu_Closed disposes.
+            CType(swatch.Tag, ContextMenuStrip).Items.Add(String.Empty).PerformClick()
             Choose(swatch.BackColor)
         End Sub
     End Class
