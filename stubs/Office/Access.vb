@@ -59,14 +59,12 @@ Namespace Global.Access
             End Get
         End Property
 
-        ''' <summary>The open forms, found by name.</summary>
+        ''' <summary>The open forms, found by name: every form of the open database is open.</summary>
         Public ReadOnly Property Forms As OfficeItems(Of Form)
             Get
                 CheckRunning(bolQuit)
                 Dim objOpenForms As New OfficeItems(Of Form)(AddressOf Form.ItemName)
-                For Each objForm As Form In CurrentProject.AllForms
-                    If objForm.IsLoaded Then objOpenForms.List.Add(objForm)
-                Next
+                objOpenForms.List.AddRange(CurrentProject.AllForms)
                 Return objOpenForms
             End Get
         End Property
@@ -93,7 +91,7 @@ Namespace Global.Access
     End Class
 
     Public Class CurrentProject
-        ''' <summary>Every form of the database, open or not.</summary>
+        ''' <summary>Every form of the open database, each loaded.</summary>
         Public ReadOnly Property AllForms As New List(Of Form)
 
         ''' <summary>The forms of the open database, none while it is closed.</summary>
