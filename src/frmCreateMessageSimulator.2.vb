@@ -122,7 +122,7 @@ Partial Public Class frmCreateMessageSimulator
             If rtbMessageBody.SelectionFont IsNot Nothing Then
                 currentFontSize = rtbMessageBody.SelectionFont.Size
 
-                objEditor.ComplexFontName = rtbMessageBody.SelectionFont.Name
+                objEditor.ComplexFontName = If(rtbMessageBody.SelectionFont.OriginalFontName, rtbMessageBody.SelectionFont.Name)
                 objEditor.ComplexFontSize = rtbMessageBody.SelectionFont.Size
                 objEditor.ComplexBold = rtbMessageBody.SelectionFont.Bold
                 objEditor.ComplexItalic = rtbMessageBody.SelectionFont.Italic
