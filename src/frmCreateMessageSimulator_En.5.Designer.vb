@@ -222,8 +222,11 @@ Partial Class frmCreateMessageSimulator_En
         'tlpTextFormatFontDetail1
         '
         resources.ApplyResources(Me.tlpTextFormatFontDetail1, "tlpTextFormatFontDetail1")
+        Me.tlpTextFormatFontDetail1.Controls.Add(Me.btnTextFormatChangeCase, 4, 0)
         Me.tlpTextFormatFontDetail1.Controls.Add(Me.ddlTextFormatFontSize, 0, 0)
         Me.tlpTextFormatFontDetail1.Controls.Add(Me.ddlTextFormatFont, 0, 0)
+        Me.tlpTextFormatFontDetail1.Controls.Add(Me.btnTextFormatShrinkFont, 3, 0)
+        Me.tlpTextFormatFontDetail1.Controls.Add(Me.btnTextFormatGrowFont, 2, 0)
         Me.tlpTextFormatFontDetail1.Name = "tlpTextFormatFontDetail1"
         '
         'ddlTextFormatFontSize
@@ -247,7 +250,9 @@ Partial Class frmCreateMessageSimulator_En
         resources.ApplyResources(Me.tlpTextFormatFontDetail2, "tlpTextFormatFontDetail2")
         Me.tlpTextFormatFontDetail2.Controls.Add(Me.btnTextFormatClearFormating, 6, 0)
         Me.tlpTextFormatFontDetail2.Controls.Add(Me.btnTextFormatUnderLine, 0, 0)
+        Me.tlpTextFormatFontDetail2.Controls.Add(Me.btnTextFormatFontColor, 8, 0)
         Me.tlpTextFormatFontDetail2.Controls.Add(Me.btnTextFormatItalic, 0, 0)
+        Me.tlpTextFormatFontDetail2.Controls.Add(Me.btnTextFormatTextHighlightColor, 7, 0)
         Me.tlpTextFormatFontDetail2.Controls.Add(Me.btnTextFormatBold, 0, 0)
         Me.tlpTextFormatFontDetail2.Controls.Add(Me.btnTextFormatStrikethrough, 3, 0)
         Me.tlpTextFormatFontDetail2.Controls.Add(Me.btnTextFormatSubscript, 4, 0)
