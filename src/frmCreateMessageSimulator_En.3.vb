@@ -197,7 +197,6 @@ Partial Public Class frmCreateMessageSimulator_En
     ''' button has updated objEditor.
     ''' </summary>
     Private Sub ReflectChangesOnDocument()
-        Dim ifont As Font
         Dim newFontStyle As FontStyle
         Try
             ddlFont.Text = objEditor.ComplexFontName
@@ -217,9 +216,6 @@ Partial Public Class frmCreateMessageSimulator_En
             ' RichTextBox returns Nothing for SelectionFont when the selection mixes fonts. In
             ' that case only the toolbars are updated and the text keeps its formatting.
             If rtbMessageBody.SelectionFont IsNot Nothing Then
-                ' Only the font family is taken from this font. Size and style come from
-                ' objEditor below.
-                ifont = New Font(objEditor.ComplexFontName, objEditor.ComplexFontSize, FontStyle.Regular)
                 If objEditor.ComplexBold = True Then
                     ' Plain assignment works only because Bold is tested first, while
                     ' newFontStyle is still Regular (0). The later flags must keep combining
@@ -270,7 +266,9 @@ Partial Public Class frmCreateMessageSimulator_En
                     rtbMessageBody.SelectedText = objEditor.ToToogle(rtbMessageBody.SelectedText)
                 End If
 
-                rtbMessageBody.SelectionFont = New Font(ifont.FontFamily, objEditor.ComplexFontSize, newFontStyle)
+                ' Made from the name, not from a family: a font that is not installed keeps the name
+                ' it was chosen by (OriginalFontName), which the font box shows again.
+                rtbMessageBody.SelectionFont = New Font(objEditor.ComplexFontName, objEditor.ComplexFontSize, newFontStyle)
 
                 ' Runs last, so every editor value above has been used before it is called.
                 Me.objEditor.FunctionVariablesDefaultValues()
