@@ -68,6 +68,14 @@ Public Class clsSimFont
         intIndent = Math.Max(0, intIndent - IndentStep)
     End Sub
 
+    ''' <summary>
+    ''' Whether the font differs from this editor's name and size and the given style. A font's
+    ''' name is the one it was chosen by (OriginalFontName) where it has one.
+    ''' </summary>
+    Public Function DiffersFrom(ByVal fnt As Font, ByVal style As FontStyle) As Boolean
+        Return If(fnt.OriginalFontName, fnt.Name) <> ComplexFontName OrElse fnt.Size <> ComplexFontSize OrElse fnt.Style <> style
+    End Function
+
     ''' <summary>Clear Formatting: back to the plain default text.</summary>
     Public Sub DefualtValues()
         ComplexFontName = DefaultFontName

@@ -271,8 +271,7 @@ Partial Public Class frmCreateMessageSimulator_En
                 ' text fills the boxes from the caret's font and lands here with that same font; it is
                 ' not set again, as Mono's RichTextBox throws (NullReferenceException) when a font is
                 ' set on the caret during that click.
-                Dim fntCaret As Font = rtbMessageBody.SelectionFont
-                If If(fntCaret.OriginalFontName, fntCaret.Name) <> objEditor.ComplexFontName OrElse fntCaret.Size <> objEditor.ComplexFontSize OrElse fntCaret.Style <> newFontStyle Then
+                If objEditor.DiffersFrom(rtbMessageBody.SelectionFont, newFontStyle) Then
                     rtbMessageBody.SelectionFont = New Font(objEditor.ComplexFontName, objEditor.ComplexFontSize, newFontStyle)
                 End If
 
