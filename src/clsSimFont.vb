@@ -69,12 +69,26 @@ Public Class clsSimFont
     End Sub
 
     ''' <summary>
-    ''' Whether the font differs from this editor's name and size and the given style. A font's
-    ''' name is the one it was chosen by (OriginalFontName) where it has one.
+    ''' The name a font was chosen by (OriginalFontName) where it has one: under Mono a font that
+    ''' is not installed is named after the family that stands in for it (Arial: Nimbus Sans).
     ''' </summary>
-    Public Function DiffersFrom(ByVal fnt As Font, ByVal style As FontStyle) As Boolean
-        Return If(fnt.OriginalFontName, fnt.Name) <> ComplexFontName OrElse fnt.Size <> ComplexFontSize OrElse fnt.Style <> style
+    Public Shared Function ChosenName(ByVal fnt As Font) As String
+        Return If(fnt.OriginalFontName, fnt.Name)
     End Function
+
+    ''' <summary>
+    ''' Sets this editor's name, size and the given style as the text box's selection font. The
+    ''' font is made from the name, not from a family, so that it keeps that name. A click in the
+    ''' text fills the toolbars from the caret's font and lands here with that same font; it is
+    ''' not set again, as Mono's RichTextBox throws (NullReferenceException) when a font is set on
+    ''' the caret during that click.
+    ''' </summary>
+    Public Sub SetSelectionFont(ByVal rtb As RichTextBox, ByVal style As FontStyle)
+        Dim fnt As Font = rtb.SelectionFont
+        If ChosenName(fnt) <> ComplexFontName OrElse fnt.Size <> ComplexFontSize OrElse fnt.Style <> style Then
+            rtb.SelectionFont = New Font(ComplexFontName, ComplexFontSize, style)
+        End If
+    End Sub
 
     ''' <summary>Clear Formatting: back to the plain default text.</summary>
     Public Sub DefualtValues()

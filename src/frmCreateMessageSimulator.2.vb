@@ -89,14 +89,7 @@ Partial Public Class frmCreateMessageSimulator
                     rtbMessageBody.SelectedText = objEditor.ToToogle(rtbMessageBody.SelectedText)
                 End If
 
-                ' Made from the name, not from a family: a font that is not installed keeps the name
-                ' it was chosen by (OriginalFontName), which the font box shows again. A click in the
-                ' text fills the boxes from the caret's font and lands here with that same font; it is
-                ' not set again, as Mono's RichTextBox throws (NullReferenceException) when a font is
-                ' set on the caret during that click.
-                If objEditor.DiffersFrom(rtbMessageBody.SelectionFont, newFontStyle) Then
-                    rtbMessageBody.SelectionFont = New Font(objEditor.ComplexFontName, objEditor.ComplexFontSize, newFontStyle)
-                End If
+                objEditor.SetSelectionFont(rtbMessageBody, newFontStyle)
 
                 ' Runs last, so every editor value above has been used before it is called.
                 Me.objEditor.FunctionVariablesDefaultValues()
@@ -125,7 +118,7 @@ Partial Public Class frmCreateMessageSimulator
             If rtbMessageBody.SelectionFont IsNot Nothing Then
                 currentFontSize = rtbMessageBody.SelectionFont.Size
 
-                objEditor.ComplexFontName = If(rtbMessageBody.SelectionFont.OriginalFontName, rtbMessageBody.SelectionFont.Name)
+                objEditor.ComplexFontName = clsSimFont.ChosenName(rtbMessageBody.SelectionFont)
                 objEditor.ComplexFontSize = rtbMessageBody.SelectionFont.Size
                 objEditor.ComplexBold = rtbMessageBody.SelectionFont.Bold
                 objEditor.ComplexItalic = rtbMessageBody.SelectionFont.Italic

@@ -19,7 +19,7 @@ Partial Public Class frmCreateMessageSimulator_En
             ' keeps its previous font, style and colour values, and the buttons below show those.
             If rtbMessageBody.SelectionFont IsNot Nothing Then
                 intFontSize = CInt(rtbMessageBody.SelectionFont.Size)
-                objEditor.ComplexFontName = If(rtbMessageBody.SelectionFont.OriginalFontName, rtbMessageBody.SelectionFont.Name)
+                objEditor.ComplexFontName = clsSimFont.ChosenName(rtbMessageBody.SelectionFont)
                 objEditor.ComplexFontSize = CInt(rtbMessageBody.SelectionFont.Size)
                 objEditor.ComplexBold = rtbMessageBody.SelectionFont.Bold
                 objEditor.ComplexItalic = rtbMessageBody.SelectionFont.Italic
