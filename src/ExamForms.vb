@@ -102,7 +102,7 @@ Public Class ExamForms
             ' matching to the characters actually copied.
             sTitle = Space$(wLen)
             wFoundWin = GetWindowText(wWin, sTitle, wLen)
-            If (Len(Trim$(sTitle)) <> 0) And (Asc(Trim$(sTitle)) <> 0) AndAlso (InStr(Left$(sTitle, wFoundWin), lpstrCaption) <> 0) Then
+            If (Len(Trim$(sTitle)) <> 0) AndAlso (Asc(Trim$(sTitle)) <> 0) AndAlso (InStr(Left$(sTitle, wFoundWin), lpstrCaption) <> 0) Then
                 wText.Add(wWin)
             End If
             wWin = GetWindow(wWin, 2)
@@ -275,7 +275,8 @@ Public Class ExamForms
                     ' If the logo file is missing, the error is ignored and the clipboard keeps
                     ' the capture.
                     Dim c As Bitmap = Bitmap.FromFile(AppDomain.CurrentDomain.BaseDirectory & "images\logo.jpg", True)
-                    Clipboard.SetDataObject(c)
+                    Clipboard.SetDataObject(c, True)
+                    c.Dispose()
                 End If
                 Exit Sub
             End If
