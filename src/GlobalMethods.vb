@@ -82,5 +82,6 @@ Module  GlobalMethods
         bounds.CloseFigure()
 
         frm.Region = New Region(bounds)
+        bounds.Dispose()
     End Sub
 End Module
