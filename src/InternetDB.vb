@@ -761,7 +761,7 @@ Public Class InternetDB
       If objGlobalCandidate.CAN_Language = Language.Arabic Then strTrue_false = "ar"
       strLocationName = strLocationName.Replace("_" & strTrue_false & "_true.htm", "")
       strLocationName = strLocationName.Replace("_" & strTrue_false & "_false.htm", "")
-      strSql = "select * from NewTabs Where hisHeader like '" & SqlString(strLocationName) & "' + '%'"
+      strSql = "select * from NewTabs Where NewTabHeader like '" & SqlString(strLocationName) & "' + '%'"
       tblHistory = DBClass.ExecuteSelect(strSql, strGlobalInternetDNS)
       If tblHistory.Rows.Count = 0 Then Return 0
       Return tblHistory.Rows(0).Item(0)
