@@ -365,14 +365,6 @@ Partial Public Class InternetMain11
                     strAddress = cmbAddress.Text.Trim.ToLower
                     LastAction = eURLAction.NoAction
                     NavigateWeb(strAddress)
-                    btnGo.Image = My.Resources.Refresh1
-                    If objGlobalCandidate.CAN_Language = Language.English Then
-                        btnGo.ToolTipText = "Refresh"
-                    Else
-                        btnGo.ToolTipText = "تحديث"
-                    End If
-
-                    btnGo.Tag = 2
                 End If
 
             End If
