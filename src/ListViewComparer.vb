@@ -47,6 +47,7 @@ Class ListViewComparer
     Public Shared Sub ColSorter(ByVal new_sorting_column As ColumnHeader, ByVal colNo As Integer, ByVal lstView As ListView, Optional ByVal sort_order As SortOrder = SortOrder.None)
         If m_SortingColumn Is Nothing Then
             ' There's no previous sorting column.
+            If sort_order = SortOrder.None Then sort_order = SortOrder.Ascending
 
         ElseIf new_sorting_column.Equals(m_SortingColumn) Then
             ' The user has selected the previously sorted column.

@@ -19,11 +19,11 @@ Public Class UtilitiesTests
         lst.Items.Add(New ListViewItem({"c", "1"}))
         lst.Items.Add(New ListViewItem({"a", "3"}))
         ListViewComparer.ColSorter(colName, 0, lst)
-        Assert.Equal({"c", "b", "a"}, Texts(lst))
-        Assert.Equal("< Name", colName.Text)
-        ListViewComparer.ColSorter(colName, 0, lst)
         Assert.Equal({"a", "b", "c"}, Texts(lst))
         Assert.Equal("> Name", colName.Text)
+        ListViewComparer.ColSorter(colName, 0, lst)
+        Assert.Equal({"c", "b", "a"}, Texts(lst))
+        Assert.Equal("< Name", colName.Text)
     End Sub
 
 End Class
