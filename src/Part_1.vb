@@ -56,9 +56,9 @@ Public Class Part_1
             Dispose()
 
         Catch ex As Exception
-            ' The error is matched on its exact English message text. A different wording or UI
-            ' language falls through to the rethrow.
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            ' The error is matched on its COM error code, so any other error falls through to the
+            ' rethrow.
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
 
                 ' Word has gone away, so all eight sub-questions are recorded as wrong and the
@@ -91,7 +91,7 @@ Public Class Part_1
             intCount = objWordApplication.Documents.Count
         Catch ex As Exception
             ' The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
 
                 For i As Integer = 1 To 8
@@ -107,6 +107,7 @@ Public Class Part_1
 
 
         Try
+            bFindDoc = False
             If intCount > 0 Then
 
                 For intDocIt As Object = 1 To objWordApplication.Documents.Count
@@ -160,13 +161,19 @@ Public Class Part_1
             End If
         Catch ex As Exception
             'Call rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
-                ' When Word is busy the user is warned, bolErr is set and the check is retried.
-                ' This path itself returns False, so CorrectPart runs CheckOpen once more because
-                ' bolErr is set.
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
+                ' When Word is busy the user is warned and bolErr is set. This path returns False,
+                ' so CorrectPart runs CheckOpen once more because bolErr is set; rejected again on
+                ' that retry, all eight sub-questions are recorded as wrong.
+                If bolErr Then
+                    For i As Integer = 1 To 8
+                        MyBase.ReportQuestion(i, False)
+                    Next
+                    Return False
+                End If
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 bolErr = True
-                Call CheckOpen()
+                Return False
             Else
                 Throw ex
             End If
@@ -190,6 +197,8 @@ Public Class Part_1
                         MyBase.ReportQuestion(1, False)
                     ElseIf InStr(Trim(objParagraph1.Range.Text), "شهادة سامي النجار في مهارات تقنية المعلومات") > 0 Then
                         objGlobalCandidate.Can_Part_Mark += CInt(MyBase.GetSubQuestionMark(1))
+                    Else
+                        MyBase.ReportQuestion(1, False)
                     End If
                 Else
                     MyBase.ReportQuestion(1, False)
@@ -292,7 +301,7 @@ Public Class Part_1
                     If Not CheckEmptyParagraphs(strPara.Range.Text) Then
                         ' This guarantees that ints + 2 is a valid index before the two following
                         ' paragraphs are read.
-                        If arrParagraphs.Count > ints + 3 Then
+                        If arrParagraphs.Count > ints + 2 Then
 
                             If strPara.Range.Text.Trim().StartsWith("شركة النجار للاستشارات والملكية الفكرية") Then
 
