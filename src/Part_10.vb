@@ -65,12 +65,21 @@ Public Class Part_10
 
             Dispose()
         Catch ex As Exception
-            ' Only these two exact message texts are handled. Any other exception is rethrown.
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            ' Only these two COM error codes are handled. Any other exception is rethrown.
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.Nothing), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                 bolErr = True
-                CheckOpen()
-            ElseIf ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+                objGlobalCandidate.Can_Part_Mark = 0
+                If CheckOpen() = True Then
+                    Question1()
+                    Question2()
+                    Question3()
+                    Question4()
+                    Question5()
+                End If
+                objGlobalCandidate.Can_Mark += objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO
+                Dispose()
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.Nothing).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                 ' When PowerPoint is gone, every sub-question from 91 to 97 counts as failed.
                 For i = 91 To 97
@@ -99,12 +108,12 @@ Public Class Part_10
             count = objPowerApplication.Presentations.Count
         Catch ex As Exception
 
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.Nothing), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                 bolErr = True
-                CheckOpen()
+                Return CheckOpen()
 
-            ElseIf ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.Nothing).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                 For i = 91 To 97
                     ReportQuestion(i)
@@ -123,10 +132,12 @@ Public Class Part_10
                 If IntUserDoc = -1 Then
                     Try
                         ' Slide 1 must have at least four shapes before Shapes(4) is read. A
-                        ' file-name match also counts only when that holds.
-                        If objPowerApplication.Presentations.Item(i).Slides(1).Shapes.Count > 3 AndAlso (objPowerApplication.Presentations.Item(i).Slides(1).Shapes(4).TextFrame.TextRange.Text = "***" Or _
-                            objPowerApplication.Presentations.Item(i).Name = "دار الواحة للكتب.pptx" Or _
-                            objPowerApplication.Presentations.Item(i).Name = "خطة العمل.pptx") Then
+                        ' file-name match also counts only when that holds. The names are tested
+                        ' first and OrElse stops at the first match, so a matching name is not
+                        ' lost when Shapes(4) has no text frame.
+                        If objPowerApplication.Presentations.Item(i).Slides(1).Shapes.Count > 3 AndAlso (objPowerApplication.Presentations.Item(i).Name = "دار الواحة للكتب.pptx" OrElse _
+                            objPowerApplication.Presentations.Item(i).Name = "خطة العمل.pptx" OrElse _
+                            objPowerApplication.Presentations.Item(i).Slides(1).Shapes(4).TextFrame.TextRange.Text = "***") Then
 
                             IntUserDoc = i
 
@@ -236,9 +247,8 @@ Public Class Part_10
 
             If Not objSlide Is Nothing Then
                 For Each objShape In objSlide.Shapes
-                    ' A shape without a text frame raises here, and the catch then reports all
-                    ' three sub-questions.
-                    If objShape.TextFrame.TextRange.Text.Trim.StartsWith("بماذا نتميز عن غيرنا") Then
+                    ' A shape without a text frame is skipped.
+                    If objShape.HasTextFrame AndAlso objShape.TextFrame.TextRange.Text.Trim.StartsWith("بماذا نتميز عن غيرنا") Then
                         bolQ = True
                         ' Bold, italic and size are each scored on their own. msoTrue requires the
                         ' whole range to share the setting.
