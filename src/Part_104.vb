@@ -45,13 +45,22 @@ Public Class Part_104
             objGlobalCandidate.Can_Mark += objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO
             Me.Dispose()
         Catch ex As Exception
-            ' Errors are matched by their exact message text. Any other wording falls through to
-            ' the rethrow.
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            ' Errors are matched by their COM error code. Any other error falls through to the
+            ' rethrow.
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 bolErr = True
-                Call CheckOpen()
-            ElseIf ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+                objGlobalCandidate.Can_Part_Mark = 0
+                If CheckOpen() Then
+                    Call Question1()
+                    Call Question2()
+                    Call Question3()
+                    Call Question4()
+                    Call Question5()
+                End If
+                objGlobalCandidate.Can_Mark += objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO
+                Me.Dispose()
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 ' 1297 to 1303 covers every question number of this part: 1297, 1298, 1299, the
                 ' three marks 1300–1302 and 1303.
@@ -77,14 +86,12 @@ Public Class Part_104
         Try
             TotlaFilesOpned = objPowerApplication.Presentations.Count
         Catch ex As Exception
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 bolErr = True
-                ' The result of this retry is discarded. The outer call goes on with a count of
-                ' zero, so it reports every question and returns False, and bolErr lets
-                ' CorrectPart search once more.
-                Call CheckOpen()
-            ElseIf ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+                ' The result of this retry is returned as the result of this search.
+                Return CheckOpen()
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 For intIterator As Integer = 1297 To 1303
                     ReportQuestion(intIterator)
@@ -106,9 +113,11 @@ Public Class Part_104
                         ' Slide 1 must hold more than three shapes before Shapes(3) is read. COM
                         ' collections start at 1.
                         If ObjParts.Slides(1).Shapes.Count > 3 Then
-                            If (objPowerApplication.Presentations.Item(cnt2).Slides(1).Shapes(3).TextFrame.TextRange.Text = "***" _
-                                Or objPowerApplication.Presentations.Item(cnt2).Name = "Northwind Language Services.pptx" _
-                                Or objPowerApplication.Presentations.Item(cnt2).Name = "action plan.pptx") Then
+                            ' The names are tested first and OrElse stops at the first match, so a
+                            ' matching name is not lost when Shapes(3) has no text frame.
+                            If (objPowerApplication.Presentations.Item(cnt2).Name = "Northwind Language Services.pptx" _
+                                OrElse objPowerApplication.Presentations.Item(cnt2).Name = "action plan.pptx" _
+                                OrElse objPowerApplication.Presentations.Item(cnt2).Slides(1).Shapes(3).TextFrame.TextRange.Text = "***") Then
                                 IntUserDoc = cnt2
                             End If
                         End If
@@ -225,9 +234,8 @@ Public Class Part_104
             If Not objSlide Is Nothing Then
                 Dim objShape As Object
                 For Each objShape In objSlide.Shapes
-                    ' A shape without a text frame raises here, and the catch then reports
-                    ' 1300–1302.
-                    If objShape.TextFrame.TextRange.Text.Trim.StartsWith(strText) Then
+                    ' A shape without a text frame is skipped.
+                    If objShape.HasTextFrame AndAlso objShape.TextFrame.TextRange.Text.Trim.StartsWith(strText) Then
                         blnFoundText = True
                         ' Bold, italic and size are scored separately, and only on the first shape
                         ' that matches.
