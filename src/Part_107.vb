@@ -45,13 +45,22 @@ Public Class Part_107
             objGlobalCandidate.Can_Mark += objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO
             Dispose()
         Catch ex As System.Exception
-            ' The exception is matched by its exact message text, so any other wording falls
-            ' through to the rethrow below.
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            ' The exception is matched by its COM error code, so any other error falls through to
+            ' the rethrow below.
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen)
                 bolErr = True
-                CheckOpen()
-            ElseIf ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+                objGlobalCandidate.Can_Part_Mark = 0
+                If CheckOpen() Then
+                    Question1()
+                    Question2()
+                    Question3()
+                    Question4()
+                    Question5()
+                    objGlobalCandidate.Can_Mark += objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO
+                End If
+                Dispose()
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen)
                 ' The sub-question IDs for this part are 1326 to 1330, one per question; all five
                 ' are reported as failed and no marks are added.
@@ -82,11 +91,11 @@ Public Class Part_107
         Try
             intCounter = objPowerApplication.Presentations.Count
         Catch ex As System.Exception
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen)
                 bolErr = True
                 CheckOpen()
-            ElseIf ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen)
                 For i As Integer = 1326 To 1330
                     ReportQuestion(i)
@@ -106,13 +115,13 @@ Public Class Part_107
                     Try
                         ' Shapes(4) requires at least four shapes on the first slide.
                         If objPowerApplication.Presentations.Item(i).Slides(1).Shapes.Count > 3 Then
-                            ' Or evaluates every test, so a presentation without a shape named
-                            ' "Rectangle 17" throws here and is skipped even when its name
-                            ' matches.
-                            If objPowerApplication.Presentations.Item(i).Slides(1).Shapes(4).TextFrame.TextRange.Text = "***" _
-                            Or objPowerApplication.Presentations.Item(i).Slides(1).Shapes.Item("Rectangle 17").TextFrame.TextRange.Text.Trim.StartsWith("Nordelor Obvedor organization") _
-                            Or objPowerApplication.Presentations.Item(i).Name = "Nordelor Obvedor Intellectual Proprty.pptx" _
-                            Or objPowerApplication.Presentations.Item(i).Name = "intellectual property.ppsx" Then
+                            ' The name tests come first and OrElse stops at the first match, so a
+                            ' presentation with a matching name is accepted without reading its
+                            ' shapes.
+                            If objPowerApplication.Presentations.Item(i).Name = "Nordelor Obvedor Intellectual Proprty.pptx" _
+                            OrElse objPowerApplication.Presentations.Item(i).Name = "intellectual property.ppsx" _
+                            OrElse objPowerApplication.Presentations.Item(i).Slides(1).Shapes(4).TextFrame.TextRange.Text = "***" _
+                            OrElse objPowerApplication.Presentations.Item(i).Slides(1).Shapes.Item("Rectangle 17").TextFrame.TextRange.Text.Trim.StartsWith("Nordelor Obvedor organization") Then
                                 IntUserDoc = i
                             End If
                         End If
