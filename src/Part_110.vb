@@ -69,6 +69,10 @@ Public Class Part_110
                     Question3()
                     Question4()
                     Question5()
+                Else
+                    For intQuestion As Integer = 1349 To 1354
+                        MyBase.ReportQuestion(intQuestion)
+                    Next
                 End If
 
             End If
@@ -80,12 +84,25 @@ Public Class Part_110
             Me.Dispose()
         Catch ex As Exception
 
-            ' Only these exact message texts are handled. Any other error text is rethrown.
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            ' Only these COM error codes are handled. Any other error is rethrown.
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 bolErr = True
-                CheckOpen()
-            ElseIf ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+                If CheckOpen() Then
+                    objGlobalCandidate.Can_Part_Mark += CInt(MyBase.GetSubQuestionMark(1349))
+
+                    Question1()
+                    Question2()
+                    Question3()
+                    Question4()
+                    Question5()
+                Else
+                    For intQuestion As Integer = 1349 To 1354
+                        MyBase.ReportQuestion(intQuestion)
+                    Next
+                End If
+                objGlobalCandidate.Can_Mark += objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
 
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 ' Marks every sub-question of this part, 1349 to 1354, as wrong.
@@ -118,13 +135,13 @@ Public Class Part_110
             intPresentationCount = objPowerApplication.Presentations.Count
         Catch ex As Exception
 
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
 
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 bolErr = True
                 CheckOpen()
 
-            ElseIf ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
 
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 For intQuestion As Integer = 1349 To 1354
@@ -155,11 +172,12 @@ Public Class Part_110
 
                     Try
 
-                        ' The first presentation that matches is taken. If any read in this test
-                        ' throws, the presentation is not claimed.
+                        ' The first presentation that matches is taken. OrElse stops at the first
+                        ' test that passes; if a later test that is reached throws, the
+                        ' presentation is not claimed.
                         If objPowerApplication.Presentations.Item(slide).Slides(1).Shapes.Count > 2 AndAlso
-                            (objPowerApplication.Presentations.Item(slide).Name = "Northwind Academy International Certificate in Information Technology.pptx" Or
-                            objPowerApplication.Presentations.Item(slide).Slides(1).Shapes(3).TextFrame.TextRange.Text = "***" Or
+                            (objPowerApplication.Presentations.Item(slide).Name = "Northwind Academy International Certificate in Information Technology.pptx" OrElse
+                            objPowerApplication.Presentations.Item(slide).Slides(1).Shapes(3).TextFrame.TextRange.Text = "***" OrElse
                             objPowerApplication.Presentations.Item(slide).Slides(1).Shapes.Item(1).TextFrame.TextRange.Text.Trim.StartsWith("Arab Electronic Systems Co.")) Then
                             IntUserDoc = slide
                         End If
@@ -176,8 +194,10 @@ Public Class Part_110
 
                     Try
 
-                        If objPowerApplication.Presentations.Item(slide).Name = "About the Exam.pptx" Or
-                        objPowerApplication.Presentations.Item(slide).Name = "International Diploma in Business.pptx" Or
+                        ' Shapes.Item("Rectangle 2") throws when no shape has that name; it is only
+                        ' reached when neither name matches.
+                        If objPowerApplication.Presentations.Item(slide).Name = "About the Exam.pptx" OrElse
+                        objPowerApplication.Presentations.Item(slide).Name = "International Diploma in Business.pptx" OrElse
                             CBool(Trim(objPowerApplication.Presentations.Item(slide).Slides(1).Shapes.Item("Rectangle 2").TextFrame.TextRange.Text.Trim.StartsWith("Please complete the below data to provide additional information"))) Then
                             IntSysDoc = slide
                         End If
@@ -209,11 +229,14 @@ Public Class Part_110
 
         Else
 
-            For intQuestion As Integer = 1349 To 1354
+            ' After a rejected call the caller searches again and reports a failure itself.
+            If Not bolErr Then
+                For intQuestion As Integer = 1349 To 1354
 
-                MyBase.ReportQuestion(intQuestion)
+                    MyBase.ReportQuestion(intQuestion)
 
-            Next
+                Next
+            End If
 
             Return False
 
