@@ -87,6 +87,7 @@ Public Class Part_117
     Private Sub Question4()
         Try
             Dim dtbPageSetup As DataTable = GetPageSetup()
+            GetOptions()
             ' This is an exact string match, so the trailing slash must be present.
             If objOptions.HomePage = "http://www.akms.org/" Then
                 objGlobalCandidate.Can_Part_Mark += CInt(GetSubQuestionMark(1475))
