@@ -49,7 +49,7 @@ Public Class Part_123
 
             Call Dispose()
         Catch ex As Exception
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 ' Word has gone away, so every sub-question of this part, 1536 to 1543, is marked
                 ' as missed before the error is logged.
@@ -78,7 +78,7 @@ Public Class Part_123
         Try
             intCount = objWordApplication.Documents.Count
         Catch ex As Exception
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 For intQuestion As Integer = 1536 To 1543 Step 1
                     Call ReportQuestion(intQuestion, False)
@@ -94,9 +94,10 @@ Public Class Part_123
             Dim iCount, jCount As Object
             Dim paragraphs As Object
 
+            bFindDoc = False
             If intCount > 0 Then
                 For iCount = 1 To objWordApplication.Documents.Count Step 1
-                    If objWordApplication.Documents.Item(iCount).FullName.ToLower() = strEnglishFolderPath & "\international certificate.docx" Or objWordApplication.Documents.Item(iCount).FullName.ToLower() = strEnglishFolderPath & "\northwind computing diploma.docx" Then
+                    If objWordApplication.Documents.Item(iCount).FullName.ToLower() = strEnglishFolderPath.ToLower() & "\international certificate.docx" Or objWordApplication.Documents.Item(iCount).FullName.ToLower() = strEnglishFolderPath.ToLower() & "\northwind computing diploma.docx" Then
                         objWordDocument = objWordApplication.Documents.Item(iCount)
                         bFindDoc = True
                         Exit For
@@ -143,11 +144,18 @@ Public Class Part_123
                 Return False
             End If
         Catch ex As Exception
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
+                If bolErr Then
+                    ' Rejected again on the single retry, so every sub-question is missed.
+                    For intQuestion As Integer = 1536 To 1543 Step 1
+                        Call ReportQuestion(intQuestion, False)
+                    Next
+                    Return False
+                End If
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
-                ' This tells CorrectPart to make one more full attempt.
+                ' This returns False and tells CorrectPart to make one more full attempt.
                 bolErr = True
-                Call CheckOpen()
+                Return False
             Else
                 Throw ex
             End If
@@ -174,6 +182,8 @@ Public Class Part_123
                 ElseIf InStr(Trim(objEach.Range.Text), "Northwind Computing Diploma") > 0 Then
                     objGlobalCandidate.Can_Part_Mark += CInt(GetSubQuestionMark(1536))
                     Exit Sub
+                Else
+                    Call ReportQuestion(1536, False)
                 End If
             Else
                 Call ReportQuestion(1536, False)
