@@ -81,7 +81,7 @@ Public Class Part_126
 
         Catch ex As Exception
 
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 Call EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 For Q = 1567 To 1572
                     Call ReportQuestion(Q, False)
@@ -116,7 +116,7 @@ Public Class Part_126
 
         Catch ex As Exception
 
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 Call EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 For Q = 1567 To 1572
                     Call ReportQuestion(Q, False)
@@ -130,6 +130,7 @@ Public Class Part_126
         End Try
 
         Try
+            bFindDoc = False
             If intDocCount > 0 Then
 
                 Dim i As Object, j As Object, k As Object
@@ -137,8 +138,8 @@ Public Class Part_126
 
                     ' Either the starting name or the required new name identifies the exam
                     ' document, so it is found before or after Save As.
-                    If objWordApplication.Documents.Item(i).FullName.ToLower = strEnglishFolderPath & "\technology world.docx" Or _
-                        objWordApplication.Documents.Item(i).FullName.ToLower = strEnglishFolderPath & "\importance of technology.docx" Then
+                    If objWordApplication.Documents.Item(i).FullName.ToLower = strEnglishFolderPath.ToLower() & "\technology world.docx" Or _
+                        objWordApplication.Documents.Item(i).FullName.ToLower = strEnglishFolderPath.ToLower() & "\importance of technology.docx" Then
 
                         objWordDocument = objWordApplication.Documents.Item(i)
                         bFindDoc = True
@@ -199,12 +200,19 @@ Public Class Part_126
 
         Catch ex As Exception
 
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
+                If bolErr Then
+                    ' Rejected again on the single retry, so every sub-question fails.
+                    For Q = 1567 To 1572
+                        Call ReportQuestion(Q, False)
+                    Next
+                    Return False
+                End If
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 bolErr = True
-                ' The retry's result is discarded and this call returns False, so CorrectPart sees
-                ' the failure and, because bolErr is now set, calls CheckOpen once more itself.
-                Call CheckOpen()
+                ' This call returns False, so CorrectPart sees the failure and, because bolErr
+                ' is now set, calls CheckOpen once more itself.
+                Return False
 
             Else
                 Throw ex
