@@ -18,7 +18,7 @@ Public Class Part_129
     Private bolErr As Boolean = False
     ''' <summary>
     ''' True only when a document was found by its full name or by a text box holding "***". It is
-    ''' never reset in this class.
+    ''' reset at the start of each search.
     ''' </summary>
     Private bFindDoc As Boolean = False
 
@@ -104,8 +104,8 @@ Public Class Part_129
 
         Catch objException As Exception
 
-            ' The error is matched on its exact message text. Any other wording is rethrown.
-            If objException.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            ' The error is matched on its COM error code. Any other error is rethrown.
+            If TypeOf objException Is System.Runtime.InteropServices.COMException AndAlso CType(objException, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
 
                 ' The "RPC server" is unavailable
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
@@ -169,7 +169,7 @@ Public Class Part_129
 
         Catch objException As Exception
 
-            If objException.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf objException Is System.Runtime.InteropServices.COMException AndAlso CType(objException, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
 
                 ' The "RPC server" is unavailable
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
@@ -197,6 +197,8 @@ Public Class Part_129
 
         Try
 
+            bFindDoc = False
+
             ' 2. Check if open
             If intSum > 0 Then
 
@@ -204,8 +206,8 @@ Public Class Part_129
                 For objDocument = 1 To objWordApplication.Documents.Count
 
                     ' 2a. Check if the document is the "English" director file
-                    If (objWordApplication.Documents.Item(objDocument).FullName.ToLower = strEnglishFolderPath & "\joint cooperation.docx") Or
-                       (objWordApplication.Documents.Item(objDocument).FullName.ToLower = strEnglishFolderPath & "\strengthening joint cooperation programs.dotx") Then
+                    If (objWordApplication.Documents.Item(objDocument).FullName.ToLower = strEnglishFolderPath.ToLower & "\joint cooperation.docx") Or
+                       (objWordApplication.Documents.Item(objDocument).FullName.ToLower = strEnglishFolderPath.ToLower & "\strengthening joint cooperation programs.dotx") Then
 
                         ' 2b. Save the active document
                         objWordDocument = objWordApplication.Documents.Item(objDocument)
@@ -283,16 +285,29 @@ Public Class Part_129
 
         Catch objException As Exception
 
-            If objException.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            If TypeOf objException Is System.Runtime.InteropServices.COMException AndAlso CType(objException, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
+
+                If bolErr = True Then
+
+                    ' Rejected again on the caller's single retry, so every subquestion fails
+                    For intCounter = 1598 To 1603
+                        ReportQuestion(intCounter)
+                    Next intCounter
+
+                    CheckOpen = False
+
+                    Exit Function
+
+                End If
 
                 ' The document is busy
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
 
-                ' The flag stays set for the caller before the search is repeated.
+                ' The flag stays set so the caller repeats the search.
                 bolErr = True
 
-                ' Try again
-                CheckOpen()
+                ' The caller tries again
+                CheckOpen = False
 
             Else
 
@@ -414,16 +429,16 @@ Public Class Part_129
 
                 ' Check current year
                 If InStr(objParagraph.Range.Text.Trim, Now.Year) > 0 And
-                    InStr(objParagraph.Range.Text.Trim, Now.Month) > 0 And
-                    InStr(objParagraph.Range.Text.Trim, Now.Day) > 0 Then
+                    System.Text.RegularExpressions.Regex.IsMatch(objParagraph.Range.Text.Trim, "(?<!\d)0?" & Now.Month & "(?!\d)") And
+                    System.Text.RegularExpressions.Regex.IsMatch(objParagraph.Range.Text.Trim, "(?<!\d)0?" & Now.Day & "(?!\d)") Then
 
                     ' Positive feedback
                     objGlobalCandidate.Can_Part_Mark += CInt(GetSubQuestionMark(1602))
 
                 Else
 
-                    ' Year, month and day are each searched as plain digits anywhere in the text.
-                    ' Their order and separators are not checked.
+                    ' Year, month and day are each searched anywhere in the text, month and day as
+                    ' whole numbers. Their order and separators are not checked.
                     ReportQuestion(1602)
 
                 End If
