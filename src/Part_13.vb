@@ -57,14 +57,23 @@ Public Class Part_13
 
             Me.Dispose()
         Catch ex As Exception
-            ' Matches the exact English message text, so a differently worded message for the same
-            ' error falls through to the rethrow.
-            If (ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))") Then
+            ' Matches the COM error code, so any other error falls through to the rethrow.
+            If (TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001) Then
                 EVVENIXMessage.Show(GlobalDeclarations.objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                 bolErr = True
-                CheckOpen()
+                GlobalDeclarations.objGlobalCandidate.Can_Part_Mark = 0
+                If CheckOpen() Then
+                    'The mark distribution of the part's questions is defined here
+                    Question1()
+                    Question2()
+                    Question3()
+                    Question4()
+                    Question5()
+                End If
+                GlobalDeclarations.objGlobalCandidate.Can_Mark += GlobalDeclarations.objGlobalCandidate.Can_Part_Mark / GlobalDeclarations.objGlobalExam.EXAM_PARTS_NO
+                Me.Dispose()
             Else
-                If (ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)") Then
+                If (TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA) Then
                     EVVENIXMessage.Show(GlobalDeclarations.objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", CStr(GlobalDeclarations.intPartNumber)), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                     ' Items 120 to 124 are this part's five questions; when PowerPoint is
                     ' unreachable all of them are reported as failed.
@@ -98,14 +107,14 @@ Public Class Part_13
             intCount = objPowerApplication.Presentations.Count
 
         Catch ex As Exception
-            If (ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))") Then
+            If (TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001) Then
                 EVVENIXMessage.Show(GlobalDeclarations.objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                 bolErr = True
                 ' Retries the count each time the call is rejected; the search below then still
                 ' runs with the count from the retry.
                 CheckOpen()
             Else
-                If (ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)") Then
+                If (TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA) Then
                     EVVENIXMessage.Show(GlobalDeclarations.objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", CStr(GlobalDeclarations.intPartNumber)), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                     For i As Integer = 120 To 124
                         MyBase.ReportQuestion(i, False)
@@ -125,9 +134,9 @@ Public Class Part_13
             For p = 1 To objPowerApplication.Presentations.Count
                 If (IntUserDoc = -1) Then
                     Try
-                        ' Or evaluates every operand, so when any lookup here throws, such as a
-                        ' missing shape named "Rectangle 17", this presentation is skipped.
-                        If (objPowerApplication.Presentations.Item(p).Slides(1).Shapes.Count > 3 AndAlso (objPowerApplication.Presentations.Item(p).Slides(1).Shapes(4).TextFrame.TextRange.Text = "***" Or objPowerApplication.Presentations.Item(p).Slides(1).Shapes.Item("Rectangle 17").TextFrame.TextRange.Text.Trim.StartsWith("مؤسسة المثال") Or objPowerApplication.Presentations.Item(p).Name = "مؤسسة المثال.pptx" Or objPowerApplication.Presentations.Item(p).Name = "الملكية الفكرية.ppsx")) Then
+                        ' The names are tested first. When a lookup that is reached throws, such as
+                        ' a missing shape named "Rectangle 17", this presentation is skipped.
+                        If (objPowerApplication.Presentations.Item(p).Slides(1).Shapes.Count > 3 AndAlso (objPowerApplication.Presentations.Item(p).Name = "مؤسسة المثال.pptx" OrElse objPowerApplication.Presentations.Item(p).Name = "الملكية الفكرية.ppsx" OrElse objPowerApplication.Presentations.Item(p).Slides(1).Shapes(4).TextFrame.TextRange.Text = "***" OrElse objPowerApplication.Presentations.Item(p).Slides(1).Shapes.Item("Rectangle 17").TextFrame.TextRange.Text.Trim.StartsWith("مؤسسة المثال"))) Then
                             IntUserDoc = p
                         End If
                     Catch ex As Exception
