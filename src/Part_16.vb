@@ -58,6 +58,11 @@ Public Class Part_16
                         Call Question3()
                         Call Question4()
                         Call Question5()
+                    Else
+                        Dim intCurrentQuestionID As Integer
+                        For intCurrentQuestionID = 143 To 148
+                            MyBase.ReportQuestion(intCurrentQuestionID, False)
+                        Next
                     End If
                 End If
             End If
@@ -68,17 +73,35 @@ Public Class Part_16
             'Dispose
             Me.Dispose()
         Catch ex As Exception
-            ' The match is on the full message text, so the same error in any other wording falls
-            ' through to Throw.
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            ' The match is on the COM error code, so any other error falls through to Throw.
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 'Show Error Message
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
 
                 bolErr = True
 
                 'Try Again.
-                CheckOpen()
-            ElseIf ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+                If Me.CheckOpen Then
+                    'Add Part Mark
+                    objGlobalCandidate.Can_Part_Mark += CInt(MyBase.GetSubQuestionMark(143))
+                    Call Question1()
+                    Call Question2()
+                    Call Question3()
+                    Call Question4()
+                    Call Question5()
+                Else
+                    Dim intCurrentQuestionID As Integer
+                    For intCurrentQuestionID = 143 To 148
+                        MyBase.ReportQuestion(intCurrentQuestionID, False)
+                    Next
+                End If
+
+                'Set Can Mark
+                objGlobalCandidate.Can_Mark += (objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO)
+
+                'Dispose
+                Me.Dispose()
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 'Show Error Message
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
 
@@ -111,7 +134,7 @@ Public Class Part_16
             ' inspected.
             objSlideCount = objPowerApplication.Presentations.Count
         Catch ex As Exception
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 'Show Error Message
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
 
@@ -119,7 +142,7 @@ Public Class Part_16
 
                 'Try Again.
                 CheckOpen()
-            ElseIf ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 'Show Error Message
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
 
@@ -151,10 +174,10 @@ Public Class Part_16
                 If IntUserDoc = -1 Then
                     Try
                         If objPowerApplication.Presentations.Item(Item).Slides(1).Shapes.Count > 2 Then
-                            ' VB's Or does not short-circuit, so all three tests run. If one of
-                            ' them throws, the presentation is dropped even when its name matches.
+                            ' OrElse stops at the first test that passes. If a later test that is
+                            ' reached throws, the presentation is dropped.
                             ' The count check above keeps Shapes(3) in range.
-                            If objPowerApplication.Presentations.Item(Item).Name = "شهادة المهارات في تقنية المعلومات.pptx" Or objPowerApplication.Presentations.Item(Item).Slides(1).Shapes(3).TextFrame.TextRange.Text = "***" Or objPowerApplication.Presentations.Item(Item).Slides(1).Shapes.Item(1).TextFrame.TextRange.Text.Trim.StartsWith("مركز كامبردج الدولي") Then
+                            If objPowerApplication.Presentations.Item(Item).Name = "شهادة المهارات في تقنية المعلومات.pptx" OrElse objPowerApplication.Presentations.Item(Item).Slides(1).Shapes(3).TextFrame.TextRange.Text = "***" OrElse objPowerApplication.Presentations.Item(Item).Slides(1).Shapes.Item(1).TextFrame.TextRange.Text.Trim.StartsWith("مركز كامبردج الدولي") Then
                                 IntUserDoc = Item
                             End If
                         End If
@@ -166,9 +189,9 @@ Public Class Part_16
                 End If
                 If IntSysDoc = -1 Then
                     Try
-                        ' Shapes.Item("Rectangle 2") throws when no shape has that name, so a name
-                        ' match alone is not enough.
-                        If objPowerApplication.Presentations.Item(Item).Name = "معلومات حول الامتحان.pptx" Or objPowerApplication.Presentations.Item(Item).Name = "الدبلوم الدولي في إدارة الأعمال.pptx" Or Trim(objPowerApplication.Presentations.Item(Item).Slides(1).Shapes.Item("Rectangle 2").TextFrame.TextRange.Text.Trim.StartsWith("الرجاء تعبئة البيانات أدناه للحصول على معلومات إضافية")) Then
+                        ' Shapes.Item("Rectangle 2") throws when no shape has that name; it is only
+                        ' reached when neither name matches.
+                        If objPowerApplication.Presentations.Item(Item).Name = "معلومات حول الامتحان.pptx" OrElse objPowerApplication.Presentations.Item(Item).Name = "الدبلوم الدولي في إدارة الأعمال.pptx" OrElse Trim(objPowerApplication.Presentations.Item(Item).Slides(1).Shapes.Item("Rectangle 2").TextFrame.TextRange.Text.Trim.StartsWith("الرجاء تعبئة البيانات أدناه للحصول على معلومات إضافية")) Then
                             IntSysDoc = Item
                         End If
                     Catch ex As Exception
@@ -190,10 +213,13 @@ Public Class Part_16
             ' 148.
             Return True
         Else
-            Dim intCurrentQuestionID As Integer
-            For intCurrentQuestionID = 143 To 148
-                MyBase.ReportQuestion(intCurrentQuestionID, False)
-            Next
+            ' After a rejected call the caller searches again and reports a failure itself.
+            If Not bolErr Then
+                Dim intCurrentQuestionID As Integer
+                For intCurrentQuestionID = 143 To 148
+                    MyBase.ReportQuestion(intCurrentQuestionID, False)
+                Next
+            End If
 
             Return False
         End If
