@@ -42,6 +42,10 @@ Public Class Part_24
                     Question4()
 
                     Question5()
+                Else
+                    For i = 244 To 253
+                        ReportQuestion(i)
+                    Next
                 End If
             Else
                 For i = 244 To 253
@@ -73,13 +77,13 @@ Public Class Part_24
                 Return False
             End If
         Catch ex As Exception
-            ' The error is matched on its exact English message text. Losing the RPC server means
-            ' Excel is no longer reachable.
-            If (ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)") Then
+            ' The error is matched on its COM error code. Losing the RPC server means Excel is no
+            ' longer reachable.
+            If (TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA) Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 objUnhandledExceptionRegister.UnhandledExceptionWrite(ex)
                 Return False
-            ElseIf (ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))") Then
+            ElseIf (TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001) Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 bolErr = True
                 CheckOpen()
