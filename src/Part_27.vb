@@ -46,9 +46,9 @@ Public Class Part_27
             objGlobalCandidate.Can_Mark = objGlobalCandidate.Can_Mark + (objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO)
 
         Catch ex As Exception
-            ' The exact message text identifies the case where the Access automation server is
-            ' gone. The part is then reported in full and logged instead of rethrown.
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            ' The COM error code identifies the case where the Access automation server is gone.
+            ' The part is then reported in full and logged instead of rethrown.
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 ' Sub-questions 282 to 291 and 294 are every mark this part can award.
                 For intIndex As Integer = 282 To 291 Step 1
@@ -73,6 +73,11 @@ Public Class Part_27
 
                     Return True
                 End If
+                For intIndex As Integer = 282 To 291 Step 1
+                    ReportQuestion(intIndex)
+                Next
+                ReportQuestion(294)
+                Return False
             Else
                 ' With no database open, every sub-question of this part is reported as lost.
                 For intIndex As Integer = 282 To 291 Step 1
@@ -82,7 +87,7 @@ Public Class Part_27
                 Return False
             End If
         Catch ex As Exception
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 For intIndex As Integer = 282 To 291 Step 1
                     ReportQuestion(intIndex)
@@ -163,7 +168,7 @@ Public Class Part_27
                     If .Attributes = 0 Then
                         If .Name = "المواد المطروحة" Then
                             blnHasTable = True
-                            For intIndex As Integer = 0 To .Fields.Count - 1 Step 1
+                            For intIndex As Integer = 0 To Math.Min(.Fields.Count - 1, 3) Step 1
                                 arrTempStructure = arrStructure(intIndex).Split(";")
                                 objField = .Fields(intIndex)
                                 With objField
@@ -209,6 +214,11 @@ Public Class Part_27
                     End If
                 End With
             Next
+            If (blnHasTable = False) Then
+                For intIndex As Integer = 284 To 287 Step 1
+                    ReportQuestion(intIndex)
+                Next
+            End If
         Catch ex As Exception
             For intIndex As Integer = 284 To 287 Step 1
                 ReportQuestion(intIndex)
