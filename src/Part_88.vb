@@ -64,6 +64,10 @@ Public Class Part_88
                     Question3()
                     Question4()
                     Question5()
+                Else
+                    For x1 = 1089 To 1103
+                        ReportQuestion(x1, False)
+                    Next
                 End If
             Else
                 ' Items 1089 to 1103 are every item of this part, reported wrong when the workbook
@@ -121,15 +125,15 @@ Public Class Part_88
             Return False
 
         Catch ex As Exception
-            ' Errors are told apart by their exact message text. Any other error is rethrown to
-            ' the caller.
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            ' Errors are told apart by their COM error code. Any other error is rethrown to the
+            ' caller.
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 ' The spreadsheet process is gone. The part number replaces "@@@" in the message,
                 ' the error is logged, and grading of this part fails.
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.Nothing).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                 objUnhandledExceptionRegister.UnhandledExceptionWrite(ex)
                 Return False
-            ElseIf ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.Nothing), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                 bolErr = True
                 CheckOpen()
