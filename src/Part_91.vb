@@ -31,6 +31,7 @@ Public Class Part_91
         MyBase.CorrectPart(intPartID)
         ' Reset so that grading this part again does not add to an earlier part mark.
         objGlobalCandidate.Can_Part_Mark = 0
+        bolErr = False
         Dim intQuestionID As Integer
         If CheckOpen() = True Then
             Question1()
@@ -46,6 +47,10 @@ Public Class Part_91
                     Question3()
                     Question4()
                     Question5()
+                Else
+                    For intQuestionID = 1135 To 1144
+                        ReportQuestion(intQuestionID, False)
+                    Next
                 End If
             Else
                 ' This range covers all ten sub-questions of Question1 to Question5.
@@ -78,13 +83,12 @@ Public Class Part_91
                 Return False
             End If
         Catch ex As Exception
-            ' COM errors are told apart by their exact message text. Any other exception is
-            ' rethrown.
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            ' COM errors are told apart by their error code. Any other exception is rethrown.
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", CStr(intPartNumber)), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 objUnhandledExceptionRegister.UnhandledExceptionWrite(ex)
                 Return False
-            ElseIf ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 ' After this branch the function ends without a Return, so it yields False.
                 ' CorrectPart then takes its bolErr branch and calls CheckOpen again.
