@@ -43,9 +43,10 @@ Public Class PartsBase
             drReportQuestion("rep_answer") = QuestionValue
             ' A failure stores the plain text of the decompressed error description as its report.
             If QuestionValue = False Then
-                Dim RichTextBox As New RichTextBox
-                RichTextBox.Rtf = TextCompressor.DecompressText(drSubQuestion(0)("tesq_errorDescription"), drSubQuestion(0)("tesq_MetaData"))
-                drReportQuestion("rep_ques_report") = RichTextBox.Text
+                Using RichTextBox As New RichTextBox
+                    RichTextBox.Rtf = TextCompressor.DecompressText(drSubQuestion(0)("tesq_errorDescription"), drSubQuestion(0)("tesq_MetaData"))
+                    drReportQuestion("rep_ques_report") = RichTextBox.Text
+                End Using
             Else
                 drReportQuestion("rep_ques_report") = " "
             End If
@@ -57,7 +58,7 @@ Public Class PartsBase
             ' An unknown sub-question ID still adds a row, with "Error" placeholders so that it
             ' shows up in the report.
             drReportQuestion("rep_sub_ques_id") = intSubQuestionID
-            drReportQuestion("rep_answer") = intSubQuestionID
+            drReportQuestion("rep_answer") = False
             drReportQuestion("rep_ques_report") = "Error"
             drReportQuestion("rep_part_id") = intPartID
             drReportQuestion("rep_part_number") = "Error"
