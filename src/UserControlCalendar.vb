@@ -97,7 +97,7 @@ Public Class UserControlCalendar
             NextPrev2(3, dateAppointment)
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
