@@ -44,7 +44,7 @@ Public Class UserControlHomeContactDetailButtons2_En
         properties()
     End Sub
 
-    Private Sub lblHome_Contacts_Details_Info6_Click(sender As Object, e As EventArgs) Handles lblHome_Contacts_Details_Info6.Click
+    Private Sub lblHome_Contacts_Details_Info6_Click(sender As Object, e As EventArgs) Handles lblHome_Contacts_Details_Info6.DoubleClick
         properties()
     End Sub
 
