@@ -21,8 +21,8 @@ Public Class UserControlHomeContactDetailButtons_En
     Dim strCharEnglish(19) As String
 
     ''' <summary>
-    ''' The language is read at click time, not at load time. Only the array for the language active
-    ''' during Load was filled; the other array still holds Nothing.
+    ''' The language is read at click time, not at load time. Load fills both arrays, so either
+    ''' language finds its letter set.
     ''' </summary>
     Private Sub btnChar0_Click(sender As Object, e As EventArgs) Handles btnChar0.Click
         If objGlobalCandidate.CAN_Language = Language.Arabic Then
@@ -314,13 +314,12 @@ Public Class UserControlHomeContactDetailButtons_En
 
     End Sub
     ''' <summary>
-    ''' Cards are loaded before the letter arrays are filled. The letter arrays are filled only for
+    ''' Cards are loaded before the letter arrays are filled. Both letter arrays are filled, whatever
     ''' the language active at this moment.
     ''' </summary>
     Private Sub UserControlHomeContactDetailButtons_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             LoadContacts(bolGetAllContact)
-            If objGlobalCandidate.CAN_Language = Language.Arabic Then
 
                 ' The digit bucket matches any card whose name contains any digit.
                 strCharArbic(0) = "0123456789"
@@ -342,7 +341,6 @@ Public Class UserControlHomeContactDetailButtons_En
                 strCharArbic(16) = "ه"
                 strCharArbic(17) = "و"
                 strCharArbic(18) = "ي"
-            Else
                 strCharEnglish(0) = "0123456789"
                 strCharEnglish(1) = "ab"
                 strCharEnglish(2) = "cd"
@@ -362,7 +360,6 @@ Public Class UserControlHomeContactDetailButtons_En
                 strCharEnglish(16) = "x"
                 strCharEnglish(17) = "y"
                 strCharEnglish(18) = "z"
-            End If
         Catch ex As Exception
             objEx.DoMyExceptionEvent("2:" & ex.Message)
 
@@ -455,6 +452,7 @@ Public Class UserControlHomeContactDetailButtons_En
 
                 usrcontrol = New UserControlHomeContactDetailButtons2_En
                 usrcontrol.lblHome_Contacts_Details_Info_Header.BackColor = Color.Transparent
+                usrcontrol.Dock = DockStyle.Fill
 
                 Me.objtTLPDainamic.Controls.Add(usrcontrol)
                 usrcontrol.lblHome_Contacts_Details_Info_Header.Text = CStr(IIf(Not IsDBNull(Rows("cnt_FirstName")), Rows("cnt_FirstName"), ""))
@@ -506,6 +504,7 @@ Public Class UserControlHomeContactDetailButtons_En
                     usrcontrolGroup.Dock = DockStyle.Fill
                     usrcontrolGroup = New UserControlHomeContactDetailButtons2_En
                     usrcontrolGroup.lblHome_Contacts_Details_Info_Header.BackColor = Color.Transparent
+                    usrcontrolGroup.Dock = DockStyle.Fill
 
                     Me.objtTLPDainamic.Controls.Add(usrcontrolGroup)
                     usrcontrolGroup.lblHome_Contacts_Details_Info_Header.Text = lbltitle
