@@ -60,7 +60,7 @@ Public Class UserControlHomeNotesListNotes_Ar
             If OrderedByDate Then
                 ' This Select only checks that some row matches; the rows shown come from
                 ' getNotesByOneWeek in the order it returns them.
-                drRois = dtAll.Select("Note_Date > #" & DATE_MIN & "# and Note_Date <= #" & DateTime.Today & "#")
+                drRois = dtAll.Select("Note_Date > #" & DATE_MIN.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "# and Note_Date <= #" & DateTime.Today.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#")
                 If drRois.Length = 0 Then
                     dt = Nothing
                 Else
@@ -96,7 +96,7 @@ Public Class UserControlHomeNotesListNotes_Ar
             ' The next fill shows all notes unless the caller sets this again.
             OrderedByDate = False
         Catch ex As Exception
-
+            objEx.DoMyExceptionEvent("fillNotes:" & ex.Message)
         End Try
     End Sub
     Private Sub properties()
