@@ -70,7 +70,7 @@ Public Class UserControlHomeNotesListNotes_En
 
                 ' Counts notes from the last seven days, excluding the boundary day, through
                 ' today. If there are none, the list stays empty and no weekly query is made.
-                If Notesdata_Tri_ByDate.Select("Note_Date > #" & date_inter1 & "# and Note_Date <= #" & Date.Today & "#").Length = 0 Then
+                If Notesdata_Tri_ByDate.Select("Note_Date > #" & date_inter1.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and Note_Date <= #" & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#").Length = 0 Then
                     Notesdata = Nothing
                 Else
                     Notesdata = OutlookDB.getNotesByOneWeek(date_inter1)
@@ -111,7 +111,8 @@ Public Class UserControlHomeNotesListNotes_En
             ' Week mode lasts for one fill only; the next fill reverts to oldest first.
             OrderedByDate = False
         Catch ex As Exception
-
+            OrderedByDate = False
+            objEx.DoMyExceptionEvent("2:" & ex.Message)
         End Try
 
     End Sub
