@@ -119,7 +119,7 @@ Public Class UserControlHomeTasksListTasks_Ar
                 OrderedByDate = False
             End If
         Catch ex As Exception
-
+            objEx.DoMyExceptionEvent("1:" & ex.Message)
         End Try
         
     End Sub
