@@ -58,7 +58,7 @@ Public Class UserControlHomeTasksListTasks_En
                     ' Example: on the 10th, start dates after the 3rd up to and including the 10th
                     ' match. These matches only decide whether anything is listed; the rows shown
                     ' come from getTasksByOneWeek.
-                    Limted = dtStartingDate.Select("Task_StartDate > #" & LastWeek & "# and Task_StartDate <= #" & Date.Today & "#")
+                    Limted = dtStartingDate.Select("Task_StartDate > #" & LastWeek.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# and Task_StartDate <= #" & Date.Today.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "#")
                     If Limted.Length = 0 Then
                         dtWithDate = Nothing
                     Else
@@ -106,6 +106,7 @@ Public Class UserControlHomeTasksListTasks_En
                 OrderedByDate = False
             End If
         Catch ex As Exception
+            objEx.DoMyExceptionEvent(ex.Message)
         End Try
     End Sub
     Private Sub properties()
