@@ -54,7 +54,7 @@ Public Class UserControlHomeTasksListTasks_Simple_Ar
                     ' Example: on the 10th, start dates after the 3rd up to and including the 10th
                     ' match. These matches only decide whether anything is listed; the rows shown
                     ' come from getTasksByOneWeek.
-                    Limted = dtStartingDate.Select("Task_StartDate > #" & LastWeek & "# and Task_StartDate <= #" & Date.Today & "#")
+                    Limted = dtStartingDate.Select("Task_StartDate > #" & LastWeek.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and Task_StartDate <= #" & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#")
                     If Limted.Length = 0 Then
                         dtWithDate = Nothing
                     Else
@@ -84,6 +84,7 @@ Public Class UserControlHomeTasksListTasks_Simple_Ar
                 OrderedByDate = False
             End If
         Catch ex As Exception
+            objEx.DoMyExceptionEvent("2:" & ex.Message)
         End Try
     End Sub
     Private Sub properties()
