@@ -70,7 +70,7 @@ Public Class UserControlHomeTasksListTasks_Simple_En
                     ' With today as the 10th, this matches start dates after the 3rd up to the
                     ' 10th. The matched rows are only checked for count: none gives an empty list,
                     ' otherwise the rows come from getTasksByOneWeek.
-                    dtRows = dtOrdered.Select("Task_StartDate > #" & dateLimit & "# and Task_StartDate <= #" & Date.Today & "#")
+                    dtRows = dtOrdered.Select("Task_StartDate > #" & dateLimit.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "# and Task_StartDate <= #" & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#")
                     If dtRows.Length = 0 Then
                         dtResult = Nothing
                     Else
@@ -110,7 +110,7 @@ Public Class UserControlHomeTasksListTasks_Simple_En
             End If
 
         Catch ex As Exception
-
+            objEx.DoMyExceptionEvent("2:" & ex.Message)
         End Try
     End Sub
 
