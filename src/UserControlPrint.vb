@@ -6,7 +6,8 @@ Public Class UserControlPrint
          frmOutlookPrint.ShowDialog()
 
       Catch ex As Exception
-
+         System.Diagnostics.Trace.WriteLine(ex.ToString())
+         System.Windows.Forms.MessageBox.Show(ex.Message, "Print", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
       End Try
    End Sub
 
