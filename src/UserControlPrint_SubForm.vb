@@ -4,7 +4,7 @@ Public Class UserControlPrint_SubForm
         Try
             frmOutlookPrint.ShowDialog()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
