@@ -42,16 +42,18 @@ Public Class frmAddFavorite
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' With Resume Next, a failed save still clears the shared values and closes the form.
-        On Error Resume Next
+        ' A failed save keeps the shared values and leaves the form open.
+        Try
+            strFavoriteName = txtName.Text.Trim()
+            InternetDB.AddFavorite(strFavoriteName, strFavoriteURL, intParentFolder)
+            ' The shared values are cleared so the next dialog does not open with this page's name.
+            strFavoriteName = vbNullString
+            strFavoriteURL = vbNullString
 
-        strFavoriteName = txtName.Text.Trim()
-        InternetDB.AddFavorite(strFavoriteName, strFavoriteURL, intParentFolder)
-        ' The shared values are cleared so the next dialog does not open with this page's name.
-        strFavoriteName = vbNullString
-        strFavoriteURL = vbNullString
-
-        Me.Close()
+            Me.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
