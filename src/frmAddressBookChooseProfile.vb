@@ -1,9 +1,10 @@
 Public Class frmAddressBookChooseProfile
 
     ''' <summary>
-    ''' No DialogResult is set, so OK and Cancel look alike to callers.
+    ''' Confirms the chosen profile and closes the dialog with DialogResult OK.
     ''' </summary>
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
 
     End Sub
