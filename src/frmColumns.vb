@@ -48,7 +48,7 @@ Public Class frmColumns
         Dim linw As Integer = 0
 
 
-        linw = CInt(txtColsWidth.Text)
+        Integer.TryParse(txtColsWidth.Text, linw)
 
         strColumns = strfields
         ' Every occurrence of Priority is replaced, e.g. "Name;Priority;" becomes "Name;!;".
