@@ -233,8 +233,8 @@ Partial Public Class frmCreateMessageSimulator
     End Sub
 
     ''' <summary>
-    ''' Clears only the three main-toolbar alignment buttons, then flips the given one. For
-    ''' those three, the flip reads the already-cleared state, so the given button always ends
+    ''' Clears the alignment buttons on both toolbars, then flips the given one. The flip
+    ''' reads the already-cleared state, so the given button always ends
     ''' up checked. A sender that is not a KryptonCheckButton fails the cast and is reported as
     ''' "8:".
     ''' </summary>
@@ -243,6 +243,9 @@ Partial Public Class frmCreateMessageSimulator
             btnAlignLeft.Checked = False
             btnAlignRight.Checked = False
             btnAlignCenter.Checked = False
+            btnTextFormatAlignLeft.Checked = False
+            btnTextFormatAlignRight.Checked = False
+            btnTextFormatAlignCenter.Checked = False
             CType(btn, KryptonCheckButton).Checked = Not CType(btn,
                 KryptonCheckButton).Checked
 
@@ -262,6 +265,7 @@ Partial Public Class frmCreateMessageSimulator
         Try
             If ReplaceAll = False Then
                 'If Search next button is clicked
+                rtbMessageBody.SelectionLength = 0
                 If MatchCase Then
                     If WholeWord Then
                         ' Find without a start position searches the whole text from the top
@@ -288,6 +292,7 @@ Partial Public Class frmCreateMessageSimulator
                 ' starting TextLength + 1. Each pass replaces the first remaining match,
                 ' searching from the top of the text.
                 For index As Integer = 0 To rtbMessageBody.TextLength
+                    rtbMessageBody.SelectionLength = 0
 
                     If MatchCase Then
                         If WholeWord Then
@@ -619,6 +624,9 @@ Partial Public Class frmCreateMessageSimulator
 
     Private Sub btnTextFormatBullets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatBullets.Click
         Try
+            ' This drop button has no checked state, so it turns the main btnBullets state over
+            ' before the shared bullet handler reads it.
+            btnBullets.Checked = Not btnBullets.Checked
             btnBullets_Click(sender, e)
         Catch ex As Exception
             objEx.DoMyExceptionEvent("33:" & ex.Message)
