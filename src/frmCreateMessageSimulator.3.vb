@@ -55,8 +55,8 @@ Partial Public Class frmCreateMessageSimulator
             ' the previous colour name. Colours without a known name give a hex ARGB Name.
             If objEditor.FontColor <> Nothing Then
 
-                ' Only this Home colour handler records the name sent with the message; the Text
-                ' Format colour handler leaves it unchanged.
+                ' Both the Home and the Text Format colour handlers record the name sent with the
+                ' message.
                 strmsgTextColor = objEditor.FontColor.Name
             End If
             ReflectChangesOnDocument()
@@ -76,6 +76,9 @@ Partial Public Class frmCreateMessageSimulator
         Try
             objEditor.FontColor = btnTextFormatFontColor.SelectedColor
             objEditor.isFontColor = True
+            If objEditor.FontColor <> Nothing Then
+                strmsgTextColor = objEditor.FontColor.Name
+            End If
             ReflectChangesOnDocument()
         Catch ex As Exception
             objEx.DoMyExceptionEvent("44:" & ex.Message)
@@ -250,7 +253,11 @@ Partial Public Class frmCreateMessageSimulator
             fileBrowse.AddExtension = True
             fileBrowse.Filter = "Image Files(*.bmp,*.jpg,*.gif,*.png)|*.bmp;*.jpg;*.gif;*.png"
             If fileBrowse.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                Dim img As Image = Image.FromFile(fileBrowse.FileName)
+                ' The file's image is copied and released at once, so the file is not kept
+                ' locked; the copy stays with the clipboard for later pastes.
+                Dim imgFile As Image = Image.FromFile(fileBrowse.FileName)
+                Dim img As Image = New Bitmap(imgFile)
+                imgFile.Dispose()
                 ' The picture reaches the body through the clipboard, overwriting its previous
                 ' contents.
                 Clipboard.SetImage(img)
@@ -335,7 +342,7 @@ Partial Public Class frmCreateMessageSimulator
                 sSrc = aTmp(aTmp.Length - 1)
 
                 lvwItems = lstViewAttach.Items.Add(sSrc)
-                lvwItems.ImageIndex = 0
+                lvwItems.ImageKey = sSrc
 
                 oIco = Shell32.GetIcon(sSrc)
                 If Not imgListIcons.Images.ContainsKey(sSrc) Then
@@ -413,11 +420,20 @@ Partial Public Class frmCreateMessageSimulator
                 For Each List In lstViewAttach.SelectedItems
                     ' Remove the full paths of the deleted attachment.
                     Dim strRemaining As String = ""
-                    ' Every stored path ending in "\" plus the item's file name is dropped.
-                    ' Same-named files from different folders therefore leave the string together.
+                    ' Of the stored paths ending in "\" plus the item's file name, only the one at
+                    ' the item's position among same-named items is dropped.
                     ' Empty pieces are skipped, and each kept path still ends with ";".
+                    Dim intSkip As Integer = 1
+                    For intIdx As Integer = 0 To List.Index - 1
+                        If lstViewAttach.Items(intIdx).Text = List.Text Then intSkip += 1
+                    Next
+                    Dim intSeen As Integer = 0
                     For Each strPath As String In strAttachment.Split(";"c)
-                        If strPath <> "" AndAlso Not strPath.EndsWith("\" & List.Text) Then
+                        If strPath <> "" AndAlso strPath.EndsWith("\" & List.Text) Then
+                            intSeen += 1
+                            If intSeen = intSkip Then Continue For
+                        End If
+                        If strPath <> "" Then
                             strRemaining &= strPath & ";"
                         End If
                     Next
@@ -464,7 +480,8 @@ Partial Public Class frmCreateMessageSimulator
     End Sub
     Private Sub btnShrinkFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShrinkFont.Click
         Try
-            objEditor.ComplexFontSize -= 1
+            ' A size of 1 is not shrunk further.
+            If objEditor.ComplexFontSize > 1 Then objEditor.ComplexFontSize -= 1
             ReflectChangesOnDocument()
         Catch ex As Exception
             objEx.DoMyExceptionEvent("66:" & ex.Message)
@@ -492,12 +509,12 @@ Partial Public Class frmCreateMessageSimulator
                 ' block replaces the selection through SelectedRtf.
                 Dim strRTFNumbering As String = "{\rtf1\ansi\deff0\deftab720{\fonttbl{\f0\fswiss MS Sans Serif;}{\f1\froman\fcharset2 Symbol;}" & _
                                                 "{\f2\fnil\fprq2\fcharset2 Wingdings;}{\f3\froman\fprq2 " & _
-                                                 ddlFont.Text & ";}}" & vbCrLf & _
+                                                 EscapeRtf(ddlFont.Text) & ";}}" & vbCrLf & _
                                                 "{\colortbl\red0\green0\blue0;}" & vbCrLf & _
                                                 "\deflang1033\pard\ltrpar\li1500\ri1500\plain\f3\fs24 1.\ "
                 ' CrLf is folded to Lf first, so either line ending splits into exactly one piece
                 ' per line.
-                Dim strSelectedText As String = rtbMessageBody.SelectedText.Replace(vbCrLf, vbLf)
+                Dim strSelectedText As String = EscapeRtf(rtbMessageBody.SelectedText).Replace(vbCrLf, vbLf)
                 Dim strSelections() As String = Split(strSelectedText, vbLf)
 
 
@@ -520,8 +537,8 @@ Partial Public Class frmCreateMessageSimulator
 
                 If rtbMessageBody.SelectedText.Length > 0 Then
                     ' Removing numbering strips every one- or two-digit prefix such as "3. " or
-                    ' "12. " from the whole selection. The text is written back as plain text.
-                    Dim newcontent As String = System.Text.RegularExpressions.Regex.Replace(rtbMessageBody.SelectedText, "[1-9]. |[1-9][0-9]. ", "")
+                    ' "12. " at the start of each line of the selection. The text is written back as plain text.
+                    Dim newcontent As String = System.Text.RegularExpressions.Regex.Replace(rtbMessageBody.SelectedText, "(?m)^(?:[1-9]|[1-9][0-9])\. ", "")
                     rtbMessageBody.SelectedText = newcontent
                 End If
             End If
@@ -530,6 +547,9 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("68:" & ex.Message)
         End Try
     End Sub
+    Private Function EscapeRtf(ByVal strText As String) As String
+        Return strText.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
+    End Function
     Private Sub btnTextFormatNumbering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatNumbering.Click
         Try
             btnNumbering_Click(sender, e)
