@@ -11,7 +11,7 @@ Partial Public Class frmCreateMessageSimulator
         Try
             ' This only ever disables buttons. Cut and Copy are enabled again in
             ' rtbMessageBody_SelectionChanged.
-            If My.Computer.Clipboard.GetText() = "" And Not rtbMessageBody.Focused And rtbMessageBody.SelectedText <> "" Then
+            If My.Computer.Clipboard.GetText() = "" And Not rtbMessageBody.Focused And rtbMessageBody.SelectedText = "" Then
                 btnPaste.Enabled = False
                 btnTextFormatClipboardPaste.Enabled = False
 
@@ -145,10 +145,9 @@ Partial Public Class frmCreateMessageSimulator
             End If
 
 
+            txtTo.Text = CheckNullToStr(MessageTbl.Rows(0).Item("msgTo"))
+            txtSubject.Text = CheckNullToStr(MessageTbl.Rows(0).Item("msgSubject"))
             If MessageTbl.Rows(0).Item("msgBody") IsNot DBNull.Value Then
-
-                txtTo.Text = CheckNullToStr(MessageTbl.Rows(0).Item("msgTo"))
-                txtSubject.Text = CheckNullToStr(MessageTbl.Rows(0).Item("msgSubject"))
 
                 rtbMessageBody.Text = CheckNullToStr(vbCrLf & MessageTbl.Rows(0).Item("msgBody"))
 
@@ -178,7 +177,7 @@ Partial Public Class frmCreateMessageSimulator
             If MessageTbl.Rows(0).Item("msgBody") IsNot DBNull.Value Then
                 ' The original body goes below this separator. In Arabic the whole prefix is
                 ' replaced, including the leading blank lines.
-                Dim originalStr = vbCr & vbCr & vbCr & " --Original Message --"
+                Dim originalStr = vbCr & vbCr & vbCr & " --Original Message --" & vbCrLf
 
                 If objGlobalCandidate.CAN_Language = Language.Arabic Then
                     originalStr = "-- الرسالة الأصلية  --" & vbCrLf
