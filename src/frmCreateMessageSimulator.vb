@@ -170,10 +170,10 @@ Partial Public Class frmCreateMessageSimulator
             ' The control at index 0 of tlpMainPage is kept. Everything after it is removed before
             ' the new panel is added, so only one panel shows at a time.
             If tlpMainPage.Controls.Count > 1 Then
-                For i = 1 To tlpMainPage.Controls.Count - 1
-                    ctrl = New Control()
+                For i = tlpMainPage.Controls.Count - 1 To 1 Step -1
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(ucInfo)
@@ -197,10 +197,10 @@ Partial Public Class frmCreateMessageSimulator
             ' again each time.
             ucPrint = New UserControlPrint_SubForm()
             If tlpMainPage.Controls.Count > 1 Then
-                For i = 1 To tlpMainPage.Controls.Count - 1
-                    ctrl = New Control()
+                For i = tlpMainPage.Controls.Count - 1 To 1 Step -1
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(ucPrint)
@@ -228,10 +228,10 @@ Partial Public Class frmCreateMessageSimulator
             End If
             ucInstructions = New UserControlInstructions_SubForm()
             If tlpMainPage.Controls.Count > 1 Then
-                For i = 1 To tlpMainPage.Controls.Count - 1
-                    ctrl = New Control()
+                For i = tlpMainPage.Controls.Count - 1 To 1 Step -1
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(ucInstructions)
