@@ -68,10 +68,10 @@ Partial Public Class frmCreateMessageSimulator_En
                 strAttachment = strAttachment & ";"
             End If
 
+            ' Recipient and subject are filled whether or not the body is null.
+            txtTo.Text = CheckNullToStr(MsgDetails.Rows(0)("msgTo"))
+            txtSubject.Text = CheckNullToStr(MsgDetails.Rows(0)("msgSubject"))
             If Not (MsgDetails.Rows(0)("msgBody") Is DBNull.Value) Then
-                ' Recipient and subject are filled only when the body is not null.
-                txtTo.Text = CheckNullToStr(MsgDetails.Rows(0)("msgTo"))
-                txtSubject.Text = CheckNullToStr(MsgDetails.Rows(0)("msgSubject"))
                 rtbMessageBody.Text = CheckNullToStr(vbCrLf & MsgDetails.Rows(0)("msgBody"))
 
             End If
@@ -98,7 +98,7 @@ Partial Public Class frmCreateMessageSimulator_En
                     strAttachment = strAttachment & ";"
                 End If
                 If Not (refDetails.Rows(0)("msgBody") Is DBNull.Value) Then
-                    whatreplystring = vbCr & vbCr & vbCr & " --Original Message --"
+                    whatreplystring = vbCr & vbCr & vbCr & " --Original Message --" & vbCrLf
                     If objGlobalCandidate.CAN_Language = AgcaFile2.Language.Arabic Then
                         whatreplystring = "-- الرسالة الأصلية  --" & vbCrLf
                     End If
