@@ -150,9 +150,8 @@ Partial Public Class frmCreateMessageSimulator_En
     End Sub
 
     ''' <summary>
-    ''' btn must be a KryptonCheckButton, or the cast throws and is logged with "8:". All three main
-    ''' align buttons are cleared first, so when btn is one of them, toggling leaves it as the only
-    ''' one checked.
+    ''' btn must be a KryptonCheckButton, or the cast throws and is logged with "8:". The align
+    ''' buttons of both toolbars are cleared first, so toggling leaves btn as the only one checked.
     ''' </summary>
     Private Sub CheckAlignButton(ByVal btn As Object)
         Try
@@ -160,8 +159,10 @@ Partial Public Class frmCreateMessageSimulator_En
             btnAlignLeft.Checked = False
             btnAlignRight.Checked = False
             btnAlignCenter.Checked = False
+            btnTextFormatAlignLeft.Checked = False
+            btnTextFormatAlignRight.Checked = False
+            btnTextFormatAlignCenter.Checked = False
 
-            ' For a Text Format align button, this toggles its own current state.
             CType(btn, ComponentFactory.Krypton.Toolkit.KryptonCheckButton).Checked = Not CType(btn, ComponentFactory.Krypton.Toolkit.KryptonCheckButton).Checked
 
         Catch ex As Exception
@@ -179,6 +180,7 @@ Partial Public Class frmCreateMessageSimulator_En
         Dim blnAskOnce As Boolean = True ''ask once for "Replace All"
         Dim I As Integer
         Try
+            rtbMessageBody.SelectionLength = 0
 
             '''''Replace current selection
             If Not ReplaceAll Then
@@ -572,7 +574,9 @@ Partial Public Class frmCreateMessageSimulator_En
     Private Sub btnTextFormatBullets_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatBullets.Click
         Try
 
-            ' Both toolbars share one bullet handler, which reads the main btnBullets state.
+            ' This drop button has no checked state, so it turns the main btnBullets state over
+            ' before the shared bullet handler reads it.
+            btnBullets.Checked = Not btnBullets.Checked
             btnBullets_Click(sender, e)
 
         Catch ex As Exception
@@ -721,6 +725,10 @@ Partial Public Class frmCreateMessageSimulator_En
             ' Colour and flag are set before ReflectChangesOnDocument runs.
             objEditor.FontColor = btnTextFormatFontColor.SelectedColor
             objEditor.isFontColor = True
+            Dim DefaultColor As System.Drawing.Color
+            If objEditor.FontColor <> DefaultColor Then
+                strmsgTextColor = objEditor.FontColor.Name
+            End If
 
             ReflectChangesOnDocument()
 
