@@ -41,11 +41,6 @@ Partial Public Class frmCreateNewContactGroupSimulator
 
             intParentNode = 2
         End If
-        If lstViewMembers.Items.Count = 0 Then
-            btnUpdateNow.Enabled = False
-            Me.btnRemoveMember.Enabled = False
-            Me.btnContactLargeSmall.Enabled = False
-        End If
         ' Only "EditContactGroup" loads an existing group; any other entry case starts a new,
         ' empty group.
         If strEntryCase = "EditContactGroup" Then
@@ -54,6 +49,11 @@ Partial Public Class frmCreateNewContactGroupSimulator
             'New Group
             txtGroupName.Text = ""
             lstViewMembers.Items.Clear()
+        End If
+        If lstViewMembers.Items.Count = 0 Then
+            btnUpdateNow.Enabled = False
+            Me.btnRemoveMember.Enabled = False
+            Me.btnContactLargeSmall.Enabled = False
         End If
 
     End Sub
@@ -123,6 +123,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
                     cntRemove = New Control
                     cntRemove = tlpMainPage.Controls(I)
                     tlpMainPage.Controls.Remove(cntRemove)
+                    cntRemove.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(frmInfo)
@@ -148,6 +149,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
                     cntRemove = New Control
                     cntRemove = tlpMainPage.Controls(I)
                     tlpMainPage.Controls.Remove(cntRemove)
+                    cntRemove.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(frmPrint)
@@ -175,6 +177,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
                     cntRemove = New Control
                     cntRemove = tlpMainPage.Controls(I)
                     tlpMainPage.Controls.Remove(cntRemove)
+                    cntRemove.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(frmOfficeAccount)
@@ -363,13 +366,18 @@ Partial Public Class frmCreateNewContactGroupSimulator
     End Sub
     Private Sub btnRemoveMember_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveMember.Click
 
+        Dim intOffset As Integer = 0
+        If bolRemoveContact = True AndAlso arrRemovedContact IsNot Nothing Then
+            intOffset = arrRemovedContact.Length
+        End If
+
         bolRemoveContact = True
 
-        ReDim arrRemovedContact(lstViewMembers.SelectedItems.Count - 1)
+        ReDim Preserve arrRemovedContact(intOffset + lstViewMembers.SelectedItems.Count - 1)
 
         For I As Integer = 0 To lstViewMembers.SelectedItems.Count - 1
             If lstViewMembers.Items(I).Selected = True Then
-                arrRemovedContact(I) = CInt(lstViewMembers.Items(I).Tag)
+                arrRemovedContact(intOffset + I) = CInt(lstViewMembers.Items(I).Tag)
             End If
         Next
 
@@ -377,7 +385,7 @@ Partial Public Class frmCreateNewContactGroupSimulator
         ' Items are removed from the highest selected index down, so the indices still to be
         ' removed keep pointing at the same items.
         For i As Integer = lstViewMembers.SelectedIndices.Count - 1 To 0 Step -1
-            arrRemovedContact(i) = CInt(lstViewMembers.Items.Item(lstViewMembers.SelectedIndices(i)).Tag)
+            arrRemovedContact(intOffset + i) = CInt(lstViewMembers.Items.Item(lstViewMembers.SelectedIndices(i)).Tag)
             lstViewMembers.Items.RemoveAt(lstViewMembers.SelectedIndices(i))
         Next i
 
