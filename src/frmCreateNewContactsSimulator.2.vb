@@ -120,7 +120,7 @@ Partial Public Class frmCreateNewContactsSimulator
     ''' <summary>
     ''' Returns two entries when first and last names are given: "First Middle Last" (or "First
     ''' Last") and "Last, First Middle". First "Ann" and last "Lee" give {"Ann Lee", "Lee, Ann"}.
-    ''' Otherwise it returns one entry built from first and middle only. On error it returns
+    ''' Otherwise it returns one entry of the names present, joined by spaces. On error it returns
     ''' Nothing, so callers must handle one, two or no entries.
     ''' </summary>
     Function getDisplayName() As String()
@@ -137,7 +137,7 @@ Partial Public Class frmCreateNewContactsSimulator
                 objAllName(1) = txtLast.Text.Trim.Trim & ", " & txtFirst.Text.Trim
             Else
                 ReDim objAllName(0)
-                objAllName(0) = txtFirst.Text.Trim & " " & txtMiddle.Text.Trim
+                objAllName(0) = (txtFirst.Text.Trim & " " & txtMiddle.Text.Trim & " " & txtLast.Text.Trim).Trim
             End If
 
             Return objAllName
@@ -150,9 +150,9 @@ Partial Public Class frmCreateNewContactsSimulator
     Function IsValidEamil(ByVal strEmail As String) As Boolean
 
         Try
-            ' The pattern has no ^ or $ anchors, so any text containing an address-shaped part
-            ' passes. Nothing as input raises inside IsMatch and returns False.
-            Return Regex.IsMatch(strEmail, "\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*")
+            ' The pattern is anchored, so the whole text must be the address. Nothing as input
+            ' raises inside IsMatch and returns False.
+            Return Regex.IsMatch(strEmail, "^\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*$")
         Catch ex As Exception
             objEx.DoMyExceptionEvent("24:" & ex.Message)
             Return False
@@ -188,6 +188,7 @@ Partial Public Class frmCreateNewContactsSimulator
             txtJob.Text = ""
 
             txtEmailAddress.Text = ""
+            lstEmails.Items.Clear()
             txtShowingAs.Text = ""
             txtWebPage.Text = ""
             txtIM.Text = ""
@@ -463,6 +464,7 @@ Partial Public Class frmCreateNewContactsSimulator
 
 
         Try
+            rtbNotes.SelectionLength = 0
             If ReplaceAll = False Then
                 If MatchCase = True Then
                     If WholeWord = True Then
@@ -610,11 +612,16 @@ Partial Public Class frmCreateNewContactsSimulator
 
             ' Add Emails In Contact Pages
             If bolCanAddEmail = True Then
-                ' The first address in an empty list becomes the default one.
+                ' The first address in an empty list becomes the default one. An address already
+                ' listed is not added again when the box is left once more.
                 If lstEmails.Items.Count = 0 Then
                     AddEmailsList(txtEmailAddress.Text, True)
                 Else
-                    AddEmailsList(txtEmailAddress.Text, False)
+                    Dim bolListed As Boolean = False
+                    For Each objListed As ListViewItem In lstEmails.Items
+                        If objListed.Text.Replace(" (Default E-Mail)", "") = txtEmailAddress.Text Then bolListed = True
+                    Next
+                    If Not bolListed Then AddEmailsList(txtEmailAddress.Text, False)
                 End If
             End If
 
@@ -639,8 +646,7 @@ Partial Public Class frmCreateNewContactsSimulator
                 intDefaultEmailIndex = objItem.Index
 
             Else
-                objItem = lstEmails.Items(0)
-                lstEmails.Items(objItem.Index).Text = strEmail & " (Default E-Mail)"
+                objItem = lstEmails.Items.Add(strEmail)
             End If
 
             lstEmails.Columns(0).Width = 350
