@@ -322,8 +322,8 @@ Partial Public Class frmCreateNewContactsSimulator_En
     ''' <remarks></remarks>
     Private Sub btnShrinkFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShrinkFont.Click
         Try
-            ' Same stepping as btnGrowFont_Click; a size of 1 shrinks to 0.
-            objEditor.ComplexFontSize = objEditor.ComplexFontSize - 1
+            ' Same stepping as btnGrowFont_Click, except that a size of 1 is not shrunk further.
+            If objEditor.ComplexFontSize > 1 Then objEditor.ComplexFontSize = objEditor.ComplexFontSize - 1
             ReflectChangesOnDocument()
         Catch ex As Exception
             objEx.DoMyExceptionEvent("60:" & ex.Message)
