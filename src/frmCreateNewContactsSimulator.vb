@@ -206,7 +206,7 @@ Partial Public Class frmCreateNewContactsSimulator
                     strNames = RemoveElementFromArray(strNames, strNames(0), GetType(String))
 
                 End If
-                If txtSubSequent.Text.Trim.Length > 0 Then
+                If txtSubSequent.Text.Trim.Length > 0 AndAlso strNames.Length > 0 Then
                     ' When a suffix is filled in, the last word is taken as the suffix and
                     ' dropped.
                     strNames = RemoveElementFromArray(strNames, strNames(strNames.Length - 1), GetType(String))
@@ -214,13 +214,15 @@ Partial Public Class frmCreateNewContactsSimulator
 
                 If strNames.Length > 0 Then
                     If strNames.Length = 1 Then
-                        ' Only the first name is set here, so the middle and last boxes keep their
-                        ' earlier text.
+                        ' Only the first name is set here, and the middle and last boxes are
+                        ' emptied.
                         txtFirst.Text = strNames(0)
+                        txtMiddle.Text = ""
+                        txtLast.Text = ""
                     ElseIf strNames.Length = 2 Then
-                        ' The middle name box is not touched for two words and keeps its earlier
-                        ' text.
+                        ' The middle name box is emptied for two words.
                         txtFirst.Text = strNames(0)
+                        txtMiddle.Text = ""
                         txtLast.Text = strNames(1)
                     ElseIf strNames.Length = 3 Then
                         txtFirst.Text = strNames(0)
@@ -228,17 +230,17 @@ Partial Public Class frmCreateNewContactsSimulator
                         txtLast.Text = strNames(2)
                     Else
                         ' With four or more words, every word between the first and last goes into
-                        ' the middle name with a trailing space, so "Ann Marie Jo Lee" gives first
-                        ' "Ann", middle "Marie Jo " and last "Lee".
+                        ' the middle name, so "Ann Marie Jo Lee" gives first
+                        ' "Ann", middle "Marie Jo" and last "Lee".
                         strMiddleNames = ""
                         For intCount = 1 To strNames.Length - 2
 
-                            strMiddleNames = strMiddleNames & strNames(intCount) & " "
+                            If strNames(intCount) <> "" Then strMiddleNames = strMiddleNames & strNames(intCount) & " "
 
                         Next
 
                         txtFirst.Text = strNames(0)
-                        txtMiddle.Text = strMiddleNames
+                        txtMiddle.Text = strMiddleNames.Trim
                         txtLast.Text = strNames(strNames.Length - 1)
                     End If
                 End If
@@ -391,6 +393,7 @@ Partial Public Class frmCreateNewContactsSimulator
                     Dim objRemoveControl As New Control
                     objRemoveControl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(objRemoveControl)
+                    objRemoveControl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(UserControl)
@@ -415,6 +418,7 @@ Partial Public Class frmCreateNewContactsSimulator
                     Dim objRemoveControl As New Control
                     objRemoveControl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(objRemoveControl)
+                    objRemoveControl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(UserControl)
@@ -441,6 +445,7 @@ Partial Public Class frmCreateNewContactsSimulator
                     Dim objRemoveControl As New Control
                     objRemoveControl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(objRemoveControl)
+                    objRemoveControl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(UserControl)
