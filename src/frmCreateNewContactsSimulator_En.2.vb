@@ -223,7 +223,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
                 ' With a title typed, the first word is passed for removal as the title. The next
                 ' line does the same with the last word when a suffix is typed.
                 If Me.txtTitle.Text.Trim.Length > 0 Then strArry = RemoveElementFromArray(strArry, strArry(0), GetType(String))
-                If Me.txtSubSequent.Text.Trim.Length > 0 Then strArry = RemoveElementFromArray(strArry, strArry(strArry.Length - 1), GetType(String))
+                If Me.txtSubSequent.Text.Trim.Length > 0 AndAlso strArry.Length > 0 Then strArry = RemoveElementFromArray(strArry, strArry(strArry.Length - 1), GetType(String))
 
                 ' Removing the title or suffix can leave nothing, so the name boxes are left as
                 ' they are in that case.
@@ -242,14 +242,14 @@ Partial Public Class frmCreateNewContactsSimulator_En
                         Me.txtLast.Text = strArry(2)
                     Else
                         ' Four or more words: the first is the first name, the last is the last
-                        ' name, and every word between goes into the middle name with a trailing
-                        ' space. For "Mary Anne Lee Smith" the middle name is "Anne Lee ".
+                        ' name, and every word between goes into the middle name. For "Mary Anne
+                        ' Lee Smith" the middle name is "Anne Lee".
                         strSplitText = ""
                         For HasTitle = 1 To strArry.Length - 2
-                            strSplitText = strSplitText + strArry(HasTitle) + " "
+                            If strArry(HasTitle) <> "" Then strSplitText = strSplitText + strArry(HasTitle) + " "
                         Next
                         Me.txtFirst.Text = strArry(0)
-                        Me.txtMiddle.Text = strSplitText
+                        Me.txtMiddle.Text = strSplitText.Trim
                         Me.txtLast.Text = strArry(strArry.Length - 1)
                     End If
                 End If
@@ -429,6 +429,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
                     objOldControl = New Control
                     objOldControl = tlpMainPage.Controls(intId)
                     tlpMainPage.Controls.Remove(objOldControl)
+                    objOldControl.Dispose()
                 Next
             End If
             ' The Info page is added last, after the older pages are removed.
@@ -458,6 +459,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
                     objOldControl = New Control
                     objOldControl = tlpMainPage.Controls(intId)
                     tlpMainPage.Controls.Remove(objOldControl)
+                    objOldControl.Dispose()
                 Next
             End If
 
@@ -490,6 +492,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
                     objOldControl = New Control
                     objOldControl = tlpMainPage.Controls(intId)
                     tlpMainPage.Controls.Remove(objOldControl)
+                    objOldControl.Dispose()
                 Next
             End If
 
