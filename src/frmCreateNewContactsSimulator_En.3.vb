@@ -31,8 +31,8 @@ Partial Public Class frmCreateNewContactsSimulator_En
                 txtNickName.Text = .NickName
                 txtCompany.Text = .Company
                 txtJob.Text = .JobTitle
-                ' Each stored email goes through AddEmailsList with its own default flag, so the
-                ' order of EmailAddress matters: a non-default entry rewrites item 0.
+                ' Each stored email goes through AddEmailsList with its own default flag, and the
+                ' list keeps the order of EmailAddress.
                 For Each objEmail As OutlookEmails In .EmailAddress
                     AddEmailsList(objEmail.Email, objEmail.[default])
                 Next
@@ -57,10 +57,9 @@ Partial Public Class frmCreateNewContactsSimulator_En
                 txtWorkFax.Text = .homeFax
                 txtMobile.Text = .HomeMobile
                 txtWorkPhone.Text = .BusinessPhone
-                ' A contact with no email leaves the list empty, so Item(0) throws. Every field
-                ' set after this line then keeps its old value, and the handler below reports the
-                ' error.
-                Dim strEmail As String = lstEmails.Items.Item(0).Text
+                ' A contact with no email leaves the list empty, and the email box is then
+                ' cleared.
+                Dim strEmail As String = If(lstEmails.Items.Count > 0, lstEmails.Items.Item(0).Text, "")
                 Dim strEmailstring() As String
                 strEmailstring = strEmail.Split("("c)
                 If strEmailstring.Length > 0 Then
@@ -134,10 +133,10 @@ Partial Public Class frmCreateNewContactsSimulator_En
                 myCombo(0) = txtFirst.Text.Trim & " " & txtLast.Text.Trim
                 myCombo(1) = txtLast.Text.Trim.Trim & ", " & txtFirst.Text.Trim
             Else
-                ' Any other mix yields one entry of first and middle name. A first name alone
-                ' gives "Ann " with a trailing space.
+                ' Any other mix yields one entry of the names present, joined by spaces. A first
+                ' name alone gives "Ann".
                 ReDim myCombo(0)
-                myCombo(0) = txtFirst.Text.Trim & " " & txtMiddle.Text.Trim
+                myCombo(0) = (txtFirst.Text.Trim & " " & txtMiddle.Text.Trim & " " & txtLast.Text.Trim).Trim
             End If
             Return myCombo
         Catch ex As Exception
@@ -152,7 +151,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
         '---Parameters: Email address to be verified
         '---Returns: Result of verification test
         Try
-            Return Regex.IsMatch(strEmail, "\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*")
+            Return Regex.IsMatch(strEmail, "^\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*$")
         Catch ex As Exception
             objEx.DoMyExceptionEvent("24:" & ex.Message)
             Return False
@@ -189,6 +188,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
             txtCompany.Text = ""
             txtJob.Text = ""
             txtEmailAddress.Text = ""
+            lstEmails.Items.Clear()
             txtShowingAs.Text = ""
             txtWebPage.Text = ""
             txtIM.Text = ""
@@ -427,6 +427,7 @@ Partial Public Class frmCreateNewContactsSimulator_En
         Dim rbmsg As Boolean = True
         Dim ex1 As Exception
         Try
+            rtbNotes.SelectionLength = 0
             ' With ReplaceAll False, only the first match from the start of the text is replaced,
             ' and only when the selection is not empty after the search.
             If ReplaceAll = False Then
@@ -565,11 +566,15 @@ Partial Public Class frmCreateNewContactsSimulator_En
             End If
             If blnSaveRecord = True Then
                 ' The first address in an empty list becomes the default. Later ones go through
-                ' the non-default path of AddEmailsList.
+                ' the non-default path of AddEmailsList, unless already listed.
                 If lstEmails.Items.Count = 0 Then
                     AddEmailsList(txtEmailAddress.Text, True)
                 Else
-                    AddEmailsList(txtEmailAddress.Text, False)
+                    Dim blnListed As Boolean = False
+                    For Each objListed As ListViewItem In lstEmails.Items
+                        If objListed.Text.Replace(" (Default E-Mail)", "") = txtEmailAddress.Text Then blnListed = True
+                    Next
+                    If Not blnListed Then AddEmailsList(txtEmailAddress.Text, False)
                 End If
             End If
         Catch ex As Exception
@@ -590,11 +595,9 @@ Partial Public Class frmCreateNewContactsSimulator_En
                 lstEmails.Items.Item(objElement.Index).Text = lstEmails.Items.Item(objElement.Index).Text & " (Default E-Mail)"
                 intDefaultEmailIndex = objElement.Index
             Else
-                ' With False, no item is added. The text of the first item is replaced by the new
-                ' address plus the default suffix. An empty list makes Item(0) throw, which is
-                ' caught below.
-                objElement = lstEmails.Items.Item(0)
-                lstEmails.Items.Item(objElement.Index).Text = strEmail & " (Default E-Mail)"
+                ' With False, the address is added as a new item without the default suffix.
+                objElement = lstEmails.Items.Add(strEmail)
+                lstEmails.Items.Item(objElement.Index).Text = strEmail
             End If
             lstEmails.Columns(0).Width = 350
             lstEmails.Items.Item(objElement.Index).StateImageIndex = 0
