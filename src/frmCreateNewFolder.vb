@@ -7,13 +7,16 @@ Public Class frmCreateNewFolder
 #Region "Events"
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' Errors are skipped, so even if CreateNewFolder fails, the shared values are still reset
-        ' and the form still closes.
-        On Error Resume Next
-
+        ' If CreateNewFolder fails, the error is shown and the form stays open
+        ' with the shared values kept.
         strFolderName = txtFolderName.Text.Trim
 
-        InternetDB.CreateNewFolder(strFolderName, intParentFolder)
+        Try
+            InternetDB.CreateNewFolder(strFolderName, intParentFolder)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
         strFolderName = Nothing
         intParentFolder = 0
         Me.Close()
