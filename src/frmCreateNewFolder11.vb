@@ -16,12 +16,14 @@ Public Class frmCreateNewFolder11
             Dim selectedtext As String = FolderName
             Dim ti As ToolStripItem
             ' Items are found by Name, which is the folder name, so with duplicate names the first
-            ' match wins. If nothing matches, the next line gets -1 and the catch skips the rest,
-            ' leaving no click handlers attached.
+            ' match wins. If nothing matches, the next line gets -1 and nothing is preselected,
+            ' but click handlers are still attached.
             ti = tsdbCreatedIn.DropDownItems.Item(selectedtext)
             ParentIndex = tsdbCreatedIn.DropDownItems.IndexOf(ti)
-            tsdbCreatedIn.DropDownItems(ParentIndex).Select()
-            GetSelectedMenueItems(tsdbCreatedIn.DropDownItems(ParentIndex).Text, tsdbCreatedIn.DropDownItems(ParentIndex).Image)
+            If ParentIndex >= 0 Then
+                tsdbCreatedIn.DropDownItems(ParentIndex).Select()
+                GetSelectedMenueItems(tsdbCreatedIn.DropDownItems(ParentIndex).Text, tsdbCreatedIn.DropDownItems(ParentIndex).Image)
+            End If
             tsmFoldersHandler()
         Catch ex As Exception
 
@@ -44,7 +46,7 @@ Public Class frmCreateNewFolder11
                 Me.Close()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -84,7 +86,7 @@ Public Class frmCreateNewFolder11
 #Region "Procedures"
     ''' <summary>
     ''' Builds a flat list with Favorites first, top-level folders appended, and each child inserted
-    ''' right after its parent, found by name. A parent must come before its children in the table.
+    ''' right after its parent, found by id. A parent must come before its children in the table.
     ''' Siblings end up reversed: rows A, B (in A), C (in A) list as A, C, B.
     ''' </summary>
     Private Sub LoadFolders(ByVal mnuItemCreatedIn As ToolStripDropDownButton, ByVal tblFolders As DataTable)
@@ -119,9 +121,13 @@ Public Class frmCreateNewFolder11
                     ' the remaining rows.
                     Dim selectedtext As String = selparentname(0).Item("fldName")
                     Dim ti As ToolStripItem
-                    ti = tsdbCreatedIn.DropDownItems.Item(selectedtext)
-
-                    ParentIndex = tsdbCreatedIn.DropDownItems.IndexOf(ti)
+                    ParentIndex = -1
+                    For Each ti In tsdbCreatedIn.DropDownItems
+                        If CStr(ti.Tag) = CStr(parentId) Then
+                            ParentIndex = tsdbCreatedIn.DropDownItems.IndexOf(ti)
+                            Exit For
+                        End If
+                    Next
 
                     mnuItem = New ToolStripMenuItem
                     mnuItem.Text = tblFolders.Rows.Item(i).Item("fldName")
