@@ -1,4 +1,5 @@
 Imports System.Drawing.Imaging
+Imports System.Linq
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports System.Xml.Serialization
 
@@ -14,13 +15,13 @@ Partial Public Class frmCreateNewTasks
     Private Sub DeleteUserControlHomeNoteDetailButtons()
         Try
             If objGlobalCandidate.CAN_Language = Language.Arabic Then
-                For Each aControl In frmOutLookMainSimulator.pnlListViewMessages.Controls
+                For Each aControl In frmOutLookMainSimulator.pnlListViewMessages.Controls.Cast(Of Control)().ToList()
                     If TypeOf (aControl) Is UserControl Then
                         aControl.dispose()
                     End If
                 Next
                 frmOutLookMainSimulator.txtSearch.Visible = True
-                For Each MessageView In frmOutLookMainSimulator.pnlListViewMessages.Controls
+                For Each MessageView In frmOutLookMainSimulator.pnlListViewMessages.Controls.Cast(Of Control)().ToList()
                     ' Only table layout panels named "tlpControls" are removed; other panels in
                     ' the list area are left in place.
                     If TypeOf (MessageView) Is TableLayoutPanel AndAlso MessageView.Name = "tlpControls" Then
@@ -35,13 +36,13 @@ Partial Public Class frmCreateNewTasks
 
                 Next
             Else
-                For Each aControl In frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+                For Each aControl In frmOutLookMainSimulator_En.pnlListViewMessages.Controls.Cast(Of Control)().ToList()
                     If TypeOf (aControl) Is UserControl Then
                         aControl.dispose()
                     End If
                 Next
                 frmOutLookMainSimulator_En.txtSearch.Visible = True
-                For Each MessageView In frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+                For Each MessageView In frmOutLookMainSimulator_En.pnlListViewMessages.Controls.Cast(Of Control)().ToList()
                     If TypeOf (MessageView) Is TableLayoutPanel AndAlso MessageView.Name = "tlpControls" Then
 
                         For Each Control In MessageView.Controls
@@ -84,7 +85,7 @@ Partial Public Class frmCreateNewTasks
         Try
             If objGlobalCandidate.CAN_Language = Language.Arabic Then
                 frmOutLookMainSimulator.txtSearch.Visible = True
-                For Each aControl In frmOutLookMainSimulator.pnlListViewMessages.Controls
+                For Each aControl In frmOutLookMainSimulator.pnlListViewMessages.Controls.Cast(Of Control)().ToList()
 
                     If TypeOf (aControl) Is UserControl Then
                         aControl.dispose()
@@ -98,7 +99,7 @@ Partial Public Class frmCreateNewTasks
                 frmOutLookMainSimulator.pnlListViewMessages.Controls.Add(c)
             Else
                 frmOutLookMainSimulator_En.txtSearch.Visible = True
-                For Each aControl In frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+                For Each aControl In frmOutLookMainSimulator_En.pnlListViewMessages.Controls.Cast(Of Control)().ToList()
                     If TypeOf (aControl) Is UserControl Then
                         aControl.dispose()
                     End If
@@ -120,7 +121,7 @@ Partial Public Class frmCreateNewTasks
         Try
             If objGlobalCandidate.CAN_Language = Language.Arabic Then
                 frmOutLookMainSimulator.txtSearch.Visible = True
-                For Each aControl In frmOutLookMainSimulator.pnlListViewMessages.Controls
+                For Each aControl In frmOutLookMainSimulator.pnlListViewMessages.Controls.Cast(Of Control)().ToList()
 
                     If TypeOf (aControl) Is UserControl Then
                         aControl.dispose()
@@ -133,7 +134,7 @@ Partial Public Class frmCreateNewTasks
                 frmOutLookMainSimulator.pnlListViewMessages.Controls.Add(c)
             Else
                 frmOutLookMainSimulator_En.txtSearch.Visible = True
-                For Each aControl In frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+                For Each aControl In frmOutLookMainSimulator_En.pnlListViewMessages.Controls.Cast(Of Control)().ToList()
                     If TypeOf (aControl) Is UserControl Then
                         aControl.dispose()
                     End If
