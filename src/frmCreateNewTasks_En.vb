@@ -15,18 +15,18 @@ Partial Public Class frmCreateNewTasks_En
     Private Sub DeleteUserControlHomeNoteDetailButtons()
         Try
             If GlobalDeclarations.objGlobalCandidate.CAN_Language = Language.Arabic Then
-                For Each ctl As Object In My.Forms.frmOutLookMainSimulator.pnlListViewMessages.Controls
+                For Each ctl As Object In New System.Collections.ArrayList(My.Forms.frmOutLookMainSimulator.pnlListViewMessages.Controls)
                     If TypeOf ctl Is UserControl Then
                         ctl.dispose()
                     End If
                 Next
 
                 My.Forms.frmOutLookMainSimulator.txtSearch.Visible = True
-                For Each ctl As Object In My.Forms.frmOutLookMainSimulator.pnlListViewMessages.Controls
+                For Each ctl As Object In New System.Collections.ArrayList(My.Forms.frmOutLookMainSimulator.pnlListViewMessages.Controls)
                     ' Only a TableLayoutPanel named "tlpControls" is removed; its child
                     ' UserControls are disposed before the table itself.
                     If (TypeOf (ctl) Is TableLayoutPanel) AndAlso (ctl.Name = "tlpControls") Then
-                        For Each _ctl As Object In ctl.Controls
+                        For Each _ctl As Object In New System.Collections.ArrayList(CType(ctl, Control).Controls)
                             If TypeOf (_ctl) Is UserControl Then
                                 _ctl.Dispose()
                             End If
@@ -36,16 +36,16 @@ Partial Public Class frmCreateNewTasks_En
                 Next
             Else
 
-                For Each ctl As Object In My.Forms.frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+                For Each ctl As Object In New System.Collections.ArrayList(My.Forms.frmOutLookMainSimulator_En.pnlListViewMessages.Controls)
                     If TypeOf ctl Is UserControl Then
                         ctl.dispose()
                     End If
                 Next
 
                 My.Forms.frmOutLookMainSimulator_En.txtSearch.Visible = True
-                For Each ctl As Object In My.Forms.frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+                For Each ctl As Object In New System.Collections.ArrayList(My.Forms.frmOutLookMainSimulator_En.pnlListViewMessages.Controls)
                     If (TypeOf (ctl) Is TableLayoutPanel) AndAlso (ctl.Name = "tlpControls") Then
-                        For Each _ctl As Object In ctl.Controls
+                        For Each _ctl As Object In New System.Collections.ArrayList(CType(ctl, Control).Controls)
                             If TypeOf (_ctl) Is UserControl Then
                                 _ctl.Dispose()
                             End If
@@ -82,7 +82,7 @@ Partial Public Class frmCreateNewTasks_En
             If GlobalDeclarations.objGlobalCandidate.CAN_Language = Language.Arabic Then
                 My.Forms.frmOutLookMainSimulator.txtSearch.Visible = True
                 ' Existing UserControls are disposed so that only the new list shows in the panel.
-                For Each ctl As Object In My.Forms.frmOutLookMainSimulator.pnlListViewMessages.Controls
+                For Each ctl As Object In New System.Collections.ArrayList(My.Forms.frmOutLookMainSimulator.pnlListViewMessages.Controls)
                     If TypeOf ctl Is UserControl Then
                         ctl.dispose()
                     End If
@@ -98,7 +98,7 @@ Partial Public Class frmCreateNewTasks_En
                 My.Forms.frmOutLookMainSimulator.pnlListViewMessages.Controls.Add(l)
             Else
                 My.Forms.frmOutLookMainSimulator_En.txtSearch.Visible = True
-                For Each ctl As Object In My.Forms.frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+                For Each ctl As Object In New System.Collections.ArrayList(My.Forms.frmOutLookMainSimulator_En.pnlListViewMessages.Controls)
                     If TypeOf ctl Is UserControl Then
                         ctl.dispose()
                     End If
@@ -122,7 +122,7 @@ Partial Public Class frmCreateNewTasks_En
         Try
             If GlobalDeclarations.objGlobalCandidate.CAN_Language = Language.Arabic Then
                 My.Forms.frmOutLookMainSimulator.txtSearch.Visible = True
-                For Each ctl As Object In My.Forms.frmOutLookMainSimulator.pnlListViewMessages.Controls
+                For Each ctl As Object In New System.Collections.ArrayList(My.Forms.frmOutLookMainSimulator.pnlListViewMessages.Controls)
                     If TypeOf ctl Is UserControl Then
                         ctl.dispose()
                     End If
@@ -136,7 +136,7 @@ Partial Public Class frmCreateNewTasks_En
                 My.Forms.frmOutLookMainSimulator.pnlListViewMessages.Controls.Add(l)
             Else
                 My.Forms.frmOutLookMainSimulator_En.txtSearch.Visible = True
-                For Each ctl As Object In My.Forms.frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+                For Each ctl As Object In New System.Collections.ArrayList(My.Forms.frmOutLookMainSimulator_En.pnlListViewMessages.Controls)
                     If TypeOf ctl Is UserControl Then
                         ctl.dispose()
                     End If
