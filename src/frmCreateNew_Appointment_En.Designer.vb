@@ -401,13 +401,13 @@ Partial Class frmCreateNewِAppointment_En
         Me.TableLayoutPanel10.Controls.Add(Me.KryptonButton7, 3, 0)
         Me.TableLayoutPanel10.Name = "TableLayoutPanel10"
         resources.ApplyResources(Me.KryptonContextMenuItem4, "KryptonContextMenuItem4")
-        Me.ofdFile1.DefaultExt = "*.docx"
+        Me.ofdFile1.DefaultExt = "docx"
         resources.ApplyResources(Me.ofdFile1, "ofdFile1")
-        Me.svdFile1.DefaultExt = "*.docx"
+        Me.svdFile1.DefaultExt = "docx"
         resources.ApplyResources(Me.svdFile1, "svdFile1")
-        Me.KryptonContextMenuMonthCalendar1.SelectionEnd = New Date(2012, 2, 7, 0, 0, 0, 0)
-        Me.KryptonContextMenuMonthCalendar1.SelectionStart = New Date(2012, 2, 7, 0, 0, 0, 0)
-        Me.KryptonContextMenuMonthCalendar1.TodayDate = New Date(2012, 2, 7, 0, 0, 0, 0)
+        Me.KryptonContextMenuMonthCalendar1.SelectionEnd = Date.Today
+        Me.KryptonContextMenuMonthCalendar1.SelectionStart = Date.Today
+        Me.KryptonContextMenuMonthCalendar1.TodayDate = Date.Today
         Me.KryptonContextMenuItems14.Items.AddRange(New ComponentFactory.Krypton.Toolkit.KryptonContextMenuItemBase() {Me.KryptonContextMenuItem1})
         Me.KryptonContextMenuItem1.Items.AddRange(New ComponentFactory.Krypton.Toolkit.KryptonContextMenuItemBase() {Me.KryptonContextMenuImageSelect7})
         resources.ApplyResources(Me.KryptonContextMenuItem1, "KryptonContextMenuItem1")
