@@ -176,6 +176,7 @@ Public Class frmExamList
             PictureBox1.Image = (CType(sender.tag, ExamInfo).LargeImage)
         Else
             btn.FlatAppearance.BorderSize = 0
+            If boolselectExam Then PictureBox1.Image = CurrentExamInfo.LargeImage
         End If
     End Sub
 
@@ -407,7 +408,7 @@ Public Class frmExamList
         obj = New GetSDFData
         ' The process ends unless at least EXAM_PARTS_NO part rows came back. This also guarantees
         ' arrParts is non-empty further down.
-        If tblExamsParts.Rows.Count = 0 Or tblExamsParts.Rows.Count < objGlobalExam.EXAM_PARTS_NO Then
+        If tblExamsParts Is Nothing OrElse tblExamsParts.Rows.Count = 0 Or tblExamsParts.Rows.Count < objGlobalExam.EXAM_PARTS_NO Then
             EVVENIXMessage.Show(objGlobalKeys.GetKey(18, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Error, FormStartPosition.CenterParent, False)
             End
         End If
