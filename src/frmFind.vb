@@ -138,7 +138,7 @@ Public Class frmFind
     End Sub
 
     Private Sub lstSearchCriteria_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstSearchCriteria.KeyDown
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = Keys.Delete AndAlso lstSearchCriteria.SelectedItem IsNot Nothing Then
             lstSearchCriteria.Items.Remove(lstSearchCriteria.SelectedItem)
             intCount = intCount - 1
         End If
