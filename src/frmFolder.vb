@@ -1,8 +1,10 @@
 Public Class frmFolder
 
     Private OrginalNode As String
+    Private blnPresetDone As Boolean
     Private Sub frmFolder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         txtFolderName.Text = ""
+        blnPresetDone = False
 
         LoadFolders()
 
@@ -10,6 +12,8 @@ Public Class frmFolder
 
     Private Sub frmFolder_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.Shown
         Dim pnode As New TreeNode
+        If blnPresetDone Then Exit Sub
+        blnPresetDone = True
 
         ' Only indexes 0 and 3 look up a preselected parent.
         If Me.cmbFolderContentsType.SelectedIndex = 0 Then
