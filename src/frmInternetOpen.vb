@@ -28,6 +28,7 @@ Public Class frmInternetOpen
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             comAddress.Text = OpenFileDialog1.FileName
         End If
+        OpenFileDialog1.Dispose()
     End Sub
 
 End Class
