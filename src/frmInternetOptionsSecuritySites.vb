@@ -63,12 +63,15 @@ Public Class frmInternetOptionsSecuritySites
             GetTrustedRestrictedSites()
 
         Catch ex As Exception
+            TAGICITMessage.Show(ex.Message, MessageBoxButtons.OK, MessageBoxIcon.Error, FormStartPosition.CenterScreen, False)
+            GetTrustedRestrictedSites()
         End Try
     End Sub
 
     Public Sub AddSitewsList(ByVal strEmail As String)
         Try
             Dim fntBold As New Font("Microsoft Sans Serif", 8.25!, FontStyle.Bold, GraphicsUnit.Point)
+            fntBold.Dispose()
 
             Dim Lstitem As ListViewItem = lstSites.Items.Add(strEmail)
             ' This selects the first item, not the one just added.
