@@ -70,7 +70,7 @@ Public Class frmListOutlookFolders
                 ' The tree is rebuilt so a folder added in frmFolder shows up.
                 LoadFolders()
 
-                treeViewMailFolders.SelectedNode = strLastSelectedNode
+                treeViewMailFolders.SelectedNode = InternetDB.GetParentNode(strLastSelectedNode.Tag, treeViewMailFolders)
             End If
         Catch ex As Exception
             objEx.DoMyExceptionEvent("3:" & ex.Message)
