@@ -7,7 +7,7 @@ Public Class frmNewCall
         FillContacts()
         ' Selecting the first contact raises SelectedIndexChanged, which fills the phone number
         ' list.
-        Me.comContacts.SelectedIndex = 0
+        If Me.comContacts.Items.Count > 0 Then Me.comContacts.SelectedIndex = 0
     End Sub
     Private Sub FillContacts()
         Dim dt As DataTable
@@ -58,13 +58,13 @@ Public Class frmNewCall
     End Sub
 
     ''' <summary>
-    ''' If GetContact throws, the error is swallowed and the earlier numbers stay listed.
+    ''' If GetContact throws, the error is swallowed and the phone number list is left empty.
     ''' </summary>
     Private Sub comContacts_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comContacts.SelectedIndexChanged
+        comPhoneNumber.Items.Clear()
         Try
             Dim c As New OutlookContacts
             OutlookDB.GetContact(comContacts.SelectedValue, c)
-            comPhoneNumber.Items.Clear()
             ' For Strings, <> Nothing is true only for non-empty text, so both Nothing and "" are
             ' skipped.
             If c.BusinessFax <> Nothing Then comPhoneNumber.Items.Add("Business Fax: " & c.BusinessFax)
