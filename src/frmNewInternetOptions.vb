@@ -262,7 +262,7 @@ Partial Public Class frmNewInternetOptions
         ' An empty or blank address leaves objOptions.HomePage unchanged instead of storing an
         ' empty home page.
         If Url <> "" Then
-            If Not Url.StartsWith("http://") Then Url = "http://" & Url
+            If Not Url.StartsWith("http://", StringComparison.OrdinalIgnoreCase) AndAlso Not Url.StartsWith("https://", StringComparison.OrdinalIgnoreCase) Then Url = "http://" & Url
             ' Every language other than English uses the "ar" marker.
             Dim L As String = "ar"
             If objGlobalCandidate.CAN_Language = Language.English Then
