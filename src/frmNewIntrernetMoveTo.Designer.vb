@@ -35,7 +35,7 @@ Partial Class frmNewIntrernetMoveTo
         Me.btnOK.AccessibleName = Nothing
         resources.ApplyResources(Me.btnOK, "btnOK")
         Me.btnOK.BackgroundImage = Nothing
-        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnOK.Font = Nothing
         Me.btnOK.Name = "btnOK"
         '
