@@ -40,7 +40,11 @@ Public Class frmNewIntrernetMoveTo
         Dim folderName As String = e.Label
         ' e.Label is Nothing when editing ends without a change, so the current text is saved.
         If folderName Is Nothing Then folderName = nod.Text
-        parentID = CInt(nod.Parent.Tag)
+        If nod.Parent Is Nothing Then
+            parentID = 0
+        Else
+            parentID = CInt(nod.Parent.Tag)
+        End If
 
         UpdateFolder(id, folderName, parentID)
 
