@@ -78,7 +78,7 @@ Public Class frmNotes
             txtNoteText.Text = ""
             ' Three-letter day name from the DayOfWeek enum name, then day/month/year and time.
             ' SaveNote builds the same string, so both stay in one format.
-            lblNoteDate.Text = Today.DayOfWeek.ToString.Substring(0, 3) & " " & Format(Now, "dd/MM/yyyy H:mm tt")
+            lblNoteDate.Text = Today.DayOfWeek.ToString.Substring(0, 3) & " " & Format(Now, "dd/MM/yyyy h:mm tt")
 
         ElseIf strEditCase = "Edit" Then
             ' intNoteID must be set before the form loads in Edit mode.
@@ -131,8 +131,9 @@ Public Class frmNotes
 
             TotalCount = AllRows.Rows.Count
             RowCount = 0
-            ' Rows for two cards each; for example, 5 notes give Ceiling(5 / 2) = 3 rows.
-            RowCount = Math.Ceiling(TotalCount / 2)
+            ' Rows for five cards each, as in the main window's grid; for example, 7 notes give
+            ' Ceiling(7 / 5) = 2 rows.
+            RowCount = Math.Ceiling(TotalCount / 5)
             tlpControls.ColumnCount = 5
             tlpControls.RowCount = RowCount
             tlpControls.Dock = DockStyle.Fill
@@ -164,7 +165,7 @@ Public Class frmNotes
             Dim NoteStrDate As String
             Dim NoteText As String
             For Each DataRowC In AllRows.Rows
-                NoteText = DataRowC("Note_Text")
+                NoteText = IIf(Not IsDBNull(DataRowC("Note_Text")), DataRowC("Note_Text"), "")
                 ' A null date becomes an empty string and a null ID becomes 0.
                 NoteStrDate = IIf(Not IsDBNull(DataRowC("Note_strDate")), DataRowC("Note_strDate"), "")
                 NoteID = IIf(Not IsDBNull(DataRowC("Note_ID")), DataRowC("Note_ID"), 0)
@@ -177,6 +178,7 @@ Public Class frmNotes
                 udcNoteDetail.NoteDate = NoteStrDate
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -192,7 +194,8 @@ Public Class frmNotes
 
                 Dim ctrlControl As Object
 
-                For Each ctrlControl In frmOutLookMainSimulator.pnlListViewMessages.Controls
+                For i As Integer = frmOutLookMainSimulator.pnlListViewMessages.Controls.Count - 1 To 0 Step -1
+                    ctrlControl = frmOutLookMainSimulator.pnlListViewMessages.Controls(i)
                     If TypeOf ctrlControl Is UserControl Then
                         ctrlControl.dispose()
                     End If
@@ -208,7 +211,8 @@ Public Class frmNotes
 
                 Dim ctrlControl As Object
 
-                For Each ctrlControl In frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+                For i As Integer = frmOutLookMainSimulator_En.pnlListViewMessages.Controls.Count - 1 To 0 Step -1
+                    ctrlControl = frmOutLookMainSimulator_En.pnlListViewMessages.Controls(i)
                     If TypeOf ctrlControl Is UserControl Then
                         ctrlControl.dispose()
                     End If
@@ -223,7 +227,7 @@ Public Class frmNotes
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
@@ -235,7 +239,7 @@ Public Class frmNotes
 
         ' The date is rebuilt on every save, so editing a note replaces its original timestamp
         ' with the time of saving.
-        Srt_Dt = Today.DayOfWeek.ToString.Substring(0, 3) & " " & Format(Now, "dd/MM/yyyy H:mm tt")
+        Srt_Dt = Today.DayOfWeek.ToString.Substring(0, 3) & " " & Format(Now, "dd/MM/yyyy h:mm tt")
         Dt = DateTime.Now
         If strEditCase = "New" Then
             OutlookDB.insertNote(txtNoteText.Text, Dt, Srt_Dt)
@@ -257,7 +261,8 @@ Public Class frmNotes
 
                 Dim ctrlControl As Object
 
-                For Each ctrlControl In frmOutLookMainSimulator.pnlListViewMessages.Controls
+                For i As Integer = frmOutLookMainSimulator.pnlListViewMessages.Controls.Count - 1 To 0 Step -1
+                    ctrlControl = frmOutLookMainSimulator.pnlListViewMessages.Controls(i)
                     If TypeOf ctrlControl Is UserControl Then
                         ctrlControl.dispose()
                     End If
@@ -265,7 +270,8 @@ Public Class frmNotes
 
                 frmOutLookMainSimulator.txtSearch.Visible = True
 
-                For Each ctrlControl In frmOutLookMainSimulator.pnlListViewMessages.Controls
+                For i As Integer = frmOutLookMainSimulator.pnlListViewMessages.Controls.Count - 1 To 0 Step -1
+                    ctrlControl = frmOutLookMainSimulator.pnlListViewMessages.Controls(i)
                     If TypeOf ctrlControl Is TableLayoutPanel Then
                         If ctrlControl.Name = "tlpControls" Then
                             Dim objC As Object
@@ -283,7 +289,8 @@ Public Class frmNotes
 
                 Dim ctrlControl As Object
 
-                For Each ctrlControl In frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+                For i As Integer = frmOutLookMainSimulator_En.pnlListViewMessages.Controls.Count - 1 To 0 Step -1
+                    ctrlControl = frmOutLookMainSimulator_En.pnlListViewMessages.Controls(i)
                     If TypeOf ctrlControl Is UserControl Then
                         ctrlControl.dispose()
                     End If
@@ -291,7 +298,8 @@ Public Class frmNotes
 
                 frmOutLookMainSimulator_En.txtSearch.Visible = True
 
-                For Each ctrlControl In frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+                For i As Integer = frmOutLookMainSimulator_En.pnlListViewMessages.Controls.Count - 1 To 0 Step -1
+                    ctrlControl = frmOutLookMainSimulator_En.pnlListViewMessages.Controls(i)
                     If TypeOf ctrlControl Is TableLayoutPanel Then
                         If ctrlControl.Name = "tlpControls" Then
                             Dim objC As Object
