@@ -13,6 +13,7 @@ Partial Public Class frmOrganizeFavorits
             InternetDB.Procedurs.LoadPages(treeFavorites, tblPages)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Internet Explorer", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -152,6 +153,7 @@ Partial Public Class frmOrganizeFavorits
             Dim ID As Integer = node.Tag
             Dim name As String = node.Text
             frm.ShowDialog()
+            frm.Dispose()
 
             If intParentFolder <> -1 Then
 
