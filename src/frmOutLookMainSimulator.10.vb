@@ -38,7 +38,8 @@ Partial Public Class frmOutLookMainSimulator
             txtSearch.Visible = True
             ' Earlier task views are disposed before the new one is added and docked to fill the
             ' panel.
-            For Each control As Object In pnlListViewMessages.Controls
+            For index As Integer = pnlListViewMessages.Controls.Count - 1 To 0 Step -1
+                Dim control As Object = pnlListViewMessages.Controls(index)
                 If TypeOf (control) Is UserControl Then
                     control.dispose()
                 End If
@@ -56,7 +57,7 @@ Partial Public Class frmOutLookMainSimulator
         Try
 
             txtSearch.Visible = True
-            For Each control As Object In pnlListViewMessages.Controls
+            For Each control As Object In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                 If TypeOf (control) Is UserControl Then
                     control.dispose()
                 End If
@@ -96,7 +97,7 @@ Partial Public Class frmOutLookMainSimulator
                 LoadTasksList(False)
             End If
         Catch ex As Exception
-
+            objEx.DoMyExceptionEvent("25:" & ex.Message)
         End Try
     End Sub
 
@@ -161,7 +162,7 @@ Partial Public Class frmOutLookMainSimulator
                 End If
             End If
         Catch ex As Exception
-
+            objEx.DoMyExceptionEvent("26:" & ex.Message)
         End Try
     End Sub
 
