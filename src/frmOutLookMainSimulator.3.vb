@@ -131,6 +131,7 @@ Partial Public Class frmOutLookMainSimulator
         Catch ex As Exception
             objEx.DoMyExceptionEvent("3:" & ex.Message)
         End Try
+        Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
     Private Sub tabCtrlMainMenu_Selected(ByVal sender As Object, ByVal e As ComponentFactory.Krypton.Navigator.KryptonPageEventArgs) Handles tabCtrlMainMenu.Selected
@@ -188,6 +189,7 @@ Partial Public Class frmOutLookMainSimulator
                 End If
             End If
         Catch ex As Exception
+            objEx.DoMyExceptionEvent("13:" & ex.Message)
         End Try
     End Sub
 
@@ -213,6 +215,7 @@ Partial Public Class frmOutLookMainSimulator
                     ctrl = New Control()
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(ucInfo)
@@ -241,6 +244,7 @@ Partial Public Class frmOutLookMainSimulator
                     ctrl = New Control()
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(ucOpen)
@@ -258,6 +262,7 @@ Partial Public Class frmOutLookMainSimulator
             btnHelp.Checked = False
             My.Forms.frmOutlookOptions.ShowDialog()
         Catch ex As Exception
+            objEx.DoMyExceptionEvent("24:" & ex.Message)
         End Try
     End Sub
 
@@ -281,6 +286,7 @@ Partial Public Class frmOutLookMainSimulator
                     ctrl = New Control()
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(ucPrint)
