@@ -241,7 +241,7 @@ Partial Public Class frmOutLookMainSimulator
 
                         lstViewMessages.Items(i).SubItems.Add("" & tblMessages.Rows(i).Item(getColHeder(strClnName).Item(1)))
 
-                        Dim intColIndex As Integer
+                        Dim intColIndex As Integer = 0
 
                         ' A null or 0 follow-up is treated as 1. This changes only the in-memory
                         ' row, so the If chain below always has a value to compare.
@@ -292,7 +292,7 @@ Partial Public Class frmOutLookMainSimulator
                 lstViewMessages.Items(i).Tag = tblMessages.Rows(i).Item("msgID")
             Next
             If lstViewMessages.Items.Count > 0 Then
-                lstViewMessages.Items(0).Selected = True
+                lstViewMessages.Items(Math.Min(intSelectedItem, lstViewMessages.Items.Count - 1)).Selected = True
             End If
 
         Catch ex As Exception
