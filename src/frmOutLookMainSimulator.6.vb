@@ -28,7 +28,7 @@ Partial Public Class frmOutLookMainSimulator
         Try
             If bolActiveSelect = True Then
                 Dim strFolderName As String
-                If bolTreeViewMailFolders = True Then
+                If bolTreeViewMailFolders = True OrElse sender Is treeViewMailFolders Then
                     strFolderName = treeViewMailFolders.SelectedNode.Text
                 Else
                     strFolderName = treeViewMailFavs.SelectedNode.Text
@@ -102,7 +102,7 @@ Partial Public Class frmOutLookMainSimulator
             bolActiveSelect = False
 
             treeViewMailFolders.SelectedNode = tN
-            tN.Expand()
+            If tN IsNot Nothing Then tN.Expand()
 
             If (e.Data.GetDataPresent(DataFormats.StringFormat) And _
                 e.AllowedEffect = DragDropEffects.Move) Then
@@ -526,7 +526,7 @@ Partial Public Class frmOutLookMainSimulator
             ' open instance.
             frmOutLookMainSimulator.txtSearch.Visible = True
             ' Existing user controls are disposed before one new fill-docked control is added.
-            For Each ctrl As Object In frmOutLookMainSimulator.pnlListViewMessages.Controls
+            For Each ctrl As Object In New System.Collections.ArrayList(frmOutLookMainSimulator.pnlListViewMessages.Controls)
                 If TypeOf ctrl Is UserControl Then
                     ctrl.dispose()
                 End If
