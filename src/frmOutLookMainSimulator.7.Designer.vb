@@ -21,7 +21,7 @@ Partial Public Class frmOutLookMainSimulator
         resources.ApplyResources(Me.KryptonContextMenuItem4, "KryptonContextMenuItem4")
         Me.ofdFile1.DefaultExt = "*.docx"
         resources.ApplyResources(Me.ofdFile1, "ofdFile1")
-        Me.svdFile1.DefaultExt = "*.docx"
+        Me.svdFile1.DefaultExt = "docx"
         resources.ApplyResources(Me.svdFile1, "svdFile1")
         Me.KryptonContextMenuMonthCalendar1.SelectionEnd = New Date(2012, 2, 7, 0, 0, 0, 0)
         Me.KryptonContextMenuMonthCalendar1.SelectionStart = New Date(2012, 2, 7, 0, 0, 0, 0)
