@@ -109,7 +109,7 @@ Partial Public Class frmOutLookMainSimulator
             bolGetAllContact = False
             ' Controls left from the previous view are disposed before the contact detail control
             ' is added.
-            For Each itm In pnlListViewMessages.Controls
+            For Each itm In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                 If TypeOf itm Is UserControl Then
                     itm.dispose()
                 End If
@@ -301,7 +301,7 @@ Partial Public Class frmOutLookMainSimulator
         tlpMessageMain.Visible = True
 
         kryptonNavigatorMain.SelectedPage = KryptonPageNavigationOptions
-        For Each itm In pnlListViewMessages.Controls
+        For Each itm In New System.Collections.ArrayList(pnlListViewMessages.Controls)
             If TypeOf itm Is UserControl Then
                 itm.dispose()
             End If
@@ -347,8 +347,8 @@ Partial Public Class frmOutLookMainSimulator
                 SplitContainerToolsInboxMessage.Panel1Collapsed = False
                 ' show notes
                 DeleteUserControlHomeNoteDetailButtons()
-                ' With no options table the view stays -1 and icons are shown. Any stored value
-                ' other than 0 or 1 loads the date-ordered list.
+                ' With no options table the view is -1, icons are shown and the icons item is
+                ' marked. Any stored value other than 0 or 1 loads the date-ordered list.
                 Dim dtGeneralOption As DataTable = OutlookDB.getGeneralOptions(0)
                 Dim Notes_View As Integer = -1
                 If dtGeneralOption IsNot Nothing Then
@@ -365,6 +365,7 @@ Partial Public Class frmOutLookMainSimulator
                     End If
                 Else
                     LoadNotesIcons(True)
+                    Notes_View = 0
                 End If
 
                 For I As Integer = 0 To lstNoteCurrentView.Items.Count - 1
@@ -460,9 +461,9 @@ Partial Public Class frmOutLookMainSimulator
             Dim tlpRowCount As Integer = dtNotes.Rows.Count
             Dim tlpRowIndex As Integer = 0
             Dim tlpColumnIndex As Integer = 0
-            ' The row count is half the number of notes, rounded up. For example, 5 notes give 3
-            ' rows in a 5-column grid.
-            tlpRowCount = (Math.Ceiling(rowsNumber / 2))
+            ' Rows for five cards each, rounded up. For example, 7 notes give 2 rows in a
+            ' 5-column grid.
+            tlpRowCount = (Math.Ceiling(rowsNumber / 5))
             tblControls.ColumnCount = 5
             tblControls.RowCount = tlpRowCount
             tblControls.Dock = DockStyle.Fill
@@ -505,12 +506,12 @@ Partial Public Class frmOutLookMainSimulator
 
             ' The first pass disposes user controls placed directly on the panel. The second pass
             ' disposes the note tiles inside the "tlpControls" grid and then the grid itself.
-            For Each itm In pnlListViewMessages.Controls
+            For Each itm In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                 If TypeOf itm Is UserControl Then
                     itm.dispose()
                 End If
             Next
-            For Each itm In pnlListViewMessages.Controls
+            For Each itm In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                 If TypeOf itm Is TableLayoutPanel Then
                     If itm.Name = "tlpControls" Then
                         For Each item In itm.Controls
@@ -534,7 +535,7 @@ Partial Public Class frmOutLookMainSimulator
 
             txtSearch.Visible = True
 
-            For Each itm In pnlListViewMessages.Controls
+            For Each itm In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                 If TypeOf itm Is UserControl Then
                     itm.dispose()
                 End If
