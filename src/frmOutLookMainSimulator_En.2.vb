@@ -135,7 +135,7 @@ Partial Public Class frmOutLookMainSimulator_En
 
     ''' <summary>
     ''' Returning True marks the key as handled, which is how Alt+F4 is stopped from closing the
-    ''' form. Any other key returns False, and base processing is never called here. If showing the
+    ''' form. Any other key returns the result of base processing. If showing the
     ''' warning throws, bMsg stays False.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
@@ -149,6 +149,8 @@ Partial Public Class frmOutLookMainSimulator_En
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(35, EVVENIXLanguage.[Nothing]).Replace("###", ControlChars.Cr), "Microsoft Outlook 2013", MessageBoxIcon.None, MessageBoxIcon.Exclamation, False)
                 bMsg = True
                 Return bMsg
+            Else
+                bMsg = MyBase.ProcessCmdKey(msg, keyData)
             End If
         Catch ex As Exception
             objEx.DoMyExceptionEvent("3:" & ex.Message)
