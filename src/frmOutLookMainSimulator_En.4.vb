@@ -264,6 +264,7 @@ Partial Public Class frmOutLookMainSimulator_En
                         End If
                         ' Images for follow-up states: Clear gives 3, Today, WithoutDate and
                         ' Special give 6, Tomorrow gives 7, and ThisWeek and NextWeek give 8.
+                        itemRow = 0
                         If tbl.Rows(i).Item("msgfollowup_ID") = FollowUpMessage.FollowUpClear Then
                             itemRow = 3
                         ElseIf tbl.Rows(i).Item("msgfollowup_ID") = FollowUpMessage.FollowUpToday Then
@@ -292,7 +293,7 @@ Partial Public Class frmOutLookMainSimulator_En
                 lstViewMessages.Items(i).Tag = tbl.Rows(i).Item("msgID")
             Next i
             If lstViewMessages.Items.Count > 0 Then
-                lstViewMessages.Items.Item(0).Selected = True
+                lstViewMessages.Items.Item(Math.Min(intSelectedItem, lstViewMessages.Items.Count - 1)).Selected = True
             End If
         Catch ex As Exception
             objEx.DoMyExceptionEvent("21:" + ex.Message)
