@@ -71,15 +71,16 @@ Partial Public Class frmOutLookMainSimulator_En
     End Sub
 
     ''' <summary>
-    ''' This mirrors AfterSelect but takes the name from the favourites tree until
-    ''' bolTreeViewMailFolders is set. This handler sets it True and never clears it.
+    ''' This mirrors AfterSelect. A click on this tree takes the name from it; otherwise the name
+    ''' comes from the favourites tree until bolTreeViewMailFolders is set. This handler sets it
+    ''' True and never clears it.
     ''' </summary>
     Private Sub treeViewMailFolders_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles treeViewMailFolders.Click
         txtFolderName.Visible = False
         Try
             If bolActiveSelect Then
                 Dim strFolderName As String
-                If bolTreeViewMailFolders Then
+                If bolTreeViewMailFolders OrElse sender Is treeViewMailFolders Then
                     strFolderName = treeViewMailFolders.SelectedNode.Text
                 Else
                     strFolderName = treeViewMailFavs.SelectedNode.Text
@@ -138,10 +139,12 @@ Partial Public Class frmOutLookMainSimulator_En
 
             ' Disable AfterSelect Event
             bolActiveSelect = False
-            ' Select the node to be present to the client
-            treeViewMailFolders.SelectedNode = objNode
-            ' Expand the node
-            objNode.Expand()
+            If objNode IsNot Nothing Then
+                ' Select the node to be present to the client
+                treeViewMailFolders.SelectedNode = objNode
+                ' Expand the node
+                objNode.Expand()
+            End If
 
             ' If the dragged data is text and a move is allowed, the mousepointer is shown as a Move.
             If e.Data.GetDataPresent(DataFormats.StringFormat) And e.AllowedEffect = DragDropEffects.Move Then
@@ -595,7 +598,7 @@ Partial Public Class frmOutLookMainSimulator_En
             ' panel is in place.
             My.Forms.frmOutLookMainSimulator_En.bolSearhFolders = False
             My.Forms.frmOutLookMainSimulator_En.txtSearch.Visible = True
-            For Each ctl As Object In My.Forms.frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+            For Each ctl As Object In New System.Collections.ArrayList(My.Forms.frmOutLookMainSimulator_En.pnlListViewMessages.Controls)
                 If TypeOf ctl Is UserControl Then
                     ctl.dispose()
                 End If
