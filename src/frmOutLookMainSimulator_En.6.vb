@@ -145,10 +145,9 @@ Partial Public Class frmOutLookMainSimulator_En
 
             strMsg = "When you unblock this message the program will return it to the Inbox"
             If EVVENIXMessage.Show(strMsg, MessageBoxButtons.YesNo, MessageBoxIcon.Question, FormStartPosition.CenterParent, False) = DialogResult.Yes Then
-                ' Folder 4 is the Inbox named in the prompt. intMessageFolder is changed too, not
-                ' only the message's folder.
-                intMessageFolder = 4
-                OutlookDB.ChangeMsgFolder(intMessageFolder, MessageID)
+                ' Folder 4 is the Inbox named in the prompt. Only the message's folder changes;
+                ' intMessageFolder stays on the folder being shown.
+                OutlookDB.ChangeMsgFolder(4, MessageID)
                 ' Only the selected row leaves the list. Other messages from the same sender stay
                 ' in folder 9.
                 lstViewMessages.Items.RemoveAt(lstViewMessages.SelectedIndices(0))
@@ -219,12 +218,13 @@ Partial Public Class frmOutLookMainSimulator_En
                 Dim nodeSelected As New TreeNode
                 intNodeID = CInt(trContactsFolders.SelectedNode.Tag)
                 nodeSelected = trContactsFolders.SelectedNode
-                frmFolder.cmbFolderContentsType.SelectedIndex = 3
+                frmFolder.cmbFolderContentsType.SelectedIndex = 0
                 frmFolder.ShowDialog()
-                LoadFolders(True)
+                LoadContactsFolders()
 
                 trContactsFolders.SelectedNode = nodeSelected
-                FillMessages(intNodeID, 0)
+                trContactsFolders.ExpandAll()
+                fillAddresses()
             End If
         Catch ex As Exception
             objEx.DoMyExceptionEvent("48:" & ex.Message)
@@ -322,6 +322,7 @@ Partial Public Class frmOutLookMainSimulator_En
                     tsMailDeleteFolder.Visible = False
                     tsMailMoveFolder.Visible = False
                     tsMailNewFolder.Visible = True
+                    tsMailNewFolder.Enabled = True
                     tsMailEmptyItems.Visible = False
                 ElseIf (WhoIsFocused.Tag = 12) Then ' RSS Feeds root folder
                     tsMailRenameFolder.Visible = False
