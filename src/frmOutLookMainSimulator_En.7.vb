@@ -309,7 +309,7 @@ Partial Public Class frmOutLookMainSimulator_En
                 frmCreateNewContactGroupSimulator_En.intParentNode = 2
             End If
 
-            frmCreateNewContactGroupSimulator_En.Show()
+            frmCreateNewContactGroupSimulator_En.ShowDialog()
             LoadContactsFolders()
         Catch ex As Exception
             objEx.DoMyExceptionEvent("74:" & ex.Message)
@@ -386,7 +386,7 @@ Partial Public Class frmOutLookMainSimulator_En
             ' Any earlier user control view in the panel is disposed first, so the new calendar is
             ' the only one filling it. The message ListView is not a UserControl and stays in
             ' place.
-            For Each ctrl In frmOutLookMainSimulator_En.pnlListViewMessages.Controls
+            For Each ctrl In New System.Collections.ArrayList(frmOutLookMainSimulator_En.pnlListViewMessages.Controls)
                 If TypeOf (ctrl) Is UserControl Then
                     ctrl.dispose()
                 End If
@@ -440,7 +440,7 @@ Partial Public Class frmOutLookMainSimulator_En
                     Dim nxP As New TreeNode
                     ' The parent must already be in the tree, so getFolders must list parents
                     ' before their children. If not, getParentNode returns Nothing, the exception
-                    ' is swallowed and the tree stays partly built.
+                    ' is reported and the tree stays partly built.
                     nxP = getParentNode(_dt.Rows(i).Item("fld_parent_id"))
                     Dim nxC As TreeNode
                     nxC = nxP.Nodes.Add(_dt.Rows(i).Item("fld_name"))
@@ -453,7 +453,7 @@ Partial Public Class frmOutLookMainSimulator_En
                 trContactsFolders.ExpandAll()
             End If
         Catch ex As Exception
-
+            objEx.DoMyExceptionEvent(ex.Message)
         End Try
     End Sub
 
