@@ -39,9 +39,9 @@ Partial Public Class frmOutLookMainSimulator_En
 
             dtNoteCount = dtNote.Rows.Count
             intNumberOfRows = 0
-            ' "/" is floating division, so 5 notes give Ceiling(2.5) = 3 rows, and 0 notes give 0
-            ' rows.
-            intNumberOfRows = Math.Ceiling(dtNoteCount / 2)
+            ' Rows for five cards each. "/" is floating division, so 7 notes give Ceiling(1.4) = 2
+            ' rows, and 0 notes give 0 rows.
+            intNumberOfRows = Math.Ceiling(dtNoteCount / 5)
             tlpNoteControls.ColumnCount = 5
             tlpNoteControls.RowCount = intNumberOfRows
             tlpNoteControls.Dock = DockStyle.Fill
@@ -79,22 +79,22 @@ Partial Public Class frmOutLookMainSimulator_En
 
             Next
         Catch ex As Exception
-            ' The number before the colon tells which handler raised the report (1, 3, 38, 42, 48
-            ' in this file).
+            ' The number before the colon tells which handler raised the report (1, 3, 38, 42, 48,
+            ' 75, 76 in this file).
             objEx.DoMyExceptionEvent("3:" & ex.Message)
         End Try
     End Sub
     Private Sub DeleteUserControlHomeNoteDetailButtons()
         Try
             txtSearch.Visible = True
-            For Each ctrActions As Object In pnlListViewMessages.Controls
+            For Each ctrActions As Object In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                 If TypeOf (ctrActions) Is UserControl Then
                     ctrActions.dispose()
                 End If
             Next
             ' The first pass removes user controls docked straight on the panel. This pass removes
             ' the note buttons inside the "tlpControls" table and then the table itself.
-            For Each ctrActions As Object In pnlListViewMessages.Controls
+            For Each ctrActions As Object In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                 If TypeOf (ctrActions) Is TableLayoutPanel Then
                     If ctrActions.Name = "tlpControls" Then
                         For Each ctrHomeAction As Object In ctrActions.Controls
@@ -114,7 +114,7 @@ Partial Public Class frmOutLookMainSimulator_En
             txtSearch.Visible = True
             ' Existing user controls are disposed first, so the new Fill-docked view is the only
             ' one on the panel.
-            For Each ctrActions As Object In pnlListViewMessages.Controls
+            For Each ctrActions As Object In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                 If TypeOf (ctrActions) Is UserControl Then
                     ctrActions.dispose()
                 End If
@@ -138,7 +138,7 @@ Partial Public Class frmOutLookMainSimulator_En
     Public Sub LoadTasksList(ByVal Ordered As Boolean)
         Try
             txtSearch.Visible = True
-            For Each ctrActions As Object In pnlListViewMessages.Controls
+            For Each ctrActions As Object In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                 If TypeOf (ctrActions) Is UserControl Then
                     ctrActions.dispose()
                 End If
@@ -153,7 +153,7 @@ Partial Public Class frmOutLookMainSimulator_En
     Public Sub LoadTasksListSimple(ByVal Ordered As Boolean)
         Try
             txtSearch.Visible = True
-            For Each ctrActions As Object In pnlListViewMessages.Controls
+            For Each ctrActions As Object In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                 If TypeOf (ctrActions) Is UserControl Then
                     ctrActions.dispose()
                 End If
@@ -193,6 +193,7 @@ Partial Public Class frmOutLookMainSimulator_En
             End If
 
         Catch ex As Exception
+            objEx.DoMyExceptionEvent("75:" & ex.Message)
         End Try
     End Sub
     Private Sub ListViewTasks_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ListViewTasks.SelectedIndexChanged
@@ -250,6 +251,7 @@ Partial Public Class frmOutLookMainSimulator_En
                 End If
             End If
         Catch ex As Exception
+            objEx.DoMyExceptionEvent("76:" & ex.Message)
         End Try
     End Sub
     Private Sub cmsHomeTransferRules_Click(sender As System.Object, e As System.EventArgs) Handles cmsHomeTransferRules.Click
