@@ -46,7 +46,7 @@ Public Class frmOutlookSearchFolder
 
             Me.Close()
         Catch exp As Exception
-
+            MsgBox(exp.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
