@@ -97,7 +97,7 @@ Partial Public Class frmProperties
         End If
     End Sub
     Function IsValidEamil(ByVal strEmail As String) As Boolean
-        Return Regex.IsMatch(strEmail, "\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*")
+        Return Regex.IsMatch(strEmail, "^\w+([-+.]\w+)*@\w+([-.]\w+)*\.\w+([-.]\w+)*$")
 
     End Function
     Private Sub txtEmailAddress_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtEmailAddress.Leave
@@ -170,8 +170,8 @@ Partial Public Class frmProperties
         AddNetmeetingList(txtNCServer.Text, comNCAddress.Text)
     End Sub
     Private Sub btnNRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNRemove.Click
-        ' Assumes a row is selected; SelectedItems(0) throws when nothing is selected.
-        lstvNserverAddress.Items.Remove(lstvNserverAddress.SelectedItems(0))
+        ' Removes the selected row, if any.
+        If lstvNserverAddress.SelectedItems.Count > 0 Then lstvNserverAddress.Items.Remove(lstvNserverAddress.SelectedItems(0))
         If lstvNserverAddress.Items.Count = 0 Then
             btnNRemove.Enabled = False
             btnNEdit.Enabled = False
@@ -185,7 +185,7 @@ Partial Public Class frmProperties
     Private Sub btnDImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDImport.Click
         Dim oFileDialag As New System.Windows.Forms.OpenFileDialog
         oFileDialag.Title = "This Dialog is to open specifc file"
-        oFileDialag.Filter = "Digital ID files(*.p7c,*.p7b,*.cer)|(*.p7c)(*.p7b)(*.cer)|All Files(*.*)|*.*"
+        oFileDialag.Filter = "Digital ID files(*.p7c,*.p7b,*.cer)|*.p7c;*.p7b;*.cer|All Files(*.*)|*.*"
         Dim DifileResult As System.Windows.Forms.DialogResult = oFileDialag.ShowDialog
         If DifileResult = Windows.Forms.DialogResult.OK Then
 
@@ -199,8 +199,8 @@ Partial Public Class frmProperties
             MessageBox.Show(objGlobalKeys.GetKey(31, EVVENIXLanguage.Nothing).Replace("###", vbCr), "Properties", _
                           MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
-            strCity = txtCity.Text.Trim
-            strStreet = txtStreet.Text.Trim
+            strCity = strCity.Trim
+            strStreet = strStreet.Trim
             ' Spaces become "+" for the query string, so "Main St" is sent as "Main+St".
             strCity = strCity.Replace(" ", "+")
             strStreet = strStreet.Replace(" ", "+")
@@ -461,8 +461,8 @@ Partial Public Class frmProperties
             ' The suffix appended here is stripped again by getFieldsText, btnSetAsDefault and
             ' BeforeLabelEdit. All four must use the identical string.
             lstEmails.Items.Item(lstItem.Index).Text = lstEmails.Items.Item(lstItem.Index).Text & " (Default E-Mail)"
-            ' The default is tracked by list index, so removing items above it shifts which item
-            ' getFieldsText treats as default.
+            ' The default is tracked by list index, which btnRemove adjusts when items above it
+            ' are removed.
             intDefaultEmailIndex = lstItem.Index
         End If
         lstEmails.Columns.Item(0).Width = 350
@@ -485,11 +485,11 @@ Partial Public Class frmProperties
             txtFirst.SelectAll()
             txtFirst.Focus()
         ElseIf tabProperaties.TabPages.Item(tabProperaties.SelectedIndex) Is pagBusiness Then
-            txtStreet.SelectAll()
-            txtStreet.Focus()
-        ElseIf tabProperaties.TabPages.Item(tabProperaties.SelectedIndex) Is pagHome Then
             txtBCompany.SelectAll()
             txtBCompany.Focus()
+        ElseIf tabProperaties.TabPages.Item(tabProperaties.SelectedIndex) Is pagHome Then
+            txtStreet.SelectAll()
+            txtStreet.Focus()
         ElseIf tabProperaties.TabPages.Item(tabProperaties.SelectedIndex) Is pagPersonal Then
             txtSpouse.SelectAll()
             txtSpouse.Focus()
@@ -511,6 +511,7 @@ Partial Public Class frmProperties
         For i = (lstEmails.Items.Count - 1) To 0 Step -1
             If lstEmails.Items.Item(i).Selected = True Then
                 lstEmails.Items.Remove(lstEmails.Items.Item(i))
+                If i < intDefaultEmailIndex Then intDefaultEmailIndex -= 1
             End If
         Next i
     End Sub
@@ -526,9 +527,10 @@ Partial Public Class frmProperties
         ' Acts only when exactly one address is selected and it is not the first in the list.
         If Not lstEmails.SelectedItems.Count <> 1 Then
             If lstEmails.SelectedIndices.Item(0) <> 0 Then
-                lstEmails.Items.Item(lstEmails.SelectedIndices.Item(0)).Text = _
-                   lstEmails.Items.Item(lstEmails.SelectedIndices.Item(0)).Text.Replace(" (Default E-Mail)", "")
-                lstEmails.Items.Item(lstEmails.SelectedIndices.Item(0)).Font = NFont
+                For Each itm As ListViewItem In lstEmails.Items
+                    itm.Text = itm.Text.Replace(" (Default E-Mail)", "")
+                    itm.Font = NFont
+                Next
                 If lstEmails.SelectedIndices.Count = 1 Then
                     Dim str As String = lstEmails.Items.Item(lstEmails.SelectedIndices.Item(0)).Text
                     lstEmails.Items.Item(lstEmails.SelectedIndices.Item(0)).Text = str & " (Default E-Mail)"
@@ -542,9 +544,9 @@ Partial Public Class frmProperties
     Private Sub btnDRemov_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDRemov.Click
         Dim i As Integer
         ' Backwards for the same reason: removals only shift rows already checked.
-        For i = (lstvNserverAddress.Items.Count - 1) To 0 Step -1
-            If lstvNserverAddress.Items.Item(i).Selected = True Then
-                lstvNserverAddress.Items.Remove(lstvNserverAddress.Items.Item(i))
+        For i = (lstDDigitalIDs.Items.Count - 1) To 0 Step -1
+            If lstDDigitalIDs.SelectedIndices.Contains(i) Then
+                lstDDigitalIDs.Items.RemoveAt(i)
             End If
         Next
     End Sub
@@ -558,7 +560,7 @@ Partial Public Class frmProperties
         If lstEmails.Items.Item(e.Item).Text.EndsWith(" (Default E-Mail)") Then
             lstEmails.Items.Item(e.Item).Text = Trim(Replace(lstEmails.Items.Item(e.Item).Text, " (Default E-Mail)", ""))
             lstEmails.Items.Item(e.Item).Font = NFont
-            e.CancelEdit = True
+            e.CancelEdit = False
             Call lstEmails_BeforeLabelEdit(sender, e)
         End If
     End Sub
@@ -566,24 +568,24 @@ Partial Public Class frmProperties
                                                       Handles _
         lstEmails.AfterLabelEdit
 
-        ' SetFieldsText appends to every list without clearing it first, so all lists are emptied
-        ' here before the stored contact is reloaded. For a new contact (ID 0) the lists are left
-        ' empty.
-        lstEmails.Items.Clear()
-        lstChildren.Items.Clear()
-        comNCAddress.Items.Clear()
-        lstvNserverAddress.Items.Clear()
-        comDEmailAdd.Items.Clear()
-        lstDDigitalIDs.Items.Clear()
-        If intContactID = 0 Then Exit Sub
-        Dim Contact As New OutlookContacts()
-        OutlookDB.GetContact(intContactID, Contact)
-        SetFieldsText(Contact)
+        ' The default address had its suffix and bold font removed for editing, so they are
+        ' put back once the edit ends.
+        If e.Item = intDefaultEmailIndex Then
+            Dim strLabel As String = lstEmails.Items.Item(e.Item).Text
+            If e.Label IsNot Nothing Then strLabel = e.Label
+            e.CancelEdit = True
+            lstEmails.Items.Item(e.Item).Text = strLabel & " (Default E-Mail)"
+            lstEmails.Items.Item(e.Item).Font = New Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Bold, GraphicsUnit.Point)
+        End If
     End Sub
 
     Private Sub btnSHgo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSHgo.Click
         If txtS_PersonalWP.Text = "" Then Exit Sub
-        Call System.Diagnostics.Process.Start("http://" & txtS_PersonalWP.Text)
+        If txtS_PersonalWP.Text.StartsWith("http://") Then
+            Call System.Diagnostics.Process.Start(txtS_PersonalWP.Text)
+        Else
+            Call System.Diagnostics.Process.Start("http://" & txtS_PersonalWP.Text)
+        End If
     End Sub
 
     Private Sub btnSBgo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSBgo.Click
