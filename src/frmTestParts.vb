@@ -98,13 +98,13 @@ Public Class frmTestParts
         For Each row As DataRow In dtExams.Select("texi_id = 0 or texi_id = 4 or texi_id = 12 ")
             dtExams.Rows.Remove(row)
         Next
-        Me.ddlExams.DataSource = dtExams
         If frmLogin.objLanguage = EVVENIXLanguage.English Then
             Me.ddlExams.DisplayMember = "texi_nameAR"
         Else
             ddlExams.DisplayMember = "texi_nameEN"
         End If
         Me.ddlExams.ValueMember = "texi_id"
+        Me.ddlExams.DataSource = dtExams
 
     End Sub
 
