@@ -460,10 +460,10 @@ Public Class frmTypingExam
                     ' entry "وكتب", which matches the original where the letter is attached.
                     If objWordDocument.Words.Item(i).Text.Trim = "و" Then
 
-                        If objWordDocument.Words.Item(i).Text.Contains("أ") Or _
-                        objWordDocument.Words.Item(i).Text.Contains("إ") Or _
-                        objWordDocument.Words.Item(i).Text.Contains("آ") Then
-                            strWord = objWordDocument.Words.Item(objWordDocument.Words(i).Text.Trim.ToLower & objWordDocument.Words(i + 1).Text.Trim.ToLower).Text
+                        If objWordDocument.Words.Item(i + 1).Text.Contains("أ") Or _
+                        objWordDocument.Words.Item(i + 1).Text.Contains("إ") Or _
+                        objWordDocument.Words.Item(i + 1).Text.Contains("آ") Then
+                            strWord = objWordDocument.Words(i).Text.Trim.ToLower & objWordDocument.Words(i + 1).Text.Trim.ToLower
                             strWord = strWord.Replace("أ", "ا")
                             strWord = strWord.Replace("إ", "ا")
                             strWord = strWord.Replace("آ", "ا")
@@ -600,9 +600,9 @@ Public Class frmTypingExam
                                             intWrongWord += 1
                                         End If
 
-                                        ' This reads the original word after f, so it expects f to
-                                        ' be before the last original word.
-                                        If arrTypedFileWords(t).ToString.Trim.ToLower.EndsWith(arrFileWords(f + 1).ToString.Trim.ToLower) Then
+                                        ' This reads the original word after f, when f is before
+                                        ' the last original word.
+                                        If f + 1 < arrFileWords.Count AndAlso arrTypedFileWords(t).ToString.Trim.ToLower.EndsWith(arrFileWords(f + 1).ToString.Trim.ToLower) Then
                                             '* If 1 Of The Following (3) Condetions Is Correct [FALSE Condetion Not Include],
                                             '* Then, Count It Correct,
                                             strCheckCurrent = arrFileWords(f + 1).ToString.Trim.ToLower
@@ -842,11 +842,11 @@ Public Class frmTypingExam
                             If arrFileWordsClone(0, i) = arrTypedFileWordsClone(0, j) Then
                                 If arrFileWordsClone(1, i) = arrTypedFileWordsClone(1, j) Then
                                     intCorrectWord += arrFileWordsClone(1, i)
-                                ElseIf arrFileWordsClone(1, i) < arrTypedFileWordsClone(1, j) Then
+                                ElseIf CInt(arrFileWordsClone(1, i)) < CInt(arrTypedFileWordsClone(1, j)) Then
                                     intCorrectWord += arrFileWordsClone(1, i)
                                     intWrongWord += arrTypedFileWordsClone(1, j) - arrFileWordsClone(1, i)
                                     arrWrongWord.Add(arrTypedFileWordsClone(0, j).ToString.Trim)
-                                ElseIf arrFileWordsClone(1, i) > arrTypedFileWordsClone(1, j) Then
+                                ElseIf CInt(arrFileWordsClone(1, i)) > CInt(arrTypedFileWordsClone(1, j)) Then
                                     intCorrectWord += arrTypedFileWordsClone(1, j)
                                 End If
 
@@ -866,9 +866,9 @@ Public Class frmTypingExam
                             If arrTypedFileWordsClone(0, i) = arrFileWordsClone(0, j) Then
                                 If arrTypedFileWordsClone(1, i) = arrFileWordsClone(1, j) Then
                                     intCorrectWord += arrFileWordsClone(1, j)
-                                ElseIf arrTypedFileWordsClone(1, i) < arrFileWordsClone(1, j) Then
+                                ElseIf CInt(arrTypedFileWordsClone(1, i)) < CInt(arrFileWordsClone(1, j)) Then
                                     intCorrectWord += arrTypedFileWordsClone(1, i)
-                                ElseIf arrTypedFileWordsClone(1, i) > arrFileWordsClone(1, j) Then
+                                ElseIf CInt(arrTypedFileWordsClone(1, i)) > CInt(arrFileWordsClone(1, j)) Then
                                     intCorrectWord += arrFileWordsClone(1, j)
                                     intWrongWord += arrTypedFileWordsClone(1, i) - arrFileWordsClone(1, j)
                                     arrWrongWord.Add(arrTypedFileWordsClone(0, i).ToString.Trim)
@@ -921,7 +921,7 @@ Public Class frmTypingExam
         Dim tblFiles As DataTable = objSDF.GetPartFilesByPartID(intPartID)
 
         Dim objCompressor As New TextCompressor()
-        Dim strPath1 As String
+        Dim strPath1 As String = "C:\EVVENIX"
 
         Dim bolContinue As Boolean = True
 
