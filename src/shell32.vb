@@ -22,6 +22,11 @@ Public Class Shell32
 
     End Function
 
+    <DllImport("User32.dll")> _
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+
+    End Function
+
     ' <summary>
     '/ Struct used by SHGetFileInfo function
     '/ </summary>
@@ -66,9 +71,12 @@ Public Class Shell32
             ' Without the Windows shell (Mono) the file type has a blank placeholder icon.
             Return System.Drawing.Icon.FromHandle(New System.Drawing.Bitmap(16, 16).GetHicon())
         End Try
-        ' The Icon wraps the native handle without owning it; disposing the Icon does not destroy
-        ' that handle.
-        noIcon = System.Drawing.Icon.FromHandle(fi.hIcon)
+        ' An Icon from FromHandle does not own the native handle, so a copy is returned and the
+        ' native handle is destroyed here.
+        Dim tmpIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(fi.hIcon)
+        noIcon = CType(tmpIcon.Clone(), System.Drawing.Icon)
+        tmpIcon.Dispose()
+        DestroyIcon(fi.hIcon)
         Return noIcon
     End Function 'GetIcon
 End Class
