@@ -332,6 +332,22 @@ Public Class OutlookArabicTests
         Assert.Equal(1, DBClass.ExecuteSelect("select * from ContactGroups where grp_name = ?", strGlobalOutlookDNS, "فريق المراجعة").Rows.Count)
     End Sub
 
+    <Fact>
+    Public Sub EditGroup_MembersRemovedInTwoClicksAllLeaveTheGroup()
+        Main()
+        strEntryCase = "EditContactGroup"
+        intContactID = -1
+        Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator
+        frmGroup.Show()
+        ' The group's two members, removed one at a time.
+        For intClick As Integer = 1 To 2
+            frmGroup.lstViewMembers.Items(0).Selected = True
+            Press(frmGroup, "btnRemoveMember")
+        Next
+        Press(frmGroup, "btnSaveAndClose")
+        Assert.Equal(0, DBClass.ExecuteSelect("select * from Contacts where cnt_grp_id = 1", strGlobalOutlookDNS).Rows.Count)
+    End Sub
+
     ''' <summary>The names on the cards that the People module shows.</summary>
     Private Shared Function Cards(frm As frmOutLookMainSimulator) As List(Of String)
         Application.DoEvents()
