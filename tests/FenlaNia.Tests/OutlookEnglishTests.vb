@@ -187,6 +187,26 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub NewContact_SaveAndNewStartsTheNextContactWithoutTheEmail()
+        StartOutlook()
+        Dim frm = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactsSimulator_En
+        frm.Show()
+        frm.txtAllName.Text = "Omar Saleh"
+        Raise(frm.txtAllName, "OnLostFocus")
+        frm.txtEmailAddress.Text = "omar@solneren.com"
+        Raise(frm.txtEmailAddress, "OnLostFocus")
+        frm.btnSaveAndNew.PerformClick()
+        ' The next contact, with no email of its own.
+        frm.txtAllName.Text = "Sara Nabil"
+        Raise(frm.txtAllName, "OnLostFocus")
+        frm.btnSaveAndClose.PerformClick()
+        Dim row = OutlookDB.GetAllContacts().Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("cnt_FirstName")) = "Sara")
+        Dim objContact As New OutlookContacts
+        OutlookDB.GetEmails(CInt(row("cnt_id")), objContact)
+        Assert.Empty(objContact.EmailAddress)
+    End Sub
+
+    <Fact>
     Public Sub People_ShowsTheCardsAgainAfterMail()
         Dim frm = StartOutlook()
         ' People, Mail, People: the second visit lists the contacts again.
