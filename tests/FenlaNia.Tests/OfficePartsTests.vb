@@ -142,6 +142,13 @@ Public Class OfficePartsTests
             End Sub)
         objPart.CorrectPart(104)
         AssertGraded(100, 1297, 1303, True)
+
+        ' Saved as the slide show, its first slide's box "Rectangle 17" made anew under another
+        ' name: the presentation is still found by its name.
+        objPart = StartPart(New Part_107, 107)
+        EditFile("Nordelor Obvedor Intellectual Proprty.pptx", "intellectual property.ppsx", Sub(xroot) xroot.Element("slide").Elements("shape").First(Function(x) x.Attribute("name").Value = "Rectangle 17").SetAttributeValue("name", "TextBox 5"))
+        objPart.CorrectPart(107)
+        AssertPassedOnly(1330)
     End Sub
 
     <Fact>
@@ -161,6 +168,12 @@ Public Class OfficePartsTests
         Next
         objPart.CorrectPart(94)
         AssertGraded(100, 1173, 1183, True)
+
+        ' The Arabic part, with a fifth field after the four asked for: the four are still graded.
+        objPart = StartPart(New Part_27, 27)
+        Assert.True(TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery("create table [المواد المطروحة] ([رقم المادة] SHORT primary key, [اسم المادة] TEXT(55), [حقل المادة] MEMO, [تم التأكيد] YESNO, [ملاحظات] TEXT(20))", strProvider & strDBPath.Replace("\", "/")))
+        objPart.CorrectPart(27)
+        AssertPassedOnly(284, 285, 286, 287)
     End Sub
 
     <Fact>
