@@ -159,6 +159,16 @@ Public Class OutlookArabicTests
     End Sub
 
     <Fact>
+    Public Sub DragOverEmptyTreeSpace_TheNextChosenFolderIsStillListed()
+        Dim frm = Main()
+        Dim args As New DragEventArgs(New DataObject(DataFormats.StringFormat, "31;"), 0, -5000, -5000, DragDropEffects.Move, DragDropEffects.None)
+        GetType(Control).GetMethod("OnDragOver", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm.treeViewMailFolders, {args})
+        frm.treeViewMailFolders.SelectedNode = FindNode(frm.treeViewMailFolders.Nodes, Function(n) CInt(n.Tag) = 6)
+        Assert.Equal(6, mdlVariables.intMessageFolder)
+        Assert.Equal(1, frm.lstViewMessages.Items.Count)
+    End Sub
+
+    <Fact>
     Public Sub BlockSender_MovesEveryMessageOfTheSenderToJunk()
         Dim frm = Main()
         SelectMessage(frm, "موعد الدورة")
