@@ -299,17 +299,18 @@ Public Class OutlookEnglishTests
         Dim frm = StartOutlook()
         strEntryCase = ""
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        AnswerNext(Of frmCreateNewContactGroupSimulator_En)(Sub(frmGroup)
+                                                              frmGroup.txtGroupName.Text = "Course team"
+                                                              ' In the address book: Hala (contact 32), Members ->, OK.
+                                                              AnswerNext(Of frmAddressBook)(Sub(book)
+                                                                                                book.lstContacts.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.Tag) = 32).Selected = True
+                                                                                                book.btnMembers.PerformClick()
+                                                                                                book.btnOk.PerformClick()
+                                                                                            End Sub)
+                                                              frmGroup.tsAddressBook.PerformClick()
+                                                              frmGroup.btnSaveAndClose.PerformClick()
+                                                          End Sub)
         Click(frm, "_btnHomeContactNewGroup")
-        Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
-        frmGroup.txtGroupName.Text = "Course team"
-        ' In the address book: Hala (contact 32), Members ->, OK.
-        AnswerNext(Of frmAddressBook)(Sub(book)
-                                          book.lstContacts.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.Tag) = 32).Selected = True
-                                          book.btnMembers.PerformClick()
-                                          book.btnOk.PerformClick()
-                                      End Sub)
-        frmGroup.tsAddressBook.PerformClick()
-        frmGroup.btnSaveAndClose.PerformClick()
         Dim intGroupID As Integer = OutlookDB.getLastGroup()
         Assert.Equal("Course team", OutlookDB.getGroups().Select("grp_ID = " & intGroupID)(0)("grp_Name"))
         Assert.Equal(32, CInt(OutlookDB.GetByGroup(intGroupID).Rows(0)("cnt_id")))
@@ -321,10 +322,11 @@ Public Class OutlookEnglishTests
         strEntryCase = ""
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
         frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0)
+        AnswerNext(Of frmCreateNewContactGroupSimulator_En)(Sub(f)
+                                                              f.txtGroupName.Text = "Course team"
+                                                              f.btnSaveAndClose.PerformClick()
+                                                          End Sub)
         Click(frm, "_btnHomeContactNewGroup")
-        Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
-        frmGroup.txtGroupName.Text = "Course team"
-        frmGroup.btnSaveAndClose.PerformClick()
         Assert.Contains("Course team", CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(AddressOf CardName))
     End Sub
 
