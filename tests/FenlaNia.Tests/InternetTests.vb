@@ -131,6 +131,21 @@ Public Class InternetTests
         End Using
     End Sub
 
+    ' A folder made in the move dialog while Favorites is chosen is a top-level folder; the name
+    ' typed in its label editor is stored.
+    <Fact>
+    Public Sub MoveTo_NewTopLevelFolderStoresTheTypedName()
+        Using dlg As New frmNewIntrernetMoveTo
+            dlg.Show()
+            dlg.btnCreateFolder.PerformClick()
+            dlg.treeFolders.Controls(0).Text = "Study"
+            dlg.treeFolders.SelectedNode.EndEdit(False)
+        End Using
+        Dim tblFolders As DataTable = InternetDB.GetFavFolders(" where fldName = 'Study'")
+        Assert.Equal(1, tblFolders.Rows.Count)
+        Assert.Equal(0, CInt(tblFolders.Rows(0)("fldParentID")))
+    End Sub
+
     <Fact>
     Public Sub InternetOptions_StoresTheHomePageAsAFullAddress()
         Using frm As New frmNewInternetOptions
