@@ -411,6 +411,25 @@ Public Class OutlookArabicTests
         Assert.Equal("هلا", DBClass.ExecuteSelect("select cnt_NickName from Contacts where cnt_id = 32", strGlobalOutlookDNS).Rows(0)(0))
     End Sub
 
+    <Fact>
+    Public Sub ContactProperties_SetAsDefaultStoresTheFormerDefaultAsItsPlainAddress()
+        strEditCase = "Edit"
+        intContactID = 32
+        Using frm As New frmProperties
+            frm.Show()
+            frm.tabProperaties.SelectedTab = frm.pagName
+            frm.txtEmailAddress.Text = "hala.work@solneren.com"
+            frm.btnAdd.PerformClick()
+            frm.lstEmails.Items(0).Selected = False
+            frm.lstEmails.Items(1).Selected = True
+            frm.btnSetAsDefault.PerformClick()
+            frm.btnOK.PerformClick()
+        End Using
+        Dim tbl = DBClass.ExecuteSelect("select eml_Address, eml_Default from ContactEmails where eml_cnt_id = 32 order by eml_id", strGlobalOutlookDNS)
+        Assert.Equal({"hala@solneren.com", "hala.work@solneren.com"}, tbl.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+        Assert.Equal({False, True}, tbl.Rows.Cast(Of DataRow)().Select(Function(r) CBool(r(1))))
+    End Sub
+
     ''' <summary>The exam database and the report table the grading reads and fills.</summary>
     Private Shared Sub PrepareGrading()
         objGlobalExam = New Exam(0, "") With {.EXAM_PARTS_NO = 1}
