@@ -27,9 +27,8 @@ Public Class UserControlHomeContactDetailButtons
 
     Private Sub btnChar0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChar0.Click
 
-        ' The language is read at click time, but Load fills only the array for the language
-        ' current at load. If the two differ, the other array's entry is Nothing and SearchContact
-        ' throws.
+        ' The language is read at click time. Load fills both arrays, so either language finds its
+        ' letter set.
         If objGlobalCandidate.CAN_Language = Language.Arabic Then
             SearchContact(strCharArbic(0))
         Else
@@ -331,8 +330,9 @@ Public Class UserControlHomeContactDetailButtons
 
     End Sub
     ''' <summary>
-    ''' Fills the panel first, then the character set for the current language. Slot 0 holds all ten
-    ''' digits in both languages, so it highlights the first name containing any digit.
+    ''' Fills the panel first, then the character sets of both languages, whatever the language
+    ''' active at this moment. Slot 0 holds all ten digits in both languages, so it highlights the
+    ''' first name containing any digit.
     ''' </summary>
     Private Sub UserControlHomeContactDetailButtons_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -341,7 +341,6 @@ Public Class UserControlHomeContactDetailButtons
             LoadContacts(bolGetAllContact)
 
             ''Arabic/ English characters 
-            If objGlobalCandidate.CAN_Language = Language.Arabic Then
                 ' Each string is a set of single characters, not a prefix. Any one of them
                 ' matching counts.
                 strCharArbic(0) = "0123456789"
@@ -383,7 +382,6 @@ Public Class UserControlHomeContactDetailButtons
 
                 strCharArbic(18) = "ي"
 
-            Else
                 'English 
                 strCharEnglish(0) = "0123456789"
                 strCharEnglish(1) = "ab"
@@ -405,7 +403,6 @@ Public Class UserControlHomeContactDetailButtons
                 strCharEnglish(17) = "y"
                 strCharEnglish(18) = "z"
 
-            End If
         Catch ex As Exception
             objEx.DoMyExceptionEvent("2:" & ex.Message)
         End Try
@@ -498,6 +495,7 @@ Public Class UserControlHomeContactDetailButtons
 
                 usrContact = New UserControlHomeContactDetailButtons2
                 usrContact.lblHome_Contacts_Details_Info_Header.BackColor = Color.Transparent
+                usrContact.Dock = DockStyle.Fill
                 objtTLPDainamic.Controls.Add(usrContact)
 
                 usrContact.lblHome_Contacts_Details_Info_Header.Text = IIf(Not IsDBNull(row.Item("cnt_FirstName")), row.Item("cnt_FirstName"), "")
@@ -545,6 +543,7 @@ Public Class UserControlHomeContactDetailButtons
 
                     usrGroup = New UserControlHomeContactDetailButtons2
                     usrGroup.lblHome_Contacts_Details_Info_Header.BackColor = Color.Transparent
+                    usrGroup.Dock = DockStyle.Fill
                     objtTLPDainamic.Controls.Add(usrGroup)
 
 
