@@ -217,11 +217,15 @@ Public Class frmAddToFavorites11
                     ' and the remaining rows are never listed.
                     ParentFolderText = oRecParent(0)("fldName")
 
-                    ' The parent is found by Name, so it must already be in the list, meaning it
-                    ' must come earlier in the table. With duplicate folder names, the first item
-                    ' with that name is used.
-                    Dim tsmtsmParentFolder As ToolStripItem = Me.tsdbCreatedIn.DropDownItems(ParentFolderText)
-                    ParentIndex = Me.tsdbCreatedIn.DropDownItems.IndexOf(tsmtsmParentFolder)
+                    ' The parent is found by its id, so it must already be in the list, meaning it
+                    ' must come earlier in the table.
+                    ParentIndex = -1
+                    For Each tsmtsmParentFolder As ToolStripItem In Me.tsdbCreatedIn.DropDownItems
+                        If CStr(tsmtsmParentFolder.Tag) = CStr(ParentFolder) Then
+                            ParentIndex = Me.tsdbCreatedIn.DropDownItems.IndexOf(tsmtsmParentFolder)
+                            Exit For
+                        End If
+                    Next
 
                     ' Each child is inserted directly below its parent, so siblings end up in
                     ' reverse table order, and the last row for a parent sits at ParentIndex + 1.
