@@ -4,6 +4,7 @@ Public Class UserControlPrint_En
         Try
             frmOutlookPrint.ShowDialog()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
