@@ -1,10 +1,9 @@
 Public Class UserControlPrint_SubForm_En
     Private Sub btnUserControlPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUserControlPrint.Click
-        ' Errors from the dialog are swallowed silently.
         Try
             frmOutlookPrint.ShowDialog()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
