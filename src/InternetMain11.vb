@@ -507,7 +507,6 @@ Partial Public Class InternetMain11
         InternetDB.AddSearchWord(strWord)
         LastAction = eURLAction.Search
         NavigateWeb(PagePath(InternetDB.NavigateWebTitle(strWord)))
-        SetBtnGoProperties()
     End Sub
 
     Private Sub Refresh_Click()
