@@ -86,7 +86,7 @@ Public Class Part_4
 
             ' Word is gone, so every sub-question from 32 to 37 is reported as failed. The error
             ' is logged instead of thrown again.
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
 
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
 
@@ -126,7 +126,7 @@ Public Class Part_4
             intDocuments = objWordApplication.Documents.Count
         Catch ex As Exception
 
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
 
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
 
@@ -145,6 +145,7 @@ Public Class Part_4
 
 
         Try
+            bFindDoc = False
             If intDocuments > 0 Then
                 Dim intItem, intDocumentShapesCount As Object
 
@@ -217,15 +218,23 @@ Public Class Part_4
         Catch ex As Exception
 
 
-            If ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
+
+                If bolErr Then
+                    ' Rejected again on the single retry, so every sub-question fails.
+                    For intQuestion As Integer = 32 To 37
+                        ReportQuestion(intQuestion, False)
+                    Next
+                    Return False
+                End If
 
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
 
                 bolErr = True
 
-                ' This retries after the warning. The result of the retry is not returned from
-                ' here, so CorrectPart relies on bolErr to make its own second call.
-                Call CheckOpen()
+                ' This returns False, so CorrectPart sees the failure and, because bolErr is now
+                ' set, makes its own second call.
+                Return False
 
             Else
                 Throw ex
