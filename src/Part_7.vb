@@ -50,7 +50,7 @@ Public Class Part_7
         Catch exc As Exception
             ' The Word process is gone: the user is told, sub-questions 63 to 68 are all reported
             ' as failed and the exception is logged rather than rethrown.
-            If exc.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf exc Is System.Runtime.InteropServices.COMException AndAlso CType(exc, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 For intLoopCounter As Integer = 63 To 68
                     ReportQuestion(intLoopCounter, False)
@@ -73,7 +73,7 @@ Public Class Part_7
         Try
             intDocCounter = objWordApplication.Documents.Count()
         Catch exc As Exception
-            If exc.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf exc Is System.Runtime.InteropServices.COMException AndAlso CType(exc, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 For intLoopCounter As Integer = 63 To 68
                     ReportQuestion(intLoopCounter, False)
@@ -85,6 +85,7 @@ Public Class Part_7
             End If
         End Try
         Try
+            bFindDoc = False
             If intDocCounter > 0 Then
                 For i = 1 To objWordApplication.Documents.Count
                     ' The document side is lowercased and compared exactly against
@@ -130,13 +131,19 @@ Public Class Part_7
             Next
             Return False
         Catch exc As Exception
-            ' When Word rejects a call while busy, the user is told, bolErr is set and the search
-            ' runs once more. The result of that inner call is not returned, so this call yields
-            ' False and CorrectPart takes its ElseIf branch.
-            If exc.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            ' When Word rejects a call while busy, the user is told, bolErr is set and this call
+            ' yields False, so CorrectPart takes its ElseIf branch and searches once more;
+            ' rejected again on that retry, sub-questions 63 to 68 all fail.
+            If TypeOf exc Is System.Runtime.InteropServices.COMException AndAlso CType(exc, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
+                If bolErr = True Then
+                    For intLoopCounter As Integer = 63 To 68
+                        ReportQuestion(intLoopCounter, False)
+                    Next
+                    Return False
+                End If
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 bolErr = True
-                CheckOpen()
+                Return False
             Else
                 Throw exc
             End If
@@ -203,9 +210,9 @@ Public Class Part_7
                 ' With an empty list the index is -1, which throws, and the Catch reports a
                 ' failure.
                 Dim objParagraph As Object = arrParagraphs(arrParagraphs.Count - 1)
-                ' Year, month and day are searched for as separate numbers, with no order or
-                ' format. On 5 March 2024, any text containing "2024", "3" and "5" passes.
-                If InStr(objParagraph.Range.Text.Trim, Now.Year) > 0 And InStr(objParagraph.Range.Text.Trim, Now.Month) > 0 And InStr(objParagraph.Range.Text.Trim, Now.Day) > 0 Then
+                ' Year, month and day are searched for as separate numbers, month and day as whole
+                ' numbers, with no order or format.
+                If InStr(objParagraph.Range.Text.Trim, Now.Year) > 0 And System.Text.RegularExpressions.Regex.IsMatch(objParagraph.Range.Text.Trim, "(?<!\d)0?" & Now.Month & "(?!\d)") And System.Text.RegularExpressions.Regex.IsMatch(objParagraph.Range.Text.Trim, "(?<!\d)0?" & Now.Day & "(?!\d)") Then
                     objGlobalCandidate.Can_Part_Mark += CInt(GetSubQuestionMark(67))
                 Else
                     ReportQuestion(67, False)
