@@ -44,6 +44,10 @@ Public Class Part_18
                 Question3()
                 Question4()
                 Question5()
+            Else
+                For i As Integer = 159 To 165
+                    MyBase.ReportQuestion(i, False)
+                Next
             End If
         Else
             ' Without the workbook, every sub-question of this part (159 to 165) is recorded as
@@ -94,11 +98,11 @@ Public Class Part_18
         Catch ex As Exception
             ' Excel is no longer reachable, so the candidate is told, the error is logged, and the
             ' part is not graded.
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 objUnhandledExceptionRegister.UnhandledExceptionWrite(ex)
                 Return False
-            ElseIf ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 bolErr = True
                 CheckOpen()
