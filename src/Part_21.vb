@@ -46,14 +46,18 @@ Public Class Part_21
             Question4()
             Question5()
         ElseIf bolErr = True Then
-            ' This second attempt happens only after a rejected call. If it fails too, nothing is
-            ' reported and the part mark stays 0.
+            ' This second attempt happens only after a rejected call. If it fails too, every
+            ' sub-question is reported as failed and the part mark stays 0.
             If CheckOpen() = True Then
                 Question1()
                 Question2()
                 Question3()
                 Question4()
                 Question5()
+            Else
+                For intCounter As Integer = 198 To 212
+                    Me.ReportQuestion(intCounter)
+                Next
             End If
         Else
             ' The workbook was not found, so every sub-question of this part, 198 to 212, is
@@ -112,13 +116,13 @@ Public Class Part_21
                 Return False
             End If
         Catch ex As Exception
-            ' Only these exact message texts are handled here. Any other exception message reaches
-            ' the rethrow below.
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            ' Only these two COM error codes are handled here. Any other exception reaches the
+            ' rethrow below.
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(GlobalDeclarations.objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", CStr(GlobalDeclarations.intPartNumber)), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                 GlobalDeclarations.objUnhandledExceptionRegister.UnhandledExceptionWrite(ex)
                 Return False
-            ElseIf ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 EVVENIXMessage.Show(GlobalDeclarations.objGlobalKeys.GetKey(82, EVVENIXLanguage.[Nothing]), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                 ' After this nested call the function still returns False. The flag is what lets
                 ' CorrectPart make one more attempt.
