@@ -39,6 +39,10 @@ Public Class Part_85
                     Question3()
                     Question4()
                     Question5()
+                Else
+                    For i As Integer = 1050 To 1056
+                        ReportQuestion(i)
+                    Next
                 End If
             Else
                 ' Without the purchases workbook, all seven items are reported as missed,
@@ -91,14 +95,14 @@ Public Class Part_85
 
             End If
         Catch ex As Exception
-            ' Only this exact message text is matched. Any other wording falls through to the
+            ' Only these two COM error codes are matched. Any other error falls through to the
             ' rethrow.
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
 
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.Nothing).Replace("@@@", intPartNumber), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen)
                 objUnhandledExceptionRegister.UnhandledExceptionWrite(ex)
                 Return False
-            ElseIf ex.Message = "Call was rejected by callee. (Exception from HRESULT: 0x80010001 (RPC_E_CALL_REJECTED))" Then
+            ElseIf TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H80010001 Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(82, EVVENIXLanguage.Nothing), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen)
                 ' Lets CorrectPart call CheckOpen once more after Excel rejects a call.
                 bolErr = True
