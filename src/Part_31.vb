@@ -82,9 +82,9 @@ Public Class Part_31
             objGlobalCandidate.Can_Mark += objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO
 
         Catch ex As Exception
-            ' Only this exact message, raised when the database application can no longer be
+            ' Only this COM error code, raised when the database application can no longer be
             ' reached, is handled here; any other error goes up to the caller.
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
 
                  EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.Nothing).Replace("@@@", intPartNumber), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation, Windows.Forms.FormStartPosition.CenterScreen, False)  ' "برجاء مراجعة المكتب التعليمي ذو الصلة"
 
@@ -124,7 +124,7 @@ Public Class Part_31
                 Return False
             End If
         Catch ex As Exception
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
 
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.Nothing).Replace("@@@", intPartNumber), Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation, Windows.Forms.FormStartPosition.CenterScreen, False)  ' "برجاء مراجعة المكتب التعليمي ذو الصلة"
 
