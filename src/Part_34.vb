@@ -36,9 +36,9 @@ Public Class Part_34
             'Candidate mark = candidate part mark / no of parts
             objGlobalCandidate.Can_Mark += objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO
         Catch myex As Exception
-            ' Only a lost connection to the Access application, recognised by this exact message
-            ' text, is handled here. Any other error goes to the caller.
-            If myex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            ' Only a lost connection to the Access application, recognised by this COM error
+            ' code, is handled here. Any other error goes to the caller.
+            If TypeOf myex Is System.Runtime.InteropServices.COMException AndAlso CType(myex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", GlobalDeclarations.intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                 ' 371 to 381 are all the sub-questions of this part.
                 For i = 371 To 381
@@ -75,7 +75,7 @@ Public Class Part_34
                 Return False
             End If
         Catch myex As Exception
-            If myex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf myex Is System.Runtime.InteropServices.COMException AndAlso CType(myex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", GlobalDeclarations.intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
                 For i = 371 To 381
                     MyBase.ReportQuestion(i, False)
