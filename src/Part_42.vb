@@ -109,6 +109,7 @@ Public Class Part_42
             Dim tblPageSetup As DataTable
             'Homepage
             tblPageSetup = InternetDB.GetPageSetup
+            InternetDB.GetOptions()
             ' Plain string equality: the home page must match exactly, including the trailing
             ' slash.
             If (objOptions.HomePage = "http://www.zenledex.org/") Then
