@@ -50,9 +50,9 @@ Public Class Part_94
             objGlobalCandidate.Can_Mark = objGlobalCandidate.Can_Mark + objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO
 
         Catch ex As Exception
-            ' The match is on the exact message text of a lost Access process. Any other exception
+            ' The match is on the COM error code of a lost Access process. Any other exception
             ' is rethrown unchanged.
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.Nothing).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
 
                 ' 1173 to 1183 are all eleven sub-questions of this part, so all of them are
@@ -77,13 +77,17 @@ Public Class Part_94
                 If objAccessApplication.CurrentDb.Name.ToLower = LCase(strDBPath) Then
                     Return True
                 End If
+                For intQuestionCount As Integer = 1173 To 1183
+                    MyBase.ReportQuestion(intQuestionCount, False)
+                Next
+                Return False
             Else
                 For intQuestionCount As Integer = 1173 To 1183
                     MyBase.ReportQuestion(intQuestionCount, False)
                 Next
             End If
         Catch ex As Exception
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.Nothing).Replace("@@@", intPartNumber), MessageBoxButtons.OK, MessageBoxIcon.Warning, FormStartPosition.CenterScreen, False)
 
                 For intQuestionCount As Integer = 1173 To 1183
@@ -168,7 +172,7 @@ Public Class Part_94
 
                         ' Field i is graded as sub-question 1175 + i, so a field in the wrong
                         ' position fails even if it is otherwise correct.
-                        For intCount As Integer = 0 To tblsTables.Fields.Count() - 1
+                        For intCount As Integer = 0 To Math.Min(tblsTables.Fields.Count() - 1, 3)
                             splDefine = strdefinition(intCount).Split(";"c)
 
                             fldFiels = tblsTables.Fields(intCount)
@@ -208,6 +212,11 @@ Public Class Part_94
                     End If
                 End If
             Next
+            If blnCheckFound = False Then
+                For intCount As Integer = 1175 To 1178
+                    MyBase.ReportQuestion(intCount, False)
+                Next
+            End If
         Catch ex As Exception
             For intCount As Integer = 1175 To 1178
                 MyBase.ReportQuestion(intCount, False)
