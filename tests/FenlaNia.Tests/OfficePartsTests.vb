@@ -154,7 +154,7 @@ Public Class OfficePartsTests
     <Fact>
     Public Sub AccessPart_GradesTheTablesAndRowsOfTheDatabase()
         StartPart(New Part_94, 94).CorrectPart(94)
-        ' Without the table Semester Courses its fields (1175 to 1178) are not graded at all.
+        ' Without the table Semester Courses its fields (1175 to 1178) are reported failed too.
         AssertGraded(0, 1173, 1174, False)
         AssertGraded(0, 1179, 1183, False)
 
