@@ -121,10 +121,10 @@ Partial Public Class frmCreateMessageSimulator_En
             ' The control at index 0 of tlpMainPage is kept. Everything after it is removed before
             ' the new panel is added, so only one panel shows at a time.
             If tlpMainPage.Controls.Count > 1 Then
-                For i = 1 To tlpMainPage.Controls.Count - 1
-                    ctrl = New Control()
+                For i = tlpMainPage.Controls.Count - 1 To 1 Step -1
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(ucInfo)
@@ -148,10 +148,10 @@ Partial Public Class frmCreateMessageSimulator_En
             ' again each time.
             ucPrint = New UserControlPrint_SubForm_En()
             If tlpMainPage.Controls.Count > 1 Then
-                For i = 1 To tlpMainPage.Controls.Count - 1
-                    ctrl = New Control()
+                For i = tlpMainPage.Controls.Count - 1 To 1 Step -1
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(ucPrint)
@@ -179,10 +179,10 @@ Partial Public Class frmCreateMessageSimulator_En
             End If
             ucInstructions = New UserControlInstructions_SubForm_En()
             If tlpMainPage.Controls.Count > 1 Then
-                For i = 1 To tlpMainPage.Controls.Count - 1
-                    ctrl = New Control()
+                For i = tlpMainPage.Controls.Count - 1 To 1 Step -1
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(ucInstructions)
@@ -451,7 +451,11 @@ Partial Public Class frmCreateMessageSimulator_En
             fileBrowse.AddExtension = True
             fileBrowse.Filter = "Image Files(*.bmp,*.jpg,*.gif,*.png)|*.bmp;*.jpg;*.gif;*.png"
             If fileBrowse.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                Dim img As Image = Image.FromFile(fileBrowse.FileName)
+                ' The file's image is copied and released at once, so the file is not kept
+                ' locked; the copy stays with the clipboard for later pastes.
+                Dim imgFile As Image = Image.FromFile(fileBrowse.FileName)
+                Dim img As Image = New Bitmap(imgFile)
+                imgFile.Dispose()
                 ' The picture reaches the body through the clipboard, overwriting its previous
                 ' contents.
                 Clipboard.SetImage(img)
@@ -618,11 +622,20 @@ Partial Public Class frmCreateMessageSimulator_En
                 For Each List In lstViewAttach.SelectedItems
                     ' Remove the full paths of the deleted attachment.
                     Dim strRemaining As String = ""
-                    ' Every stored path ending in "\" plus the item's file name is dropped.
-                    ' Same-named files from different folders therefore leave the string together.
+                    ' Of the stored paths ending in "\" plus the item's file name, only the one at
+                    ' the item's position among same-named items is dropped.
                     ' Empty pieces are skipped, and each kept path still ends with ";".
+                    Dim intSkip As Integer = 1
+                    For intIdx As Integer = 0 To List.Index - 1
+                        If lstViewAttach.Items(intIdx).Text = List.Text Then intSkip += 1
+                    Next
+                    Dim intSeen As Integer = 0
                     For Each strPath As String In strAttachment.Split(";"c)
-                        If strPath <> "" AndAlso Not strPath.EndsWith("\" & List.Text) Then
+                        If strPath <> "" AndAlso strPath.EndsWith("\" & List.Text) Then
+                            intSeen += 1
+                            If intSeen = intSkip Then Continue For
+                        End If
+                        If strPath <> "" Then
                             strRemaining &= strPath & ";"
                         End If
                     Next
@@ -673,7 +686,8 @@ Partial Public Class frmCreateMessageSimulator_En
 
     Private Sub btnShrinkFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShrinkFont.Click
         Try
-            objEditor.ComplexFontSize -= 1
+            ' A size of 1 is not shrunk further.
+            If objEditor.ComplexFontSize > 1 Then objEditor.ComplexFontSize -= 1
             ReflectChangesOnDocument()
         Catch ex As Exception
             objEx.DoMyExceptionEvent("66:" & ex.Message)
@@ -703,12 +717,12 @@ Partial Public Class frmCreateMessageSimulator_En
                 ' block replaces the selection through SelectedRtf.
                 Dim strRTFNumbering As String = "{\rtf1\ansi\deff0\deftab720{\fonttbl{\f0\fswiss MS Sans Serif;}{\f1\froman\fcharset2 Symbol;}" & _
                                                 "{\f2\fnil\fprq2\fcharset2 Wingdings;}{\f3\froman\fprq2 " & _
-                                                 ddlFont.Text & ";}}" & vbCrLf & _
+                                                 EscapeRtf(ddlFont.Text) & ";}}" & vbCrLf & _
                                                 "{\colortbl\red0\green0\blue0;}" & vbCrLf & _
                                                 "\deflang1033\pard\ltrpar\li1500\ri1500\plain\f3\fs24 1.\ "
                 ' CrLf is folded to Lf first, so either line ending splits into exactly one piece
                 ' per line.
-                Dim strSelectedText As String = rtbMessageBody.SelectedText.Replace(vbCrLf, vbLf)
+                Dim strSelectedText As String = EscapeRtf(rtbMessageBody.SelectedText).Replace(vbCrLf, vbLf)
                 Dim strSelections() As String = Split(strSelectedText, vbLf)
 
 
@@ -731,8 +745,8 @@ Partial Public Class frmCreateMessageSimulator_En
 
                 If rtbMessageBody.SelectedText.Length > 0 Then
                     ' Removing numbering strips every one- or two-digit prefix such as "3. " or
-                    ' "12. " from the whole selection. The text is written back as plain text.
-                    Dim newcontent As String = System.Text.RegularExpressions.Regex.Replace(rtbMessageBody.SelectedText, "[1-9]. |[1-9][0-9]. ", "")
+                    ' "12. " at the start of each line of the selection. The text is written back as plain text.
+                    Dim newcontent As String = System.Text.RegularExpressions.Regex.Replace(rtbMessageBody.SelectedText, "(?m)^(?:[1-9]|[1-9][0-9])\. ", "")
                     rtbMessageBody.SelectedText = newcontent
                 End If
             End If
@@ -741,6 +755,9 @@ Partial Public Class frmCreateMessageSimulator_En
             objEx.DoMyExceptionEvent("68:" & ex.Message)
         End Try
     End Sub
+    Private Function EscapeRtf(ByVal strText As String) As String
+        Return strText.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
+    End Function
 
     Private Sub btnTextFormatNumbering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatNumbering.Click
         Try
@@ -838,7 +855,7 @@ Partial Public Class frmCreateMessageSimulator_En
         Try
             ' This only ever disables buttons. Cut and Copy are enabled again in
             ' rtbMessageBody_SelectionChanged.
-            If My.Computer.Clipboard.GetText() = "" And Not rtbMessageBody.Focused And rtbMessageBody.SelectedText <> "" Then
+            If My.Computer.Clipboard.GetText() = "" And Not rtbMessageBody.Focused And rtbMessageBody.SelectedText = "" Then
                 btnPaste.Enabled = False
                 btnTextFormatClipboardPaste.Enabled = False
 
