@@ -241,7 +241,8 @@ Partial Public Class frmCreateNewContactsSimulator
 
     Private Sub btnShrinkFont_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnShrinkFont.Click
         Try
-            objEditor.ComplexFontSize -= 1
+            ' A size of 1 is not shrunk further.
+            If objEditor.ComplexFontSize > 1 Then objEditor.ComplexFontSize -= 1
             ReflectChangesOnDocument()
         Catch ex As Exception
             objEx.DoMyExceptionEvent("60:" + ex.Message)
