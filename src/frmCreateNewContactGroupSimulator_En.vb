@@ -39,13 +39,6 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
             intParentNode = 2
         End If
 
-        ' At load the list is still empty for both paths. The buttons are enabled again by the
-        ' selection handler.
-        If lstViewMembers.Items.Count = 0 Then
-            btnUpdateNow.Enabled = False
-            btnRemoveMember.Enabled = False
-            btnContactLargeSmall.Enabled = False
-        End If
         '2. Does the form open for a saved contact or as a new contact 
         '   strEntryCase variable determines whether its a new contact or saved contact
         If strEntryCase = "EditContactGroup" Then
@@ -53,6 +46,13 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
         Else
             txtGroupName.Text = ""
             lstViewMembers.Items.Clear()
+        End If
+        ' The buttons stay disabled only when the loaded list is empty. They are enabled again by
+        ' the selection handler.
+        If lstViewMembers.Items.Count = 0 Then
+            btnUpdateNow.Enabled = False
+            btnRemoveMember.Enabled = False
+            btnContactLargeSmall.Enabled = False
         End If
     End Sub
     Private Sub frmCreateNewContactGroupSimulator_En_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
@@ -134,6 +134,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
                     TC = New Control
                     TC = tlpMainPage.Controls.Item(arrcount)
                     tlpMainPage.Controls.Remove(TC)
+                    TC.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(SubForm)
@@ -171,6 +172,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
                     TC = New Control
                     TC = tlpMainPage.Controls.Item(arrcount)
                     tlpMainPage.Controls.Remove(TC)
+                    TC.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(SubForm)
@@ -209,6 +211,7 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
                     TC = New Control
                     TC = tlpMainPage.Controls.Item(arrcount)
                     tlpMainPage.Controls.Remove(TC)
+                    TC.Dispose()
                 Next
 
             End If
@@ -430,22 +433,25 @@ Partial Public Class frmCreateNewContactGroupSimulator_En
     Private Sub btnRemoveMember_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemoveMember.Click
         'This code helps in the removing of contacts that will be defaulted back from the selected group
         Dim Count As Integer                'counter
+        Dim intOffset As Integer = 0
+        If bolRemoveContact = True AndAlso arrRemovedContact IsNot Nothing Then
+            intOffset = arrRemovedContact.Length
+        End If
         bolRemoveContact = True      '1. Set bolRemoveContact to true if btnRemoveMember is clicked
-        ' Each click replaces the array, so only the IDs from the latest click reach the save.
-        ' With nothing selected this gives an empty array, and no write happens for removals.
-        ReDim arrRemovedContact(lstViewMembers.SelectedItems.Count - 1)  '2. Redimension an array to store the id of the contact that will be removed
+        ' Each click adds its IDs after those of the earlier clicks, so all of them reach the save.
+        ReDim Preserve arrRemovedContact(intOffset + lstViewMembers.SelectedItems.Count - 1)  '2. Redimension an array to store the id of the contact that will be removed
         '2.1 Get the Id of all selected contact before removal form the members list
         For Count = 0 To lstViewMembers.SelectedItems.Count - 1
             ' Marks selected rows by their list position, up to the number of selected rows.
             If lstViewMembers.Items(Count).Selected = True Then
-                arrRemovedContact(Count) = CInt(lstViewMembers.Items(Count).Tag)
+                arrRemovedContact(intOffset + Count) = CInt(lstViewMembers.Items(Count).Tag)
             End If
         Next
 
         '2.3 If the selection is multiple, loop from the last selected item index to the first selected index in order to appropriately perform the choices selected
         For Count = lstViewMembers.SelectedIndices.Count - 1 To 0 Step -1   'selection from end to start in order to maintain index values
             'remove selected item from LISTVIEW
-            arrRemovedContact(Count) = lstViewMembers.Items(lstViewMembers.SelectedIndices(Count)).Tag
+            arrRemovedContact(intOffset + Count) = lstViewMembers.Items(lstViewMembers.SelectedIndices(Count)).Tag
             ' SelectedIndices is read again after each removal, so walking from the end keeps the
             ' lower indices pointing at selected rows.
             lstViewMembers.Items.RemoveAt(lstViewMembers.SelectedIndices(Count))
