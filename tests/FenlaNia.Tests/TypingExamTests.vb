@@ -72,6 +72,11 @@ Public Class TypingExamTests
     End Sub
 
     <Fact>
+    Public Sub Grade_AConjunctionTypedApartFromAHamzaWordCountsCorrect()
+        Assert.Equal({285, 0, 0, 28, 1}, GradeArabicPart(Function(s) s.Replace("وإنتاجا", "و إنتاجا")))
+    End Sub
+
+    <Fact>
     Public Sub PassRule_AnArabicPartNeeds250CorrectWordsAtAnySpeed()
         Using frm As frmTypingExam = OpenArabicPart(True)
             ' The clock's first tick. (The 1 ms timer that right-aligns the text early in the part keeps
