@@ -78,10 +78,7 @@ Partial Public Class frmOutLookMainSimulator
             strBlockMessage = "عند فك الحظر سيقوم البرنامج باعادة هذه الرسالة إلى علبة الوارد"
             Dim DR As DialogResult = EVVENIXMessage.Show(strBlockMessage, MessageBoxButtons.YesNo, MessageBoxIcon.Question, FormStartPosition.CenterParent, False)
             If DR = Windows.Forms.DialogResult.Yes Then
-                ' This also sets the form-wide intMessageFolder to 4, and btnCleanMarkRead_Click
-                ' uses that field as its target folder.
-                intMessageFolder = 4
-                OutlookDB.ChangeMsgFolder(intMessageFolder, intID)
+                OutlookDB.ChangeMsgFolder(4, intID)
                 lstViewMessages.Items.RemoveAt(lstViewMessages.SelectedIndices.Item(0))
             End If
 
@@ -139,8 +136,8 @@ Partial Public Class frmOutLookMainSimulator
                 Dim SelectedNode As New TreeNode
                 intNodeID = treeViewMailFolders.SelectedNode.Tag
                 SelectedNode = treeViewMailFolders.SelectedNode
-                ' The content type is preset before the modal dialog opens. This handler uses
-                ' index 3 for contacts too, while tsMailNewFolder_Click uses 0 there.
+                ' The content type is preset before the modal dialog opens: index 3 for mail
+                ' folders, index 0 for contacts, as in tsMailNewFolder_Click.
                 frmFolder.cmbFolderContentsType.SelectedIndex = 3
 
                 frmFolder.ShowDialog()
@@ -164,12 +161,13 @@ Partial Public Class frmOutLookMainSimulator
                 intNodeID = trContactsFolders.SelectedNode.Tag
                 SelectedNode = trContactsFolders.SelectedNode
 
-                frmFolder.cmbFolderContentsType.SelectedIndex = 3
+                frmFolder.cmbFolderContentsType.SelectedIndex = 0
                 frmFolder.ShowDialog()
-                LoadFolders(True)
+                LoadContactsFolders()
 
                 trContactsFolders.SelectedNode = SelectedNode
-                FillMessages(intNodeID, 0)
+                trContactsFolders.ExpandAll()
+                fillAddresses()
             End If
 
         Catch Ex As Exception
@@ -262,6 +260,7 @@ Partial Public Class frmOutLookMainSimulator
                     tsMailDeleteFolder.Visible = False
                     tsMailMoveFolder.Visible = False
                     tsMailNewFolder.Visible = True
+                    tsMailNewFolder.Enabled = True
                     tsMailEmptyItems.Visible = False
 
                 ElseIf clickedNode.Tag = 12 Then
