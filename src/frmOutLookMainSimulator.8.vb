@@ -288,9 +288,7 @@ Partial Public Class frmOutLookMainSimulator
                 ' With no node selected, the new group goes under folder id 2.
                 frmCreateNewContactGroupSimulator.intParentNode = 2
             End If
-            frmCreateNewContactGroupSimulator.Show()
-            ' Show does not wait for the form to close, so this reload runs while the new group
-            ' form is still open.
+            frmCreateNewContactGroupSimulator.ShowDialog()
             LoadContactsFolders()
         Catch ex As Exception
             objEx.DoMyExceptionEvent("74:" & ex.Message)
@@ -380,7 +378,7 @@ Partial Public Class frmOutLookMainSimulator
             frmOutLookMainSimulator.txtSearch.Visible = True
             ' Only UserControl children are disposed. Other controls in the panel stay, and the
             ' new calendar is added on top of them.
-            For Each Pc In frmOutLookMainSimulator.pnlListViewMessages.Controls
+            For Each Pc In New System.Collections.ArrayList(frmOutLookMainSimulator.pnlListViewMessages.Controls)
                 If TypeOf Pc Is UserControl Then
                     Pc.dispose()
                 End If
@@ -455,6 +453,7 @@ Partial Public Class frmOutLookMainSimulator
                 Me.trContactsFolders.ExpandAll()
             End If
         Catch ex
+            objEx.DoMyExceptionEvent(ex.Message)
         End Try
     End Sub
     ''' <summary>
