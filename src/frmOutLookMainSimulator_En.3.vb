@@ -47,7 +47,7 @@ Partial Public Class frmOutLookMainSimulator_En
             End If
 
         Catch exp As Exception
-
+            objEx.DoMyExceptionEvent("13:" & exp.Message)
         End Try
     End Sub
     Private Sub btnInfo_Click(sender As Object, e As EventArgs) Handles btnInfo.Click
@@ -72,6 +72,7 @@ Partial Public Class frmOutLookMainSimulator_En
                     ctrl = New Control
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(UC)
@@ -98,6 +99,7 @@ Partial Public Class frmOutLookMainSimulator_En
                     ctrl = New Control
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             ' The Open page is always laid out left to right, whatever direction the table had
@@ -118,6 +120,7 @@ Partial Public Class frmOutLookMainSimulator_En
             frmOutlookOptions.ShowDialog()
 
         Catch exp As Exception
+            objEx.DoMyExceptionEvent("24:" & exp.Message)
         End Try
     End Sub
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
@@ -137,6 +140,7 @@ Partial Public Class frmOutLookMainSimulator_En
                     ctrl = New Control
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(UC)
@@ -161,6 +165,7 @@ Partial Public Class frmOutLookMainSimulator_En
                     ctrl = New Control
                     ctrl = tlpMainPage.Controls(i)
                     tlpMainPage.Controls.Remove(ctrl)
+                    ctrl.Dispose()
                 Next
             End If
             tlpMainPage.Controls.Add(UC)
@@ -365,7 +370,7 @@ Partial Public Class frmOutLookMainSimulator_En
 
                     ' User controls left in the message panel are disposed before the task list is
                     ' shown in its place.
-                    For Each c As Object In pnlListViewMessages.Controls
+                    For Each c As Object In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                         If TypeOf c Is UserControl Then
                             c.dispose()
 
