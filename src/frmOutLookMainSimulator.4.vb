@@ -69,6 +69,7 @@ Partial Public Class frmOutLookMainSimulator
                     Dim currentControl As New Control
                     currentControl = tlpMainPage.Controls(I)
                     tlpMainPage.Controls.Remove(currentControl)
+                    currentControl.Dispose()
                 Next
             End If
             ' The instructions control ends up as the only addition after the control at index 0.
@@ -318,7 +319,7 @@ Partial Public Class frmOutLookMainSimulator
 
                     ' User controls left in the message list panel by earlier views are disposed
                     ' before the task list is shown.
-                    For Each item In pnlListViewMessages.Controls
+                    For Each item In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                         If TypeOf item Is UserControl Then
                             item.dispose()
                         End If
