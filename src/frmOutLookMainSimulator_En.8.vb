@@ -190,7 +190,7 @@ Partial Public Class frmOutLookMainSimulator_En
             bolGetAllContact = False
             ' Every UserControl in the panel is disposed, so the new detail control is the only
             ' one left.
-            For Each ctl In pnlListViewMessages.Controls
+            For Each ctl In New System.Collections.ArrayList(pnlListViewMessages.Controls)
                 If TypeOf ctl Is UserControl Then
                     ctl.dispose()
                 End If
@@ -380,7 +380,7 @@ Partial Public Class frmOutLookMainSimulator_En
         txtSearch.Width = 500
         tlpMessageMain.Visible = True
         Me.kryptonNavigatorMain.SelectedPage = Me.btnNavagitionOptions
-        For Each ctl In pnlListViewMessages.Controls
+        For Each ctl In New System.Collections.ArrayList(pnlListViewMessages.Controls)
             If TypeOf ctl Is UserControl Then
                 ctl.dispose()
             End If
