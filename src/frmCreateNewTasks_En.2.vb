@@ -60,6 +60,7 @@ Partial Public Class frmCreateNewTasks_En
             ' Constructing the form also displays it.
             Me.Show()
         Catch ex As Exception
+            objEx.DoMyExceptionEvent("0:" & ex.Message)
         End Try
 
     End Sub
@@ -111,7 +112,9 @@ Partial Public Class frmCreateNewTasks_En
         Dim dayReminderState As String
         ' DayOfWeek.ToString gives the enum name, and every name has at least six letters, so
         ' Substring(0, 3) always succeeds. For example, "Monday" gives "Mon".
-        dayReminderState = System.DateTime.Today.DayOfWeek.ToString.Substring(0, 3) & " " & Format(txtStartDate.Text, "dd/MM/yyyy H:mm tt")
+        Dim dtStartState As Date = dtpStart.Value
+        If txtStartDate.Text = "1/1/1990" Then dtStartState = New Date(1990, 1, 1)
+        dayReminderState = dtStartState.DayOfWeek.ToString.Substring(0, 3) & " " & Format(dtStartState, "dd/MM/yyyy h:mm tt")
 
         Try
             If strEditCase = "Edit" Then
