@@ -159,6 +159,16 @@ Public Class OutlookArabicTests
     End Sub
 
     <Fact>
+    Public Sub DragOverEmptyTreeSpace_TheNextChosenFolderIsStillListed()
+        Dim frm = Main()
+        Dim args As New DragEventArgs(New DataObject(DataFormats.StringFormat, "31;"), 0, -5000, -5000, DragDropEffects.Move, DragDropEffects.None)
+        GetType(Control).GetMethod("OnDragOver", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm.treeViewMailFolders, {args})
+        frm.treeViewMailFolders.SelectedNode = FindNode(frm.treeViewMailFolders.Nodes, Function(n) CInt(n.Tag) = 6)
+        Assert.Equal(6, mdlVariables.intMessageFolder)
+        Assert.Equal(1, frm.lstViewMessages.Items.Count)
+    End Sub
+
+    <Fact>
     Public Sub BlockSender_MovesEveryMessageOfTheSenderToJunk()
         Dim frm = Main()
         SelectMessage(frm, "موعد الدورة")
@@ -292,6 +302,24 @@ Public Class OutlookArabicTests
         Assert.Equal(1, DBClass.ExecuteSelect("select * from Notes where Note_Text = ?", strGlobalOutlookDNS, "شراء الورق").Rows.Count)
     End Sub
     <Fact>
+    Public Sub NotesByDate_ListsTheNoteWrittenYesterdayOnAnArabicWindows()
+        Dim frm = Main()
+        DBClass.ExecuteNoneQuery("insert into Notes (Note_Text, Note_Date, Note_StrDate) values (?, ?, ?)", strGlobalOutlookDNS, "حجز القاعة", Date.Today.AddDays(-1), "")
+        ' The notes' third view (the last seven days, newest first), with the dates of ar-JO (day first).
+        Dim ciOld As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ar-JO")
+        Try
+            frm.lstNoteCurrentView.SelectedItems.Clear()
+            frm.lstNoteCurrentView.Items(2).Selected = True
+            Application.DoEvents()
+            Dim uc = frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeNotesListNotes_Ar)().Single()
+            Assert.Contains("حجز القاعة", uc.lstvNotes.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciOld
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub NewContact_IsStoredWithItsEmail()
         Main()
         strEditCase = "New"
@@ -330,6 +358,22 @@ Public Class OutlookArabicTests
         frmGroup.txtGroupName.Text = "فريق المراجعة"
         Press(frmGroup, "btnSaveAndClose")
         Assert.Equal(1, DBClass.ExecuteSelect("select * from ContactGroups where grp_name = ?", strGlobalOutlookDNS, "فريق المراجعة").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub EditGroup_MembersRemovedInTwoClicksAllLeaveTheGroup()
+        Main()
+        strEntryCase = "EditContactGroup"
+        intContactID = -1
+        Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator
+        frmGroup.Show()
+        ' The group's two members, removed one at a time.
+        For intClick As Integer = 1 To 2
+            frmGroup.lstViewMembers.Items(0).Selected = True
+            Press(frmGroup, "btnRemoveMember")
+        Next
+        Press(frmGroup, "btnSaveAndClose")
+        Assert.Equal(0, DBClass.ExecuteSelect("select * from Contacts where cnt_grp_id = 1", strGlobalOutlookDNS).Rows.Count)
     End Sub
 
     ''' <summary>The names on the cards that the People module shows.</summary>
@@ -383,6 +427,25 @@ Public Class OutlookArabicTests
             frm.btnOK.PerformClick()
         End Using
         Assert.Equal("هلا", DBClass.ExecuteSelect("select cnt_NickName from Contacts where cnt_id = 32", strGlobalOutlookDNS).Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub ContactProperties_SetAsDefaultStoresTheFormerDefaultAsItsPlainAddress()
+        strEditCase = "Edit"
+        intContactID = 32
+        Using frm As New frmProperties
+            frm.Show()
+            frm.tabProperaties.SelectedTab = frm.pagName
+            frm.txtEmailAddress.Text = "hala.work@solneren.com"
+            frm.btnAdd.PerformClick()
+            frm.lstEmails.Items(0).Selected = False
+            frm.lstEmails.Items(1).Selected = True
+            frm.btnSetAsDefault.PerformClick()
+            frm.btnOK.PerformClick()
+        End Using
+        Dim tbl = DBClass.ExecuteSelect("select eml_Address, eml_Default from ContactEmails where eml_cnt_id = 32 order by eml_id", strGlobalOutlookDNS)
+        Assert.Equal({"hala@solneren.com", "hala.work@solneren.com"}, tbl.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+        Assert.Equal({False, True}, tbl.Rows.Cast(Of DataRow)().Select(Function(r) CBool(r(1))))
     End Sub
 
     ''' <summary>The exam database and the report table the grading reads and fills.</summary>

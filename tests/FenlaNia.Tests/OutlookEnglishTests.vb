@@ -174,6 +174,25 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub TasksLast7Days_ListsTheTaskStartedYesterdayOnAnArabicWindows()
+        Dim frm = StartOutlook()
+        TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery("insert into Tasks (Task_Subject, Task_StartDate, Task_DueDate) values (?, ?, ?)", strGlobalOutlookDNS, "Print the handouts", Date.Today.AddDays(-1), Date.Today.AddDays(2))
+        frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageTasks
+        ' The Tasks pane's third view (the last seven days), on a machine whose dates are day-first (ar-JO).
+        Dim ciOld As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ar-JO")
+        Try
+            frm.ListViewTasks.SelectedItems.Clear()
+            frm.ListViewTasks.Items(2).Selected = True
+            Application.DoEvents()
+            Dim uc = frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeTasksListTasks_En)().Single()
+            Assert.Contains("Print the handouts", uc.lstvTask.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciOld
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub NewContact_SaveAndCloseStoresTheContact()
         StartOutlook()
         Dim frm = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactsSimulator_En
@@ -184,6 +203,26 @@ Public Class OutlookEnglishTests
         Assert.Equal("Omar Saleh", frm.comCalsification.Text)
         frm.btnSaveAndClose.PerformClick()
         Assert.Single(OutlookDB.GetAllContacts().Rows.Cast(Of DataRow)(), Function(r) CStr(r("cnt_FirstName")) = "Omar" AndAlso CStr(r("cnt_LastName")) = "Saleh")
+    End Sub
+
+    <Fact>
+    Public Sub NewContact_SaveAndNewStartsTheNextContactWithoutTheEmail()
+        StartOutlook()
+        Dim frm = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactsSimulator_En
+        frm.Show()
+        frm.txtAllName.Text = "Omar Saleh"
+        Raise(frm.txtAllName, "OnLostFocus")
+        frm.txtEmailAddress.Text = "omar@solneren.com"
+        Raise(frm.txtEmailAddress, "OnLostFocus")
+        frm.btnSaveAndNew.PerformClick()
+        ' The next contact, with no email of its own.
+        frm.txtAllName.Text = "Sara Nabil"
+        Raise(frm.txtAllName, "OnLostFocus")
+        frm.btnSaveAndClose.PerformClick()
+        Dim row = OutlookDB.GetAllContacts().Rows.Cast(Of DataRow)().Single(Function(r) CStr(r("cnt_FirstName")) = "Sara")
+        Dim objContact As New OutlookContacts
+        OutlookDB.GetEmails(CInt(row("cnt_id")), objContact)
+        Assert.Empty(objContact.EmailAddress)
     End Sub
 
     <Fact>
@@ -279,17 +318,18 @@ Public Class OutlookEnglishTests
         Dim frm = StartOutlook()
         strEntryCase = ""
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
+        AnswerNext(Of frmCreateNewContactGroupSimulator_En)(Sub(frmGroup)
+                                                              frmGroup.txtGroupName.Text = "Course team"
+                                                              ' In the address book: Hala (contact 32), Members ->, OK.
+                                                              AnswerNext(Of frmAddressBook)(Sub(book)
+                                                                                                book.lstContacts.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.Tag) = 32).Selected = True
+                                                                                                book.btnMembers.PerformClick()
+                                                                                                book.btnOk.PerformClick()
+                                                                                            End Sub)
+                                                              frmGroup.tsAddressBook.PerformClick()
+                                                              frmGroup.btnSaveAndClose.PerformClick()
+                                                          End Sub)
         Click(frm, "_btnHomeContactNewGroup")
-        Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
-        frmGroup.txtGroupName.Text = "Course team"
-        ' In the address book: Hala (contact 32), Members ->, OK.
-        AnswerNext(Of frmAddressBook)(Sub(book)
-                                          book.lstContacts.Items.Cast(Of ListViewItem)().Single(Function(i) CInt(i.Tag) = 32).Selected = True
-                                          book.btnMembers.PerformClick()
-                                          book.btnOk.PerformClick()
-                                      End Sub)
-        frmGroup.tsAddressBook.PerformClick()
-        frmGroup.btnSaveAndClose.PerformClick()
         Dim intGroupID As Integer = OutlookDB.getLastGroup()
         Assert.Equal("Course team", OutlookDB.getGroups().Select("grp_ID = " & intGroupID)(0)("grp_Name"))
         Assert.Equal(32, CInt(OutlookDB.GetByGroup(intGroupID).Rows(0)("cnt_id")))
@@ -301,10 +341,11 @@ Public Class OutlookEnglishTests
         strEntryCase = ""
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageContacts
         frm.trContactsFolders.SelectedNode = frm.trContactsFolders.Nodes(0).Nodes(0)
+        AnswerNext(Of frmCreateNewContactGroupSimulator_En)(Sub(f)
+                                                              f.txtGroupName.Text = "Course team"
+                                                              f.btnSaveAndClose.PerformClick()
+                                                          End Sub)
         Click(frm, "_btnHomeContactNewGroup")
-        Dim frmGroup = Global.FenlaNia.My.MyProject.Forms.frmCreateNewContactGroupSimulator_En
-        frmGroup.txtGroupName.Text = "Course team"
-        frmGroup.btnSaveAndClose.PerformClick()
         Assert.Contains("Course team", CardGrid(frm).Controls.Cast(Of UserControlHomeContactDetailButtons2_En)().Select(AddressOf CardName))
     End Sub
 
