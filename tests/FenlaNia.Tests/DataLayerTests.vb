@@ -1,4 +1,4 @@
-' Tests of the data layer (area I): the browser and Outlook databases as the forms and parts use them.
+' Tests of the data layer: the browser and Outlook databases as the forms and parts use them.
 Public Class DataLayerTests
 
     ''' <summary>

@@ -1,4 +1,4 @@
-' Tests of the Outlook-Express-style dialogs that compute something (jobs H6-H8).
+' Tests of the Outlook-Express-style dialogs that compute something.
 Public Class DialogsTests
 
     ''' <summary>

@@ -1,4 +1,4 @@
-' Tests of the start chain (jobs A-B): the login and the exam list.
+' Tests of the start chain: the login and the exam list.
 Public Class ExamChainTests
 
     <Fact>

@@ -1,4 +1,4 @@
-' Tests of the exam core (jobs B-E): the part runner and the result, and the rules they rest on.
+' Tests of the exam core: the part runner and the result, and the rules they rest on.
 Public Class ExamCoreTests
 
     Private Shared Sub SetEnglishCandidate()

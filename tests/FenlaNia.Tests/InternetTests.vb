@@ -1,4 +1,4 @@
-' Tests of the browser simulator (area F): InternetMain11, its dialogs, and the parts that grade it.
+' Tests of the browser simulator: InternetMain11, its dialogs, and the parts that grade it.
 Public Class InternetTests
     Implements IDisposable
 

@@ -1,4 +1,4 @@
-' Office exam parts (issues 10 and 16): a part starts its application through CreateObject and opens
+' Office exam parts: a part starts its application through CreateObject and opens
 ' the part's file in the Office stand-in, the test does the candidate's work on the files in the exam
 ' folder, and CorrectPart grades that work with the exam database's sub-questions.
 Public Class OfficePartsTests

@@ -1,5 +1,5 @@
 Imports FenlaNia.TORVATEC.DataAccessLayer
-' Tests of the Arabic Outlook simulator and the dialogs both languages share (jobs G1-G31), each on
+' Tests of the Arabic Outlook simulator and the dialogs both languages share, each on
 ' a fresh copy of the Arabic database built from its schema and seed.
 Public Class OutlookArabicTests
     Implements IDisposable

@@ -1,4 +1,4 @@
-' Tests of the English Outlook simulator (issue 8, jobs G1-G25 on the _En forms) and of its
+' Tests of the English Outlook simulator (the _En forms) and of its
 ' grading by Part_120, on a fresh English Outlook database for each test.
 Public Class OutlookEnglishTests
     Implements IDisposable

@@ -1,4 +1,4 @@
-' Tests of the typing exam (jobs D1-D6): frmTypingExam on the shipped texts (exam 6, parts 130
+' Tests of the typing exam: frmTypingExam on the shipped texts (exam 6, parts 130
 ' Arabic and 131 English) and frmResultTypingExam.
 Public Class TypingExamTests
 

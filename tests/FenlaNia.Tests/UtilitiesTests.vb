@@ -1,4 +1,4 @@
-' Tests of the program's small utilities (area J).
+' Tests of the program's small utilities.
 Public Class UtilitiesTests
 
     Private Shared Function Texts(lst As ListView) As String()
