@@ -369,7 +369,7 @@ Partial Public Class frmCreateMessageSimulator_En
                 ' applied.
                 If ddlFontSize.Text > 0 And ddlFontSize.Text < 1639 Then
 
-                    objEditor.ComplexFontSize = CInt(ddlFontSize.Text.ToString)
+                    objEditor.ComplexFontSize = CInt(ddlFontSize.Text)
                 Else
                     MessageBox.Show("The number must be between 1 and 1638", "Microsoft", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
@@ -405,7 +405,7 @@ Partial Public Class frmCreateMessageSimulator_En
 
                 If ddlTextFormatFontSize.Text > 0 And ddlTextFormatFontSize.Text < 1639 Then
 
-                    objEditor.ComplexFontSize = CInt(ddlTextFormatFontSize.Text.ToString)
+                    objEditor.ComplexFontSize = CInt(ddlTextFormatFontSize.Text)
                 Else
                     MessageBox.Show("The number must be between 1 and 1638", "Microsoft", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
@@ -746,8 +746,7 @@ Partial Public Class frmCreateMessageSimulator_En
                 If rtbMessageBody.SelectedText.Length > 0 Then
                     ' Removing numbering strips every one- or two-digit prefix such as "3. " or
                     ' "12. " at the start of each line of the selection. The text is written back as plain text.
-                    Dim newcontent As String = System.Text.RegularExpressions.Regex.Replace(rtbMessageBody.SelectedText, "(?m)^(?:[1-9]|[1-9][0-9])\. ", "")
-                    rtbMessageBody.SelectedText = newcontent
+                    rtbMessageBody.SelectedText = System.Text.RegularExpressions.Regex.Replace(rtbMessageBody.SelectedText, "(?m)^(?:[1-9]|[1-9][0-9])\. ", "")
                 End If
             End If
             ReflectSelectedTextToEditor()
@@ -806,44 +805,44 @@ Partial Public Class frmCreateMessageSimulator_En
                 ' For a new message only the follow-up choice is stored; an existing message also
                 ' has its status updated in the main window.
                 If TempMessageState <> eMessageState.New Then
-                    frmOutLookMainSimulator_En.FollowUpStatus(6, 0)
+                    frmOutLookMainSimulator_En.FollowUpStatus(eImageType.ImgHomeTagsFollowUpToday, 0)
                 End If
 
             ElseIf cmsHomeTagsFollowUp.Items(1).Selected = True Then
                 intFollowUp = eFollowUp.Tomorrow
                 If TempMessageState <> eMessageState.New Then
-                    frmOutLookMainSimulator_En.FollowUpStatus(7, 0)
+                    frmOutLookMainSimulator_En.FollowUpStatus(eImageType.ImgHomeTagsFollowUpTomorow, 0)
                 End If
 
             ElseIf cmsHomeTagsFollowUp.Items(2).Selected = True Then
                 intFollowUp = eFollowUp.ThisWeek
                 If TempMessageState <> eMessageState.New Then
-                    frmOutLookMainSimulator_En.FollowUpStatus(8, 0)
+                    frmOutLookMainSimulator_En.FollowUpStatus(eImageType.ImgHomeTagsFollowUpThisweek, 0)
                 End If
 
             ElseIf cmsHomeTagsFollowUp.Items(3).Selected = True Then
                 intFollowUp = eFollowUp.NextWeek
                 If TempMessageState <> eMessageState.New Then
                     ' This Week and Next Week pass the same status code, 8.
-                    frmOutLookMainSimulator_En.FollowUpStatus(8, 0)
+                    frmOutLookMainSimulator_En.FollowUpStatus(eImageType.ImgHomeTagsFollowUpThisweek, 0)
                 End If
 
             ElseIf cmsHomeTagsFollowUp.Items(4).Selected = True Then
                 intFollowUp = eFollowUp.NoDate
                 If TempMessageState <> eMessageState.New Then
-                    frmOutLookMainSimulator_En.FollowUpStatus(6, 0)
+                    frmOutLookMainSimulator_En.FollowUpStatus(eImageType.ImgHomeTagsFollowUpToday, 0)
                 End If
 
             ElseIf cmsHomeTagsFollowUp.Items(5).Selected = True Then
                 intFollowUp = eFollowUp.Custom
                 If TempMessageState <> eMessageState.New Then
-                    frmOutLookMainSimulator_En.FollowUpStatus(6, 0)
+                    frmOutLookMainSimulator_En.FollowUpStatus(eImageType.ImgHomeTagsFollowUpToday, 0)
                 End If
 
             ElseIf cmsHomeTagsFollowUp.Items(9).Selected = True Then
                 intFollowUp = eFollowUp.Assigned
                 If TempMessageState <> eMessageState.New Then
-                    frmOutLookMainSimulator_En.FollowUpStatus(3, 0)
+                    frmOutLookMainSimulator_En.FollowUpStatus(eImageType.ImgHomeTagsFollowUpClear, 0)
                 End If
             End If
         Catch ex As Exception
