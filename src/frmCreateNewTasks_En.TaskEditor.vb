@@ -135,15 +135,15 @@ Partial Public Class frmCreateNewTasks_En
                 intCurrentView = dtblSetView.Rows(0).Item("opt_Tasks_View")
             End If
             If intCurrentView <> -1 Then
-                If intCurrentView = 0 Then
+                If intCurrentView = TasksView.ListView Then
                     LoadTasksList(False)
-                ElseIf intCurrentView = 1 Then
+                ElseIf intCurrentView = TasksView.ListSimpleView Then
                     LoadTasksListSimple(False)
                 Else
                     LoadTasksList(True)
                 End If
             Else
-                intCurrentView = 0
+                intCurrentView = TasksView.ListView
                 LoadTasksList(False)
             End If
             dateTask = txtStartDate.Text
