@@ -15,7 +15,7 @@ Public Class ExamChainTests
             frm.btnLogin.PerformClick()
             Assert.Equal({"John Smith", "127.0.0.1"}, {objGlobalCandidate.CAN_Name, objGlobalCenter.Tcnt_IP})
             Assert.False(frm.Visible)
-            CType(Application.OpenForms("frmExamList"), Form).Dispose()
+            Application.OpenForms("frmExamList").Dispose()
         End Using
     End Sub
 

@@ -135,7 +135,7 @@ Friend Class MessageAnswerer
         For Each frm As Form In New ArrayList(Application.OpenForms)
             If frm.Name = "frmEVVENIXMessage" AndAlso frm.Visible Then
                 Texts.Add(frm.Controls.Find("lblText", True)(0).Text)
-                CType(frm.AcceptButton, Button).PerformClick()
+                frm.AcceptButton.PerformClick()
             End If
         Next
     End Sub
