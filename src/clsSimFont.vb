@@ -90,6 +90,11 @@ Public Class clsSimFont
         End If
     End Sub
 
+    ''' <summary>Text as it stands in RTF: backslash and braces escaped.</summary>
+    Public Shared Function EscapeRtf(ByVal strText As String) As String
+        Return strText.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
+    End Function
+
     ''' <summary>Clear Formatting: back to the plain default text.</summary>
     Public Sub DefualtValues()
         ComplexFontName = DefaultFontName

@@ -509,12 +509,12 @@ Partial Public Class frmCreateMessageSimulator
                 ' block replaces the selection through SelectedRtf.
                 Dim strRTFNumbering As String = "{\rtf1\ansi\deff0\deftab720{\fonttbl{\f0\fswiss MS Sans Serif;}{\f1\froman\fcharset2 Symbol;}" & _
                                                 "{\f2\fnil\fprq2\fcharset2 Wingdings;}{\f3\froman\fprq2 " & _
-                                                 EscapeRtf(ddlFont.Text) & ";}}" & vbCrLf & _
+                                                 clsSimFont.EscapeRtf(ddlFont.Text) & ";}}" & vbCrLf & _
                                                 "{\colortbl\red0\green0\blue0;}" & vbCrLf & _
                                                 "\deflang1033\pard\ltrpar\li1500\ri1500\plain\f3\fs24 1.\ "
                 ' CrLf is folded to Lf first, so either line ending splits into exactly one piece
                 ' per line.
-                Dim strSelectedText As String = EscapeRtf(rtbMessageBody.SelectedText).Replace(vbCrLf, vbLf)
+                Dim strSelectedText As String = clsSimFont.EscapeRtf(rtbMessageBody.SelectedText).Replace(vbCrLf, vbLf)
                 Dim strSelections() As String = Split(strSelectedText, vbLf)
 
 
@@ -547,9 +547,6 @@ Partial Public Class frmCreateMessageSimulator
             objEx.DoMyExceptionEvent("68:" & ex.Message)
         End Try
     End Sub
-    Private Function EscapeRtf(ByVal strText As String) As String
-        Return strText.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
-    End Function
     Private Sub btnTextFormatNumbering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTextFormatNumbering.Click
         Try
             btnNumbering_Click(sender, e)
