@@ -24,4 +24,15 @@ Friend Module FormHelpers
         Next
         Return Nothing
     End Function
+
+    ''' <summary>Runs the action with the dates of ar-JO (day first), as on an Arabic Windows.</summary>
+    Friend Sub InDayFirstCulture(action As Action)
+        Dim ciOld As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ar-JO")
+        Try
+            action()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = ciOld
+        End Try
+    End Sub
 End Module

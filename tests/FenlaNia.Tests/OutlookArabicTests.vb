@@ -306,17 +306,13 @@ Public Class OutlookArabicTests
         Dim frm = Main()
         DBClass.ExecuteNoneQuery("insert into Notes (Note_Text, Note_Date, Note_StrDate) values (?, ?, ?)", strGlobalOutlookDNS, "حجز القاعة", Date.Today.AddDays(-1), "")
         ' The notes' third view (the last seven days, newest first), with the dates of ar-JO (day first).
-        Dim ciOld As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ar-JO")
-        Try
-            frm.lstNoteCurrentView.SelectedItems.Clear()
-            frm.lstNoteCurrentView.Items(2).Selected = True
-            Application.DoEvents()
-            Dim uc = frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeNotesListNotes_Ar)().Single()
-            Assert.Contains("حجز القاعة", uc.lstvNotes.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = ciOld
-        End Try
+        InDayFirstCulture(Sub()
+                              frm.lstNoteCurrentView.SelectedItems.Clear()
+                              frm.lstNoteCurrentView.Items(2).Selected = True
+                              Application.DoEvents()
+                              Dim uc = frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeNotesListNotes_Ar)().Single()
+                              Assert.Contains("حجز القاعة", uc.lstvNotes.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+                          End Sub)
     End Sub
 
     <Fact>

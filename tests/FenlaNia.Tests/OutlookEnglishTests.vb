@@ -179,17 +179,13 @@ Public Class OutlookEnglishTests
         TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery("insert into Tasks (Task_Subject, Task_StartDate, Task_DueDate) values (?, ?, ?)", strGlobalOutlookDNS, "Print the handouts", Date.Today.AddDays(-1), Date.Today.AddDays(2))
         frm.kryptonNavigatorMain.SelectedPage = frm.kryptonPageTasks
         ' The Tasks pane's third view (the last seven days), on a machine whose dates are day-first (ar-JO).
-        Dim ciOld As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ar-JO")
-        Try
-            frm.ListViewTasks.SelectedItems.Clear()
-            frm.ListViewTasks.Items(2).Selected = True
-            Application.DoEvents()
-            Dim uc = frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeTasksListTasks_En)().Single()
-            Assert.Contains("Print the handouts", uc.lstvTask.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = ciOld
-        End Try
+        InDayFirstCulture(Sub()
+                              frm.ListViewTasks.SelectedItems.Clear()
+                              frm.ListViewTasks.Items(2).Selected = True
+                              Application.DoEvents()
+                              Dim uc = frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeTasksListTasks_En)().Single()
+                              Assert.Contains("Print the handouts", uc.lstvTask.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(1).Text))
+                          End Sub)
     End Sub
 
     <Fact>
