@@ -82,12 +82,10 @@ Public Class frmAddToFavorites11
             'Call Folder Handler
             Call tsmFoldersHandler()
 
-            ' ParentIndex still holds the parent position of the last sub-folder row read by
-            ' LoadFolders. A nonzero Tag means that parent is a real folder, so the item just
-            ' below it is its newest child. Tag 0 is Favorites: either no sub-folders were loaded,
-            ' or ParentIndex kept its starting 0, so the last item, the newest top-level folder,
-            ' is picked instead.
-            If Me.tsdbCreatedIn.DropDownItems(ParentIndex).Tag <> 0 Then
+            ' The newest folder is either the last item (a top-level folder, or Favorites when
+            ' there is none) or, as the last sub-folder row read by LoadFolders, the item just
+            ' below ParentIndex, the position of its parent.
+            If Me.tsdbCreatedIn.DropDownItems(Me.tsdbCreatedIn.DropDownItems.Count - 1).Tag <> InternetDB.GetLastFolders() Then
 
                 If Me.tsdbCreatedIn.DropDownItems.Count <> 0 Then
                     Me.tsdbCreatedIn.DropDownItems(ParentIndex + 1).Select()

@@ -103,6 +103,26 @@ Public Class InternetTests
         Assert.Equal(FolderID("Links"), CInt(tblFavorites.Rows(0)("favParentFolder")))
     End Sub
 
+    ' A top-level folder made from the dialog while a sub-folder exists is the one chosen.
+    <Fact>
+    Public Sub AddToFavorites_NewTopLevelFolderIsTheChosenFolder()
+        InternetDB.CreateNewFolder("Study", FolderID("Links"))
+        strFavoriteName = "AKMS"
+        strFavoriteURL = "http://www.akms.org/default_en_true"
+        Using frm As New frmAddToFavorites11
+            frm.Show()
+            AnswerNext(Of frmCreateNewFolder11)(Sub(dlg)
+                                                    dlg.txtFolderName.Text = "News"
+                                                    dlg.btnOk.PerformClick()
+                                                End Sub)
+            frm.btnNewFolder.PerformClick()
+            Assert.Equal("News", frm.tsdbCreatedIn.Text)
+            frm.btnOK.PerformClick()
+        End Using
+        Assert.Equal(0, CInt(InternetDB.GetFavFolders(" where fldName = 'News'").Rows(0)("fldParentID")))
+        Assert.Equal(FolderID("News"), CInt(InternetDB.GetAllFavorites(" where favHeader = 'AKMS'").Rows(0)("favParentFolder")))
+    End Sub
+
     <Fact>
     Public Sub OrganizeFavorites_RenamesMovesAndDeletes()
         InternetDB.AddFavorite("AKMS", "http://www.akms.org/default_en_true", 0)
