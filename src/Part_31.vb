@@ -170,7 +170,7 @@ Public Class Part_31
 
                         ' Fields are matched to the expected entries by position, so a right field
                         ' in the wrong place fails sub-question 332 plus its index.
-                        For intField As Integer = 0 To objTableDef.Fields.Count - 1
+                        For intField As Integer = 0 To Math.Min(objTableDef.Fields.Count - 1, 2)
                             Dim strArrColumnDetails As String() = strArrMainTable(intField).Split(";")
                             Dim objField As DAO.Field = objTableDef.Fields(intField)
                             With objField

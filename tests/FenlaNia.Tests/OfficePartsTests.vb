@@ -177,6 +177,15 @@ Public Class OfficePartsTests
     End Sub
 
     <Fact>
+    Public Sub AccessPart_GradesTheFieldsAskedForWhenTheTableHasMore()
+        ' A fourth field after the three asked for: the three and the key are still graded.
+        Dim objPart As PartsBase = StartPart(New Part_31, 31)
+        Assert.True(TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery("create table [الشركات الزميلة] ([رمز الشركة] SHORT primary key, [اسم الشركة] TEXT(55), [الدولة] TEXT(40), [الهاتف] TEXT(20))", strProvider & strDBPath.Replace("\", "/")))
+        objPart.CorrectPart(31)
+        AssertPassedOnly(332, 333, 334, 335)
+    End Sub
+
+    <Fact>
     Public Sub AccessPart_GradesTheFormTheCandidateMakesAsAView()
         StartPart(New Part_98, 98).CorrectPart(98)
         Assert.False(Reported()(1233))
