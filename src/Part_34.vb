@@ -161,12 +161,10 @@ Public Class Part_34
                     If objTable.Name = "مستندات للترجمة" Then
                         bolTableExists = True
                         Dim strStructureArr() As String
-                        For i As Integer = 0 To objTable.Fields.Count - 1
+                        For i As Integer = 0 To Math.Min(objTable.Fields.Count - 1, 3)
                             ' Field i is checked against spec entry i, so field order matters and
                             ' field i maps to sub-question 373 + i; for example, field 2 maps to
-                            ' 375. Only four entries are filled. A fifth field makes Split run on
-                            ' Nothing, and the catch then reports 373 to 377 wrong while marks
-                            ' already added for earlier fields stay.
+                            ' 375. Only the four fields asked for are graded.
                             strStructureArr = strArrTableStructure(i).Split(";")
                             Dim objField As Field = objTable.Fields.Item(i)
                             With objField

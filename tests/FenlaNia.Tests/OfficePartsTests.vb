@@ -15,8 +15,9 @@ Public Class OfficePartsTests
         For Each strColumn As String In {"rep_sub_ques_id", "rep_answer", "rep_ques_report", "rep_part_id", "rep_part_number", "rep_ques_id"}
             tblGlobalQuestionReport.Columns.Add(strColumn, GetType(String))
         Next
-        ' As the part runner sets it; the parts compare the saved names in lower case.
+        ' As the part runner sets them; the parts compare the saved names in lower case.
         strEnglishFolderPath = "c:\evvenix"
+        strArabicFolderPath = "c:\الشهادة الدولية"
         For Each drFile As DataRow In New GetSDFData().GetPartFilesByPartID(intPartID).Rows
             Assert.True(New TextCompressor().DecompressFile(drFile("tefl_filePath")))
         Next
@@ -183,6 +184,12 @@ Public Class OfficePartsTests
         Assert.True(TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery("create table [الشركات الزميلة] ([رمز الشركة] SHORT primary key, [اسم الشركة] TEXT(55), [الدولة] TEXT(40), [الهاتف] TEXT(20))", strProvider & strDBPath.Replace("\", "/")))
         objPart.CorrectPart(31)
         AssertPassedOnly(332, 333, 334, 335)
+
+        ' A fifth field after the four asked for.
+        objPart = StartPart(New Part_34, 34)
+        Assert.True(TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery("create table [مستندات للترجمة] ([رقم المستند] SHORT primary key, [المستند] TEXT(44), [اسم المترجم] TEXT(33), [لغتان] YESNO, [ملاحظات] TEXT(20))", strProvider & strDBPath.Replace("\", "/")))
+        objPart.CorrectPart(34)
+        AssertPassedOnly(371, 373, 374, 375, 376, 377)
     End Sub
 
     <Fact>
