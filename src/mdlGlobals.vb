@@ -187,7 +187,7 @@ Public Class Part_101
                         Dim astrColumn() As String
                         Dim fld As dao.Field
                         Dim boolField As Boolean
-                        For intNumOfField As Integer = 0 To dtb.Fields.Count - 1
+                        For intNumOfField As Integer = 0 To Math.Min(dtb.Fields.Count - 1, 3)
                             ' Each spec is "name;type;size" and is compared by position with the
                             ' field at the same index.
                             astrColumn = astrColumns(intNumOfField).Split(";")
