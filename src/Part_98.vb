@@ -128,9 +128,7 @@ Public Class Part_98
                 ' Only tables with Attributes 0 count, so system and linked tables are skipped.
                 If oTable.Attributes = 0 AndAlso oTable.Name = "Sister Companies" Then
                     bFieldsExists = True
-                    For i = 0 To oTable.Fields.Count - 1
-                        ' A fourth field has no entry in strFields and throws. The catch then
-                        ' reports 1223 to 1226.
+                    For i = 0 To Math.Min(oTable.Fields.Count - 1, 2)
                         Dim arrField As String() = strFields(i).Split(";")
                         With oTable.Fields(i)
                             If (.Name = arrField(0) And .Type = arrField(1) And .Size = arrField(2)) = True Then

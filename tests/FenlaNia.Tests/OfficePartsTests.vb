@@ -190,6 +190,11 @@ Public Class OfficePartsTests
         Assert.True(TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery("create table [مستندات للترجمة] ([رقم المستند] SHORT primary key, [المستند] TEXT(44), [اسم المترجم] TEXT(33), [لغتان] YESNO, [ملاحظات] TEXT(20))", strProvider & strDBPath.Replace("\", "/")))
         objPart.CorrectPart(34)
         AssertPassedOnly(371, 373, 374, 375, 376, 377)
+
+        objPart = StartPart(New Part_98, 98)
+        Assert.True(TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery("create table [Sister Companies] ([Company Code] SHORT primary key, [Company Name] TEXT(55), [Country] TEXT(50), [Phone] TEXT(20))", strProvider & strDBPath.Replace("\", "/")))
+        objPart.CorrectPart(98)
+        AssertPassedOnly(1223, 1224, 1225, 1226)
     End Sub
 
     <Fact>
