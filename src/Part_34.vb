@@ -113,23 +113,23 @@ Public Class Part_34
                 If translations.Columns.Count = englishTranslation.Columns.Count AndAlso _
                 translations.Rows.Count = englishTranslation.Rows.Count Then
 
-                    ' Columns are matched by position. The first position whose names agree earns
-                    ' 372, and later columns are not compared after that.
+                    ' Columns are matched by position, and one name that differs fails 372.
                     For i = 0 To englishTranslation.Columns.Count - 1
                         'this condition made sure that columns are shared and have the same data. Since the data should not change,
                         'and only we needed to edit the table structure
-                        If translations.Columns(i).ColumnName = englishTranslation.Columns(i).ColumnName Then
-                            objGlobalCandidate.Can_Part_Mark += CInt(MyBase.GetSubQuestionMark(372))
-                            ' Exit Try leaves the whole Try block, so the wrong-answer report
-                            ' below is skipped once the mark has been added.
+                        If translations.Columns(i).ColumnName <> englishTranslation.Columns(i).ColumnName Then
+                            MyBase.ReportQuestion(372, False)
                             Exit Try
                         End If
                     Next
+                    objGlobalCandidate.Can_Part_Mark += CInt(MyBase.GetSubQuestionMark(372))
+                    ' Exit Try leaves the whole Try block, so the wrong-answer report below is
+                    ' skipped once the mark has been added.
+                    Exit Try
                 End If
             End If
 
-            ' Reached when a table is missing, the column or row counts differ, or no column name
-            ' matched.
+            ' Reached when a table is missing or the column or row counts differ.
             MyBase.ReportQuestion(372, False)
         Catch ex As Exception
             MyBase.ReportQuestion(372, False)

@@ -198,6 +198,17 @@ Public Class OfficePartsTests
     End Sub
 
     <Fact>
+    Public Sub AccessPart_FailsTheCopyOfATableWithAColumnRenamed()
+        Dim objPart As PartsBase = StartPart(New Part_34, 34)
+        For Each strSQL As String In {"create table [ترجمات حالية] ([رقم المستند] LONG primary key, [العنوان] TEXT(100), [البلد] TEXT(20))",
+                                      "insert into [ترجمات حالية] select * from [ترجمة انجليزية]"}
+            Assert.True(TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery(strSQL, strProvider & strDBPath.Replace("\", "/")))
+        Next
+        objPart.CorrectPart(34)
+        AssertPassedOnly(371)
+    End Sub
+
+    <Fact>
     Public Sub AccessPart_GradesTheFormTheCandidateMakesAsAView()
         StartPart(New Part_98, 98).CorrectPart(98)
         Assert.False(Reported()(1233))
