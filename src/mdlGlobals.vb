@@ -155,13 +155,14 @@ Public Class Part_101
                 ' The tables must have equal column counts and equal row counts.
                 If dtbTable1.Columns.Count = dtbTable2.Columns.Count AndAlso dtbTable1.Rows.Count = dtbTable2.Rows.Count Then
                     For index As Integer = 0 To dtbTable2.Columns.Count - 1
-                        ' The first matching column name at the same position awards the mark. If
-                        ' no name matches, the loop falls through to the failure report.
-                        If dtbTable1.Columns(index).ColumnName = dtbTable2.Columns(index).ColumnName Then
-                            objGlobalCandidate.Can_Part_Mark += CInt(GetSubQuestionMark(1263))
+                        ' One column name that differs at the same position fails the mark.
+                        If dtbTable1.Columns(index).ColumnName <> dtbTable2.Columns(index).ColumnName Then
+                            ReportQuestion(1263)
                             Exit Sub
                         End If
                     Next
+                    objGlobalCandidate.Can_Part_Mark += CInt(GetSubQuestionMark(1263))
+                    Exit Sub
                 End If
             End If
             ReportQuestion(1263)
