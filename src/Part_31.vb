@@ -108,11 +108,14 @@ Public Class Part_31
 
         Try
             If objAccessApplication.DBEngine.Workspaces(0).Databases.Count > 0 Then
-                ' The path is compared without regard to case. If another file is open, no branch
-                ' returns, so the function gives False and reports nothing.
+                ' The path is compared without regard to case.
                 If objAccessApplication.CurrentDb.Name.ToLower = LCase(strDBPath) Then
                     Return True
                 End If
+                For intError As Integer = 332 To 342
+                    ReportQuestion(intError, False)
+                Next
+                Return False
             Else
 
                 ' With no database open, the whole part is marked wrong, covering every

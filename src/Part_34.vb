@@ -62,12 +62,14 @@ Public Class Part_34
             ' With no database open in the first workspace, every sub-question of this part is
             ' reported wrong.
             If objAccessApplication.DBEngine.Workspaces(0).Databases.Count > 0 Then
-                ' Full paths are compared without regard to case. If a database is open but it is
-                ' another file, no Return runs and the function yields the default False without
-                ' reporting any sub-question.
+                ' Full paths are compared without regard to case.
                 If objAccessApplication.CurrentDb.Name.ToLower = LCase(strDBPath) Then
                     Return True
                 End If
+                For i = 371 To 381
+                    MyBase.ReportQuestion(i, False)
+                Next
+                Return False
             Else
                 For i = 371 To 381
                     MyBase.ReportQuestion(i, False)

@@ -90,11 +90,14 @@ Public Class Part_98
     Private Function CheckOpen() As Boolean
         Try
             If objAccessApplication.DBEngine.Workspaces(0).Databases.Count > 0 Then
-                ' Paths are compared without case. If a different file is open, nothing is
-                ' reported and the Function ends with its default value, False.
+                ' Paths are compared without case.
                 If objAccessApplication.CurrentDb.Name.ToLower = LCase(strDBPath) Then
                     Return True
                 End If
+                For i = 1223 To 1233
+                    ReportQuestion(i)
+                Next
+                Return False
             Else
                 For i = 1223 To 1233
                     ReportQuestion(i)

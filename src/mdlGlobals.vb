@@ -121,13 +121,17 @@ Public Class Part_101
     End Sub
     Private Function CheckOpen() As Boolean
         Try
-            ' When Access has no database open, every sub-question of this part is reported as
-            ' failed.
+            ' When Access has no database open, or another file, every sub-question of this part
+            ' is reported as failed.
             If objAccessApplication.DBEngine.Workspaces(0).Databases.Count > 0 Then
                 ' The path comparison ignores case.
                 If objAccessApplication.CurrentDb.Name.ToLower = LCase(strDBPath) Then
                     Return True
                 End If
+                For intQuestion As Integer = 1262 To 1272
+                    ReportQuestion(intQuestion)
+                Next
+                Return False
             Else
                 For intQuestion As Integer = 1262 To 1272
                     ReportQuestion(intQuestion)

@@ -209,6 +209,28 @@ Public Class OfficePartsTests
     End Sub
 
     <Fact>
+    Public Sub AccessPart_FailsEverySubQuestionWhenAnotherDatabaseIsOpen()
+        ' The candidate opens a copy of the part's database instead of it.
+        Dim objPart As PartsBase = StartPart(New Part_31, 31)
+        IO.File.Copy(strDBPath, "C:\الشهادة الدولية\نسخة.accdb")
+        objAccessApplication.OpenCurrentDatabase("C:\الشهادة الدولية\نسخة.accdb", False, "")
+        objPart.CorrectPart(31)
+        AssertGraded(0, 332, 342, False)
+
+        ' Where the candidate opens the database, saving the copy opens it.
+        objPart = StartPart(New Part_34, 34)
+        IO.File.Copy(strDBPath, "C:\الشهادة الدولية\نسخة.accdb")
+        objPart.CorrectPart(34)
+        AssertGraded(0, 371, 381, False)
+
+        objPart = StartPart(New Part_98, 98)
+        IO.File.Copy(strDBPath, "C:\EVVENIX\Copy.accdb")
+        objAccessApplication.OpenCurrentDatabase("C:\EVVENIX\Copy.accdb")
+        objPart.CorrectPart(98)
+        AssertGraded(0, 1223, 1233, False)
+    End Sub
+
+    <Fact>
     Public Sub AccessPart_GradesTheFormTheCandidateMakesAsAView()
         StartPart(New Part_98, 98).CorrectPart(98)
         Assert.False(Reported()(1233))
