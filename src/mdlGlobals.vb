@@ -97,10 +97,10 @@ Public Class Part_101
             ' exam parts adds 10. The RPC branch below exits first, so it skips this step.
             objGlobalCandidate.Can_Mark += objGlobalCandidate.Can_Part_Mark / objGlobalExam.EXAM_PARTS_NO
         Catch ex As Exception
-            ' This message means the Access process can no longer be reached. Every sub-question
-            ' from 1262 to 1272 is reported as failed, and the error is logged. All other
-            ' exceptions propagate.
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            ' This COM error code means the Access process can no longer be reached. Every
+            ' sub-question from 1262 to 1272 is reported as failed, and the error is logged. All
+            ' other exceptions propagate.
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", CStr(intPartNumber)), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 For intQuestion As Integer = 1262 To 1272
                     ReportQuestion(intQuestion)
@@ -139,7 +139,7 @@ Public Class Part_101
                 Return False
             End If
         Catch ex As Exception
-            If ex.Message = "The RPC server is unavailable. (Exception from HRESULT: 0x800706BA)" Then
+            If TypeOf ex Is System.Runtime.InteropServices.COMException AndAlso CType(ex, System.Runtime.InteropServices.COMException).ErrorCode = &H800706BA Then
                 EVVENIXMessage.Show(objGlobalKeys.GetKey(81, EVVENIXLanguage.[Nothing]).Replace("@@@", CStr(intPartNumber)), MessageBoxButtons.OK, MessageBoxIcon.Exclamation, FormStartPosition.CenterScreen, False)
                 For intQuestion As Integer = 1262 To 1272
                     ReportQuestion(intQuestion)
