@@ -41,15 +41,15 @@ Public Class frmEdit
         If foldername <> "" Then
             Dim nodeAdd As New TreeNode
             nodeAdd = Me.treeFolders.SelectedNode
-            ' The new child node gets no Tag, so it carries no folder id until LoadFolders runs
-            ' again.
-            nodeAdd.Nodes.Add(foldername)
+            Dim nodeNew As TreeNode = nodeAdd.Nodes.Add(foldername)
             ' 設定節點圖示
             nodeAdd.ImageIndex = 1
             ' 展開節點
             nodeAdd.Expand()
             ' The selected node's id becomes the new folder's parent.
             OutlookDB.InsertOutlookFolder(foldername, Me.treeFolders.SelectedNode.Tag, False)
+            ' The folder just stored has the highest id; the new node carries it as its Tag.
+            nodeNew.Tag = OutlookDB.GetOutFolders(0).Compute("max(fld_ID)", "")
         End If
 
         Me.Focus()

@@ -474,6 +474,23 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub MoveToFolder_AFolderMadeInTheDialogTakesTheMessage()
+        Dim frm = StartOutlook()
+        SelectMessage(frm, 31)
+        frm.cmnuItemMoveToFolder.PerformClick()
+        Dim frmPick = Application.OpenForms.OfType(Of frmEdit)().Single()
+        frmPick.treeFolders.SelectedNode = frmPick.getParentNode(4, frmPick.treeFolders)
+        AnswerNext(Of frmNewOutlookFolder)(Sub(f)
+                                               f.txtFolderName.Text = "Reports"
+                                               f.btnOK.PerformClick()
+                                           End Sub)
+        frmPick.btnNewFolder.PerformClick()
+        frmPick.treeFolders.SelectedNode = frmPick.treeFolders.SelectedNode.LastNode
+        frmPick.btnOK.PerformClick()
+        Assert.Equal(CInt(OutlookDB.GetOutFolders(0).Select("fld_Name = 'Reports'")(0)("fld_ID")), CInt(OutlookDB.GetOneMessage(31).Rows(0)("msgFolder")))
+    End Sub
+
+    <Fact>
     Public Sub CopyToFolder_PutsACopyInTheChosenFolderAndKeepsTheMessage()
         Dim frm = StartOutlook()
         SelectMessage(frm, 31)
