@@ -180,10 +180,11 @@ Partial Public Class frmOutLookMainSimulator
                 saveFileDialog1.RestoreDirectory = True
                 If saveFileDialog1.ShowDialog() = DialogResult.OK Then
                     OutlookDB.PrintMsg(intMsgID)
-                    ' OpenFile creates or empties the chosen file, and the stream is closed at
-                    ' once.
+                    ' OpenFile creates or empties the chosen file, which takes the message's body.
                     myStream = saveFileDialog1.OpenFile()
                     If (myStream IsNot Nothing) Then
+                        Dim bytMessage() As Byte = System.Text.Encoding.UTF8.GetBytes("" & OutlookDB.GetOneMessage(intMsgID).Rows(0)("msgBody"))
+                        myStream.Write(bytMessage, 0, bytMessage.Length)
                         myStream.Close()
                     End If
                 End If

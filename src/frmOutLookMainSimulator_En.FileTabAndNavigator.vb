@@ -41,6 +41,8 @@ Partial Public Class frmOutLookMainSimulator_En
 
                     myStream = saveFileDialog1.OpenFile()
                     If (myStream IsNot Nothing) Then
+                        Dim bytMessage() As Byte = System.Text.Encoding.UTF8.GetBytes("" & OutlookDB.GetOneMessage(intMessageID).Rows(0)("msgBody"))
+                        myStream.Write(bytMessage, 0, bytMessage.Length)
                         myStream.Close()
                     End If
                 End If

@@ -159,6 +159,23 @@ Public Class OutlookArabicTests
     End Sub
 
     <Fact>
+    Public Sub SaveAs_WritesTheSelectedMessageToTheChosenFile()
+        Dim frm = Main()
+        SelectMessage(frm, "اجتماع الأسبوع")
+        Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "اجتماع الأسبوع.txt")
+        ' Mono's save dialog: its form names the dialog, whose file name box and Save button it holds.
+        FormHelpers.AnswerNext(Of Form)(Sub(f)
+                                            Dim dlg As Object = f.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                                            GetType(FileDialog).GetField("fileNameComboBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlg).Text = strFile
+                                            GetType(FileDialog).GetField("openSaveButton", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlg).PerformClick()
+                                        End Sub, Function(f) f.GetType().Name = "DialogForm")
+        ' The button is on the File page, which is not shown, so its click is raised.
+        Dim btnSaveAs As Control = frm.GetType().GetField("_btnSaveAs", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(btnSaveAs, {EventArgs.Empty})
+        Assert.Equal("نذكركم بموعد اجتماع الأسبوع يوم الأحد الساعة العاشرة.", IO.File.ReadAllText(strFile))
+    End Sub
+
+    <Fact>
     Public Sub DragOverEmptyTreeSpace_TheNextChosenFolderIsStillListed()
         Dim frm = Main()
         Dim args As New DragEventArgs(New DataObject(DataFormats.StringFormat, "31;"), 0, -5000, -5000, DragDropEffects.Move, DragDropEffects.None)
