@@ -84,8 +84,8 @@ Partial Public Class frmCreateMessageSimulator
     End Sub
 
     Public Sub SpellDicWord()
-        ' Errors from any Word call are passed over and the next line runs, so the completion
-        ' message is still shown if a step fails.
+        ' Errors from any Word call are passed over and the next line runs; the completion
+        ' message is shown only when no step failed.
         On Error Resume Next
         Dim objAppWord, objDocWord As Object
         objAppWord = CreateObject("Word.Application")
@@ -103,6 +103,7 @@ Partial Public Class frmCreateMessageSimulator
         ' instance behind.
         objDocWord.Close(SaveChanges:=False)
         objAppWord.Quit()
+        If Err.Number <> 0 Then Exit Sub
         If objGlobalCandidate.CAN_Language = Language.Arabic Then
             MessageBox.Show(".تم الإنتهاء من التدقيق", "التدقيق الإملائي", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub

@@ -108,6 +108,23 @@ Public Class OutlookArabicTests
     End Sub
 
     <Fact>
+    Public Sub Spelling_ACheckThatWordCouldNotMakeIsNotReportedComplete()
+        Main()
+        Dim frmNew As New frmCreateMessageSimulator(eMessageState.[New])
+        frmNew.Show()
+        frmNew.rtbMessageBody.Text = "صباح الخير"
+        ' The Word stand-in cannot add a document, so the check fails at its first step.
+        Dim lstShown As New List(Of String)
+        Dim tmr As Timer = FormHelpers.AnswerNext(Of Form)(Sub(f)
+                                                             lstShown.Add(f.Text)
+                                                             f.Close()
+                                                         End Sub, Function(f) f.GetType().Name = "MessageBoxForm")
+        frmNew.SpellDicWord()
+        tmr.Dispose()
+        Assert.Empty(lstShown)
+    End Sub
+
+    <Fact>
     Public Sub Reply_AnswersTheSenderAndMarksTheMessageReplied()
         Dim frm = Main()
         SelectMessage(frm, "طلب السيرة الذاتية")
