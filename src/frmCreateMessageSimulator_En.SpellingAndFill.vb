@@ -10,8 +10,8 @@ Partial Public Class frmCreateMessageSimulator_En
     Friend WithEvents rtbMessageBody As System.Windows.Forms.RichTextBox
 
     Public Sub SpellDicWord()
-        ' Any failing step, such as Word not being installed, is skipped silently, so the
-        ' completion message still appears.
+        ' Any failing step, such as Word not being installed, is skipped silently, and the
+        ' completion message is then left out.
         On Error Resume Next
         Dim delimeter(1) As Char
         Dim wrdDoc As Object
@@ -32,6 +32,7 @@ Partial Public Class frmCreateMessageSimulator_En
         ' Closing without saving avoids a save prompt and leaves no document behind.
         wrdDoc.Close(SaveChanges:=False)
         wrdApp.Quit()
+        If Err.Number <> 0 Then Exit Sub
 
         If objGlobalCandidate.CAN_Language = AgcaFile2.Language.Arabic Then
             MessageBox.Show(".تم الإنتهاء من التدقيق", "التدقيق الإملائي", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -119,6 +119,23 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub Spelling_ACheckThatWordCouldNotMakeIsNotReportedComplete()
+        StartOutlook()
+        Dim frm As New frmCreateMessageSimulator_En(eMessageState.[New])
+        frm.Show()
+        frm.rtbMessageBody.Text = "The plan is atached."
+        ' The Word stand-in cannot add a document, so the check fails at its first step.
+        Dim lstShown As New List(Of String)
+        Dim tmr As Timer = AnswerNext(Of Form)(Sub(f)
+                                                 lstShown.Add(f.Text)
+                                                 f.Close()
+                                             End Sub, Function(f) f.GetType().Name = "MessageBoxForm")
+        frm.SpellDicWord()
+        tmr.Dispose()
+        Assert.Empty(lstShown)
+    End Sub
+
+    <Fact>
     Public Sub SelectNames_OpensOnTheContactsAndGivesTheChosenAddress()
         StartOutlook()
         strMessageTo = ""
