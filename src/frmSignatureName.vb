@@ -2,6 +2,8 @@ Public Class frmSignatureName
     Public SignatureName As String = ""
     Public SignatureID As Integer
     Public StrOp As String = ""
+    ' Set when the name typed is refused, so that OK leaves the dialog open for another name.
+    Private bolNameRefused As Boolean
 
     Private Sub frmSignatureName_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -36,6 +38,7 @@ Public Class frmSignatureName
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         Try
+            bolNameRefused = False
             ' Whitespace-only names count as empty; the trimmed text is what gets stored.
             If txtSignatureName.Text.Trim <> "" Then
                 If StrOp = "Rename" Then
@@ -51,8 +54,10 @@ Public Class frmSignatureName
                     strMsg = "A signature name can not contain any of the following character: \/:*?<>>. Choose a different name"
                 End If
                 MsgBox(strMsg,, "Microsoft Outlook")
+                bolNameRefused = True
             End If
-            ' Reached after either branch, so the dialog closes even when the name was refused.
+            ' A refused name keeps the dialog open; otherwise it closes.
+            If bolNameRefused Then Exit Sub
             StrOp = ""
             Me.Close()
         Catch ex As Exception
@@ -70,6 +75,7 @@ Public Class frmSignatureName
                     strMsg = "the name you entered is already in use. Choose a different name"
                 End If
                 MsgBox(strMsg,, "Microsoft Outlook")
+                bolNameRefused = True
             Else
                 ' Account, body text and defaults come from the frmSignature default instance, so
                 ' that form's controls must hold the values to store.
@@ -97,6 +103,7 @@ Public Class frmSignatureName
                             strMsg = "the name you entered is already in use. Choose a different name"
                         End If
                         MsgBox(strMsg,, "Microsoft Outlook")
+                        bolNameRefused = True
                         ' Skips the reset below, so SignatureID keeps its value.
                         Exit Sub
                     End If

@@ -414,6 +414,26 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub Signatures_ANameInUseLeavesTheNameDialogOpenForAnother()
+        StartOutlook()
+        Dim frmSign As New frmSignature
+        frmSign.Show()
+        Dim bolStillOpen As Boolean
+        AnswerNext(Of frmSignatureName)(Sub(f)
+                                            f.txtSignatureName.Text = "My signature"
+                                            AnswerNext(Of Form)(Sub(m) m.Close(), Function(m) m.GetType().Name = "MessageBoxForm")
+                                            f.btnOk.PerformClick()
+                                            Application.DoEvents()
+                                            bolStillOpen = f.Visible
+                                            f.txtSignatureName.Text = "Work"
+                                            f.btnOk.PerformClick()
+                                        End Sub)
+        frmSign.btnNew.PerformClick()
+        Assert.True(bolStillOpen)
+        Assert.Equal(1, OutlookDB.getSignatureDetailsBySignatureName("Work").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub ManageRules_ListsTheRuleMadeWithNewRule()
         Dim frm = StartOutlook()
         SelectMessage(frm, 35)
