@@ -29,8 +29,10 @@ Public Class frmSignatureName
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        ' Cleared so these fields carry no name or operation after a cancel.
+        ' Cleared so these fields and the name box, which the caller reads, carry no name or operation
+        ' after a cancel.
         SignatureName = ""
+        txtSignatureName.Text = ""
         StrOp = ""
         Me.Close()
 

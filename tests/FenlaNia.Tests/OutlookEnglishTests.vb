@@ -434,6 +434,21 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub Signatures_RenameCancelledKeepsTheNameListed()
+        StartOutlook()
+        OutlookDB.insertSignature("Work", "user@mail.example", "", "", "")
+        Dim frmSign As New frmSignature
+        frmSign.Show()
+        frmSign.lstSignatures.SelectedItem = "My signature"
+        AnswerNext(Of frmSignatureName)(Sub(f)
+                                            f.txtSignatureName.Text = "Work"
+                                            f.btnCancel.PerformClick()
+                                        End Sub)
+        frmSign.btnRename.PerformClick()
+        Assert.Equal({"My signature", "Work"}, frmSign.lstSignatures.Items.Cast(Of String)())
+    End Sub
+
+    <Fact>
     Public Sub ManageRules_ListsTheRuleMadeWithNewRule()
         Dim frm = StartOutlook()
         SelectMessage(frm, 35)
