@@ -104,7 +104,7 @@ Partial Public Class frmCreateNewTasks
                         aControl.dispose()
                     End If
                 Next
-                Dim c As New UserControlHomeTasksListTasks_Ar
+                Dim c As New UserControlHomeTasksListTasks_En
                 c.OrderedByDate = Ordered
                 c.Dock = DockStyle.Fill
                 frmOutLookMainSimulator_En.pnlListViewMessages.Controls.Add(c)
