@@ -139,7 +139,7 @@ Partial Public Class frmCreateNewTasks
                         aControl.dispose()
                     End If
                 Next
-                Dim c As New UserControlHomeTasksListTasks_Simple_Ar
+                Dim c As New UserControlHomeTasksListTasks_Simple_En
                 c.OrderedByDate = Ordered
                 c.Dock = DockStyle.Fill
                 frmOutLookMainSimulator_En.pnlListViewMessages.Controls.Add(c)

@@ -199,6 +199,14 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
+    Public Sub ArabicTaskEditor_ShowsTheEnglishSimpleTaskListForAnEnglishCandidate()
+        Dim frm = StartOutlook()
+        Dim frmTask As New frmCreateNewTasks(0)
+        frmTask.LoadTasksListSimple(False)
+        Assert.Single(frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeTasksListTasks_Simple_En)())
+    End Sub
+
+    <Fact>
     Public Sub TasksLast7Days_ListsTheTaskStartedYesterdayOnAnArabicWindows()
         Dim frm = StartOutlook()
         TORVATEC.DataAccessLayer.DBClass.ExecuteNoneQuery("insert into Tasks (Task_Subject, Task_StartDate, Task_DueDate) values (?, ?, ?)", strGlobalOutlookDNS, "Print the handouts", Date.Today.AddDays(-1), Date.Today.AddDays(2))
