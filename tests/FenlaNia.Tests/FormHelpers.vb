@@ -35,4 +35,14 @@ Friend Module FormHelpers
             Threading.Thread.CurrentThread.CurrentCulture = ciOld
         End Try
     End Sub
+
+    ''' <summary>Answers Mono's next save dialog with the file name given, as if typed and saved.</summary>
+    Friend Sub AnswerNextSaveDialog(strFile As String)
+        ' The dialog's form names the dialog, whose file name box and Save button it holds.
+        AnswerNext(Of Form)(Sub(f)
+                                Dim dlg As Object = f.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                                GetType(FileDialog).GetField("fileNameComboBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlg).Text = strFile
+                                GetType(FileDialog).GetField("openSaveButton", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlg).PerformClick()
+                            End Sub, Function(f) f.GetType().Name = "DialogForm")
+    End Sub
 End Module

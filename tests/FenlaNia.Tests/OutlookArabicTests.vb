@@ -180,12 +180,7 @@ Public Class OutlookArabicTests
         Dim frm = Main()
         SelectMessage(frm, "اجتماع الأسبوع")
         Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "اجتماع الأسبوع.txt")
-        ' Mono's save dialog: its form names the dialog, whose file name box and Save button it holds.
-        FormHelpers.AnswerNext(Of Form)(Sub(f)
-                                            Dim dlg As Object = f.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
-                                            GetType(FileDialog).GetField("fileNameComboBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlg).Text = strFile
-                                            GetType(FileDialog).GetField("openSaveButton", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlg).PerformClick()
-                                        End Sub, Function(f) f.GetType().Name = "DialogForm")
+        AnswerNextSaveDialog(strFile)
         ' The button is on the File page, which is not shown, so its click is raised.
         Dim btnSaveAs As Control = frm.GetType().GetField("_btnSaveAs", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(btnSaveAs, {EventArgs.Empty})

@@ -486,12 +486,7 @@ Public Class OutlookEnglishTests
         Dim frm = StartOutlook()
         SelectMessage(frm, 31)
         Dim strFile As String = IO.Path.GetTempPath() & "Weekly meeting.txt"
-        ' Mono's save dialog: its form names the dialog, whose file name box and Save button it holds.
-        AnswerNext(Of Form)(Sub(f)
-                                Dim dlg As Object = f.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
-                                GetType(FileDialog).GetField("fileNameComboBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlg).Text = strFile
-                                GetType(FileDialog).GetField("openSaveButton", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlg).PerformClick()
-                            End Sub, Function(f) f.GetType().Name = "DialogForm")
+        AnswerNextSaveDialog(strFile)
         ' The button is on the File page, which is not shown, so its click is raised.
         Raise(CType(frm.GetType().GetField("_btnSaveAs", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm), Control), "OnClick")
         Assert.Equal("A reminder of the weekly meeting on Sunday at ten.", IO.File.ReadAllText(strFile))
