@@ -191,17 +191,11 @@ Public Class OutlookEnglishTests
     End Sub
 
     <Fact>
-    Public Sub ArabicTaskEditor_ShowsTheEnglishTaskListForAnEnglishCandidate()
+    Public Sub ArabicTaskEditor_ShowsTheEnglishTaskListsForAnEnglishCandidate()
         Dim frm = StartOutlook()
         Dim frmTask As New frmCreateNewTasks(0)
         frmTask.LoadTasksList(False)
         Assert.Single(frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeTasksListTasks_En)())
-    End Sub
-
-    <Fact>
-    Public Sub ArabicTaskEditor_ShowsTheEnglishSimpleTaskListForAnEnglishCandidate()
-        Dim frm = StartOutlook()
-        Dim frmTask As New frmCreateNewTasks(0)
         frmTask.LoadTasksListSimple(False)
         Assert.Single(frm.pnlListViewMessages.Controls.OfType(Of UserControlHomeTasksListTasks_Simple_En)())
     End Sub
