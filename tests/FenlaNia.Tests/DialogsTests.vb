@@ -1,22 +1,6 @@
 ' Tests of the Outlook-Express-style dialogs that compute something.
 Public Class DialogsTests
 
-    ''' <summary>
-    ''' Clicks the button and returns the text of the message box it shows, closing that box
-    ''' (Nothing when none shows).
-    ''' </summary>
-    Private Shared Function MessageAfterClick(btn As Button) As String
-        Dim strText As String = Nothing
-        ' Mono's message box form keeps its text in msgbox_text.
-        Dim tmr As Timer = AnswerNext(Of Form)(Sub(frmOpen)
-                                                   strText = CStr(frmOpen.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frmOpen))
-                                                   frmOpen.Close()
-                                               End Sub, Function(f) f.GetType().Name = "MessageBoxForm")
-        btn.PerformClick()
-        tmr.Dispose()
-        Return strText
-    End Function
-
     <Fact>
     Public Sub Layout_OkSavesAFlagAndTheNextOpeningReadsItBack()
         strGlobalOutlookDNS = DataLayerTests.NewDatabase("04000102")
@@ -71,7 +55,7 @@ Public Class DialogsTests
     Public Sub Password_NewPasswordShowsMessage39AndCloses()
         Using frm As New frmPassword With {.strPasswordCase = "New Password"}
             frm.Show()
-            Assert.Equal(objGlobalKeys.GetKey(39).Replace("###", vbCr), MessageAfterClick(frm.btnOK))
+            Assert.Equal(objGlobalKeys.GetKey(39).Replace("###", vbCr), MessageShownBy(AddressOf frm.btnOK.PerformClick))
             Assert.False(frm.Visible)
         End Using
     End Sub
@@ -82,7 +66,7 @@ Public Class DialogsTests
             Using frm As New frmPassword With {.strPasswordCase = strCase}
                 frm.Show()
                 frm.txtOldPassword.Text = "Invalid Password"
-                Assert.Equal(objGlobalKeys.GetKey(40).Replace("###", vbCr), MessageAfterClick(frm.btnOK))
+                Assert.Equal(objGlobalKeys.GetKey(40).Replace("###", vbCr), MessageShownBy(AddressOf frm.btnOK.PerformClick))
                 Assert.True(frm.Visible)
             End Using
         Next
@@ -93,7 +77,7 @@ Public Class DialogsTests
         Using frm As New frmPassword With {.strPasswordCase = "Change Password"}
             frm.Show()
             frm.txtOldPassword.Text = "secret"
-            Assert.Null(MessageAfterClick(frm.btnOK))
+            Assert.Null(MessageShownBy(AddressOf frm.btnOK.PerformClick))
             Assert.False(frm.Visible)
         End Using
     End Sub

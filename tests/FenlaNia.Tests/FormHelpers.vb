@@ -45,4 +45,20 @@ Friend Module FormHelpers
                                 GetType(FileDialog).GetField("openSaveButton", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlg).PerformClick()
                             End Sub, Function(f) f.GetType().Name = "DialogForm")
     End Sub
+
+    ''' <summary>
+    ''' Runs the action and returns the text of the message box it shows, closing that box
+    ''' (Nothing when none shows).
+    ''' </summary>
+    Friend Function MessageShownBy(action As Action) As String
+        Dim strText As String = Nothing
+        ' Mono's message box form keeps its text in msgbox_text.
+        Dim tmr As Timer = AnswerNext(Of Form)(Sub(frmOpen)
+                                                   strText = CStr(frmOpen.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frmOpen))
+                                                   frmOpen.Close()
+                                               End Sub, Function(f) f.GetType().Name = "MessageBoxForm")
+        action()
+        tmr.Dispose()
+        Return strText
+    End Function
 End Module

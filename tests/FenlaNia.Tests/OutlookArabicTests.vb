@@ -114,14 +114,7 @@ Public Class OutlookArabicTests
         frmNew.Show()
         frmNew.rtbMessageBody.Text = "صباح الخير"
         ' The Word stand-in cannot add a document, so the check fails at its first step.
-        Dim lstShown As New List(Of String)
-        Dim tmr As Timer = FormHelpers.AnswerNext(Of Form)(Sub(f)
-                                                             lstShown.Add(f.Text)
-                                                             f.Close()
-                                                         End Sub, Function(f) f.GetType().Name = "MessageBoxForm")
-        frmNew.SpellDicWord()
-        tmr.Dispose()
-        Assert.Empty(lstShown)
+        Assert.Null(MessageShownBy(AddressOf frmNew.SpellDicWord))
     End Sub
 
     <Fact>

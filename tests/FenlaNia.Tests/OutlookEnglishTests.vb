@@ -125,14 +125,7 @@ Public Class OutlookEnglishTests
         frm.Show()
         frm.rtbMessageBody.Text = "The plan is atached."
         ' The Word stand-in cannot add a document, so the check fails at its first step.
-        Dim lstShown As New List(Of String)
-        Dim tmr As Timer = AnswerNext(Of Form)(Sub(f)
-                                                 lstShown.Add(f.Text)
-                                                 f.Close()
-                                             End Sub, Function(f) f.GetType().Name = "MessageBoxForm")
-        frm.SpellDicWord()
-        tmr.Dispose()
-        Assert.Empty(lstShown)
+        Assert.Null(MessageShownBy(AddressOf frm.SpellDicWord))
     End Sub
 
     <Fact>
